@@ -1,0 +1,53 @@
+Partial Class frm_VenderBono
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label7 As Label
+    Friend WithEvents txtPrecio As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents dtpFechaHasta As DateTimePicker
+    Friend WithEvents dtpFechaDesde As DateTimePicker
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtFecha As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtNumSesiones As TextBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtCliente As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtServicio As TextBox
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Button9 As Button
+    Friend WithEvents Button10 As Button
+    Friend WithEvents Button11 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents Button7 As Button
+    Friend WithEvents Button8 As Button
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Button4 As Button
+    Friend WithEvents Button3 As Button
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Button2 As Button
+    Friend WithEvents frPagoMixto As Panel
+    Friend WithEvents txtMixtoCambio As TextBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents txtMixtoEfectivo As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents txtMixtoTarjeta As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents ch_Normativa As CheckBox
+    Friend WithEvents chImpReport As CheckBox
+    Friend WithEvents chkImprimir As CheckBox
+    Friend WithEvents chk_Factura As CheckBox
+    Friend WithEvents Button12 As Button
+    Friend WithEvents frEmpleados As Panel
+    Friend WithEvents panelEmpleados As PanelTactil.PanelTactil
+    Friend WithEvents cmdSalirEmpleados As Button
+    Friend WithEvents Label9 As Label
+    Friend WithEvents cmdDeuda As Button
+    Friend WithEvents frInfoDeuda As Panel
+    Friend WithEvents lblInfoDeuda As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents lblDeudaCliente As TextBox
+    Friend WithEvents Label15 As Label
+End Class

@@ -1,0 +1,8 @@
+Imports Caja
+Namespace Global.App
+
+    Partial Friend Class MyApplication
+        Inherits Global.Microsoft.VisualBasic.ApplicationServices.ApplicationBase
+
+    End Class
+End Namespace

@@ -1,0 +1,4 @@
+Partial Class frmAbonoVenta
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frm_Caja
+    Inherits System.Windows.Forms.Form
+
+End Class

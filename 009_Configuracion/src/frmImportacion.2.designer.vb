@@ -1,0 +1,51 @@
+Partial Class frmImportacion
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdImportar As System.Windows.Forms.Button
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents lblImportacionFinalizada As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents frClientes As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents CpMissingPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents CpOkPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_CP As System.Windows.Forms.Button
+    Friend WithEvents picNo_Provincia As System.Windows.Forms.PictureBox
+    Friend WithEvents picOK_Provincia As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Provincia As System.Windows.Forms.Button
+    Friend WithEvents picNo_Poblacion As System.Windows.Forms.PictureBox
+    Friend WithEvents picOK_Poblacion As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Poblacion As System.Windows.Forms.Button
+    Friend WithEvents picNo_Direccion As System.Windows.Forms.PictureBox
+    Friend WithEvents picOK_Direccion As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Direccion As System.Windows.Forms.Button
+    Friend WithEvents picNo_Email As System.Windows.Forms.PictureBox
+    Friend WithEvents picOK_Email As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Email As System.Windows.Forms.Button
+    Friend WithEvents picNo_Movil As System.Windows.Forms.PictureBox
+    Friend WithEvents picOK_Movil As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Movil As System.Windows.Forms.Button
+    Friend WithEvents picNo_Telefono As System.Windows.Forms.PictureBox
+    Friend WithEvents picOK_Telefono As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Telefono As System.Windows.Forms.Button
+    Friend WithEvents TaxIdMissingPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents TaxIdOkPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Cif As System.Windows.Forms.Button
+    Friend WithEvents picNo_Comercial As System.Windows.Forms.PictureBox
+    Friend WithEvents picOK_Comercial As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Apellidos As System.Windows.Forms.Button
+    Friend WithEvents picNo_Nombre As System.Windows.Forms.PictureBox
+    Friend WithEvents picOK_Nombre As System.Windows.Forms.PictureBox
+    Friend WithEvents cmd_Cliente_Nombre As System.Windows.Forms.Button
+    Friend WithEvents frProductos As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents picNO_ProdCBarras As System.Windows.Forms.PictureBox
+    Friend WithEvents picOk_ProdCBarras As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdProd_CBarras As System.Windows.Forms.Button
+    Friend WithEvents picNO_ProdStock As System.Windows.Forms.PictureBox
+    Friend WithEvents picOk_ProdStock As System.Windows.Forms.PictureBox
+    Friend WithEvents cmdProd_Stock As System.Windows.Forms.Button
+    Friend WithEvents picNO_ProdCoste As System.Windows.Forms.PictureBox
+End Class

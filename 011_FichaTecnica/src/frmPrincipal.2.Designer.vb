@@ -1,0 +1,52 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gridCaracteristicas As System.Windows.Forms.DataGridView
+    Friend WithEvents cbColor As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cbPatologia As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cbCaracteristicas As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cbTextura As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents tmrMoverOpcion As System.Windows.Forms.Timer
+    Friend WithEvents frTrabajosColor As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtPuntas As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtRaiz As System.Windows.Forms.TextBox
+    Friend WithEvents txtMedio As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtProducto As System.Windows.Forms.TextBox
+    Friend WithEvents txtCantidad As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents cmdAceptarColor As System.Windows.Forms.Button
+    Friend WithEvents gridColor As System.Windows.Forms.DataGridView
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents frMoldeados As System.Windows.Forms.Panel
+    Friend WithEvents cmdZonaP As System.Windows.Forms.Button
+    Friend WithEvents cmdZonaL As System.Windows.Forms.Button
+    Friend WithEvents cmdZonaMF As System.Windows.Forms.Button
+    Friend WithEvents frMolde As System.Windows.Forms.Panel
+    Friend WithEvents txtTiempoCalor As System.Windows.Forms.TextBox
+    Friend WithEvents txtTipoCalor As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents chkCalor As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTipoMolde As System.Windows.Forms.TextBox
+    Friend WithEvents txtTiempoExposicion As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmdAceptarMoldeados As System.Windows.Forms.Button
+    Friend WithEvents gridMoldeados As System.Windows.Forms.DataGridView
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+End Class

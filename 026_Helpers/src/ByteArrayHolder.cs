@@ -1,0 +1,8 @@
+#nullable enable
+
+namespace Helpers;
+
+internal sealed class ByteArrayHolder
+{
+    internal static byte[]? Bytes;
+}

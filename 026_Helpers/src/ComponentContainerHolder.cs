@@ -1,0 +1,8 @@
+#nullable enable
+
+namespace Helpers;
+
+internal sealed class ComponentContainerHolder
+{
+    internal static System.ComponentModel.IContainer? Container;
+}

@@ -1,0 +1,10 @@
+using System.IO;
+
+#nullable enable
+
+namespace Helpers;
+
+internal sealed class MemoryStreamHolder
+{
+    internal static MemoryStream? Stream;
+}

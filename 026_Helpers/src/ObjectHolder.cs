@@ -1,0 +1,8 @@
+#nullable enable
+
+namespace Helpers;
+
+internal sealed class ObjectHolder
+{
+    internal static object? Value;
+}

@@ -1,0 +1,280 @@
+using Avisos;
+using Microsoft.VisualBasic;
+using Microsoft.VisualBasic.CompilerServices;
+using System;
+using System.Data;
+using System.Data.OleDb;
+using System.Drawing;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+using Utilidades;
+
+namespace Proveedores
+{
+	public partial class frm_Principal : Form
+	{
+		private void LoadNextCode()
+		{
+			string text = "SELECT MIN(Codigo) as CiN FROM Clientes";
+			string commandText = text;
+			DataTableReader dataTableReader = database.ConsultaBD_DataTableReader(commandText);
+			DataTableReader dataTableReader2 = dataTableReader;
+			if (dataTableReader2.Read())
+			{
+				frm_Principal frm_Principal2 = this;
+				DataTableReader dataTableReader3 = dataTableReader2;
+				checked
+				{
+					frm_Principal2.nextNumber = long.Parse(RuntimeHelpers.GetObjectValue(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(dataTableReader3["CiN"])), 1, RuntimeHelpers.GetObjectValue(dataTableReader2["CiN"]))).ToString()) + 1L;
+				}
+			}
+			else
+			{
+				nextNumber = 1L;
+			}
+			string commandText2 = "SELECT MAX(Codigo) as CiN FROM Clientes";
+			commandText = commandText2;
+			if (Strings.LCase(connection.ConnectionString).Contains("mdb") || Strings.LCase(connection.ConnectionString).Contains("accdb"))
+			{
+				commandText = "SELECT IIF(MAX(Codigo) IS NULL, 0, MAX(Codigo)) as CiN FROM clientes";
+			}
+			DataTableReader dataTableReader4 = database.ConsultaBD_DataTableReader(commandText);
+			dataTableReader2 = dataTableReader4;
+			bool num = dataTableReader2.Read();
+			if (num)
+			{
+				DataTableReader dataTableReader5 = dataTableReader2;
+				if (!Versioned.IsNumeric(RuntimeHelpers.GetObjectValue(dataTableReader5["CiN"])))
+				{
+					txtcodigo.Text = "";
+				}
+				else
+				{
+					TextBox reference = txtcodigo;
+					DataTableReader dataTableReader6 = dataTableReader2;
+					object obj = RuntimeHelpers.GetObjectValue(dataTableReader6["CiN"]);
+					checked
+					{
+						reference.Text = Conversions.ToString(Operators.AddObject(RuntimeHelpers.GetObjectValue(obj), 1));
+					}
+				}
+			}
+			else
+			{
+				txtcodigo.Text = "No existe";
+			}
+			TextBox textBox = txtcodigo;
+			if (textBox.Text == "")
+			{
+				txtcodigo.Text = "No existe";
+			}
+			TextBox textBox2 = txtcodigo;
+			long num2 = QueryCodeValue(textBox2.Text);
+			long num3 = num2;
+			if (num3 <= 0L)
+			{
+				return;
+			}
+			txtcodigo.Text = Conversions.ToString(num2);
+			TextBox textBox3 = txtcodigo;
+			int num4 = ((QueryCodeValue(textBox3.Text) > 40) ? 1 : 0);
+			checked
+			{
+				if (num4 != 0)
+				{
+					long num5 = num2 + 1;
+					txtcodigo.Text = Conversions.ToString(num5);
+					while (QueryCodeValue(txtcodigo.Text) > 40)
+					{
+						num5++;
+						txtcodigo.Text = Conversions.ToString(num5);
+					}
+				}
+			}
+		}
+
+		private long QueryCodeValue(string code)
+		{
+			long parsedCode;
+			string codeValue = long.TryParse(code, out parsedCode) ? Conversions.ToString(parsedCode) : "NULL";
+			string[] array = new string[5];
+			array[0] = "SELECT Count(*) as Contar FROM clientes WHERE ";
+			array[1] = codeValue;
+			array[2] = " >= ";
+			long num = nextNumber;
+			array[3] = Conversions.ToString(num);
+			array[4] = " AND ";
+			DataTableReader dataTableReader = database.ConsultaBD_DataTableReader(string.Concat(array));
+			long num2 = 0L;
+			if (dataTableReader.Read())
+			{
+				num2 = Conversions.ToLong(dataTableReader["Contar"]);
+			}
+			dataTableReader.Close();
+			return num2;
+		}
+
+		private void ClearFields()
+		{
+			txtcodigo.Text = "";
+			txtnombre.Text = "";
+			txtDireccion.Text = "";
+			txtCP.Text = "";
+			txtTlfFijo.Text = "";
+			txtFax.Text = "";
+			txtContacto.Text = "";
+			txtNIF.Text = "";
+			txtPoblacion.Text = "";
+			txtProvincia.Text = "";
+			txtPais.Text = "";
+			txtEmail.Text = "";
+			txtFPago.Text = "";
+			txtImpuesto.Text = "0";
+			txtRecEquiv.Text = "0";
+			txtPago.Text = "";
+			txtVencimiento1.Text = "0";
+			txtVencimiento2.Text = "0";
+			txtVencimiento3.Text = "0";
+			txtBanco.Text = "";
+			txtCuenta1.Text = "";
+			txtCuenta2.Text = "";
+			txtCuenta3.Text = "";
+			txtCuenta4.Text = "";
+			txtCuentaBancaria.Text = "";
+			txtTransporte.Text = "";
+			txtObservaciones.Text = "";
+			txtURL.Text = "";
+			cbDescuento.Text = "0";
+			cb_portes.SelectedIndex = -1;
+			lblEjemploColor.Visible = false;
+			picColor.BackColor = Color.Transparent;
+			picColor.Tag = "";
+			lblEjemploColor.BackColor = picColor.BackColor;
+			picFoto.Image = Helpers.ImageHolder.Picture;
+			picFoto.Tag = "";
+			lblPos.Text = "0";
+			txtObservaciones.Text = "";
+			previousStatus = defaultStatus;
+		}
+
+		private void ApplyFocusColor(object sender, EventArgs e)
+		{
+			NewLateBinding.LateSet(sender, null, "BackColor", new object[1] { colorizer.ObtenerColor_Foco }, null, Helpers.TypeArrayHolder.Types);
+		}
+
+		private void ApplyTextBoxColor(object sender, EventArgs e)
+		{
+			NewLateBinding.LateSet(sender, null, "BackColor", new object[1] { colorizer.ObtenercolorTextBox }, null, Helpers.TypeArrayHolder.Types);
+		}
+
+		private void OnFieldLeave(object sender, EventArgs e)
+		{
+			if (canModify && hasRegionalConfig)
+			{
+				ModoCambios();
+			}
+		}
+
+		public void ModoCambios()
+		{
+			lblMensajeEliminar.Visible = true;
+			fm_boton.Top = 484;
+			fm_boton.Left = cmdPrimero.Left;
+			fm_boton.Visible = true;
+			if (Operators.CompareString(currentMode, "", TextCompare: false) == 0)
+			{
+				currentMode = "Nuevo";
+			}
+		}
+
+		private void OnFormLoad(object sender, EventArgs e)
+		{
+			ResetViewState();
+			canModify = colorizer.ObtenerRestriccionModificar(Name);
+		}
+
+		private void ResetViewState()
+		{
+			fm_boton.Visible = true;
+			MostrarEmpleado();
+		}
+
+		private void OnFieldEnter(object sender, EventArgs e)
+		{
+			if (canModify && hasRegionalConfig)
+			{
+				ModoCambios();
+			}
+		}
+
+		private void OnFieldValidated(object sender, EventArgs e)
+		{
+			if (canModify && hasRegionalConfig)
+			{
+				ModoCambios();
+			}
+		}
+
+		private void OnFieldTextChanged(object sender, EventArgs e)
+		{
+			if (canModify && hasRegionalConfig)
+			{
+				ModoCambios();
+			}
+		}
+
+		private void OnSaveClicked(object sender, EventArgs e)
+		{
+			long num = QueryCodeValue(txtcodigo.Text);
+			string text = currentMode;
+			if (Operators.CompareString(text, "0", TextCompare: false) == 0)
+			{
+				if (num == 0L)
+				{
+					if (guardar_datos())
+					{
+						ResetViewState();
+						canModify = colorizer.ObtenerRestriccionModificar(Name);
+					}
+				}
+				else
+				{
+					Interaction.MsgBox(string.Concat("El código es el nº ", FormatCode(Conversion.Str(num))), MsgBoxStyle.Critical, "BuscaClientes");
+				}
+				return;
+			}
+			if (Operators.CompareString(text, "Nuevo", TextCompare: false) == 0)
+			{
+				if (num == 0L)
+				{
+					if (guardar_datos())
+					{
+						ResetViewState();
+					}
+				}
+				else
+				{
+					Interaction.MsgBox(string.Concat("El código es el nº ", FormatCode(Conversion.Str(num))), MsgBoxStyle.Critical, "BuscaClientes");
+				}
+				return;
+			}
+			if (Operators.CompareString(text, "Modificar", TextCompare: false) == 0)
+			{
+				ApplyChanges();
+				ResetViewState();
+			}
+		}
+
+		private void CheckLicenseOnShow(object sender, EventArgs e)
+		{
+			if (Operators.CompareString(Conversions.ToString(licenseManager.ObtenerTipoLic()), "Individual", TextCompare: false) == 0)
+			{
+				DialogResult dialogResult = new frmModCaducado(connection, diskName, licenseKey, resizer, appPath).ShowDialog();
+				return;
+			}
+			ModoCambios();
+			currentMode = "Nuevo";
+			lblMensajeEliminar.Visible = false;
+		}
+	}
+}

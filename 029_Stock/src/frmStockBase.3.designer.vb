@@ -1,0 +1,4 @@
+Partial Class frmStockBase
+    Inherits System.Windows.Forms.Form
+
+End Class
