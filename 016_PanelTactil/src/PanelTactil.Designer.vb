@@ -40,7 +40,7 @@ Partial Class PanelTactil
         Me.panelBotonesTactil.Controls.Add(Me.cmd_Izq, 0, 1)
         Me.panelBotonesTactil.Controls.Add(Me.lbl_SelMovimiento, 0, 0)
         Me.panelBotonesTactil.Controls.Add(Me.cmd_Der, 2, 1)
-        Me.panelBotonesTactil.Controls.Add(Me.panelMovimiento, 0, 1)
+        Me.panelBotonesTactil.Controls.Add(Me.panelMovimiento, 1, 1)
         Me.panelBotonesTactil.GrowStyle = System.Windows.Forms.TableLayoutPanelGrowStyle.FixedSize
         Me.panelBotonesTactil.Location = New System.Drawing.Point(0, 0)
         Me.panelBotonesTactil.Name = "panelBotonesTactil"
@@ -102,7 +102,7 @@ Partial Class PanelTactil
         'panelMovimiento
         '
         Me.panelMovimiento.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.panelBotonesTactil.SetColumnSpan(Me.panelMovimiento, 3)
+        Me.panelBotonesTactil.SetColumnSpan(Me.panelMovimiento, 1)
         Me.panelMovimiento.Controls.Add(Me.Panel_3)
         Me.panelMovimiento.Controls.Add(Me.Panel_2)
         Me.panelMovimiento.Controls.Add(Me.Panel_1)

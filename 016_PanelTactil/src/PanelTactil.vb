@@ -270,6 +270,8 @@ Public Class PanelTactil
         'Obtener número de filas
         Dim numFila As Long = lista.Count
         Dim ilIndiceInicio As Long = 0
+        ' Vuelve a la página central para que la nueva lista empiece en su primera página.
+        MoverPanelesTactil()
 
         'Calcular la velocidad de desplazamiento, dependiendo del numFilas
         _Velocidad = CDbl(numFila / _MaxCeldas2)

@@ -140,9 +140,9 @@ Public Class frmPrincipal
 
     Public Function obtenerNombreBD() As String
         Dim bd As String = ""
-        ' Keeps the text after the first ver(32) in the file name, so the file name must contain
-        ' it. The limit of 2 keeps any later occurrences inside that part.
-        bd = Split(System.IO.Path.GetFileName(_conector.DataSource), ver(32), 2)(1)
+        ' Keeps the text after the first ver(32) in the file name, or the whole name when it does
+        ' not contain it. The limit of 2 keeps any later occurrences inside that part.
+        bd = Split(System.IO.Path.GetFileName(_conector.DataSource), ver(32), 2).Last
 
         ' When the connection string contains ver(33) or ver(34), the connection's Database name
         ' replaces the name taken from the file. Either way the result is upper-cased.

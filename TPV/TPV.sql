@@ -1,0 +1,17 @@
+-- The program's data file: the tables and columns that the code reads and writes, and the rows
+-- it expects to find. Access types; the start runs it through the OleDb stand-in.
+
+-- The language of the last session (es = the designer's Spanish texts).
+CREATE TABLE UltimaConexion (Idioma TEXT(10));
+INSERT INTO UltimaConexion (Idioma) VALUES ('es');
+
+-- Utilidades: each form's colour scheme, the per-form change restriction, the size that forms
+-- are scaled to (none stored: forms keep their designer size), the translations, the incidents.
+CREATE TABLE utlColores (Formulario TEXT(255) PRIMARY KEY, Indice LONG);
+CREATE TABLE utlPermisos (Formulario TEXT(255) PRIMARY KEY, RestringirModificar BIT);
+CREATE TABLE utlDimensiones (Ancho DOUBLE, Alto DOUBLE);
+CREATE TABLE Traducciones (Formulario TEXT(255), Control TEXT(255), Idioma TEXT(10), Texto MEMO);
+CREATE TABLE Incidencias (Id COUNTER PRIMARY KEY, Tipo TEXT(255), Descripcion MEMO, Urgencia TEXT(50), CodEmpleado LONG, Detalle MEMO, Fecha DATETIME);
+
+-- ConfRegional: the culture chosen in the regional settings window.
+CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));

@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# Starts the program: ./start.sh Part (./start.sh alone lists the parts). Builds it first if needed,
+# runs TPV.exe under Mono, on the current display or on an Xvfb display of its own.
+set -euo pipefail
+cd "$(dirname "$0")"
+[ -f TPV/bin/Debug/TPV.exe ] || dotnet build TPV.sln -nologo -v quiet
+if [ -z "${DISPLAY:-}" ]; then
+  Xvfb :98 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  XVFB=$!
+  trap 'kill $XVFB 2>/dev/null || true' EXIT
+  export DISPLAY=:98
+  sleep 1
+fi
+cd TPV/bin/Debug
+MONO_IOMAP=all mono TPV.exe "$@"

@@ -1,0 +1,225 @@
+' Part of the Access stand-in (see OleDb.vb): turns the Access SQL that the program sends into
+' SQLite's, and gives SQLite the Access functions that the program's SQL calls.
+Imports System.Globalization
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports Mono.Data.Sqlite
+
+Namespace Global.System.Data.OleDb
+
+    Friend Module SqlAccess
+
+        Friend Const FormatoFecha As String = "yyyy-MM-dd HH:mm:ss"
+
+        ''' <summary>How a value is stored: dates as ISO text, Booleans as 1/0.</summary>
+        Friend Function ValorSqlite(v As Object) As Object
+            If v Is Nothing Then Return DBNull.Value
+            If TypeOf v Is Date Then Return CDate(v).ToString(FormatoFecha, CultureInfo.InvariantCulture)
+            If TypeOf v Is Boolean Then Return If(CBool(v), 1, 0)
+            Return v
+        End Function
+
+        ''' <summary>
+        ''' Access SQL to SQLite SQL. Outside quoted text: #date# literals become ISO text, "text"
+        ''' becomes 'text', &amp; joins text, True/False are 1/0, TOP n becomes LIMIT n, Delete * loses
+        ''' its *, COUNTER is an autonumber key, and Access functions whose names SQLite keeps for
+        ''' itself are renamed.
+        ''' </summary>
+        Friend Function Traducir(sql As String) As String
+            Dim sb As New StringBuilder()
+            Dim codigo As New StringBuilder()
+            Dim i As Integer = 0
+            Dim volcar = Sub()
+                             sb.Append(TraducirCodigo(codigo.ToString()))
+                             codigo.Clear()
+                         End Sub
+            While i < sql.Length
+                Dim c As Char = sql(i)
+                If c = "'"c OrElse c = """"c Then
+                    volcar()
+                    Dim texto As New StringBuilder()
+                    i += 1
+                    While i < sql.Length
+                        If sql(i) = c Then
+                            If i + 1 < sql.Length AndAlso sql(i + 1) = c Then
+                                texto.Append(c) : i += 2 : Continue While
+                            End If
+                            Exit While
+                        End If
+                        texto.Append(sql(i)) : i += 1
+                    End While
+                    sb.Append("'").Append(texto.ToString().Replace("'", "''")).Append("'")
+                    i += 1
+                ElseIf c = "["c Then
+                    volcar()
+                    Dim fin = sql.IndexOf("]"c, i)
+                    If fin < 0 Then fin = sql.Length - 1
+                    sb.Append(sql, i, fin - i + 1)
+                    i = fin + 1
+                ElseIf c = "#"c AndAlso sql.IndexOf("#"c, i + 1) > 0 Then
+                    Dim fin = sql.IndexOf("#"c, i + 1)
+                    Dim d As Date
+                    If Date.TryParse(sql.Substring(i + 1, fin - i - 1), CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then
+                        volcar()
+                        sb.Append("'").Append(d.ToString(FormatoFecha, CultureInfo.InvariantCulture)).Append("'")
+                        i = fin + 1
+                    Else
+                        codigo.Append(c) : i += 1
+                    End If
+                Else
+                    codigo.Append(c) : i += 1
+                End If
+            End While
+            volcar()
+            Dim res = sb.ToString()
+            Dim top = Regex.Match(res, "^\s*SELECT\s+(DISTINCT\s+)?TOP\s+(\d+)\s", RegexOptions.IgnoreCase)
+            If top.Success Then
+                res = res.Remove(top.Groups(2).Index - 4, top.Groups(2).Length + 5).TrimEnd().TrimEnd(";"c) & " LIMIT " & top.Groups(2).Value
+            End If
+            Return res
+        End Function
+
+        Private Function TraducirCodigo(t As String) As String
+            If t = "" Then Return t
+            t = t.Replace("&", "||")
+            t = Regex.Replace(t, "\bTrue\b", "1", RegexOptions.IgnoreCase)
+            t = Regex.Replace(t, "\bFalse\b", "0", RegexOptions.IgnoreCase)
+            t = Regex.Replace(t, "\bDELETE\s+\*\s+FROM\b", "DELETE FROM", RegexOptions.IgnoreCase)
+            t = Regex.Replace(t, "\bCOUNTER\b(\s+PRIMARY\s+KEY)?", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
+            t = Regex.Replace(t, "\b(Left|Right)\s*\(", "Acc$1(", RegexOptions.IgnoreCase)
+            Return t
+        End Function
+
+        Friend Sub RegistrarFunciones()
+            For Each tipo In GetType(SqlAccess).Assembly.GetTypes()
+                If tipo.IsSubclassOf(GetType(SqliteFunction)) Then SqliteFunction.RegisterFunction(tipo)
+            Next
+        End Sub
+
+        Friend Function EsNulo(v As Object) As Boolean
+            Return v Is Nothing OrElse TypeOf v Is DBNull
+        End Function
+
+        ''' <summary>A stored value as a Date: ISO text and numbers alike.</summary>
+        Friend Function AFecha(v As Object) As Date
+            If TypeOf v Is Date Then Return CDate(v)
+            If TypeOf v Is String Then Return Date.Parse(CStr(v), CultureInfo.InvariantCulture)
+            Return Date.FromOADate(Convert.ToDouble(v))
+        End Function
+
+        Friend Function ACadenaFecha(d As Date) As String
+            Return d.ToString(FormatoFecha, CultureInfo.InvariantCulture)
+        End Function
+    End Module
+
+    <SqliteFunction(Name:="IIf", Arguments:=3, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionIIf
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(Not EsNulo(a(0)) AndAlso Convert.ToDouble(a(0)) <> 0, a(1), a(2))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Nz", Arguments:=-1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionNz
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            If Not EsNulo(a(0)) Then Return a(0)
+            Return If(a.Length > 1, a(1), CObj(""))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Format", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionFormat
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            If EsNulo(a(0)) Then Return DBNull.Value
+            Dim v As Object = a(0)
+            Dim d As Date
+            If TypeOf v Is String AndAlso Date.TryParseExact(CStr(v), {FormatoFecha, "yyyy-MM-dd"}, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then v = d
+            Return Microsoft.VisualBasic.Strings.Format(v, CStr(a(1)))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Year", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionYear
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), CObj(DBNull.Value), AFecha(a(0)).Year)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Month", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionMonth
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), CObj(DBNull.Value), AFecha(a(0)).Month)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Day", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionDay
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), CObj(DBNull.Value), AFecha(a(0)).Day)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Val", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionVal
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), 0.0, Microsoft.VisualBasic.Conversion.Val(Convert.ToString(a(0), CultureInfo.InvariantCulture)))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Mid", Arguments:=-1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionMid
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            If EsNulo(a(0)) Then Return DBNull.Value
+            If a.Length > 2 Then Return Microsoft.VisualBasic.Strings.Mid(CStr(a(0)), CInt(a(1)), CInt(a(2)))
+            Return Microsoft.VisualBasic.Strings.Mid(CStr(a(0)), CInt(a(1)))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="AccLeft", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionLeft
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), CObj(DBNull.Value), Microsoft.VisualBasic.Strings.Left(CStr(a(0)), CInt(a(1))))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="AccRight", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionRight
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), CObj(DBNull.Value), Microsoft.VisualBasic.Strings.Right(CStr(a(0)), CInt(a(1))))
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Now", Arguments:=0, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionNow
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return ACadenaFecha(Date.Now)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="Date", Arguments:=0, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionDate
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return ACadenaFecha(Date.Today)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="UCase", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionUCase
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), CObj(DBNull.Value), CStr(a(0)).ToUpper())
+        End Function
+    End Class
+End Namespace
