@@ -5,11 +5,12 @@ set -euo pipefail
 cd "$(dirname "$0")"
 [ -f TPV/bin/Debug/TPV.exe ] || dotnet build TPV.sln -nologo -v quiet
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :98 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  pantalla=$(mktemp)
+  Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$pantalla" >/dev/null 2>&1 &
   XVFB=$!
-  trap 'kill $XVFB 2>/dev/null || true' EXIT
-  export DISPLAY=:98
-  sleep 1
+  trap 'kill $XVFB 2>/dev/null || true; rm -f "$pantalla"' EXIT
+  for _ in $(seq 100); do [ -s "$pantalla" ] && break; sleep 0.1; done
+  export DISPLAY=":$(cat "$pantalla")"
 fi
 cd TPV/bin/Debug
 MONO_IOMAP=all mono TPV.exe "$@"

@@ -4,19 +4,21 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build TPV.sln -nologo -v quiet
 if [ -z "${DISPLAY:-}" ]; then
-  Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+  pantalla=$(mktemp)
+  Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$pantalla" >/dev/null 2>&1 &
   XVFB=$!
-  trap 'kill $XVFB 2>/dev/null || true' EXIT
-  export DISPLAY=:97
-  sleep 1
+  trap 'kill $XVFB 2>/dev/null || true; rm -f "$pantalla"' EXIT
+  for _ in $(seq 100); do [ -s "$pantalla" ] && break; sleep 0.1; done
+  export DISPLAY=":$(cat "$pantalla")"
 fi
 export MONO_IOMAP=all
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+registro=$(mktemp)
 set +e
-mono "$runner" tests/Pruebas/bin/Debug/Pruebas.dll -noshadow -parallel none "$@" | tee /tmp/tpv-tests.log
+mono "$runner" tests/Pruebas/bin/Debug/Pruebas.dll -noshadow -parallel none "$@" | tee "$registro"
 rc=${PIPESTATUS[0]}
 set -e
-linea=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" /tmp/tpv-tests.log | tail -n 1 || true)
+linea=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" "$registro" | tail -n 1 || true)
 if [ -n "$linea" ]; then
   total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$linea"); errores=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$linea")
   fallos=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$linea"); omitidos=$(sed -E 's/.*Skipped: ([0-9]+).*/\1/' <<<"$linea")
