@@ -8,7 +8,8 @@ Imports Utilidades
 Public Module Inicio
     Private ReadOnly Partes As New SortedDictionary(Of String, Func(Of OleDbConnection, String, String, Redimensionar, String, Form))(StringComparer.OrdinalIgnoreCase) From {
         {"CondicionesUso", Function(cn, disco, proc, tamaño, idioma) New CondicionesUso.frmPrincipal(cn, disco, proc, tamaño, idioma)},
-        {"Avisos", Function(cn, disco, proc, tamaño, idioma) New Avisos.frmAvisoBaseDatos(cn, disco, proc, tamaño, idioma)}
+        {"Avisos", Function(cn, disco, proc, tamaño, idioma) New Avisos.frmAvisoBaseDatos(cn, disco, proc, tamaño, idioma)},
+        {"AcercaDe", Function(cn, disco, proc, tamaño, idioma) New AcercaDe.frm_Principal(cn, disco, proc, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer

@@ -82,6 +82,22 @@ Public Class frm_Principal
     End Sub
 
     ''' <summary>
+    ''' Fills the window: the program's version, the date of its last update (the program file's),
+    ''' the licence type as RecuperoDescripcionTR describes it and, for a licence with one, its
+    ''' expiry date.
+    ''' </summary>
+    Private Sub PantallaInicial()
+        Dim Util As New Utilidades1(_Configuracion, _disco, _proc, _nombreBD, Application.StartupPath)
+        Dim TipoLic As Integer = Util.ObtenerTipoLic
+        lblVersion.Text = VariablesIniciales.VersionAplicacion
+        lblVersionTPV.Text = lblVersion.Text
+        lblVersionPellarix.Text = lblVersion.Text
+        lblUltimaActualizacion.Text = IO.File.GetLastWriteTime(Application.ExecutablePath).ToShortDateString
+        lblTipoReg.Text = RecuperoDescripcionTR(TipoLic)
+        If TipoLic <> 0 Then lblFechaCad.Text = Util.ObtenerFechaCaducidad.ToShortDateString
+    End Sub
+
+    ''' <summary>
     ''' For type 1 the result also depends on the database name and, when that matches, on
     ''' Utilidades1.LicCompleta. Unlisted numbers fall to Case Else.
     ''' </summary>
@@ -130,14 +146,14 @@ Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' The database name decides which terms window opens. Both receive this window's connection
-    ''' and settings.
+    ''' Both branches open the terms-of-use window (017's frmPrincipal) with this window's
+    ''' connection and settings.
     ''' </summary>
     Private Sub cmdCondiciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCondiciones.Click
 
         If _nombreBD.Contains("") Then
 
-            Dim frm_Hijo As New frmPrincipalTPV(_conexion, _disco, _proc, _tamaño, _letraAyuda)
+            Dim frm_Hijo As New frmPrincipal(_conexion, _disco, _proc, _tamaño, _letraAyuda)
             frm_Hijo.Show()
         Else
             Dim frm_Hijo As New frmPrincipal(_conexion, _disco, _proc, _tamaño, _letraAyuda)

@@ -1,17 +1,7 @@
 ''' <summary>The database warning (003) as the start opens it, and the licence notices as the parts open them.</summary>
 Public Class AvisosPruebas
-    ''' <summary>Clicks a button; a window it opens modally is kept and closed with its own button.</summary>
     Private Shared Function PulsarYCerrarDialogo(boton As Button) As Form
-        Dim abierto As Form = Nothing
-        Dim reloj As New Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   abierto = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
-                                   If abierto IsNot Nothing Then reloj.Stop() : CType(abierto.Controls.Find("cmdAceptar", True).Single(), Button).PerformClick()
-                               End Sub
-        reloj.Start()
-        boton.PerformClick()
-        reloj.Dispose()
-        Return abierto
+        Return Base.PulsarConDialogo(boton, Sub(f) CType(f.Controls.Find("cmdAceptar", True).Single(), Button).PerformClick())
     End Function
 
     <Fact>

@@ -15,4 +15,21 @@ Public Module Base
     Public Function Campo(objeto As Object, nombre As String) As Object
         Return objeto.GetType().GetField(nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(objeto)
     End Function
+
+    ''' <summary>
+    ''' Clicks a button that opens a window modally; once that window shows, conDialogo acts on it
+    ''' (and must close it). Returns the window that was opened, or Nothing.
+    ''' </summary>
+    Public Function PulsarConDialogo(boton As Button, conDialogo As Action(Of Form)) As Form
+        Dim abierto As Form = Nothing
+        Dim reloj As New Timer With {.Interval = 50}
+        AddHandler reloj.Tick, Sub()
+                                   abierto = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                                   If abierto IsNot Nothing Then reloj.Stop() : conDialogo(abierto)
+                               End Sub
+        reloj.Start()
+        boton.PerformClick()
+        reloj.Dispose()
+        Return abierto
+    End Function
 End Module
