@@ -17,11 +17,15 @@ registro=$(mktemp)
 set +e
 mono "$runner" tests/Pruebas/bin/Debug/Pruebas.dll -noshadow -parallel none "$@" | tee "$registro"
 rc=${PIPESTATUS[0]}
+# The C# parts' tests (tests/PruebasCs), run the same way; the summary adds up both runs.
+mono "$runner" tests/PruebasCs/bin/Debug/PruebasCs.dll -noshadow -parallel none "$@" | tee -a "$registro"
+rcCs=${PIPESTATUS[0]}
+[ "$rc" -ne 0 ] || rc=$rcCs
 set -e
-linea=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" "$registro" | tail -n 1 || true)
-if [ -n "$linea" ]; then
-  total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$linea"); errores=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$linea")
-  fallos=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$linea"); omitidos=$(sed -E 's/.*Skipped: ([0-9]+).*/\1/' <<<"$linea")
-  echo "$((total - fallos - omitidos)) passed, $((fallos + errores)) failed, $omitidos skipped"
-fi
+total=0; errores=0; fallos=0; omitidos=0
+while read -r linea; do
+  total=$((total + $(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$linea"))); errores=$((errores + $(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$linea")))
+  fallos=$((fallos + $(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$linea"))); omitidos=$((omitidos + $(sed -E 's/.*Skipped: ([0-9]+).*/\1/' <<<"$linea")))
+done < <(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" "$registro" || true)
+echo "$((total - fallos - omitidos)) passed, $((fallos + errores)) failed, $omitidos skipped"
 exit $rc

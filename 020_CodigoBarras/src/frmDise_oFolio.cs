@@ -208,9 +208,9 @@ namespace CodigoBarras {
 
         private System.Windows.Forms.Button _cmd80;
 
-        private PanelTactil _panel_impresoras;
+        private PanelTactil.PanelTactil _panel_impresoras;
 
-        private LocucionVoz.LocucionVoz _LocucionVoz1;
+        private global::LocucionVoz.LocucionVoz _LocucionVoz1;
 
         private System.Windows.Forms.GroupBox _GroupBox3;
 

@@ -173,7 +173,7 @@ namespace CodigoBarras
 		private DataGridViewTextBoxColumn _CodigoInterno;
 		[DebuggerBrowsable(DebuggerBrowsableState.Never)]
 		[AccessedThroughProperty("panelEtiquetas")]
-		private PanelTactil _panelEtiquetas;
+		private PanelTactil.PanelTactil _panelEtiquetas;
 		[DebuggerBrowsable(DebuggerBrowsableState.Never)]
 		[AccessedThroughProperty("lblNomEtiqueta")]
 		private Label _lblNomEtiqueta;
