@@ -5,7 +5,7 @@ cd "$(dirname "$0")"
 dotnet build TPV.sln -nologo -v quiet
 if [ -z "${DISPLAY:-}" ]; then
   pantalla=$(mktemp)
-  Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$pantalla" >/dev/null 2>&1 &
+  Xvfb -displayfd 3 -noreset -screen 0 1280x1024x24 3>"$pantalla" >/dev/null 2>&1 &
   XVFB=$!
   trap 'kill $XVFB 2>/dev/null || true; rm -f "$pantalla"' EXIT
   for _ in $(seq 100); do [ -s "$pantalla" ] && break; sleep 0.1; done

@@ -15,12 +15,8 @@ Namespace LocucionVoz
     End Class
 
     Public Class LocucionVozMini
-        Inherits UserControl
+        Inherits LocucionVoz
 
-        Public Property AudiosBotonAyuda As String = ""
-        Public Property AudiosNomPrograma As String = ""
-        Public Property AudiosTipoProgramaAyuda As String = ""
-        Public Property IdAudio As String = ""
         Public Property ColorFondoBoton As Color
     End Class
 End Namespace

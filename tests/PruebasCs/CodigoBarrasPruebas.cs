@@ -1,4 +1,3 @@
-using System.Drawing;
 using System.Windows.Forms;
 using Utilidades;
 using Xunit;
@@ -11,16 +10,8 @@ namespace PruebasCs
         [Fact]
         public void ImprimirEtiquetasSeAbreConSuColorYSuTamaño()
         {
-            ConexionBD bd = Base.Nueva();
-            const string clave = "CodigoBarras_CodigoBarras.frm_imprimiretiquetas";
-            bd.GrabacionBD("INSERT INTO utlColores (Formulario, Indice) VALUES ('" + clave + "', 5)");
-            bd.GrabacionBD("INSERT INTO utlDimensiones (Ancho, Alto) VALUES (1000, 750)");
-            using (Form f = TPV.Inicio.AbrirParte("ImprimirEtiquetas"))
+            using (Base.AbrirConColorYTamaño(Base.Nueva(), "ImprimirEtiquetas", "CodigoBarras_CodigoBarras.frm_imprimiretiquetas"))
             {
-                f.Show();
-                Application.DoEvents();
-                Assert.Equal(new Colorear(bd._conexion, "", "", clave).ObtenerColorPadre(), f.BackColor);
-                Assert.Equal(new Size(1000, 750), f.Size);
             }
         }
 

@@ -1,4 +1,3 @@
-using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using Utilidades;
@@ -13,16 +12,9 @@ namespace PruebasCs
         public void SeAbreConSuColorSuTamañoYTraducida()
         {
             ConexionBD bd = Base.Nueva();
-            const string clave = "ListasPreciosListasPrecios.frmAltaTarifa";
-            bd.GrabacionBD("INSERT INTO utlColores (Formulario, Indice) VALUES ('" + clave + "', 3)");
-            bd.GrabacionBD("INSERT INTO utlDimensiones (Ancho, Alto) VALUES (1000, 750)");
             bd.GrabacionBD("INSERT INTO Traducciones (Formulario, Control, Idioma, Texto) VALUES ('frmAltaTarifa', 'frmAltaTarifa', 'es', 'T')");
-            using (Form f = TPV.Inicio.AbrirParte("AltaTarifa"))
+            using (Form f = Base.AbrirConColorYTamaño(bd, "AltaTarifa", "ListasPreciosListasPrecios.frmAltaTarifa"))
             {
-                f.Show();
-                Application.DoEvents();
-                Assert.Equal(new Colorear(bd._conexion, "", "", clave).ObtenerColorPadre(), f.BackColor);
-                Assert.Equal(new Size(1000, 750), f.Size);
                 Assert.Equal("T", f.Text);
                 Assert.Equal(f.Controls.Find("frHijo", false).Single().Location, f.Controls.Find("frProductos", false).Single().Location);
             }
