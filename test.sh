@@ -13,6 +13,9 @@ if [ -z "${DISPLAY:-}" ]; then
 fi
 export MONO_IOMAP=all
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+# The runner runs from the tests' folder, so that Application.StartupPath is the folder of the
+# data file there, as it is under the start.
+cp -u "${runner%/*}"/xunit.console.exe* "${runner%/*}"/xunit.runner.*.dll tests/Pruebas/bin/Debug/ && runner=tests/Pruebas/bin/Debug/xunit.console.exe
 registro=$(mktemp)
 set +e
 mono "$runner" tests/Pruebas/bin/Debug/Pruebas.dll -noshadow -parallel none "$@" | tee "$registro"

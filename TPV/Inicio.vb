@@ -7,7 +7,8 @@ Imports Utilidades
 ''' </summary>
 Public Module Inicio
     Private ReadOnly Partes As New SortedDictionary(Of String, Func(Of OleDbConnection, String, String, Redimensionar, String, Form))(StringComparer.OrdinalIgnoreCase) From {
-        {"CondicionesUso", Function(cn, disco, proc, tamaño, idioma) New CondicionesUso.frmPrincipal(cn, disco, proc, tamaño, idioma)}
+        {"CondicionesUso", Function(cn, disco, proc, tamaño, idioma) New CondicionesUso.frmPrincipal(cn, disco, proc, tamaño, idioma)},
+        {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()}
     }
 
     Public Function Main(args As String()) As Integer
@@ -25,6 +26,8 @@ Public Module Inicio
     Public Function AbrirParte(nombre As String) As Form
         Dim ruta = ConexionBD.RutaBaseDatos()
         If Not IO.File.Exists(ruta) Then CrearBaseDatos(ruta)
+        Dim informes = IO.Path.Combine(Application.StartupPath, "Informes.accdb")
+        If Not IO.File.Exists(informes) Then CrearBaseDatos(informes, "Informes.sql")
         Dim bd = ConexionBD.AbrirConexion()
         Dim proc As String = ""
         Dim disco = New VariablesIniciales().localizarProcesador(proc)
@@ -34,9 +37,9 @@ Public Module Inicio
         Return Partes(nombre)(bd._conexion, disco, proc, tamaño, letra)
     End Function
 
-    ''' <summary>Creates the data file at ruta from the schema TPV.sql beside the program.</summary>
-    Public Sub CrearBaseDatos(ruta As String)
-        Dim esquema = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TPV.sql"))
+    ''' <summary>Creates the data file at ruta from the schema TPV.sql (or the one named) beside the program.</summary>
+    Public Sub CrearBaseDatos(ruta As String, Optional archivoEsquema As String = "TPV.sql")
+        Dim esquema = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, archivoEsquema))
         IO.File.WriteAllBytes(ruta, New Byte() {})
         Using cn As New OleDbConnection(ConexionBD.ObtenerConexionUtilidades(ruta))
             cn.Open()

@@ -15,3 +15,9 @@ CREATE TABLE Incidencias (Id COUNTER PRIMARY KEY, Tipo TEXT(255), Descripcion ME
 
 -- ConfRegional: the culture chosen in the regional settings window.
 CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
+
+-- 014_BaseRestaurarCopiaSeguridad: the Director password (DatoA of the row 'Director'), the
+-- employees whose own password may be used instead, and the language of the program.
+CREATE TABLE Relaciones_Fijas (indice TEXT(255), DatoA TEXT(255));
+CREATE TABLE empleados (codigo LONG, nombre TEXT(255), apellidos TEXT(255), imagen TEXT(255), color LONG, codigocliente LONG, clave TEXT(255), baja BIT);
+CREATE TABLE opciones (idioma TEXT(50));

@@ -30,6 +30,14 @@ Public Class ConexionBD
         Return New ConexionBD(cn)
     End Function
 
+    ''' <summary>
+    ''' Opens the database of the program type tipo (the product name). This program is one type,
+    ''' whose database is the data file that AbrirConexion opens.
+    ''' </summary>
+    Public Shared Function AbrirConexionXTipoPrograma(tipo As String) As ConexionBD
+        Return AbrirConexion()
+    End Function
+
     Private Function Comando(sql As String) As OleDbCommand
         If _conexion.State <> ConnectionState.Open Then _conexion.Open()
         Return New OleDbCommand(sql, _conexion)

@@ -111,9 +111,10 @@ Public Class frm_Principal
     End Sub
 
     Private Sub frm_Principal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' The password and the data source path are read while the connection is still open. All
+        ' The password, the employees and the data source path are read while the connection is still open. All
         ' handles are then closed so the database file is not held during the restore.
         Me.cargarPwdDirector()
+        Me.CargarEmpleados()
         Me.pathConexionBD = Me.con.DataSource
         con.Close()
         con.Dispose()
