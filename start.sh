@@ -9,7 +9,7 @@ if [ -z "${DISPLAY:-}" ]; then
   Xvfb -displayfd 3 -screen 0 1280x1024x24 3>"$pantalla" >/dev/null 2>&1 &
   XVFB=$!
   trap 'kill $XVFB 2>/dev/null || true; rm -f "$pantalla"' EXIT
-  for _ in $(seq 100); do [ -s "$pantalla" ] && break; sleep 0.1; done
+  for _ in $(seq 300); do [ -s "$pantalla" ] && break; sleep 0.1; done
   export DISPLAY=":$(cat "$pantalla")"
 fi
 cd TPV/bin/Debug

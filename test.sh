@@ -8,19 +8,24 @@ if [ -z "${DISPLAY:-}" ]; then
   Xvfb -displayfd 3 -noreset -screen 0 1280x1024x24 3>"$pantalla" >/dev/null 2>&1 &
   XVFB=$!
   trap 'kill $XVFB 2>/dev/null || true; rm -f "$pantalla"' EXIT
-  for _ in $(seq 100); do [ -s "$pantalla" ] && break; sleep 0.1; done
+  for _ in $(seq 300); do [ -s "$pantalla" ] && break; sleep 0.1; done
   export DISPLAY=":$(cat "$pantalla")"
 fi
 export MONO_IOMAP=all
-runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+origen="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48"
 registro=$(mktemp)
+rc=0
+# Each test assembly is run by a copy of the runner in its own folder, so that
+# Application.StartupPath is the folder of its data file, as it is under the start.
+# The C# parts' tests are in tests/PruebasCs; the summary adds up both runs.
 set +e
-mono "$runner" tests/Pruebas/bin/Debug/Pruebas.dll -noshadow -parallel none "$@" | tee "$registro"
-rc=${PIPESTATUS[0]}
-# The C# parts' tests (tests/PruebasCs), run the same way; the summary adds up both runs.
-mono "$runner" tests/PruebasCs/bin/Debug/PruebasCs.dll -noshadow -parallel none "$@" | tee -a "$registro"
-rcCs=${PIPESTATUS[0]}
-[ "$rc" -ne 0 ] || rc=$rcCs
+for pruebas in tests/Pruebas/bin/Debug/Pruebas.dll tests/PruebasCs/bin/Debug/PruebasCs.dll; do
+  carpeta=${pruebas%/*}
+  cp -u "$origen"/xunit.console.exe* "$origen"/xunit.runner.*.dll "$carpeta"/
+  mono "$carpeta/xunit.console.exe" "$pruebas" -noshadow -parallel none "$@" | tee -a "$registro"
+  r=${PIPESTATUS[0]}
+  [ "$rc" -ne 0 ] || rc=$r
+done
 set -e
 total=0; errores=0; fallos=0; omitidos=0
 while read -r linea; do
