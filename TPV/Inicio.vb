@@ -7,7 +7,8 @@ Imports Utilidades
 ''' </summary>
 Public Module Inicio
     Private ReadOnly Partes As New SortedDictionary(Of String, Func(Of OleDbConnection, String, String, Redimensionar, String, Form))(StringComparer.OrdinalIgnoreCase) From {
-        {"CondicionesUso", Function(cn, disco, proc, tamaño, idioma) New CondicionesUso.frmPrincipal(cn, disco, proc, tamaño, idioma)}
+        {"CondicionesUso", Function(cn, disco, proc, tamaño, idioma) New CondicionesUso.frmPrincipal(cn, disco, proc, tamaño, idioma)},
+        {"Mascotas", Function(cn, disco, proc, tamaño, idioma) Mascotas.frm_Principal.Instance(cn, disco, proc, tamaño, idioma, 0, 0)}
     }
 
     Public Function Main(args As String()) As Integer

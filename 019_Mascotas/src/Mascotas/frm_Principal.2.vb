@@ -10,23 +10,24 @@ Partial Public Class frm_Principal
 #Region "INICIALIZAR FORMULARIO"
     'Singleton
 
-    Private Sub LoadPhoto(ByVal sender As Object, ByVal e As EventArgs) Handles picFoto.Click
+    Private Sub LoadPhoto(ByVal sender As Object, ByVal e As EventArgs) Handles picFoto.Click, picFoto_2.Click, picFoto_3.Click, picFoto_4.Click, picFoto_5.Click, picFoto_6.Click
+        Dim foto = CType(sender, PictureBox)
         _currentPath = ""
         SelectImage(_defaultPhotoBox)
-        ' If no file was chosen, Tag is Nothing or empty, and picFoto keeps its previous image and
-        ' visibility.
+        ' If no file was chosen, Tag is Nothing or empty, and the clicked photo keeps its previous
+        ' image and visibility.
         If _defaultPhotoBox.Tag IsNot Nothing Then
             If _defaultPhotoBox.Tag.ToString().Length > 0 Then
-                picFoto.Tag = _defaultPhotoBox.Tag
+                foto.Tag = _defaultPhotoBox.Tag
                 ' The image is loaded from the file path copied into Tag, so Tag and the shown
                 ' picture stay in step.
-                picFoto.Load(CStr(picFoto.Tag))
-                picFoto.Visible = True
+                foto.Load(CStr(foto.Tag))
+                foto.Visible = True
             End If
         End If
     End Sub
 
-    Private Sub HandleEmpty(ByVal sender As Object, ByVal e As EventArgs) Handles cbRaza.SelectedIndexChanged
+    Private Sub HandleEmpty(ByVal sender As Object, ByVal e As EventArgs) Handles cbRaza.SelectedIndexChanged, cbSexo.SelectedIndexChanged, Label27.Click
     End Sub
 
     Private Sub ShowAssemblyName(ByVal sender As Object, ByVal e As EventArgs) Handles ImagenTitulo.Click

@@ -5,12 +5,12 @@ Partial Class frm_Principal
     ''' <summary>
     ''' Records the size that the resize handlers treat as the previous size when they scale.
     ''' </summary>
-    Private Sub SaveFormSize(sender As Object, e As EventArgs)
+    Private Sub SaveFormSize(sender As Object, e As EventArgs) Handles Me.ResizeBegin
         _formWidth = Me.Width
         _formHeight = Me.Height
     End Sub
 
-    Private Sub ResizeWithScale(sender As Object, e As EventArgs)
+    Private Sub ResizeWithScale(sender As Object, e As EventArgs) Handles Me.ResizeEnd
         Dim currentWidth As Double = Me.Width
         Dim currentHeight As Double = Me.Height
         ' The form is put back to its stored size before the call, while the new size is passed as
@@ -24,7 +24,7 @@ Partial Class frm_Principal
         _formHeight = Me.Height
     End Sub
 
-    Private Sub ResizeWhenMaximized(sender As Object, e As EventArgs)
+    Private Sub ResizeWhenMaximized(sender As Object, e As EventArgs) Handles Me.Resize
         ' Only maximising triggers scaling here; other window-state changes leave the stored size
         ' unchanged.
         If WindowState = FormWindowState.Maximized Then
