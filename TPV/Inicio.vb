@@ -13,7 +13,8 @@ Public Module Inicio
         {"AltaTarifa", AddressOf AbrirAltaTarifa},
         {"DiseñoFolio", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frmDiseñoFolio()},
         {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)},
-        {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()}
+        {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()},
+        {"Mascotas", Function(cn, disco, proc, tamaño, idioma) Mascotas.frm_Principal.Instance(cn, disco, proc, tamaño, idioma, 0, 0)}
     }
 
     Public Function Main(args As String()) As Integer
@@ -23,6 +24,8 @@ Public Module Inicio
             Return If(args.Length = 0, 0, 1)
         End If
         Application.EnableVisualStyles()
+        ' As on Windows, an error in an event handler is shown and the program goes on.
+        AddHandler Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Application.Run(AbrirParte(args(0)))
         Return 0
     End Function

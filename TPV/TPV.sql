@@ -21,3 +21,5 @@ CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
 CREATE TABLE Relaciones_Fijas (indice TEXT(255), DatoA TEXT(255));
 CREATE TABLE empleados (codigo LONG, nombre TEXT(255), apellidos TEXT(255), imagen TEXT(255), color LONG, codigocliente LONG, clave TEXT(255), baja BIT);
 CREATE TABLE opciones (idioma TEXT(50));
+-- 019_Mascotas: the pet record (Mascotas.frm_Principal): one row per pet, with its customer and the paths of its photos.
+CREATE TABLE Mascotas (Codigo LONG PRIMARY KEY, CodCliente LONG, Nombre TEXT(255), Especie TEXT(255), Raza TEXT(255), Sexo TEXT(50), FechaNacimiento DATETIME, FechaAlta DATETIME, Peso TEXT(50), Alzada TEXT(50), Color TEXT(255), TipoPelo TEXT(255), Identificacion TEXT(255), Estado BIT, Alergias MEMO, Enfermedades MEMO, Notas MEMO, Foto1 TEXT(255), Foto2 TEXT(255), Foto3 TEXT(255), Foto4 TEXT(255), Foto5 TEXT(255), Foto6 TEXT(255));
