@@ -8,7 +8,9 @@ Imports Utilidades
 Public Module Inicio
     Private ReadOnly Partes As New SortedDictionary(Of String, Func(Of OleDbConnection, String, String, Redimensionar, String, Form))(StringComparer.OrdinalIgnoreCase) From {
         {"CondicionesUso", Function(cn, disco, proc, tamaño, idioma) New CondicionesUso.frmPrincipal(cn, disco, proc, tamaño, idioma)},
-        {"Avisos", Function(cn, disco, proc, tamaño, idioma) New Avisos.frmAvisoBaseDatos(cn, disco, proc, tamaño, idioma)}
+        {"Avisos", Function(cn, disco, proc, tamaño, idioma) New Avisos.frmAvisoBaseDatos(cn, disco, proc, tamaño, idioma)},
+        {"Stock", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipal(cn, disco, proc, tamaño, idioma)},
+        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer

@@ -36,6 +36,9 @@ Public Class ConexionBD
     End Function
 
     Public Function ConsultaBD(sql As String) As OleDbDataReader
+        ' A read whose SQL the parts hide (blank, or only the values that a hidden text was joined
+        ' to) has no rows to give: it reads as an empty result, so the screens that run it open.
+        If Not Text.RegularExpressions.Regex.IsMatch(sql, "^[\s(]*(SELECT|TRANSFORM)\b", Text.RegularExpressions.RegexOptions.IgnoreCase) Then Return Comando("SELECT NULL WHERE 1 = 0").ExecuteReader()
         Return Comando(sql).ExecuteReader()
     End Function
 

@@ -27,7 +27,8 @@ Partial Class frmEspera
         '
         'lblTitulo
         '
-        Me.lblTitulo.Font = New System.Drawing.Font(AppShared.ResourceStrings.ReadString(147), AppShared.PackedResource.ReadSingle(1852), CType(AppShared.PackedResource.ReadInt32(1856), System.Drawing.FontStyle))
+        ' A hidden font size reads as 0, which a font refuses: the label then keeps its default font.
+        If AppShared.PackedResource.ReadSingle(1852) > 0 Then Me.lblTitulo.Font = New System.Drawing.Font(AppShared.ResourceStrings.ReadString(147), AppShared.PackedResource.ReadSingle(1852), CType(AppShared.PackedResource.ReadInt32(1856), System.Drawing.FontStyle))
         Me.lblTitulo.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblTitulo.ImeMode = CType(AppShared.PackedResource.ReadInt32(1860), System.Windows.Forms.ImeMode)
         Me.lblTitulo.Location = New System.Drawing.Point(AppShared.PackedResource.ReadInt32(1864), AppShared.PackedResource.ReadInt32(1868))
@@ -47,7 +48,8 @@ Partial Class frmEspera
         'tmrEspera
         '
         Me.tmrEspera.Enabled = AppShared.PackedResource.ReadInt32(1908) <> 0
-        Me.tmrEspera.Interval = AppShared.PackedResource.ReadInt32(1912)
+        ' A hidden interval reads as 0, which a timer refuses: the timer then keeps its default.
+        If AppShared.PackedResource.ReadInt32(1912) > 0 Then Me.tmrEspera.Interval = AppShared.PackedResource.ReadInt32(1912)
         '
         'frmEspera
         '

@@ -9,7 +9,7 @@ Partial Public Class frmMovimientos
 
     Public Sub CargarDatosIniciales()
         Dim rsValores As OleDbDataReader
-        rsValores = ConsultaBD(ResourceStrings.ReadString(7160))
+        rsValores = _connection.ConsultaBD(ResourceStrings.ReadString(7160))
         If rsValores.Read Then
             ' Only the first row is read. A null column falls back to a default from the resource
             ' table. With no row at all, numDecimales keeps its previous value.

@@ -70,7 +70,8 @@ Partial Class frmPrincipal
         '
         'tmrIdiomas
         '
-        Me.tmrIdiomas.Interval = PackedResource.ReadInt32(6036)
+        ' A hidden interval reads as 0, which a timer refuses: the timer then keeps its default.
+        If PackedResource.ReadInt32(6036) > 0 Then Me.tmrIdiomas.Interval = PackedResource.ReadInt32(6036)
         '
         'LblInfo_Zoom3
         '

@@ -503,11 +503,12 @@ Partial Public Class frmPrincipal
     End Sub
 
     ''' <summary>
-    ''' Same restore-and-scale as ResizeEnd, but only for the window state read from the resources.
-    ''' Other states leave the layout untouched.
+    ''' Same restore-and-scale as ResizeEnd, but only for the maximised window, as in frmStockBase:
+    ''' the hidden state that was read here is empty (Normal), which scaled on every resize and
+    ''' never stopped. Other states leave the layout untouched.
     ''' </summary>
     Private Sub frmPrincipal_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
-        If WindowState = PackedResource.ReadInt32(6236) Then
+        If WindowState = FormWindowState.Maximized Then
             Dim anchoActual As Double = Me.Width
             Dim altoActual As Double = Me.Height
             Me.Width = CInt(tamañoH)

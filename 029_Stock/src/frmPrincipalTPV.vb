@@ -217,10 +217,11 @@ Partial Public Class frmPrincipalTPV
 
     ''' <summary>
     ''' Maximising raises Resize but not ResizeBegin or ResizeEnd, so that window state is scaled
-    ''' here in the same way.
+    ''' here in the same way. The hidden state that was read here is empty (Normal), which scaled on
+    ''' every resize and never stopped, so the maximised state is named, as in frmStockBase.
     ''' </summary>
     Private Sub ApplyMaximizedSize(sender As Object, e As System.EventArgs) Handles Me.Resize
-        If WindowState = PackedResource.ReadInt32(6328) Then
+        If WindowState = FormWindowState.Maximized Then
             Dim W As Double = Me.Width
             Dim H As Double = Me.Height
             Me.Width = _lastWidth

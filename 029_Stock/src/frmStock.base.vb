@@ -135,7 +135,7 @@ Partial Public Class frmStockBase
             ' A long enough colour field is read as an integer ARGB value, with its alpha replaced
             ' by OPACIDAD_ALFA_COLOR. CInt throws if the text is not numeric.
             If drTpv(g_Stock.COLOR_FAMILIA).ToString.Length > ConstantesGlobales.MIN_CARACTERES_HEX_COLOR Then
-                objpanel_Prov.ColorBoton = Drawing.Color.FromArgb(ConstantesGlobales.OPACIDAD_ALFA_COLOR, Color.FromArgb(CInt(drTpv(g_Stock.COLOR_FAMILIA))))
+                objpanel_Prov.ColorBoton = Drawing.Color.FromArgb(ConstantesGlobales.OPACIDAD_ALFA_COLOR, Drawing.Color.FromArgb(CInt(drTpv(g_Stock.COLOR_FAMILIA))))
             Else
                 ' ind advances for every button, so colours cycle by position. With a step of 3
                 ' and a modulus of 10, the indices run 0, 3, 6, 9, 2.

@@ -17,7 +17,7 @@ Partial Public Class frmStockBase
         With objpanel_Secc
             .VisibleLabel = &H1
             .ColorBoton = GetStateColor(color__)
-            .AlineacionTextoLabel = &H201
+            .AlineacionTextoLabel = ContentAlignment.MiddleCenter
             .ColorLetraLabel = lblTitulo.ForeColor
             .ModoTamañoImagenPictureBox = &H3
             .FuenteTextoBoton = New Drawing.Font("Arial", &HD, Drawing.FontStyle.Bold)
@@ -44,13 +44,13 @@ Partial Public Class frmStockBase
                 ' A stored colour is used only when its text is longer than one character. It is
                 ' read as an Integer and given alpha 0.
                 If dr_Secc("UlGaleria").ToString.Length > &H1 Then
-                    .ColorBoton = Color.FromArgb(&H0, System.Drawing.Color.FromArgb(CType(dr_Secc("UlGaleria"), Integer)))
+                    .ColorBoton = Drawing.Color.FromArgb(&H0, System.Drawing.Color.FromArgb(CType(dr_Secc("UlGaleria"), Integer)))
                 Else
                     color__ = i Mod &HE
                     .ColorBoton = GetStateColor(color__)
                 End If
 
-                .AlineacionTextoLabel = &H201
+                .AlineacionTextoLabel = ContentAlignment.MiddleCenter
                 .ColorLetraLabel = lblTitulo.ForeColor
                 .ModoTamañoImagenPictureBox = &H3
                 .FuenteTextoBoton = New Drawing.Font("Arial", &HF, Drawing.FontStyle.Bold)

@@ -535,6 +535,16 @@ Namespace Global.System.Data.OleDb
         Protected Overrides Sub OnRowUpdating(value As RowUpdatingEventArgs)
             RaiseEvent RowUpdating(Me, value)
         End Sub
+
+        ''' <summary>The select as an OleDbCommand, so its parameters can be added as Access takes them.</summary>
+        Public Shadows Property SelectCommand As OleDbCommand
+            Get
+                Return CType(MyBase.SelectCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.SelectCommand = value
+            End Set
+        End Property
     End Class
 
     ''' <summary>Builds the insert, update and delete commands of an adapter from its select, with ? parameters as Access takes them.</summary>

@@ -40,12 +40,25 @@ Module AppState
     Public Const Option8 As Integer = 8
     Public Const Option9 As Integer = 9
     Public Const Option10 As Integer = 10
+    '-- Letra de los botones de los paneles
+    Public Const NOMBREFUENTE As String = "Arial"
 #Region "Funciones generales"
     Public Sub UpdatePanelVisibility(ByVal panel As Panel)
         ' ActiveKey must be set before this is called, because Contains on a Nothing string
         ' throws. If the key does not match, the panel keeps its current Visible state.
         If ActiveKey.Contains(ResourceStrings.ReadString(735)) Then panel.Visible = PackedResource.ReadInt32(16316) <> 0
     End Sub
+
+    ''' <summary>
+    ''' The query of a whole table: every column of tabla, the rows meeting condicion when one is
+    ''' given, in the order given (a column name or number, as ORDER BY takes it).
+    ''' </summary>
+    Public Function SQLBusca(ByVal tabla As String, Optional ByVal condicion As String = "", Optional ByVal orden As String = "") As String
+        Dim sql As String = "SELECT * FROM " & tabla
+        If condicion <> "" Then sql &= " WHERE " & condicion
+        If orden <> "" Then sql &= " ORDER BY " & orden
+        Return sql
+    End Function
 #End Region
     
 #Region "Valores moneda"
