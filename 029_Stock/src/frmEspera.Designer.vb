@@ -36,7 +36,8 @@ Partial Class frmEspera
         Me.lblTitulo.Size = New System.Drawing.Size(AppShared.PackedResource.ReadInt32(1872), AppShared.PackedResource.ReadInt32(1876))
         Me.lblTitulo.TabIndex = AppShared.PackedResource.ReadInt32(1880)
         Me.lblTitulo.Text = AppShared.ResourceStrings.ReadString(3248)
-        Me.lblTitulo.TextAlign = CType(AppShared.PackedResource.ReadInt32(1884), System.Drawing.ContentAlignment)
+        ' A hidden alignment reads as 0, which a label refuses: the label then keeps its default.
+        If AppShared.PackedResource.ReadInt32(1884) > 0 Then Me.lblTitulo.TextAlign = CType(AppShared.PackedResource.ReadInt32(1884), System.Drawing.ContentAlignment)
         '
         'progreso
         '

@@ -25,8 +25,9 @@ Partial Class frmGrafico
         '
         'InformesDataSet
         '
-        Me.InformesDataSet.DataSetName = AppShared.ResourceStrings.ReadString(3336)
-        Me.InformesDataSet.SchemaSerializationMode = CType(AppShared.PackedResource.ReadInt32(1984), System.Data.SchemaSerializationMode)
+        ' A hidden name reads as empty and a hidden mode as 0, which a data set refuses: it then keeps its own.
+        If AppShared.ResourceStrings.ReadString(3336) <> "" Then Me.InformesDataSet.DataSetName = AppShared.ResourceStrings.ReadString(3336)
+        If AppShared.PackedResource.ReadInt32(1984) > 0 Then Me.InformesDataSet.SchemaSerializationMode = CType(AppShared.PackedResource.ReadInt32(1984), System.Data.SchemaSerializationMode)
         '
         'ReportViewer1
         '

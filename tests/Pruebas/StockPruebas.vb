@@ -212,17 +212,14 @@ Public Class StockPruebas
         Assert.Equal(0, bd.ConsultaBD_DataTable("SELECT * FROM OperariosInventario WHERE INVENTARIANDO <> 0").Rows.Count)
     End Sub
 
-    <Fact>
-    Public Sub Movimientos_LosTiposDeMovimientoYElStockActualSeParanEnValoresOcultos()
+    ''' <summary>Abre el visor de movimientos desde el menú táctil, con artículos, y lo cierra al acabar.</summary>
+    Private Shared Sub ConMovimientos(accion As Action(Of Form))
         ConArticulos()
         Using f = Abrir("StockTPV")
             Boton(f, "cmdMovimientos").PerformClick()
             Dim mov = Application.OpenForms.OfType(Of Stock.frmMovimientos)().Single()
             Try
-                ' El ancho de la marca de un tipo se divide por un número oculto (0).
-                Assert.Throws(Of OverflowException)(Sub() Boton(mov, "cmdTraspasos").PerformClick())
-                ' El stock actual compara la etiqueta del producto ("N") con un número oculto.
-                Assert.Throws(Of InvalidCastException)(Sub() Boton(mov, "cmdStock").PerformClick())
+                accion(mov)
             Finally
                 mov.Close()
             End Try
@@ -230,12 +227,20 @@ Public Class StockPruebas
     End Sub
 
     <Fact>
+    Public Sub Movimientos_LosTiposDeMovimientoYElStockActualSeParanEnValoresOcultos()
+        ConMovimientos(
+            Sub(mov)
+                ' El ancho de la marca de un tipo se divide por un número oculto (0).
+                Assert.Throws(Of OverflowException)(Sub() Boton(mov, "cmdTraspasos").PerformClick())
+                ' El stock actual compara la etiqueta del producto ("N") con un número oculto.
+                Assert.Throws(Of InvalidCastException)(Sub() Boton(mov, "cmdStock").PerformClick())
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Movimientos_BuscarProductoPoneSuNombreYLimpiarLoQuita()
-        ConArticulos()
-        Using f = Abrir("StockTPV")
-            Boton(f, "cmdMovimientos").PerformClick()
-            Dim mov = Application.OpenForms.OfType(Of Stock.frmMovimientos)().Single()
-            Try
+        ConMovimientos(
+            Sub(mov)
                 Dim buscar = Boton(mov, "cmdBuscar")
                 ' Salir de la búsqueda sin elegir no cambia nada.
                 ConDialogo(Sub() buscar.PerformClick(), Sub(d) Boton(d, "cmdCancelar").PerformClick())
@@ -255,10 +260,7 @@ Public Class StockPruebas
                 Assert.Equal("", nombre.Text)
                 Assert.Equal("", nombre.Tag)
                 Assert.False(Control(Of DataGridView)(mov, "gridStock").Visible)
-            Finally
-                mov.Close()
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
