@@ -177,7 +177,10 @@ Namespace Global.System.Data.OleDb
         ''' <summary>The SQLite command for this one: the SQL translated, the parameters bound in order.</summary>
         Private Function Preparar() As SqliteCommand
             If _conexion Is Nothing OrElse _conexion.State <> ConnectionState.Open Then Throw New InvalidOperationException("The connection is not open.")
-            Dim cmd As New SqliteCommand(SqlAccess.Traducir(CommandText), _conexion.Interna)
+            ' Text that holds no statement (SQL the program hides, blank or only the values joined
+            ' to it) has nothing to run: it reads as an empty result and writes nothing.
+            Dim texto = If(SqlAccess.EsSentencia(CommandText), SqlAccess.Traducir(CommandText), "SELECT NULL WHERE 1 = 0")
+            Dim cmd As New SqliteCommand(texto, _conexion.Interna)
             For Each p As OleDbParameter In _parametros
                 cmd.Parameters.Add(New SqliteParameter() With {.Value = SqlAccess.ValorSqlite(p.Value)})
             Next
@@ -535,6 +538,16 @@ Namespace Global.System.Data.OleDb
         Protected Overrides Sub OnRowUpdating(value As RowUpdatingEventArgs)
             RaiseEvent RowUpdating(Me, value)
         End Sub
+
+        ''' <summary>The select as an OleDbCommand, so its parameters can be added as Access takes them.</summary>
+        Public Shadows Property SelectCommand As OleDbCommand
+            Get
+                Return CType(MyBase.SelectCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.SelectCommand = value
+            End Set
+        End Property
     End Class
 
     ''' <summary>Builds the insert, update and delete commands of an adapter from its select, with ? parameters as Access takes them.</summary>

@@ -96,6 +96,10 @@ Namespace Global.System.Data.OleDb
             Next
         End Sub
 
+        Friend Function EsSentencia(sql As String) As Boolean
+            Return Regex.IsMatch(sql, "^[\s(]*(SELECT|TRANSFORM|INSERT|UPDATE|DELETE|CREATE|ALTER|DROP|WITH)\b", RegexOptions.IgnoreCase)
+        End Function
+
         Friend Function EsNulo(v As Object) As Boolean
             Return v Is Nothing OrElse TypeOf v Is DBNull
         End Function
