@@ -12,7 +12,8 @@ Public Module Inicio
         {"AcercaDe", Function(cn, disco, proc, tamaño, idioma) New AcercaDe.frm_Principal(cn, disco, proc, proc, tamaño, idioma)},
         {"AltaTarifa", AddressOf AbrirAltaTarifa},
         {"DiseñoFolio", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frmDiseñoFolio()},
-        {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)}
+        {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)},
+        {"Proveedores", Function(cn, disco, proc, tamaño, idioma) Proveedores.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer

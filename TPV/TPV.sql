@@ -15,3 +15,10 @@ CREATE TABLE Incidencias (Id COUNTER PRIMARY KEY, Tipo TEXT(255), Descripcion ME
 
 -- ConfRegional: the culture chosen in the regional settings window.
 CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
+
+-- 026 Helpers (Proveedores): the suppliers (code, name, address, phone, fax and colour as the stock
+-- screens of 029 read them; the sequence and active flag that the list shows, as its 5th and 6th
+-- columns; the rest of a supplier's record), and the customers' codes, from which the supplier
+-- window proposes a new supplier's code.
+CREATE TABLE PROVEEDORES (COD_USUARIO LONG, NOM_USUARIO TEXT(255), DOMICILIO TEXT(255), TELEFONO TEXT(50), ID_SECUENCIA LONG, ACTIVO BIT, FAX TEXT(50), COLOR_FAMILIA TEXT(50), CP TEXT(20), POBLACION TEXT(255), PROVINCIA TEXT(255), PAIS TEXT(255), CONTACTO TEXT(255), NIF TEXT(50), EMAIL TEXT(255), URL TEXT(255), FORMA_PAGO TEXT(255), PAGO TEXT(255), IMPUESTO DOUBLE, REC_EQUIVALENCIA DOUBLE, VENCIMIENTO1 LONG, VENCIMIENTO2 LONG, VENCIMIENTO3 LONG, BANCO TEXT(255), CUENTA1 TEXT(10), CUENTA2 TEXT(10), CUENTA3 TEXT(10), CUENTA4 TEXT(20), CUENTA_BANCARIA TEXT(50), TRANSPORTE TEXT(255), DESCUENTO DOUBLE, PORTES TEXT(50), OBSERVACIONES MEMO, FOTO TEXT(255));
+CREATE TABLE Clientes (Codigo LONG, Nombre TEXT(255));

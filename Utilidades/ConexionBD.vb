@@ -35,7 +35,12 @@ Public Class ConexionBD
         Return New OleDbCommand(sql, _conexion)
     End Function
 
+    ''' <summary>
+    ''' The rows that sql reads. A read whose SQL the source hides (blank, or cut off where a hidden
+    ''' value was blanked: "… WHERE x=", "… AND ") has no rows to give and reads as an empty result.
+    ''' </summary>
     Public Function ConsultaBD(sql As String) As OleDbDataReader
+        If Text.RegularExpressions.Regex.IsMatch(sql, "^\s*$|(=|<|>|\bAND|\bOR|\bWHERE)\s*$", Text.RegularExpressions.RegexOptions.IgnoreCase) Then Return Comando("SELECT NULL WHERE 1 = 0").ExecuteReader()
         Return Comando(sql).ExecuteReader()
     End Function
 

@@ -159,12 +159,12 @@ namespace Proveedores
 
 		private void ApplyFocusColor(object sender, EventArgs e)
 		{
-			NewLateBinding.LateSet(sender, null, "BackColor", new object[1] { colorizer.ObtenerColor_Foco }, null, Helpers.TypeArrayHolder.Types);
+			NewLateBinding.LateSet(sender, null, "BackColor", new object[1] { colorizer.ObtenerColor_Foco() }, null, Helpers.TypeArrayHolder.Types);
 		}
 
 		private void ApplyTextBoxColor(object sender, EventArgs e)
 		{
-			NewLateBinding.LateSet(sender, null, "BackColor", new object[1] { colorizer.ObtenercolorTextBox }, null, Helpers.TypeArrayHolder.Types);
+			NewLateBinding.LateSet(sender, null, "BackColor", new object[1] { colorizer.ObtenercolorTextBox() }, null, Helpers.TypeArrayHolder.Types);
 		}
 
 		private void OnFieldLeave(object sender, EventArgs e)

@@ -45,7 +45,7 @@ namespace Proveedores
         public frm_Principal(System.Data.OleDb.OleDbConnection conexion, string disco, string proc, Utilidades.Redimensionar tamaño, string idiomaTrad)
         {
             Load += HandleFormLoad;
-            Shown += frm_Principal_Shown;
+            Shown += CheckLicenseOnShow;
             FormClosing += Form4_FormClosing;
 
             ResizeBegin += frm_Principal_RespizeBegin;
@@ -94,7 +94,7 @@ namespace Proveedores
         public frm_Principal()
         {
             Load += HandleFormLoad;
-            Shown += frm_Principal_Shown;
+            Shown += CheckLicenseOnShow;
             FormClosing += Form4_FormClosing;
 
             ResizeBegin += frm_Principal_RespizeBegin;
@@ -259,7 +259,7 @@ namespace Proveedores
             for (int I = 0; I <= Max; I = checked(I + 1))
             {
                 grid_Proveedores.Columns[I].Visible = false;
-                if (Operators.CompareString(Strings.LCase(grid_Proveedores.Columns[I].Name), "ID_SECUENCIA", false) == 0 | Operators.CompareString(Strings.LCase(grid_Proveedores.Columns[I].Name), "ACTIVO", false) == 0)
+                if (Operators.CompareString(Strings.LCase(grid_Proveedores.Columns[I].Name), "id_secuencia", false) == 0 | Operators.CompareString(Strings.LCase(grid_Proveedores.Columns[I].Name), "activo", false) == 0)
                     grid_Proveedores.Columns[I].Visible = true;
             }
 
@@ -389,7 +389,7 @@ namespace Proveedores
                 LoadNextCode();
                 txtnombre.Focus();
 
-                currentMode = "NUEVO REGISTRO";
+                currentMode = "Nuevo";
 
             }
             else
