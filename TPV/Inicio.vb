@@ -13,7 +13,11 @@ Public Module Inicio
         {"AltaTarifa", AddressOf AbrirAltaTarifa},
         {"DiseñoFolio", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frmDiseñoFolio()},
         {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)},
-        {"Proveedores", Function(cn, disco, proc, tamaño, idioma) Proveedores.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)}
+        {"Proveedores", Function(cn, disco, proc, tamaño, idioma) Proveedores.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Productos", Function(cn, disco, proc, tamaño, idioma) Productos.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"ProductoTexTallaColor", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProductoTexTallaColor.Instance(cn, disco, proc, tamaño, idioma)},
+        {"ProductoLibro", Function(cn, disco, proc, tamaño, idioma) New Productos.frm_ProductoLibro(cn, disco, proc, tamaño, idioma)},
+        {"ProdElaborado", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProdElaborado.get_Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer

@@ -22,3 +22,20 @@ CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
 -- window proposes a new supplier's code.
 CREATE TABLE PROVEEDORES (COD_USUARIO LONG, NOM_USUARIO TEXT(255), DOMICILIO TEXT(255), TELEFONO TEXT(50), ID_SECUENCIA LONG, ACTIVO BIT, FAX TEXT(50), COLOR_FAMILIA TEXT(50), CP TEXT(20), POBLACION TEXT(255), PROVINCIA TEXT(255), PAIS TEXT(255), CONTACTO TEXT(255), NIF TEXT(50), EMAIL TEXT(255), URL TEXT(255), FORMA_PAGO TEXT(255), PAGO TEXT(255), IMPUESTO DOUBLE, REC_EQUIVALENCIA DOUBLE, VENCIMIENTO1 LONG, VENCIMIENTO2 LONG, VENCIMIENTO3 LONG, BANCO TEXT(255), CUENTA1 TEXT(10), CUENTA2 TEXT(10), CUENTA3 TEXT(10), CUENTA4 TEXT(20), CUENTA_BANCARIA TEXT(50), TRANSPORTE TEXT(255), DESCUENTO DOUBLE, PORTES TEXT(50), OBSERVACIONES MEMO, FOTO TEXT(255));
 CREATE TABLE Clientes (Codigo LONG, Nombre TEXT(255));
+
+-- 025 Productos: the products (the list's id CodProducto; code, name, section, supplier, family,
+-- tax, prices, second tax, internal code, stock, unit of measure, season, brand, colour, image;
+-- Baja marks a deleted one); the sections, as the stock screens of 029 read them; the families,
+-- taxes, seasons, brands and sizes of the combos and tiles; the start-up settings (DatosIni:
+-- 1 decimals, 2 restaurant, 3 country (hidden), 4 temporary database, 5 employee); the company's
+-- fiscal identification (CONSECUENCIA) that the writes carry; the books.
+CREATE TABLE Productos (CodProducto COUNTER PRIMARY KEY, Codigo TEXT(50), Nombre TEXT(255), Seccion LONG, Proveedor LONG, Familia LONG, Impuesto LONG, PrecioCompra DOUBLE, PrecioVenta DOUBLE, SegundoImpuesto DOUBLE, CodigoInterno TEXT(50), Stock DOUBLE, StockMinimo DOUBLE, UnidadMedida TEXT(50), Temporada LONG, Marca LONG, Color TEXT(50), Imagen TEXT(255), Baja BIT);
+CREATE TABLE Secciones (C_CodigoSecc COUNTER PRIMARY KEY, nombreSeccion TEXT(255), UlGaleria TEXT(50), RutaImg TEXT(255), CerrarSeccion BIT, OrdenSeccion LONG);
+CREATE TABLE Familias (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Impuestos (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Temporadas (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Marcas (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Tallas (Codigo LONG, Nombre TEXT(50));
+CREATE TABLE DatosIni (CodigoIni LONG, Valor TEXT(255));
+CREATE TABLE CONSECUENCIA (Cod_consecuencia LONG, TipoIdFiscal TEXT(10), NIF TEXT(50));
+CREATE TABLE Libros (CodLibro COUNTER PRIMARY KEY, Isbn TEXT(20), Editorial TEXT(255), Genero TEXT(255), Autor TEXT(255), Lengua TEXT(50), Encuadernacion TEXT(100), NroPaginas LONG, Ubicacion TEXT(255), Sinopsis MEMO);

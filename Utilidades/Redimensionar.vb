@@ -19,6 +19,14 @@ Public Class Redimensionar
         End Using
     End Sub
 
+    ''' <summary>The same, for callers that keep the size in whole pixels (the C# parts pass ref int).</summary>
+    Public Sub ObtenerDimensiones(ByRef ancho As Integer, ByRef alto As Integer)
+        Dim a As Double = ancho, h As Double = alto
+        ObtenerDimensiones(a, h)
+        ancho = CInt(a)
+        alto = CInt(h)
+    End Sub
+
     ''' <summary>
     ''' Scales the form and every control on it from the current size to the new one; with
     ''' escalarFuentes the fonts grow or shrink too. A zero size leaves the form as it is.

@@ -128,7 +128,7 @@ namespace Productos
 
 		public void PantallaInicial()
 		{
-			this.marcoButtonColor = this.colorizer.ObtenerColor_MarcoBoton;
+			this.marcoButtonColor = this.colorizer.ObtenerColor_MarcoBoton();
 			string migrationFlag = Conversions.ToString(this.migrationPending);
 			this.principalLogic.CargarDatosMigracion(this.dbHelper, ref this.migrationFile, ref migrationFlag);
 			this.migrationPending = Conversions.ToBoolean(migrationFlag);

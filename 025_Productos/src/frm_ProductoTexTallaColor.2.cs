@@ -19,7 +19,7 @@ namespace Productos
 	{
 		public void PantallaInicial()
 		{
-			this.defaultButtonColor = colorizer.ObtenerColor_MarcoBoton;
+			this.defaultButtonColor = colorizer.ObtenerColor_MarcoBoton();
 			grid_Productos.BorderStyle = (BorderStyle)ConfigFlagReader.ReadInt(30616);
 			lblInfoEliminacion.Location = lblInfoNuevo.Location;
 			lblInfoModificacion.Location = lblInfoNuevo.Location;
@@ -179,7 +179,7 @@ namespace Productos
 			panel.ModoTamañoImagenPictureBox = (PictureBoxSizeMode)ConfigFlagReader.ReadInt(31056);
 			panel.FuenteTextoBoton = new Font(ResourceStrings.Get(212), ConfigFlagReader.ReadSingle(31060), (FontStyle)ConfigFlagReader.ReadInt(31064));
 			panel.TextoBoton = texto;
-			panel.ColorMarcoBoton = colorizer.ObtenerColor_MarcoBoton;
+			panel.ColorMarcoBoton = colorizer.ObtenerColor_MarcoBoton();
 			panel.Anchor = (AnchorStyles)ConfigFlagReader.ReadInt(31068);
 			panel.Valor = RuntimeHelpers.GetObjectValue(valor);
 		}
