@@ -47,6 +47,16 @@ Public Class Redimensionar
         Escalar(frm, ratioAncho, ratioAlto, tipoResolucion <> 0)
     End Sub
 
+    ''' <summary>
+    ''' After the user resizes the form (a drag ends, or it is maximized): scales its controls from the
+    ''' size it had (anchoPrevio × altoPrevio) to its size now, and keeps that size as the next start.
+    ''' </summary>
+    Public Sub ReescalarHijos(frm As Form, ByRef anchoPrevio As Double, ByRef altoPrevio As Double)
+        If anchoPrevio > 0 AndAlso altoPrevio > 0 Then CambiarTamañoHijos(frm, frm.Width / anchoPrevio, frm.Height / altoPrevio, 1)
+        anchoPrevio = frm.Width
+        altoPrevio = frm.Height
+    End Sub
+
     ''' <summary>Zoom out: the form shrinks to four fifths of its size.</summary>
     Public Sub ReducirResolucion(frm As Form)
         CambiarTamaño(frm, frm.Width, frm.Height, frm.Width * 0.8, frm.Height * 0.8, True)

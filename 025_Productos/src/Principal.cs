@@ -15,34 +15,29 @@ namespace Productos
     /// </summary>
     public class Principal
     {
-        /// <summary>A supplier as its tile carries it.</summary>
-        public class Proveedor
+        /// <summary>What the tile of a supplier or a section carries: its code, its name, two more of its data and its colour.</summary>
+        public class Ficha
         {
-            public readonly string Codigo, Nombre, Direccion, Color, Telefono;
+            public readonly string Codigo, Nombre, Dato, Color, OtroDato;
 
-            public Proveedor(string codigo, string nombre, string direccion, string color, string telefono)
+            public Ficha(string codigo, string nombre, string dato, string color, string otroDato)
             {
                 Codigo = codigo;
                 Nombre = nombre;
-                Direccion = direccion;
+                Dato = dato;
                 Color = color;
-                Telefono = telefono;
+                OtroDato = otroDato;
             }
         }
 
-        /// <summary>A section as its tile carries it.</summary>
-        public class Seccion
+        public class Proveedor : Ficha
         {
-            public readonly string Codigo, Nombre, Imagen, Color, Orden;
+            public Proveedor(string codigo, string nombre, string direccion, string color, string telefono) : base(codigo, nombre, direccion, color, telefono) { }
+        }
 
-            public Seccion(string codigo, string nombre, string imagen, string color, string orden)
-            {
-                Codigo = codigo;
-                Nombre = nombre;
-                Imagen = imagen;
-                Color = color;
-                Orden = orden;
-            }
+        public class Seccion : Ficha
+        {
+            public Seccion(string codigo, string nombre, string imagen, string color, string orden) : base(codigo, nombre, imagen, color, orden) { }
         }
 
         public void ObtenerDisco_Procesador(ref string disco, ref string proc)

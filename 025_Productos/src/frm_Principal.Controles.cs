@@ -27,7 +27,7 @@ namespace Productos
             ClientSize = new Size(1000, 600);
             lblTitulo = Etiqueta(this, "lblTitulo", "Manten. Productos", 10, 8);
             lblTitulo.Font = new Font(Font.FontFamily, 14f, FontStyle.Bold);
-            grid_Productos = new DataGridView { Name = "grid_Productos", Location = new Point(10, 40), Size = new Size(460, 440), ReadOnly = true, SelectionMode = DataGridViewSelectionMode.FullRowSelect };
+            grid_Productos = new DataGridView { Name = "grid_Productos", Location = new Point(10, 40), Size = new Size(460, 440), ReadOnly = true, AllowUserToAddRows = false, SelectionMode = DataGridViewSelectionMode.FullRowSelect };
             Controls.Add(grid_Productos);
             panelCR = Marco(this, "panelCR", 10, 420, 460, 60, false);
             cmdSiguiente = Boton(this, "cmdSiguiente", ">", 10, 490, SelectNextRow);

@@ -128,17 +128,14 @@ namespace Productos
         /// <summary>After a drag, the controls are scaled from the size at its start to the new one.</summary>
         private void frm_Principal_ResizeEnd(object sender, EventArgs e)
         {
-            if (anchoForm > 0 && altoForm > 0)
-                resizer.CambiarTamañoHijos(this, Width / anchoForm, Height / altoForm, 1);
-            anchoForm = Width;
-            altoForm = Height;
+            resizer.ReescalarHijos(this, ref anchoForm, ref altoForm);
         }
 
         /// <summary>Maximizing (no drag) scales the controls the same way.</summary>
         private void frm_Principal_Resize(object sender, EventArgs e)
         {
             if (WindowState == FormWindowState.Maximized)
-                frm_Principal_ResizeEnd(sender, e);
+                resizer.ReescalarHijos(this, ref anchoForm, ref altoForm);
         }
     }
 }

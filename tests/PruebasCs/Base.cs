@@ -1,4 +1,8 @@
+using System;
 using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
 using Utilidades;
 
 namespace PruebasCs
@@ -12,6 +16,55 @@ namespace PruebasCs
             File.Delete(ruta);
             TPV.Inicio.CrearBaseDatos(ruta);
             return ConexionBD.AbrirConexion();
+        }
+
+        /// <summary>Runs an event handler of a form by name, as a click or key press would.</summary>
+        public static void Lanzar(object objeto, string metodo, params object[] argumentos)
+        {
+            objeto.GetType().GetMethod(metodo, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).Invoke(objeto, argumentos);
+        }
+
+        /// <summary>Opens a part as the start does, and shows it.</summary>
+        public static Form Abrir(string parte)
+        {
+            Form f = TPV.Inicio.AbrirParte(parte);
+            f.Show();
+            Application.DoEvents();
+            return f;
+        }
+
+        public static string Texto(Form f, string nombre) => Control<Control>(f, nombre).Text;
+
+        public static void Pulsar(Form f, string boton) => Control<Button>(f, boton).PerformClick();
+
+        /// <summary>The control of that name on the form.</summary>
+        public static T Control<T>(Form formulario, string nombre) where T : Control
+        {
+            return (T)formulario.Controls.Find(nombre, true).Single();
+        }
+
+        /// <summary>
+        /// Clicks a button that opens a window modally; once that window shows, conDialogo acts on it
+        /// (and must close it). Returns the window that was opened, or null.
+        /// </summary>
+        public static Form PulsarConDialogo(Button boton, Action<Form> conDialogo)
+        {
+            Form abierto = null;
+            using (var reloj = new Timer { Interval = 50 })
+            {
+                reloj.Tick += (s, e) =>
+                {
+                    abierto = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Modal);
+                    if (abierto != null)
+                    {
+                        reloj.Stop();
+                        conDialogo(abierto);
+                    }
+                };
+                reloj.Start();
+                boton.PerformClick();
+            }
+            return abierto;
         }
     }
 }

@@ -147,17 +147,14 @@ namespace Proveedores
         /// <summary>After a drag, the controls are scaled from the size at its start to the new one.</summary>
         private void frm_Principal_ResizeEnd(object sender, EventArgs e)
         {
-            if (anchoOrigen > 0 && altoOrigen > 0)
-                resizer.CambiarTamañoHijos(this, Width / anchoOrigen, Height / altoOrigen, 1);
-            anchoOrigen = Width;
-            altoOrigen = Height;
+            resizer.ReescalarHijos(this, ref anchoOrigen, ref altoOrigen);
         }
 
         /// <summary>Maximizing (no drag) scales the controls the same way.</summary>
         private void frm_Principal_Resize(object sender, EventArgs e)
         {
             if (WindowState == FormWindowState.Maximized)
-                frm_Principal_ResizeEnd(sender, e);
+                resizer.ReescalarHijos(this, ref anchoOrigen, ref altoOrigen);
         }
     }
 }
