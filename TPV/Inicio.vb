@@ -16,7 +16,12 @@ Public Module Inicio
         {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()},
         {"Mascotas", Function(cn, disco, proc, tamaño, idioma) Mascotas.frm_Principal.Instance(cn, disco, proc, tamaño, idioma, 0, 0)},
         {"Stock", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipal(cn, disco, proc, tamaño, idioma)},
-        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)}
+        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)},
+        {"Proveedores", Function(cn, disco, proc, tamaño, idioma) Proveedores.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Productos", Function(cn, disco, proc, tamaño, idioma) Productos.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"ProductoTexTallaColor", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProductoTexTallaColor.Instance(cn, disco, proc, tamaño, idioma)},
+        {"ProductoLibro", Function(cn, disco, proc, tamaño, idioma) New Productos.frm_ProductoLibro(cn, disco, proc, tamaño, idioma)},
+        {"ProdElaborado", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProdElaborado.get_Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer

@@ -19,6 +19,14 @@ Public Class Redimensionar
         End Using
     End Sub
 
+    ''' <summary>The same, for callers that keep the size in whole pixels (the C# parts pass ref int).</summary>
+    Public Sub ObtenerDimensiones(ByRef ancho As Integer, ByRef alto As Integer)
+        Dim a As Double = ancho, h As Double = alto
+        ObtenerDimensiones(a, h)
+        ancho = CInt(a)
+        alto = CInt(h)
+    End Sub
+
     ''' <summary>
     ''' Scales the form and every control on it from the current size to the new one; with
     ''' escalarFuentes the fonts grow or shrink too. A zero size leaves the form as it is.
@@ -37,6 +45,16 @@ Public Class Redimensionar
     Public Sub CambiarTamañoHijos(frm As Form, ratioAncho As Double, ratioAlto As Double, tipoResolucion As Double)
         If ratioAncho <= 0 OrElse ratioAlto <= 0 Then Return
         Escalar(frm, ratioAncho, ratioAlto, tipoResolucion <> 0)
+    End Sub
+
+    ''' <summary>
+    ''' After the user resizes the form (a drag ends, or it is maximized): scales its controls from the
+    ''' size it had (anchoPrevio × altoPrevio) to its size now, and keeps that size as the next start.
+    ''' </summary>
+    Public Sub ReescalarHijos(frm As Form, ByRef anchoPrevio As Double, ByRef altoPrevio As Double)
+        If anchoPrevio > 0 AndAlso altoPrevio > 0 Then CambiarTamañoHijos(frm, frm.Width / anchoPrevio, frm.Height / altoPrevio, 1)
+        anchoPrevio = frm.Width
+        altoPrevio = frm.Height
     End Sub
 
     ''' <summary>Zoom out: the form shrinks to four fifths of its size.</summary>
