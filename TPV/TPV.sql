@@ -15,3 +15,19 @@ CREATE TABLE Incidencias (Id COUNTER PRIMARY KEY, Tipo TEXT(255), Descripcion ME
 
 -- ConfRegional: the culture chosen in the regional settings window.
 CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
+
+-- 012_Ticket: the printer of each kind of document (none named: the system's default printer;
+-- ModoImpresion 1 = Utilidades.ModoImpresion.NuevaImpresionExterna), the cash drawer's settings
+-- (the device, the receipt printer, the opening sequence after a first element that the till
+-- skips), the shop's ticket lines, the document lines that tickets, invoices and budgets print
+-- and the reprint window lists, the ticket layout, and the reprint window's user options.
+CREATE TABLE Impresoras (Documento TEXT(50) PRIMARY KEY, Impresora TEXT(255), NumCaracteres LONG, SecuenciaCorte TEXT(255), ModoImpresion LONG);
+INSERT INTO Impresoras (Documento, Impresora, NumCaracteres, SecuenciaCorte, ModoImpresion) VALUES ('TICKET', '', 40, '', 0);
+INSERT INTO Impresoras (Documento, Impresora, NumCaracteres, SecuenciaCorte, ModoImpresion) VALUES ('FACTURA', '', 80, '', 0);
+CREATE TABLE Configuracion (Id_Tienda LONG, Dispositivo TEXT(255), PosImpresora TEXT(255), CajetinPaginas TEXT(255));
+INSERT INTO Configuracion (Id_Tienda, Dispositivo, PosImpresora) VALUES (1, '', '');
+CREATE TABLE ticket_datos (descripcion TEXT(255), devolucioneshor TEXT(255), denominacion TEXT(255), direccion TEXT(255), identificador TEXT(50), fveserie TEXT(50));
+CREATE TABLE SERIES_VENTAS (SERIE_VENTAS TEXT(50), NUMERO_VENTAS LONG, FRACCION TEXT(50), REFERENCIA TEXT(50), CANTIDAD DOUBLE, DESCRIPCION TEXT(255), VALOR DOUBLE, SUBTOTAL DOUBLE, IVA_VENTAS DOUBLE, CAL_IVA DOUBLE, TOTAL_VENTAS DOUBLE);
+CREATE TABLE tDiseñoTicket (Linea LONG, Etiqueta TEXT(50), Texto TEXT(255));
+CREATE TABLE ConfiguracionUsuario (TickRegalo BIT, TickTicket BIT, TickFactura BIT, TickFacturaA5 BIT, TickAbono BIT, TickAbonoA4 BIT, TickConsumoBonos BIT, TickConsumoBonosConsul MEMO, VerDll BIT);
+INSERT INTO ConfiguracionUsuario (TickRegalo, TickTicket, TickFactura, TickFacturaA5, TickAbono, TickAbonoA4, TickConsumoBonos, VerDll) VALUES (True, True, True, False, True, False, False, False);

@@ -12,7 +12,7 @@ Partial Public Class frmReimpresion
     Friend WithEvents lblDll As System.Windows.Forms.Label
 
     Dim _colorer As Utilidades.Colorear
-    Private Sub ApplyOptionVisibility(sender As Object, e As EventArgs)
+    Private Sub ApplyOptionVisibility(sender As Object, e As EventArgs) Handles MyBase.Load
         optRegalo.Visible = Configuracion.Usuario.ObtTickRegalo
         optTicket.Visible = Configuracion.Usuario.ObtTickTicket
         optFactura.Visible = Configuracion.Usuario.ObtTickFactura
@@ -67,7 +67,7 @@ Partial Public Class frmReimpresion
     End Sub
 
 
-    Private Sub ShowAssemblyName(sender As Object, e As EventArgs)
+    Private Sub ShowAssemblyName(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.lblDll.Text = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
         Me.lblDll.Visible = Configuracion.Usuario.gVerDll()

@@ -155,7 +155,7 @@ Partial Public Class frmReimpresion
 
             Dim SQL = { _
                         "SELECT ",
-                        " SERIE_VENTAS AS NMEENTIDAD_VENTA,NUMERO_VENTAS AScompania_venta, FRACCION AS cfraccion, REFERENCIA AS creferencia, CANTIDAD AS ccantidad, DESCRIPCION AS cdescripcionproducto, ",
+                        " SERIE_VENTAS AS NMEENTIDAD_VENTA,NUMERO_VENTAS AS compania_venta, FRACCION AS cfraccion, REFERENCIA AS creferencia, CANTIDAD AS ccantidad, DESCRIPCION AS cdescripcionproducto, ",
                         " VALOR AS cvalor, SUBTOTAL AS  csubtotal, IVA_VENTAS AS civa, CAL_IVA AS cdcal_iva,TOTAL_VENTAS AS ctotal ",
                         "FROM SERIES_VENTAS ",
                         "WHERE ",

@@ -3,12 +3,12 @@ Imports Utilidades
 Partial Public Class frm_DiseñoTicket
     Inherits System.Windows.Forms.Form
 
-    Private Sub DecreaseLineCount(sender As Object, e As EventArgs)
+    Private Sub DecreaseLineCount(sender As Object, e As EventArgs) Handles cmdMenos.Click
         ' CInt throws if the label text is not a whole number.
         lblNumLineas.Text = (CInt(lblNumLineas.Text) - 1)
     End Sub
 
-    Private Sub HandleFormLoad(sender As Object, e As EventArgs)
+    Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The header panel stays locked during the rebuild unless AutoDiseñar is set, and is
         ' re-enabled afterwards either way.
         fr_cabecera.Enabled = AutoDiseñar
