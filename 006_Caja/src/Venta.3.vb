@@ -70,7 +70,7 @@ Partial Public Class Venta
             ' and stamps fechaEliminado with today's date in MM/dd/yyyy form.
             sqlLocal &= "'anulada'" & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & ",#" & fechaVentaActualLaboral & "# ,'" & Date.Now.ToShortTimeString & "'," & dr("Identificador") & "," & If(dr("Eliminado"), 1, 0) & "," & "'" & Date.Now.ToString("MM/dd/yyyy") & "', " & If(dr("Error"), 1, 0) & ")"
 
-            bd.Insert_BD_Local(sqlLocal)
+            bd.Insert_BD_Local("", sqlLocal, App.SalesGlobals.Comment, App.SalesGlobals.UseRemoteSync, "")
 
 
             'Ahora comprobamos si la venta ya ha sido traspasada a contabilidad, para generar una incidencia en caso que si

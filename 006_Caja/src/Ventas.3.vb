@@ -65,7 +65,7 @@ Partial Public Class Venta
         BorrarDetalle_Factura_Temp(bd, numVentaTemporal)
         BorrarCabecera_Factura_Temp(bd, numVentaTemporal)
 
-        If VentaYaCerrada(bd, numVentaTemporal) Then
+        If VentaYaCerrada(bd, numVentaTemporal, 0) Then
         End If
     End Sub
 

@@ -134,7 +134,7 @@ Partial Public Class frmAbonoVenta
             Else
                 Dim newRow = grid_abono.Rows.Add
                 Dim total = filaCliente.Cells.Count - uno
-                For inicio = cero To total Step uno 'recorro desde cero hasta total
+                For inicio As Integer = cero To total Step uno 'recorro desde cero hasta total
                     If cantidad = inicio Then ' si la variable cantidad es igual que inicio
                         ' The quantity cell of the split-off line is left as vacio.
                         grid_abono.Rows(grid_abono.Rows.Count - uno).Cells(inicio).Value = vacio

@@ -149,7 +149,7 @@ Partial Class frm_Caja
         precioserv = New System.Windows.Forms.DataGridViewTextBoxColumn()
         codclienteItem = New System.Windows.Forms.DataGridViewTextBoxColumn()
         imagen = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        color = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        colColor = New System.Windows.Forms.DataGridViewTextBoxColumn()
         iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
         impuesto_2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         stock = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -1277,7 +1277,7 @@ Partial Class frm_Caja
         Me.gridItems.BackgroundColor = System.Drawing.Color.White
         Me.gridItems.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.gridItems.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.gridItems.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.codigo, Me.nombreserv, Me.precioserv, Me.codclienteItem, Me.imagen, Me.color, Me.iva, Me.impuesto_2, Me.stock})
+        Me.gridItems.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.codigo, Me.nombreserv, Me.precioserv, Me.codclienteItem, Me.imagen, Me.colColor, Me.iva, Me.impuesto_2, Me.stock})
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle10.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle10.Font = New System.Drawing.Font("Calibri", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -1341,10 +1341,10 @@ Partial Class frm_Caja
         '
         'color
         '
-        Me.color.DataPropertyName = "color"
-        resources.ApplyResources(Me.color, "color")
-        Me.color.Name = "color"
-        Me.color.ReadOnly = True
+        Me.colColor.DataPropertyName = "color"
+        resources.ApplyResources(Me.colColor, "color")
+        Me.colColor.Name = "color"
+        Me.colColor.ReadOnly = True
         '
         'iva
         '

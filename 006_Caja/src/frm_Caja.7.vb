@@ -121,7 +121,7 @@ Partial Public Class frm_Caja
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' This runs on Shown, not Load, so the form is already on screen when the dialogs open.
         ' The form closes once the notice is dismissed, whatever its result.
-        If CajaAbierta() Then
+        If ComprobarFechaInstalacion() Then
             Dim fRestoAbierto As New Avisos.frmModCaducado(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode)
             Dim dr As DialogResult = fRestoAbierto.ShowDialog
             Me.Close()

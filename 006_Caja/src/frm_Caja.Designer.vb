@@ -152,7 +152,7 @@ Partial Class frm_Caja
     Friend WithEvents precioserv As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents codclienteItem As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents imagen As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents color As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colColor As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents iva As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents impuesto_2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents stock As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -4,7 +4,7 @@ Imports System.IO
 Imports Microsoft.VisualBasic.CompilerServices
 
 Namespace Global.App
-    Module SalesGlobals
+    Partial Module SalesGlobals
         Public DbConnection As OleDbConnection
         Public Database As Utilidades.ConexionBD
         Public Sale As Caja.Venta
@@ -688,7 +688,7 @@ Namespace Global.App
             db.GrabacionBD(StringTable.GetString(84747) & key & StringTable.GetString(4625))
         End Sub
 
-        Public Class CommissionEntry
+        Partial Public Class CommissionEntry
             Private _recordId As Long
             Private _code As String
             Private _description As String
