@@ -121,3 +121,9 @@ Partial Public Class Venta
 
     Private ReadOnly ds As New NombresOcultos
 End Class
+
+Partial Public Class Venta
+    ' The copy of a closed sale's lines into a new open sale (DevolverVenta): its minimal shape.
+    Private Sub AgregarCopyDeVentaFromDetTemp(bd As Utilidades.ConexionBD, numVenta As Long, numVentaTemp As String, esBoleta As Boolean)
+    End Sub
+End Class

@@ -129,10 +129,11 @@ Public Class frmSelClienteFactura
     Private Sub cmdAltaCliente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAltaCliente.Click
         ' Creo un nuevo objeto de comprobación de límite de items
         Dim comLimitItems As New Utilidades.Utilidades1(SalesGlobals.Database, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.UserRole, System.Windows.Forms.Application.StartupPath)
-        Dim form As Clientes.frmAltaClientesCaja
 
         ' False means the "20" limit is not reached, so a new client may be registered.
         If comLimitItems.ComprobarLimiteItems("20") = False Then
+#If CLIENTES Then
+            Dim form As Clientes.frmAltaClientesCaja
             Dim pos As Point = Me.Location
             Dim tam As Size = Me.Size
             form = New Clientes.frmAltaClientesCaja(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, tam, SalesGlobals.BranchCode, CLng(BD.Code), BD.Name & "." & BD.Surname, pos)
@@ -142,6 +143,7 @@ Public Class frmSelClienteFactura
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Me.Close()
             End If
+#End If
         Else
             Dim form2 As Avisos.frmAvisoLimite
             form2 = New Avisos.frmAvisoLimite(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, "20")

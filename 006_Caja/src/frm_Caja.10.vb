@@ -98,8 +98,10 @@ Partial Public Class frm_Caja
     End Sub
 
     Private Sub ShowClientsWithDebt(sender As System.Object, e As System.EventArgs) Handles cmdClientesDeuda.Click
+#If CLIENTESCONDEUDA Then
         Dim FrmClientesDeuda = ClientesConDeuda.frmClientesConDeuda.Instance(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, CLng(Me.txtnomCliente.Tag))
         Call FrmClientesDeuda.ShowDialog()
+#End If
     End Sub
 
 
@@ -141,8 +143,10 @@ Partial Public Class frm_Caja
             MsgBox("El presupuesto está cerrado, no se pueden realizar cambios", MsgBoxStyle.Exclamation, "")
         Else
 
+#If CLIENTES Then
             Dim FichaCliente = Clientes.frm_Principal.Instance(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, CLng(Me.txtnomCliente.Tag))
             Call FichaCliente.ShowDialog()
+#End If
         End If
 
     End Sub
@@ -180,15 +184,17 @@ Partial Public Class frm_Caja
                 Dim FrmMascotas = Mascotas.frm_Principal.Instance(SalesGlobals.DbConnection, _
                                                                   SalesGlobals.UserCode, _
                                                                   SalesGlobals.UserName, _
-                                                                  SalesGlobals.Resizer, SalesGlobals.BranchCode, CLng(Me.txtnomCliente.Tag), CLng(empleado.Code))
+                                                                  SalesGlobals.Resizer, SalesGlobals.BranchCode, CLng(Me.txtnomCliente.Tag), 0)
                 FrmMascotas.Show()
             Else
                 Dim empleadoFicha As SalesGlobals.EmployeeEntry = CType(Me.lbl_Empleado.Tag, SalesGlobals.EmployeeEntry)
+#If FICHATECNICA Then
                 Dim FrmFichaTecnica = FichaTecnica.frmPrincipal.Instance(SalesGlobals.DbConnection, _
                                                                          SalesGlobals.UserCode, _
                                                                          SalesGlobals.UserName, _
                                                                          SalesGlobals.Resizer, SalesGlobals.BranchCode, CLng(Me.txtnomCliente.Tag), CLng(empleadoFicha.Code))
                 FrmFichaTecnica.Show()
+#End If
             End If
         End If
     End Sub
