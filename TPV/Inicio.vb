@@ -27,7 +27,8 @@ Public Module Inicio
         {"DisTicketOnOff", Function(cn, disco, proc, tamaño, idioma) New Ticket.frm_DisTicketOnOff()},
         {"DiseñoTicket", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_DiseñoTicket.Instance(cn, disco, proc, tamaño, idioma)},
         {"Impresoras", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_Impresoras.Instance(cn, disco, proc, tamaño, idioma)},
-        {"ConfCajetin", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_ConfCajetin.Instance(cn, disco, proc, tamaño, idioma)}
+        {"ConfCajetin", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_ConfCajetin.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer

@@ -73,3 +73,20 @@ CREATE TABLE SERIES_VENTAS (SERIE_VENTAS TEXT(50), NUMERO_VENTAS LONG, FRACCION 
 CREATE TABLE tDiseñoTicket (Linea LONG, Etiqueta TEXT(50), Texto TEXT(255));
 CREATE TABLE ConfiguracionUsuario (TickRegalo BIT, TickTicket BIT, TickFactura BIT, TickFacturaA5 BIT, TickAbono BIT, TickAbonoA4 BIT, TickConsumoBonos BIT, TickConsumoBonosConsul MEMO, VerDll BIT);
 INSERT INTO ConfiguracionUsuario (TickRegalo, TickTicket, TickFactura, TickFacturaA5, TickAbono, TickAbonoA4, TickConsumoBonos, VerDll) VALUES (True, True, True, False, True, False, False, False);
+
+-- 006_Caja: the till's sections (TPVSecciones: the first column holds the section's code, which
+-- the till adds to its item query; ItemFamilia 0 services, 1 products, 2 packs, 3 families; the
+-- tenth column is the tile's border colour), the customer card's columns, the language of the
+-- till's second start (parametros), the vouchers whose items a voucher sale expands into (Bono),
+-- and the shared-line employee amounts.
+CREATE TABLE TPVSecciones (Codigo TEXT(255), Nombre TEXT(255), Imagen TEXT(255), ColorBotones TEXT(50), Categoria TEXT(50), ItemFamilia LONG, Orden LONG, Descripcion TEXT(255), Activa BIT, ColorBorde TEXT(50));
+CREATE TABLE parametros (idioma TEXT(50));
+ALTER TABLE Clientes ADD COLUMN Apellidos TEXT(255);
+ALTER TABLE Clientes ADD COLUMN Ciudad LONG;
+ALTER TABLE Clientes ADD COLUMN Barrio TEXT(255);
+ALTER TABLE Clientes ADD COLUMN DatosFactElec BIT;
+ALTER TABLE Clientes ADD COLUMN Bonificaciones DOUBLE;
+ALTER TABLE Clientes ADD COLUMN PorcDescuento DOUBLE;
+CREATE TABLE Bono (CodItem LONG, DescrProducto TEXT(255), Referencia TEXT(50), CodigoBarras TEXT(50), DescrFamilia TEXT(255), PrecioSinIva DOUBLE, Producto DOUBLE, CodFamilia DOUBLE);
+CREATE TABLE EmpleadoVentaArticulo (Codigo_Empleado TEXT(50), NumVenta LONG, Codigo_Articulo TEXT(50), Importe DOUBLE);
+CREATE TABLE Venta (CODIGO_VENTA COUNTER PRIMARY KEY, Estado TEXT(50), IdSucursal TEXT(50), IDENTIFICADOR_NOMBRE_CLIENTE TEXT(255), OPERADOR_1 TEXT(50), OPERADOR_2 TEXT(50), OPERADOR_3 TEXT(50), ID_ESTADO LONG, ID_TIENDA LONG);

@@ -29,8 +29,9 @@ Partial Public Class frm_Caja
         _changeAmount = Me.Height
     End Sub
     Private Sub ResizeWhenMaximized(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        ' A minimized window's size would otherwise be passed in as the new size.
-        If (WindowState = FormWindowState.Minimized) Then Exit Sub
+        ' Only maximizing rescales here (a drag is rescaled on ResizeEnd); any other resize,
+        ' including the ones this handler makes, would rescale the window without end.
+        If (WindowState <> FormWindowState.Maximized) Then Exit Sub
 
         Dim actual_width As Double = Me.Width
         Dim actual_height As Double = Me.Height

@@ -22,7 +22,7 @@ Partial Public Class frm_Caja
         CajaText_Pago.Text = FormatNumber(NumericConstants.GetInt32(31972), SalesGlobals.TaxPercent, CType(NumericConstants.GetInt32(31976), TriState), CType(NumericConstants.GetInt32(31980), TriState), CType(NumericConstants.GetInt32(31984), TriState))
 
         'Actualizo texto del Boton VentasActivas
-        cmd_VentasActivas.Text = cmd_VentasActivas.Text.Replace(StringTable.GetString(60747), CStr(SalesGlobals.Sale.ObtenerCantidadVentasActivas(SalesGlobals.Database)))
+        cmd_VentasActivas.Text = Replace(cmd_VentasActivas.Text, StringTable.GetString(60747), CStr(SalesGlobals.Sale.ObtenerCantidadVentasActivas(SalesGlobals.Database)))
 
         SalesGlobals.PanelItems = SalesGlobals.LoadPanelItems(SalesGlobals.Database)
 

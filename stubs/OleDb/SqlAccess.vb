@@ -99,7 +99,7 @@ Namespace Global.System.Data.OleDb
         ''' <summary>Whether sql is a statement: it starts with one, and is not cut off where a hidden value was blanked ("… WHERE x=", "… AND ").</summary>
         Friend Function EsSentencia(sql As String) As Boolean
             Return Regex.IsMatch(sql, "^[\s(]*(SELECT|TRANSFORM|INSERT|UPDATE|DELETE|CREATE|ALTER|DROP|WITH)\b", RegexOptions.IgnoreCase) AndAlso
-                Not Regex.IsMatch(sql, "(=|<|>|\bAND|\bOR|\bWHERE)\s*$", RegexOptions.IgnoreCase)
+                Not Regex.IsMatch(sql, "(=|<|>|\bAND|\bOR|\bWHERE|\bORDER BY)\s*$", RegexOptions.IgnoreCase)
         End Function
 
         Friend Function EsNulo(v As Object) As Boolean
