@@ -28,7 +28,13 @@ Public Module Inicio
         {"DiseñoTicket", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_DiseñoTicket.Instance(cn, disco, proc, tamaño, idioma)},
         {"Impresoras", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_Impresoras.Instance(cn, disco, proc, tamaño, idioma)},
         {"ConfCajetin", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_ConfCajetin.Instance(cn, disco, proc, tamaño, idioma)},
-        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)}
+        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Cobrar", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmCobrar_Estetica(New Point(c.ChildPanel.Left + 5, c.ChildPanel.Top + c.fr_SeparacionH1.Top + 3), New Size(c.ChildPanel.Width, c.ChildPanel.Height - c.fr_SeparacionH1.Top), CDbl(c.CajaText_Pago.Text), c.frCliente.Tag, True, c.dtpFechaVenta.Value, c.lbl_Empleado.Tag))},
+        {"AbonoVenta", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmAbonoVenta(c.Location, c.Size, c.lbl_Empleado.Tag))},
+        {"OpcionesCaja", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmOpcionesCaja(c.Location, c.Size, c.lbl_Empleado.Tag))},
+        {"ObservacionesCaja", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmObservacionesCaja(c.Location, c.Size))},
+        {"VentasActivas", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmVentasActivas(c.Location, c.Size))},
+        {"CatalogoPeinados", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmCatalogoPeinados())}
     }
 
     Public Function Main(args As String()) As Integer
@@ -75,6 +81,19 @@ Public Module Inicio
             Next
         End Using
     End Sub
+
+    ''' <summary>
+    ''' 006's windows that the till opens over itself (or that nothing opens), opened on their own: the
+    ''' till is built first, as it sets the sale's shared state, its screen loaded as its Load does
+    ''' and cleared for a new sale; the window then gets what the till passes it.
+    ''' </summary>
+    Private Function DesdeLaCaja(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String, ventana As Func(Of Caja.frm_Caja, Form)) As Form
+        Dim c As New Caja.frm_Caja(cn, disco, proc, tamaño, idioma)
+        App.SalesGlobals.Sale = New Caja.Venta(App.SalesGlobals.Database)
+        c.PantallaInicial()
+        c.LimpiarPantalla()
+        Return ventana(c)
+    End Function
 
     ''' <summary>018's price-list window reads the program's state from its class A, which the start sets first; a new tariff has code 0.</summary>
     Private Function AbrirAltaTarifa(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String) As Form

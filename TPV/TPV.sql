@@ -90,3 +90,69 @@ ALTER TABLE Clientes ADD COLUMN PorcDescuento DOUBLE;
 CREATE TABLE Bono (CodItem LONG, DescrProducto TEXT(255), Referencia TEXT(50), CodigoBarras TEXT(50), DescrFamilia TEXT(255), PrecioSinIva DOUBLE, Producto DOUBLE, CodFamilia DOUBLE);
 CREATE TABLE EmpleadoVentaArticulo (Codigo_Empleado TEXT(50), NumVenta LONG, Codigo_Articulo TEXT(50), Importe DOUBLE);
 CREATE TABLE Venta (CODIGO_VENTA COUNTER PRIMARY KEY, Estado TEXT(50), IdSucursal TEXT(50), IDENTIFICADOR_NOMBRE_CLIENTE TEXT(255), OPERADOR_1 TEXT(50), OPERADOR_2 TEXT(50), OPERADOR_3 TEXT(50), ID_ESTADO LONG, ID_TIENDA LONG);
+
+-- 006_Caja, 2 of 2 (payment, refunds, till options, the till's dialogs): the payment methods
+-- (TBL_FORMAS_PAGO: cash, code 1, pays cash and card together; card, code 3); the shop's details
+-- for the e-mailed ticket (p_externos_tienda); the open sale's header and the closed invoice and
+-- boleta headers that the payment writes from it, the payments of a mixed payment and the sales
+-- left in debt (Facturas_*, Boletas_Cabecera, VentasEndeudadas); the closed sales and the open
+-- sale each was closed from (ventatempcerrada); the open sales' lines (their keys) and the log and
+-- tickets that cancelling one reads (d_venta_provisional, fac); the vouchers a sale hands out and a later one takes (Vales: the voucher's
+-- code is the invoice that gave it), the gift cards (TarjetasRegalo, keyed the same way), their
+-- movements and the order of an invoice (CABPEDIDO), the invoices of the refunds (FacturasVenta); the default boleta customer
+-- (clientes_especifico); the shift notes (Observaciones); the till's settings (CajaConfig, Caja,
+-- Configuracion); the account movements and their lines that a refund takes back
+-- (movimientosEnCuenta, detallesEnCuenta, ventas_detalle, Ventas_detalle_abono); the terminal
+-- of an open sale's ticket (Ticket); the closed sales and budgets with their dates (Cobradas,
+-- Presupuesto, facvenci); the sale headers (Cabecera_Venta); the final notes of vouchers and gift
+-- cards, the opening cash and the expenses of the till (ObservacionesFinales, CajaInicial, Gastos);
+-- the customers' columns that the payment's customer, deposit and e-mail read.
+CREATE TABLE TBL_FORMAS_PAGO (COD_FPAGO TEXT(10), NOMBRE_LARGO TEXT(100), NOMBRE_CORTO TEXT(50), COD_BANCO TEXT(50), ACEPTA_TC TEXT(50), COD_COM_BANCO TEXT(50), COD_ITAU TEXT(50), COLOR TEXT(50));
+INSERT INTO TBL_FORMAS_PAGO (COD_FPAGO, NOMBRE_LARGO, NOMBRE_CORTO, COD_BANCO, ACEPTA_TC, COD_COM_BANCO, COD_ITAU) VALUES ('1', 'EFECTIVO', 'EFECTIVO', '', 'N', '0', '0');
+INSERT INTO TBL_FORMAS_PAGO (COD_FPAGO, NOMBRE_LARGO, NOMBRE_CORTO, COD_BANCO, ACEPTA_TC, COD_COM_BANCO, COD_ITAU) VALUES ('3', 'TARJETA', 'TARJETA', '', 'S', '1', '1');
+CREATE TABLE p_externos_tienda (nom_empresa_emisor TEXT(255), email_envio_cuentas TEXT(255));
+CREATE TABLE Facturas_Cabecera_Temp (IdVentaFactura LONG, Num_Factura LONG, Cod_Emp LONG, codCliente LONG, Fecha_Inicio DATETIME, DSCTO_VG DOUBLE, Total DOUBLE, DNI TEXT(50), Telefono TEXT(50), CantidadEntregada DOUBLE, CantidadDevuelta DOUBLE, Nombre TEXT(255), Telefono_Fijo TEXT(50), ValeDescuento DOUBLE, IdCliente LONG, FECHA_ENTREGADO TEXT(50), FECHA_DEVUELTO TEXT(50), usuario TEXT(50), VentaEndeudada TEXT(1), Id_CentroCoste TEXT(50), Caja_Despues_Medianoche TEXT(1), FechaPago TEXT(50), Direccion TEXT(255), Cliente_Varios TEXT(50), Tarjeta_Regalo TEXT(50), Provincia TEXT(100), PagoTarjeta DOUBLE, Centro_Coste LONG);
+CREATE TABLE Facturas_Cabecera (Num_Factura LONG, Id_Venta_Factura LONG, esBoleta LONG, estado_envio LONG, Fecha_Inicio DATETIME, Forma_Pago_Id LONG, DNI TEXT(50), Telefono TEXT(50), CantidadEntregada DOUBLE, CantidadDevuelta DOUBLE, Nombre TEXT(255), Telefono_Fijo TEXT(50), Total DOUBLE, ValeDescuento DOUBLE, Hora TEXT(20), IdCliente LONG, FORMA_PAGO TEXT(50), FECHA_ENTREGADO TEXT(50), FECHA_DEVUELTO TEXT(50), Pago_Vale_Descuento DOUBLE, Pago_Tarjeta_Regalo DOUBLE, usu_cierre TEXT(50), Cierre TEXT(1), Fecha_Cierre DATETIME, Id_CentroCoste TEXT(50), Caja_Despues_Medianoche TEXT(1), FechaPago TEXT(50), Direccion TEXT(255), Pagado TEXT(5), Cliente_Varios TEXT(50), Tarjeta_Regalo TEXT(50), Provincia TEXT(100), PagoTarjeta DOUBLE, Anulada TEXT(1), Enviada TEXT(1), Observaciones MEMO, Concepto TEXT(50));
+CREATE TABLE Boletas_Cabecera (Num_Factura LONG, Id_Venta_Factura LONG, esBoleta LONG, estado_envio LONG, Fecha_Inicio DATETIME, Forma_Pago_Id LONG, DNI TEXT(50), Telefono TEXT(50), CantidadEntregada DOUBLE, CantidadDevuelta DOUBLE, Nombre TEXT(255), Telefono_Fijo TEXT(50), Total DOUBLE, ValeDescuento DOUBLE, Hora TEXT(20), IdCliente LONG, FORMA_PAGO TEXT(50), FECHA_ENTREGADO TEXT(50), FECHA_DEVUELTO TEXT(50), Pago_Vale_Descuento DOUBLE, Pago_Tarjeta_Regalo DOUBLE, usu_cierre TEXT(50), Cierre TEXT(1), Fecha_Cierre DATETIME, Id_CentroCoste TEXT(50), Caja_Despues_Medianoche TEXT(1), FechaPago TEXT(50), Direccion TEXT(255), Pagado TEXT(5), Cliente_Varios TEXT(50), Tarjeta_Regalo TEXT(50), Provincia TEXT(100), PagoTarjeta DOUBLE, Anulada TEXT(1), Enviada TEXT(1), Observaciones MEMO, Concepto TEXT(50));
+CREATE TABLE Facturas_Pagos (FORMA_PAGO TEXT(50), Num_Factura LONG, Importe DOUBLE);
+CREATE TABLE VentasEndeudadas (IdCliente LONG, Identificador TEXT(50), Fecha_Cierre DATETIME);
+CREATE TABLE ventatempcerrada (NumVentaTemporal LONG, NumVentaAnterior LONG, fechahistorica DATETIME, FormaPago LONG);
+CREATE TABLE Facturas_Detalle_Temp (IdVentaFactura LONG, codigo LONG, Id_Item TEXT(50), Codigo_Empleado LONG, Linea LONG);
+CREATE TABLE Facturas_Detalle_Comp_Temp (IdVentaFactura LONG, codigo LONG, Tipo_Item TEXT(50), Codigo_Empleado LONG);
+CREATE TABLE d_venta_provisional (num_factura LONG, codigo LONG, cant DOUBLE, unidades DOUBLE, rate DOUBLE, articulo TEXT(255), dto DOUBLE, pvpsindto DOUBLE, pvpconiva DOUBLE, Revisado LONG, PagoConTar LONG, Factura LONG, InfMov TEXT(255), NumCliente LONG, Sessid TEXT(50), cod_especie LONG, hora TEXT(20), tipo_item TEXT(10), fecha DATETIME, Linea LONG, codEmp LONG, Host_Name TEXT(255));
+CREATE TABLE fac (num LONG, Serie TEXT(10), FechaVenta DATETIME, Nombre TEXT(255), Apellidos TEXT(255), Nif TEXT(50), Direccion TEXT(255), cp TEXT(20), CodClinica LONG, codAygo LONG, CodCliente LONG, CodVeterinario LONG, Telefono TEXT(50), Observaciones TEXT(255), TipoIva_Super DOUBLE, TipoIva_General DOUBLE, TipoIva_Reducido1 DOUBLE, TipoIva_Reducido2 DOUBLE, Total DOUBLE, TotalBase DOUBLE, TotalIva_Super DOUBLE, TotalIva_General DOUBLE, TotalIva_Reducido1 DOUBLE, TotalIva_Reducido2 DOUBLE, FechaTicket DATETIME, HoraTicket TEXT(20), Identificador LONG, Eliminado BIT, fechaEliminado TEXT(20), Error BIT);
+CREATE TABLE TarjetasRegalo (NumFactura LONG, IMPORTE_BASE DOUBLE, saldo DOUBLE, hasta DATETIME, NumFacturaAplicado LONG, USADO BIT);
+CREATE TABLE Tarjetas_regalo_movim_historico (tarjetaRegalo LONG, fecha_hora_consumo DATETIME, importe_disponible_anterior DOUBLE, importe DOUBLE, importe_disponible_actu DOUBLE, fecha_actu_caja DATETIME, hora_actu_caja TEXT(20), num_factura LONG, observaciones TEXT(255));
+CREATE TABLE CABPEDIDO (ccab_ped_num_ped_loc LONG, CCAB_PED_COD_CLI TEXT(50));
+CREATE TABLE Vales (NumFactura LONG, IMPORTE_BASE DOUBLE, nDESCUENTO DOUBLE, desde DATETIME, hasta DATETIME, min_prox_compra DOUBLE, USADO BIT, NumFacturaAplicado LONG);
+CREATE TABLE FacturasVenta (NumFactura LONG, ENTREGASACTUAL DOUBLE, Dinero_dev DOUBLE, Codigo_Cliente LONG, Telefono TEXT(50), Dinero_Fin DOUBLE, ACUENTA DOUBLE, nDESCUENTO DOUBLE, TOTAL DOUBLE, HoraEntrada DATETIME, VALOR_FABRICA DOUBLE, NumAlbaran LONG, PagoParcial LONG, PuntosGenerados DOUBLE, Baja LONG, ValorRecompensa DOUBLE, VALOR_VENTA DOUBLE, DinDepositoConsumido DOUBLE);
+CREATE TABLE clientes_especifico (num_cliente LONG, cod_boleta_defecto LONG);
+CREATE TABLE Observaciones (Fecha TEXT(20), Hora TEXT(20), IdTrabajador LONG, Observaciones MEMO, Empleado TEXT(50), Almacen TEXT(50));
+CREATE TABLE CajaConfig (CodEmp LONG, OrdenItems TEXT(50), MBNombreCompletos TEXT(1));
+CREATE TABLE Caja (Activado TEXT(5));
+INSERT INTO Caja (Activado) VALUES ('False');
+ALTER TABLE Configuracion ADD COLUMN ColorTrabajadores TEXT(5);
+ALTER TABLE Configuracion ADD COLUMN CadTarjetaRegalo LONG;
+CREATE TABLE movimientosEnCuenta (ID LONG, CLIENTE LONG, DESCRIPCION TEXT(255), ID_VENTAS LONG, FECHA DATETIME, ID_mascota LONG, HORA TEXT(20), DOCUMENTO TEXT(50), TIPO_MOVIMIENTO LONG, MONTO DOUBLE);
+CREATE TABLE detallesEnCuenta (ID LONG, ID_MAESTRO LONG, CLIENTE LONG, LETRA TEXT(1));
+CREATE TABLE ventas_detalle (id_vendedor LONG, id_producto LONG, fecha_validez TEXT(50), cantidad DOUBLE, precio DOUBLE);
+CREATE TABLE Ventas_detalle_abono (nro_venta LONG, id_producto LONG, descripcion TEXT(255), id_rubro LONG, id_proveedor LONG, precio DOUBLE, fecha_validez TEXT(50), ventatel_cod TEXT(50), cantidad DOUBLE, ventatel_fecha TEXT(50), estado TEXT(50), reintegro LONG, motivo_reintegro TEXT(255), tipo TEXT(10), importe DOUBLE, descuento DOUBLE, id_vendedor LONG, FechaHora TEXT(50), abono LONG, sincronizado LONG, anulado LONG, origen TEXT(20));
+CREATE TABLE Ticket (codigo_venta LONG, TPV_Terminal TEXT(50));
+CREATE TABLE Cobradas (numero TEXT(20), importe TEXT(20), cod_emple TEXT(20), fpago TEXT(50), SEriefac TEXT(20), codcliente TEXT(20), nomCliente TEXT(255));
+CREATE TABLE Presupuesto (numero TEXT(20), importe TEXT(20), cod_emple TEXT(20), fpago TEXT(50), SEriefac TEXT(20), codcliente TEXT(20), nomCliente TEXT(255));
+CREATE TABLE facvenci (NFACTURA TEXT(20), Fecha DATETIME, Fecha_Entr DATETIME, Vencida BIT);
+CREATE TABLE Cabecera_Venta (Num_Venta LONG, Fecha TEXT(20), cod_cliente LONG, Empleado TEXT(255), Hora TEXT(20), cod_empleado TEXT(50), ImpuestoIncluido TEXT(5), Almacen TEXT(50), Referencia TEXT(50), Origen TEXT(10), Destino TEXT(10), Observaciones TEXT(255), Serie TEXT(20), Estado TEXT(20));
+CREATE TABLE ObservacionesFinales (Vales BIT, Texto MEMO);
+CREATE TABLE CajaInicial (Fecha DATETIME, Importe DOUBLE, Empleado TEXT(255));
+CREATE TABLE Gastos (Fecha DATETIME, Concepto TEXT(255), Importe DOUBLE, Empleado TEXT(255));
+ALTER TABLE Clientes ADD COLUMN prikod LONG;
+ALTER TABLE Clientes ADD COLUMN nOMAPEL1 TEXT(255);
+ALTER TABLE Clientes ADD COLUMN nOMAPEL2 TEXT(255);
+ALTER TABLE Clientes ADD COLUMN codigo_provincia TEXT(50);
+ALTER TABLE Clientes ADD COLUMN HOjaAbierta BIT;
+ALTER TABLE Clientes ADD COLUMN importe_total DOUBLE;
+ALTER TABLE Clientes ADD COLUMN numero_visita DOUBLE;
+ALTER TABLE Clientes ADD COLUMN DINERO_DEPOSITO DOUBLE;
+ALTER TABLE Clientes ADD COLUMN FECHA_ULTIMA_COMPRA DATETIME;
+ALTER TABLE Clientes ADD COLUMN CODIGO_SUCURSAL TEXT(50);
+ALTER TABLE Clientes ADD COLUMN Email TEXT(255);

@@ -71,10 +71,16 @@ Public Class ConexionBD
     ''' <summary>
     ''' Inserts a row into tabla. valores is a whole INSERT (or tabla is empty), a VALUES (…) clause,
     ''' a list of column=value pairs, or a list of values in column order; a trailing comma is
-    ''' dropped. The other arguments carry the sync and migration state of the caller.
+    ''' dropped. The other arguments carry the sync and migration state of the caller. Pairs each
+    ''' ended by ";" hold plain values, which are bound as parameters.
     ''' </summary>
     Public Sub Insert_BD_Local(tabla As String, valores As String, usuario As String, sincronizar As Boolean, extra As String)
         If tabla = "" OrElse EsSentencia(valores) Then GrabacionBD(valores) : Return
+        Dim crudos = ParesCrudos(valores)
+        If crudos IsNot Nothing Then
+            EjecutarConValores("INSERT INTO " & tabla & " (" & String.Join(", ", crudos.ConvertAll(Function(p) p.Key)) & ") VALUES (" & String.Join(", ", crudos.ConvertAll(Function(p) "?")) & ")", crudos)
+            Return
+        End If
         Dim texto = QuitarSeparadorFinal(valores)
         If texto.StartsWith("VALUES", StringComparison.OrdinalIgnoreCase) OrElse texto.StartsWith("(") Then
             GrabacionBD("INSERT INTO " & tabla & " " & texto)
@@ -93,10 +99,18 @@ Public Class ConexionBD
     ''' <summary>
     ''' Updates tabla: campos is a whole UPDATE, or the SET list (pairs split by commas or
     ''' semicolons); donde is the condition, with or without its WHERE. The other arguments carry
-    ''' the sync state and the record of the change.
+    ''' the sync state and the record of the change. Pairs each ended by ";" hold plain values,
+    ''' which are bound as parameters.
     ''' </summary>
     Public Sub Update_BD_Local(tabla As String, campos As String, usuario As String, sincronizar As Boolean, donde As String, espejo As Boolean, s7 As String, s8 As String, s9 As String, registro As Long)
         If EsSentencia(campos) Then GrabacionBD(campos) : Return
+        Dim crudos = ParesCrudos(campos)
+        If crudos IsNot Nothing Then
+            EjecutarConValores("UPDATE " & tabla & " SET " & String.Join(", ", crudos.ConvertAll(Function(p) p.Key & " = ?")) & Condicion(donde), crudos)
+            Return
+        End If
+        ' A SET list that names no column (its field and value are hidden) has nothing to write.
+        If Not PartirLista(QuitarSeparadorFinal(campos.Replace(";", ","))).Exists(Function(p) EsAsignacion(p)) Then Return
         Dim asignaciones = String.Join(", ", PartirLista(QuitarSeparadorFinal(campos.Replace(";", ","))))
         GrabacionBD("UPDATE " & tabla & " SET " & asignaciones & Condicion(donde))
     End Sub
@@ -110,6 +124,29 @@ Public Class ConexionBD
     Public Sub GenerarIncidencia(tipo As String, descripcion As String, s3 As String, s4 As String, urgencia As Object, codEmpleado As Long, detalle As String)
         Dim cmd = Comando("INSERT INTO Incidencias (Tipo, Descripcion, Urgencia, CodEmpleado, Detalle, Fecha) VALUES (?, ?, ?, ?, ?, ?)")
         For Each v In New Object() {tipo, descripcion, CStr(urgencia), codEmpleado, detalle, Date.Now}
+            cmd.Parameters.Add(New OleDbParameter("", v))
+        Next
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>
+    ''' The pairs of a list of "column = value;" pairs (as 006's sale writes its rows), whose values
+    ''' are written as they are, not as SQL; Nothing when the text is not such a list.
+    ''' </summary>
+    Private Shared Function ParesCrudos(texto As String) As List(Of KeyValuePair(Of String, String))
+        If Not texto.TrimEnd().EndsWith(";") Then Return Nothing
+        Dim partes = texto.Split(";"c).Select(Function(p) p.Trim()).Where(Function(p) p <> "").ToList()
+        If Not partes.TrueForAll(Function(p) EsAsignacion(p)) Then Return Nothing
+        Return partes.ConvertAll(Function(p) New KeyValuePair(Of String, String)(p.Substring(0, p.IndexOf("="c)).Trim(), p.Substring(p.IndexOf("="c) + 1).Trim()))
+    End Function
+
+    ''' <summary>Runs sql with the values of pares bound in order (True/False as 1/0).</summary>
+    Private Sub EjecutarConValores(sql As String, pares As List(Of KeyValuePair(Of String, String)))
+        Dim cmd = Comando(sql)
+        For Each p In pares
+            Dim v As Object = p.Value
+            If String.Equals(p.Value, "True", StringComparison.OrdinalIgnoreCase) Then v = 1
+            If String.Equals(p.Value, "False", StringComparison.OrdinalIgnoreCase) Then v = 0
             cmd.Parameters.Add(New OleDbParameter("", v))
         Next
         cmd.ExecuteNonQuery()

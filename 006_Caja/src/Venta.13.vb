@@ -123,7 +123,26 @@ Partial Public Class Venta
 End Class
 
 Partial Public Class Venta
-    ' The copy of a closed sale's lines into a new open sale (DevolverVenta): its minimal shape.
+    ''' <summary>
+    ''' Reopens closed sale numVenta (DevolverVenta): the lines of the open sale it was closed from
+    ''' (the last one that ventatempcerrada gives for it) are copied, as they were, into the new open
+    ''' sale numVentaTemp.
+    ''' </summary>
     Private Sub AgregarCopyDeVentaFromDetTemp(bd As Utilidades.ConexionBD, numVenta As Long, numVentaTemp As String, esBoleta As Boolean)
+        Dim lineas As New DataTable()
+        Using leer As New OleDb.OleDbDataAdapter("SELECT * FROM Facturas_Detalle_Temp WHERE IdVentaFactura = (SELECT Max(NumVentaTemporal) FROM ventatempcerrada WHERE NumVentaAnterior = ?)", bd._conexion)
+            leer.SelectCommand.Parameters.Add(New OleDb.OleDbParameter("", numVenta))
+            leer.Fill(lineas)
+        End Using
+        Dim columnas = lineas.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName).ToList()
+        For Each linea As DataRow In lineas.Rows
+            linea("IdVentaFactura") = CLng(numVentaTemp)
+            Using cmd As New OleDb.OleDbCommand("INSERT INTO Facturas_Detalle_Temp (" & String.Join(", ", columnas.Select(Function(c) "[" & c & "]")) & ") VALUES (" & String.Join(", ", columnas.Select(Function(c) "?")) & ")", bd._conexion)
+                For Each c In columnas
+                    cmd.Parameters.Add(New OleDb.OleDbParameter("", linea(c)))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
     End Sub
 End Class

@@ -67,9 +67,9 @@ Public Class frmCatalogoPeinados
 
     End Sub
     Private Sub frmCatalogoPeinados_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
-        ' Minimised and maximised states are left alone, so the stored base size only changes
-        ' while the window is Normal.
-        If Me.WindowState = FormWindowState.Normal Then
+        ' Only maximising rescales here (a drag is rescaled on ResizeEnd); any other resize,
+        ' including the ones this handler makes, would rescale the window without end.
+        If Me.WindowState = FormWindowState.Maximized Then
             Dim xx, yy As Double
 
             xx = Me.Width
@@ -311,7 +311,7 @@ Public Class frmCatalogoPeinados
 
     Public Function ExisteConexionInternet() As Boolean
 
-        Dim uri As New Uri("http://www.google.es")
+        Dim uri As New Uri(System.Configuration.ConfigurationManager.AppSettings("BusquedaImagenes"))
         'Creamos una solicitud de acceso a la URL
         Dim req As System.Net.WebRequest = System.Net.WebRequest.Create(uri)
 

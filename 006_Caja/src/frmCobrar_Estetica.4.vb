@@ -192,8 +192,9 @@ Partial Public Class frmCobrar_Estetica
     End Sub
     Private Sub ConfirmCashPayment(sender As Object, e As EventArgs) Handles cmdAceptarDinDep.Click
         _cashEntered = True
-        ' Same left-to-right reading as in UpdateChange: the test is Not (Amount >= total).
-        If _currentSale.Amount >= CDbl(txtTotal.Text) = False Then
+        ' A deposit that covers the total pays it all and closes the sale; a smaller one is spent
+        ' whole and lowers the total.
+        If _currentSale.Amount >= CDbl(txtTotal.Text) Then
             _amountPaid = CDbl(txtTotal.Text)
             txtEntrega.Text = txtTotal.Text
             lblNomFPago.Tag = EnumFormasPagos.Deposito

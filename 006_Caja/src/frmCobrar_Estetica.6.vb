@@ -27,9 +27,9 @@ Partial Public Class frmCobrar_Estetica
         If Not Long.TryParse(numvale, System.Globalization.NumberStyles.None, System.Globalization.CultureInfo.InvariantCulture, codigoVale) Then Exit Function
         'Buscamos el vale en la BD, y devolvemos el importe (si lo ha encontrado) en unidades monetarias (€)
         stringImporteVale = CStr(CDbl(IIf(txtTotal.Text.Length > 0, txtTotal.Text, "0")))
-        ' The amount goes into the query with a comma as decimal separator, whatever separator
+        ' The amount goes into the query with a point as decimal separator, whatever separator
         ' CStr produced.
-        consultaVale = cs_codigo_vale & numvale & cs_cod_Validez_Vales & stringImporteVale.Replace(".", ",")
+        consultaVale = cs_codigo_vale & numvale & cs_cod_Validez_Vales & stringImporteVale.Replace(",", ".")
 
         dataReaderVale = SalesGlobals.Database.ConsultaBD(consultaVale)
         'ONLY ONE value
@@ -105,9 +105,9 @@ Partial Public Class frmCobrar_Estetica
     End Sub
 
     Private Sub GraboSaldoVale(ByVal importeSaldo As Double, ByVal importeOriginal As Double, ByVal numVale As Long)
-        ' The row must match both the code and the original amount, which goes in with a comma as
+        ' The row must match both the code and the original amount, which goes in with a point as
         ' decimal separator.
-        Dim condicion As String = CAJA_SALDO_WHERE_CODIGO & CStr(numVale) & CAJA_VALE_WHERE_IMPORTE & Replace(CStr(importeOriginal), ".", ",")
+        Dim condicion As String = CAJA_SALDO_WHERE_CODIGO & CStr(numVale) & CAJA_VALE_WHERE_IMPORTE & Replace(CStr(importeOriginal), ",", ".")
         Dim SqlUpdate As String = CAJA_VALE_SET_SALDO & CStr(importeSaldo) & CAJA_VALE_NUMFACTURA_CONSUMIDO2
         ' A zero balance also marks the voucher as consumed.
         If importeSaldo = 0 Then SqlUpdate &= CAJA_SALDO_CONSUMIDO
@@ -200,7 +200,7 @@ Partial Public Class frmCobrar_Estetica
     End Sub
 
     Private Sub GraboSaldoTarjetaRegalo(ByVal importeSaldo As Double, ByVal importeOriginal As Double, ByVal numTarjeta As Long)
-        Dim condicion As String = CAJA_SALDO_WHERE_CODIGO & CStr(numTarjeta) & CAJA_TR_WHERE_IMPORTE & Replace(CStr(importeOriginal), ".", ",")
+        Dim condicion As String = CAJA_SALDO_WHERE_CODIGO & CStr(numTarjeta) & CAJA_TR_WHERE_IMPORTE & Replace(CStr(importeOriginal), ",", ".")
         Dim SqlUpdate As String = CAJA_TR_SET_SALDO & CStr(importeSaldo) & CAJA_VALE_NUMFACTURA_CONSUMIDO2
         ' A zero balance also marks the gift card as consumed.
         If importeSaldo = 0 Then SqlUpdate &= CAJA_SALDO_CONSUMIDO

@@ -60,7 +60,7 @@ Public Class frmObservacionesCaja
         Dim dr1 As OleDb.OleDbDataReader
         dr1 = SalesGlobals.Database.ConsultaBD(_Consulta)
         While dr1.Read
-            Me.lbObservaciones.Rows.Add(dr1.Item("Fecha") & " - " & Mid(dr1.Item("Observaciones"), 1, 15) & "..." & dr1.Item("Observacion"), dr1.Item("Empleado"))
+            Me.lbObservaciones.Rows.Add(dr1.Item("Fecha") & " - " & Mid(dr1.Item("Observaciones"), 1, 15) & "..." & dr1.Item("Observaciones"), dr1.Item("Empleado"))
         End While
     End Sub
 
@@ -123,13 +123,16 @@ Public Class frmObservacionesCaja
 
     Public Sub GuardarObservaciones()
         Dim _Consulta As String = "INSERT INTO Observaciones (Fecha , Hora , IdTrabajador , Observaciones , Empleado , Almacen) VALUES("
-        _Consulta = _Consulta & "'" & Date.Now.Date & "'" & ","
+        _Consulta = _Consulta & "'" & Format(Date.Now.Date, _FormatoFecha) & "'" & ","
 
         _Consulta = _Consulta & "'" & Date.Now.ToShortTimeString & "'" & ","
 
-        _Consulta = _Consulta & "'" & lblNomEmpleado.Tag & "',"
+        ' The till's notes are nobody's record (IdTrabajador -1); the employee who wrote it is kept.
+        _Consulta = _Consulta & "-1,"
 
         _Consulta = _Consulta & "'" & Replace(Me.txtNuevaObs.Text, "'", "´") & "',"
+
+        _Consulta = _Consulta & "'" & Replace(lblNomEmpleado.Text, "'", "´") & "',"
 
         _Consulta = _Consulta & "'" & SalesGlobals.LastDocumentCode & "'" & ")"
 
@@ -149,7 +152,7 @@ Public Class frmObservacionesCaja
         Me.cmdNueva.Visible = False
         Me.cmd_Salir.Visible = False
         Dim _Totalconcat As String = Me.lbObservaciones.Rows(e.RowIndex).Cells("Observacion").Value
-        Me.txtModObservacion.Text = _Totalconcat.Substring(_Totalconcat.IndexOf(".") + 1)
+        Me.txtModObservacion.Text = _Totalconcat.Substring(_Totalconcat.IndexOf("...") + 3)
         Me.txtModObservacion.Tag = e.RowIndex
         Me.txtModObservacion.Focus()
     End Sub
@@ -163,7 +166,7 @@ Public Class frmObservacionesCaja
 
     Private Sub cmdAceptarMod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptarMod.Click
         Dim _obser As String = Me.lbObservaciones.Rows(Me.txtModObservacion.Tag).Cells("Observacion").Value
-        _obser = _obser.Substring(_obser.IndexOf(".") + 1)
+        _obser = _obser.Substring(_obser.IndexOf("...") + 3)
         Dim _Empl As String = Me.lbObservaciones.Rows(Me.txtModObservacion.Tag).Cells("Empleado").Value
         Dim _NewObserv As String = ""
         _NewObserv = "Observaciones='" & Replace(Me.txtModObservacion.Text, "'", "´") & "'"

@@ -81,7 +81,7 @@ Public Class frmSelClienteFactura
     End Sub
 
     ''' <summary>
-    ''' "*" means the search was cancelled. Otherwise the first field of the result is the client's
+    ''' Buscar.Clientes.CANCELADO means the search was cancelled. Otherwise the first field of the result is the client's
     ''' prikod.
     ''' </summary>
     Private Sub cmdBuscarCliente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuscarCliente.Click
@@ -89,7 +89,7 @@ Public Class frmSelClienteFactura
         Dim BuscarClientes As New Buscar.Clientes()
         res = BuscarClientes.Buscar(SalesGlobals.DbConnection)
         ' PRIKOD
-        If res <> "*" Then
+        If res <> Buscar.Clientes.CANCELADO Then
             Dim clientes As String()
             clientes = Split(res, Conexion.c_separador_campo, , CompareMethod.Text)
             Dim nombres() As String

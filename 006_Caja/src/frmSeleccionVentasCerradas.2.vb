@@ -8,5 +8,6 @@ Partial Class frmSeleccionVentasCerradas
     Private Const cadTipoVenta_Cobradas As String = "Cobradas"
     Private Const cadTipoVenta_Presupuesto As String = "Presupuesto"
     Private Const gNumeroFactura As String = "numero"
-    Private Const lSQL_SELECT_ULTIMO_PEDIDO_CERRADO As String = ""
+    ''' <summary>The closed sale of a number, as the grid lists them.</summary>
+    Private Const lSQL_SELECT_ULTIMO_PEDIDO_CERRADO As String = "SELECT numero FROM Cobradas WHERE numero = "
 End Class

@@ -96,6 +96,7 @@ Public Class frmSeleccionVentasCerradas
                               & "].[numero], Fechas.Fecha, Fechas.Fecha_Entr, [" & cadTipoVenta _
                               & "].[importe], [" & cadTipoVenta _
                               & "].[cod_emple], [" & cadTipoVenta _
+                              & "].[codcliente], [" & cadTipoVenta _
                               & "].[fpago] FROM [" & cadTipoVenta _
                               & "] INNER JOIN [facvenci] as Fechas ON [" & cadTipoVenta _
                               & "].[numero] = Fechas.NFACTURA WHERE Fechas.Vencida = False AND [" & cadTipoVenta _
