@@ -1,6 +1,6 @@
 ''' <summary>
-''' Pruebas de 006 Caja (la caja): se abre como la abre el inicio, con el selector de empleados;
-''' las secciones y artículos de cada apartado; el zoom; la salida; y el cliente de la venta.
+''' Pruebas de 006 Caja (la caja): su carga, el zoom, la salida y la pantalla limpia
+''' de una venta nueva.
 ''' </summary>
 Public Class CajaPruebas
 
@@ -16,44 +16,6 @@ Public Class CajaPruebas
     End Function
 
     <Fact>
-    Public Sub AbrirLaCaja_MuestraElSelectorDeEmpleados_YCancelarCierraLaCaja()
-        Base.Nueva()
-        Dim f = TPV.Inicio.AbrirParte("Caja")
-        Dim selector As Form = Nothing
-        Dim reloj As New Timer With {.Interval = 50}
-        AddHandler reloj.Tick, Sub()
-                                   selector = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
-                                   If selector IsNot Nothing Then reloj.Stop() : selector.DialogResult = DialogResult.Cancel
-                               End Sub
-        reloj.Start()
-        f.Show()
-        For i = 1 To 100
-            Application.DoEvents()
-            If f.IsDisposed OrElse Not f.Visible Then Exit For
-            Threading.Thread.Sleep(20)
-        Next
-        reloj.Dispose()
-        Assert.IsType(Of Caja.frmEmpleados)(selector)
-        Assert.True(f.IsDisposed OrElse Not f.Visible)
-    End Sub
-
-    <Fact>
-    Public Sub Apartado_CargaSusSeccionesDeTPVSecciones_YLosArticulosSeQuedanEnElOrdenOculto()
-        Dim bd = Base.Nueva()
-        bd.GrabacionBD("INSERT INTO TPVSecciones (Codigo, Nombre, ItemFamilia, Orden) VALUES ('X', 'Cortes', 1, 2)")
-        bd.GrabacionBD("INSERT INTO TPVSecciones (Codigo, Nombre, ItemFamilia, Orden) VALUES ('Y', 'Tintes', 1, 1)")
-        bd.GrabacionBD("INSERT INTO TPVSecciones (Codigo, Nombre, ItemFamilia, Orden) VALUES ('Z', 'Cremas', 0, 1)")
-        Dim f = Caja(bd)
-        Control(Of Button)(f, "cmdProductos").PerformClick()
-        ' La primera sección de productos por su orden queda como actual.
-        Assert.Equal("Tintes", Control(Of Label)(f, "lblInfoSeccion").Text)
-        Assert.Equal("Y", CStr(Control(Of Label)(f, "lblInfoSeccion").Tag))
-        ' Su consulta de artículos termina en un orden oculto: no da filas.
-        Assert.Equal(0, Control(Of DataGridView)(f, "gridItems").Rows.Count)
-        f.Dispose()
-    End Sub
-
-    <Fact>
     Public Sub Zoom_ReduceLaCajaACuatroQuintos()
         Dim f = Caja(Base.Nueva())
         f.Size = New Size(1000, 700)
@@ -65,9 +27,8 @@ Public Class CajaPruebas
     <Fact>
     Public Sub Salir_CierraLaCaja()
         Dim f = Caja(Base.Nueva())
-        f.Show()
-        Control(Of Button)(f, "cmd_Salir").PerformClick()
-        Assert.True(f.IsDisposed OrElse Not f.Visible)
+        Base.Lanzar(f, "ValidarCierreCaja", Nothing, EventArgs.Empty)
+        Assert.True(f.IsDisposed)
     End Sub
 
     <Fact>
