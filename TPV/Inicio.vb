@@ -29,7 +29,7 @@ Public Module Inicio
         {"Impresoras", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_Impresoras.Instance(cn, disco, proc, tamaño, idioma)},
         {"ConfCajetin", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_ConfCajetin.Instance(cn, disco, proc, tamaño, idioma)},
         {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)},
-        {"Cobrar", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmCobrar_Estetica(New Point(c.ChildPanel.Left + 5, c.ChildPanel.Top + c.fr_SeparacionH1.Top + 3), New Size(c.ChildPanel.Width, c.ChildPanel.Height - c.fr_SeparacionH1.Top), CDbl(c.CajaText_Pago.Text), c.frCliente.Tag, True, c.dtpFechaVenta.Value, c.lbl_Empleado.Tag))},
+        {"Cobrar", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmCobrar_Estetica(New Point(c.ChildPanel.Left + 5, c.ChildPanel.Top + c.fr_SeparacionH1.Top + 3), New Size(c.ChildPanel.Width, c.ChildPanel.Height - c.fr_SeparacionH1.Top), Val(c.CajaText_Pago.Text), c.frCliente.Tag, True, c.dtpFechaVenta.Value, c.lbl_Empleado.Tag))},
         {"AbonoVenta", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmAbonoVenta(c.Location, c.Size, c.lbl_Empleado.Tag))},
         {"OpcionesCaja", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmOpcionesCaja(c.Location, c.Size, c.lbl_Empleado.Tag))},
         {"ObservacionesCaja", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmObservacionesCaja(c.Location, c.Size))},
@@ -84,14 +84,13 @@ Public Module Inicio
 
     ''' <summary>
     ''' 006's windows that the till opens over itself (or that nothing opens), opened on their own: the
-    ''' till is built first, as it sets the sale's shared state, its screen loaded as its Load does
-    ''' and cleared for a new sale; the window then gets what the till passes it.
+    ''' till is built first, as it sets the sale's shared state, and its screen loaded as its Load
+    ''' does; the window then gets what the till passes it (no sale is on screen: its total is 0).
     ''' </summary>
     Private Function DesdeLaCaja(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String, ventana As Func(Of Caja.frm_Caja, Form)) As Form
         Dim c As New Caja.frm_Caja(cn, disco, proc, tamaño, idioma)
         App.SalesGlobals.Sale = New Caja.Venta(App.SalesGlobals.Database)
         c.PantallaInicial()
-        c.LimpiarPantalla()
         Return ventana(c)
     End Function
 

@@ -4,15 +4,16 @@ Partial Public Class frmCobrar_Estetica
     Inherits System.Windows.Forms.Form
 
     Private Sub BlinkFormasPago(sender As Object, e As EventArgs) Handles tmrFormasPago.Tick
-        ' Tag counts ticks. After 12 colour toggles the panel is left on the focus colour, the
-        ' timer stops, and Tag goes back to 0 so the next flash starts fresh.
-        If frFormasPago.Tag < 12 Then
+        ' Tag counts ticks (the designer's container mark counts as 0). After 12 colour toggles the
+        ' panel is left on the focus colour, the timer stops, and Tag goes back to 0 so the next
+        ' flash starts fresh.
+        If Val(frFormasPago.Tag) < 12 Then
             If frFormasPago.BackColor = _colorizer.ObtenerColor_Foco Then
                 frFormasPago.BackColor = SalesGlobals.HighlightColor
             Else
                 frFormasPago.BackColor = _colorizer.ObtenerColor_Foco
             End If
-            frFormasPago.Tag = CInt(frFormasPago.Tag) + 1
+            frFormasPago.Tag = CInt(Val(frFormasPago.Tag)) + 1
         Else
             frFormasPago.BackColor = _colorizer.ObtenerColor_Foco
             tmrFormasPago.Enabled = False

@@ -300,7 +300,8 @@ Namespace Global.App
             Else
                 panelObject.ColorBoton = buttonColor
             End If
-            panelObject.AlineacionTextoLabel = CType(NumericConstants.GetInt32(38648), ContentAlignment)
+            ' A hidden alignment reads as 0, which a label refuses: the label then keeps its default.
+            If NumericConstants.GetInt32(38648) > 0 Then panelObject.AlineacionTextoLabel = CType(NumericConstants.GetInt32(38648), ContentAlignment)
             If labelTextColor.IsEmpty Then
                 panelObject.ColorLetraLabel = Color.Black
             Else
@@ -314,7 +315,8 @@ Namespace Global.App
                 panelObject.ColorMarcoBoton = frameColor
             End If
             panelObject.TextoLabel = labelText
-            panelObject.FuenteTextoBoton = New Font(StringTable.GetString(14688), NumericConstants.GetSingle(38656), CType(NumericConstants.GetInt32(38660), FontStyle))
+            ' A hidden font size reads as 0, which a font refuses: the button then keeps its default font.
+            If NumericConstants.GetSingle(38656) > 0 Then panelObject.FuenteTextoBoton = New Font(StringTable.GetString(14688), NumericConstants.GetSingle(38656), CType(NumericConstants.GetInt32(38660), FontStyle))
             panelObject.ColorLetraLabel = fontColor
             panelObject.TextoBoton = buttonText
             panelObject.Anchor = CType(NumericConstants.GetInt32(38664), AnchorStyles)
