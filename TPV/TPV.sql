@@ -21,3 +21,15 @@ CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
 CREATE TABLE Relaciones_Fijas (indice TEXT(255), DatoA TEXT(255));
 CREATE TABLE empleados (codigo LONG, nombre TEXT(255), apellidos TEXT(255), imagen TEXT(255), color LONG, codigocliente LONG, clave TEXT(255), baja BIT);
 CREATE TABLE opciones (idioma TEXT(50));
+
+-- 028_Servicios: the services (Servicio; Estado False = deleted), shown to the code through the
+-- views Servicios and TPV_SER (the first seven letters of the data file's name, then _SER), the
+-- sections, and the settings rows the window reads (tipoiva NULL: the default decimals).
+CREATE TABLE Servicio (Id COUNTER PRIMARY KEY, Código LONG, Nombre TEXT(255), Precio DOUBLE, Impuesto DOUBLE, SegundoImpuesto DOUBLE, Margen DOUBLE, Duracion LONG, Seccion LONG, Color TEXT(20), Imagen TEXT(255), MostrarEnCaja BIT, Posicion LONG, Estado BIT);
+CREATE TABLE Seccion (Código LONG, Descripción TEXT(255), Nombre_Archivo TEXT(255), Ruta_Archivo TEXT(255), Color TEXT(20));
+CREATE VIEW Servicios AS SELECT Id AS id_servicio, Código AS codigo_servicio, Código AS Codigo, Nombre FROM Servicio;
+CREATE VIEW TPV_SER AS SELECT s.Código AS CodigoCliente, s.Nombre, s.Precio, s.Código, s.Seccion, c.Descripción AS NombreSeccion, s.Impuesto, s.SegundoImpuesto, s.Margen, s.Duracion, s.Color, s.Imagen, s.MostrarEnCaja, s.Posicion, s.Id AS id_servicio FROM Servicio AS s LEFT JOIN Seccion AS c ON c.Código = s.Seccion WHERE s.Estado = True ORDER BY s.Código;
+CREATE TABLE configuracion_migracion (tipo_impuesto_oad TEXT(50), nombre_impuesto_oad TEXT(50));
+CREATE TABLE configuracion_servicios (biva BIT, bimporteimpuestoseguro BIT, tipoiva LONG);
+INSERT INTO configuracion_servicios VALUES (False, False, NULL);
+CREATE TABLE migracion_facturar (varios_impuestos BIT, nombre_impuesto_pro TEXT(50));

@@ -46,10 +46,10 @@ Public Class Colorear
         End If
     End Sub
 
-    ''' <summary>Whether the user may not change the data of the named form (utlPermisos).</summary>
+    ''' <summary>Whether the user may change the data of the named form: not when utlPermisos restricts it.</summary>
     Public Function ObtenerRestriccionModificar(nombreFormulario As String) As Boolean
         Dim v = Comando("SELECT RestringirModificar FROM utlPermisos WHERE Formulario = ?", nombreFormulario).ExecuteScalar()
-        Return v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CBool(v)
+        Return Not (v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CBool(v))
     End Function
 
     Private ReadOnly Property Base As Color

@@ -4,10 +4,10 @@ Partial Public Class frm_Principal
 #Region "Botones de desplazamiento"
 
     Private Sub OnGridRowsChanged(sender As Object, e As EventArgs) Handles cmdPrimero.Click
-        ' This runs only with more than eight rows. It selects the second cell of the eighth row.
-        If grid_Servicios.RowCount > 8 Then
+        ' An empty grid has no first row. Otherwise the second cell of the first row is selected.
+        If grid_Servicios.RowCount > 0 Then
             grid_Servicios.ClearSelection()
-            grid_Servicios.CurrentCell = grid_Servicios.Rows(7).Cells(1)
+            grid_Servicios.CurrentCell = grid_Servicios.Rows(0).Cells(1)
 
             grid_Servicios.Refresh()
             MostrarServicio()
@@ -19,10 +19,9 @@ Partial Public Class frm_Principal
         Dim fila As Long
         fila = e.RowIndex
 
-        ' A header click (index -1), a row above index 7, or an index past the end falls back to
-        ' row 6.
-        If fila < 7 Or fila >= grid_Servicios.Rows.Count Then
-            fila = 6
+        ' A header click (index -1) or an index past the end falls back to row 0.
+        If fila < 0 Or fila >= grid_Servicios.Rows.Count Then
+            fila = 0
         End If
 
         grid_Servicios.ClearSelection()

@@ -27,10 +27,8 @@ Partial Public Class frm_Principal
         End Get
     End Property
     Public Sub lanzarPrincipal()
-        ' Change mode stays off while the designer sets initial control values, so those events do
-        ' not call ModoCambios.
+        ' Change mode stays off until the form is set up, so its events do not call ModoCambios.
         _changeModeEnabled = False
-        InitializeComponent()
         _changeModeEnabled = True
 
         ' The colour settings key joins the assembly name and the full type name, so each form

@@ -21,7 +21,7 @@ Partial Public Class frm_Principal
     ''' </summary>
     Private _currentIndex As Integer
     Private _database As Utilidades.ConexionBD
-    Private _dataSet As DataSet
+    Private _dataSet As New DataSet
     Private _isFilterActive As Boolean
     Private _localDatabasePath As String
     ''' <summary>
@@ -47,7 +47,7 @@ Partial Public Class frm_Principal
     Friend WithEvents objpanel_Secc As PanelTactil.ObjetoPanel
     Friend WithEvents objpanel_Secc_Mto As PanelTactil.ObjetoPanel
 
-    Private _servicesBindingSource As BindingSource
+    Private _servicesBindingSource As New BindingSource
 
     ''' <summary>
     ''' Two separate connections. Opening, closing or failing on one does not change the state of

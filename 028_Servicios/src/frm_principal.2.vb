@@ -71,8 +71,8 @@ Partial Public Class frm_Principal
     End Sub
 
     Private Sub OnExitClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Salir.Click
-        ' This is set before Close so it is already in place when the closing events run.
-        _currentInstance = SALIDA_TECLA
+        ' This is cleared before Close so the next Instance builds a new window.
+        _currentInstance = Nothing
         Me.Close()
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class frm_Principal
         _servicesBindingSource.DataSource = _dataSet.Tables(NOMBRE_GRID_SERVICIO)
 
         Dim i As Integer
-        For i = 10 To grid_Servicios.Columns.Count - FALSE_G
+        For i = 10 To grid_Servicios.Columns.Count - 1
             grid_Servicios.Columns(i).Visible = TRUE_G
             ' LCase makes the match on the four amount columns case-insensitive.
             If LCase(grid_Servicios.Columns(i).Name) = "importe_neto_unitario" Or LCase(grid_Servicios.Columns(i).Name) = "importe_neto_total" Or LCase(grid_Servicios.Columns(i).Name) = "importe_venta_total" Or LCase(grid_Servicios.Columns(i).Name) = "importe_venta_unitario" Then
@@ -190,7 +190,7 @@ Partial Public Class frm_Principal
 
             ' Past the last row the position stays on the last row.
             If (i < grid_Servicios.Rows.Count) = FALSE_G Then
-                i = grid_Servicios.Rows.Count - FALSE_G
+                i = grid_Servicios.Rows.Count - 1
             End If
             ' The selection is cleared first so only the new current row is highlighted.
             grid_Servicios.ClearSelection()
@@ -204,7 +204,7 @@ Partial Public Class frm_Principal
     Private Sub OnLastRowClicked(sender As Object, e As EventArgs) Handles cmdUltimo.Click
         If grid_Servicios.RowCount > 0 Then
             grid_Servicios.ClearSelection()
-            grid_Servicios.CurrentCell = grid_Servicios.Rows(grid_Servicios.RowCount - FALSE_G).Cells(CODIGO_SER_N)
+            grid_Servicios.CurrentCell = grid_Servicios.Rows(grid_Servicios.RowCount - 1).Cells(CODIGO_SER_N)
             grid_Servicios.Refresh()
             MostrarServicio()
         End If
@@ -216,7 +216,7 @@ Partial Public Class frm_Principal
             If grid_Servicios.CurrentRow Is Nothing Then
                 i = 0
             Else
-                i = grid_Servicios.CurrentRow.Index() - FALSE_G
+                i = grid_Servicios.CurrentRow.Index() - 1
                 ' Before the first row the position stays on the first row.
                 If i < 0 Then
                     i = 0

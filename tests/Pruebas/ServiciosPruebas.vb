@@ -1,0 +1,260 @@
+Imports PanelTactil
+
+''' <summary>
+''' The services window (028), opened as the start opens it, on a fresh data file with two
+''' sections and three services. Its modal windows are answered from a timer, as a user would.
+''' </summary>
+Public Class ServiciosPruebas
+    Implements IDisposable
+
+    Private ReadOnly bd As ConexionBD = Base.Nueva()
+
+    Public Sub New()
+        bd.GrabacionBD("INSERT INTO Seccion (Código, Descripción) VALUES (1, 'Corte')")
+        bd.GrabacionBD("INSERT INTO Seccion (Código, Descripción) VALUES (2, 'Color')")
+        Servicio(10, "Corte caballero", 1, True)
+        Servicio(20, "Corte señora", 1, True)
+        Servicio(30, "Tinte", 2, True)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
+    End Sub
+
+    Private Sub Servicio(codigo As Integer, nombre As String, seccion As Integer, activo As Boolean)
+        bd.GrabacionBD("INSERT INTO Servicio (Código, Nombre, Precio, Impuesto, Duracion, Seccion, MostrarEnCaja, Posicion, Estado) VALUES (" &
+                       codigo & ", '" & nombre & "', 12.5, 21, 30, " & seccion & ", True, 101, " & activo & ")")
+    End Sub
+
+    Private Function Valor(sql As String) As Object
+        Return bd.ConsultaBD_DataTable(sql).Rows(0)(0)
+    End Function
+
+    Private Shared Function Abrir() As Form
+        Dim f = TPV.Inicio.AbrirParte("Servicios")
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Control(Of T As Control)(f As Form, nombre As String) As T
+        Return CType(f.Controls.Find(nombre, True).Single(), T)
+    End Function
+
+    Private Shared Sub Pulsar(f As Form, nombre As String)
+        Control(Of Button)(f, nombre).PerformClick()
+    End Sub
+
+    Private Shared Function Filas(f As Form) As String()
+        Return Control(Of DataGridView)(f, "grid_Servicios").Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Nombre").Value)).ToArray()
+    End Function
+
+    ''' <summary>Presses the button of the touch panel whose caption is texto.</summary>
+    Private Shared Sub Tocar(f As Form, panel As String, texto As String)
+        Dim boton = ObjetosPanel(Control(Of PanelTactil.PanelTactil)(f, panel)).First(Function(o) o.TextoBoton = texto)
+        Base.Lanzar(boton, "Boton_Click", boton, EventArgs.Empty)
+    End Sub
+
+    Private Shared Function ObjetosPanel(c As Control) As IEnumerable(Of ObjetoPanel)
+        Return c.Controls.OfType(Of ObjetoPanel)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(h) ObjetosPanel(h)))
+    End Function
+
+    <Fact>
+    Public Sub ListaLosServiciosYLosFiltraPorSeccion()
+        Dim f = Abrir()
+        Assert.Equal({"Corte caballero", "Corte señora", "Tinte"}, Filas(f))
+        Assert.Equal("Corte caballero", Control(Of TextBox)(f, "txtnombre").Text)
+        Tocar(f, "panelSecciones", "Color")
+        Assert.Equal({"Tinte"}, Filas(f))
+        Tocar(f, "panelSecciones", "Todos")
+        Assert.Equal(3, Filas(f).Length)
+        Tocar(f, "panelSeccionesMto", "Color")
+        Assert.Equal("2", Control(Of Label)(f, "lblSeccionSeleccionada").Tag)
+    End Sub
+
+    <Fact>
+    Public Sub NavegaPorLosServicios()
+        Dim f = Abrir()
+        Dim nombre = Control(Of TextBox)(f, "txtnombre")
+        Pulsar(f, "cmdUltimo")
+        Assert.Equal("Tinte", nombre.Text)
+        Pulsar(f, "cmdSiguiente")
+        Assert.Equal("Tinte", nombre.Text)
+        Pulsar(f, "cmdAnterior")
+        Assert.Equal("Corte señora", nombre.Text)
+        Pulsar(f, "cmdPrimero")
+        Assert.Equal("Corte caballero", nombre.Text)
+        Pulsar(f, "cmdAnterior")
+        Assert.Equal("Corte caballero", nombre.Text)
+        Base.Lanzar(f, "OnServicesGridCellClick", f, New DataGridViewCellEventArgs(0, 2))
+        Assert.Equal("Tinte", nombre.Text)
+        Assert.Equal("30", Control(Of TextBox)(f, "txtcodigo").Text)
+    End Sub
+
+    <Fact>
+    Public Sub NuevoSeDetieneEnLaColumnaOcultaDelCodigoMaximo()
+        Dim f = Abrir()
+        Dim e = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(f, "OnFormLoad", f, EventArgs.Empty))
+        Assert.Contains("LoadCodes", e.InnerException.StackTrace)
+        Assert.Equal("", Control(Of TextBox)(f, "txtnombre").Text)
+        Assert.Equal("sin rango", Control(Of TextBox)(f, "txtPrecio").Text)
+    End Sub
+
+    <Fact>
+    Public Sub GuardaLosCambiosDelServicio()
+        Dim f = Abrir()
+        Pulsar(f, "cmdUltimo")
+        Control(Of TextBox)(f, "txtnombre").Text = "Tinte y peinado"
+        Control(Of TextBox)(f, "txtPrecio").Text = (31.5).ToString()
+        Tocar(f, "panelSeccionesMto", "Corte")
+        Assert.True(Control(Of Panel)(f, "fm_boton").Visible)
+        Pulsar(f, "cmdAceptar")
+        Assert.False(Control(Of Panel)(f, "fm_boton").Visible)
+        Assert.Equal("Tinte y peinado", Valor("SELECT Nombre FROM Servicio WHERE Código = 30"))
+        Assert.Equal(31.5, CDbl(Valor("SELECT Precio FROM Servicio WHERE Código = 30")))
+        Assert.Equal(1L, CLng(Valor("SELECT Seccion FROM Servicio WHERE Código = 30")))
+        Assert.Equal(3L, CLng(Valor("SELECT COUNT(*) FROM Servicio")))
+        Assert.Equal("Tinte y peinado", Control(Of TextBox)(f, "txtnombre").Text)
+        Assert.Contains("Tinte y peinado", Filas(f))
+    End Sub
+
+    <Fact>
+    Public Sub NoGuardaConElCodigoDeOtroServicio()
+        Dim f = Abrir()
+        Pulsar(f, "cmdUltimo")
+        Control(Of TextBox)(f, "txtcodigo").Text = "10"
+        Dim mensaje As String = Nothing
+        Dialogo.Responder(Sub() Pulsar(f, "cmdAceptar"),
+                          Sub(m)
+                              mensaje = Dialogo.TextoMensaje(m)
+                              m.Close()
+                          End Sub)
+        Assert.Equal("CODIGO DE SERVICIO ASIGNADO A OTRO PRODUCTO Corte caballero", mensaje)
+        Assert.Equal(30L, CLng(Valor("SELECT Código FROM Servicio WHERE Nombre = 'Tinte'")))
+        Assert.True(Control(Of Panel)(f, "fm_boton").Visible)
+    End Sub
+
+    <Fact>
+    Public Sub EliminarSeDetieneEnElProcedimientoAlmacenadoQueNoExiste()
+        Dim f = Abrir()
+        Pulsar(f, "cmdUltimo")
+        Pulsar(f, "cmdEliminar")
+        Assert.True(Control(Of Label)(f, "lblMensajeEliminar").Visible)
+        Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(f, "OnSaveClicked", f, EventArgs.Empty))
+        Assert.Equal(3L, CLng(Valor("SELECT COUNT(*) FROM Servicio WHERE Estado = True")))
+    End Sub
+
+    <Fact>
+    Public Sub CancelarVuelveAlServicioGuardado()
+        Dim f = Abrir()
+        Control(Of TextBox)(f, "txtnombre").Text = "Otro"
+        Pulsar(f, "cmdCancelar")
+        Assert.False(Control(Of Panel)(f, "fm_boton").Visible)
+        Assert.Equal("Corte caballero", Control(Of TextBox)(f, "txtnombre").Text)
+        Assert.Equal("Corte caballero", Valor("SELECT Nombre FROM Servicio WHERE Código = 10"))
+    End Sub
+
+    <Fact>
+    Public Sub BuscaUnServicioYLoMuestra()
+        Dim f = Abrir()
+        Dialogo.Responder(Sub() Pulsar(f, "cmdBuscar"),
+                          Sub(b)
+                              Control(Of TextBox)(b, "txtBuscar").Text = "señora"
+                              Control(Of Button)(b, "cmdAceptar").PerformClick()
+                          End Sub)
+        Assert.Equal("Corte señora", Control(Of TextBox)(f, "txtnombre").Text)
+        Dialogo.Responder(Sub() Pulsar(f, "cmdBuscar"), Sub(b) Control(Of Button)(b, "cmdCancelar").PerformClick())
+        Assert.Equal("Corte señora", Control(Of TextBox)(f, "txtnombre").Text)
+    End Sub
+
+    <Fact>
+    Public Sub RecuperaUnServicioEliminado()
+        Servicio(40, "Mechas", 2, False)
+        Dim f = Abrir()
+        Assert.DoesNotContain("Mechas", Filas(f))
+        Dialogo.Responder(Sub() Pulsar(f, "cmdRecuperar"), Sub(r) Control(Of Button)(r, "cmdAceptar").PerformClick())
+        Assert.True(CBool(Valor("SELECT Estado FROM Servicio WHERE Código = 40")))
+        Assert.Contains("Mechas", Filas(f))
+        Assert.Equal("Mechas", Control(Of TextBox)(f, "txtnombre").Text)
+    End Sub
+
+    <Fact>
+    Public Sub ElColorYLaImagenDelServicioSeGuardan()
+        Dim imagen = IO.Path.Combine(IO.Path.GetTempPath(), "servicio.jpg")
+        Using b As New Bitmap(8, 8)
+            b.Save(imagen, Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim f = Abrir()
+        Dialogo.Responder(Sub() Base.Lanzar(f, "PickColor"), Sub(c) Dialogo.Boton(c, "OK").PerformClick())
+        Assert.Equal(Color.Black.ToArgb().ToString(), Control(Of PictureBox)(f, "picImagen").Tag)
+        Dialogo.Responder(Sub() Base.Lanzar(f, "ObtenerFoto"),
+                          Sub(d)
+                              d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = imagen
+                              CType(d.AcceptButton, Button).PerformClick()
+                          End Sub)
+        Assert.NotNull(Control(Of PictureBox)(f, "picImagenTPV").Image)
+        Pulsar(f, "cmdAceptar")
+        Assert.Equal(Color.Black.ToArgb().ToString(), Valor("SELECT Color FROM Servicio WHERE Código = 10"))
+        Assert.Equal(imagen, Valor("SELECT Imagen FROM Servicio WHERE Código = 10"))
+        Pulsar(f, "cmdQuitarImagen")
+        Assert.Null(Control(Of PictureBox)(f, "picImagenTPV").Image)
+        Assert.Equal("", Control(Of PictureBox)(f, "picImagenTPV").Tag)
+    End Sub
+
+    <Fact>
+    Public Sub LasCajasDeImporteYDuracionSoloAdmitenNumeros()
+        Dim f = Abrir()
+        Dim tecla = Function(manejador As String, c As Char, caja As String)
+                        Dim e As New KeyPressEventArgs(c)
+                        Base.Lanzar(f, manejador, Control(Of TextBox)(f, caja), e)
+                        Return e.KeyChar
+                    End Function
+        Assert.Equal("5"c, tecla("FilterNumericKeyPress", "5"c, "txtPrecio"))
+        Assert.Equal(Nothing, tecla("FilterNumericKeyPress", "a"c, "txtImpuesto"))
+        Assert.Equal("7"c, tecla("FilterDigitsKeyPress", "7"c, "txtDuracion"))
+        Assert.Equal(Nothing, tecla("FilterDigitsKeyPress", "."c, "txtDuracion"))
+    End Sub
+
+    <Fact>
+    Public Sub LaBanderaElZoomYLaLicencia()
+        Dim f = Abrir()
+        ' Unlicensed (type 0): only an evaluation licence has its dates checked, so the window stays.
+        Assert.True(f.Visible)
+        Dim ancho = f.Width
+        Pulsar(f, "fr_Zoom1")
+        Assert.Equal(CInt(ancho * 0.8), f.Width)
+        Base.Lanzar(f, "OnConfigClicked", f, EventArgs.Empty)
+        Assert.Single(Application.OpenForms.OfType(Of ConfRegional.frm_Principal)())
+        Pulsar(f, "cmd_Ayuda")
+        Assert.Equal(2, Application.OpenForms.Count)
+    End Sub
+End Class
+
+''' <summary>Answers the modal window that an action opens, from a timer, as a user would.</summary>
+Friend Module Dialogo
+    Public Sub Responder(accion As Action, conDialogo As Action(Of Form))
+        Dim reloj As New Timer With {.Interval = 50}
+        AddHandler reloj.Tick, Sub()
+                                   Dim abierto = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
+                                   If abierto IsNot Nothing Then reloj.Stop() : conDialogo(abierto)
+                               End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The button of a window (at any depth) whose caption is texto.</summary>
+    Public Function Boton(f As Control, texto As String) As Button
+        Return f.Controls.OfType(Of Button)().Concat(f.Controls.Cast(Of Control)().Select(Function(c) Boton(c, texto))).FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text = texto)
+    End Function
+
+    ''' <summary>The text of a message box.</summary>
+    Public Function TextoMensaje(f As Form) As String
+        Return CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+    End Function
+End Module
