@@ -14,7 +14,8 @@ Public Module Inicio
         {"DiseñoFolio", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frmDiseñoFolio()},
         {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)},
         {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()},
-        {"Servicios", Function(cn, disco, proc, tamaño, idioma) Servicios.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)}
+        {"Servicios", Function(cn, disco, proc, tamaño, idioma) Servicios.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"PackServicios", Function(cn, disco, proc, tamaño, idioma) PackServicios.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer

@@ -33,3 +33,14 @@ CREATE TABLE configuracion_migracion (tipo_impuesto_oad TEXT(50), nombre_impuest
 CREATE TABLE configuracion_servicios (biva BIT, bimporteimpuestoseguro BIT, tipoiva LONG);
 INSERT INTO configuracion_servicios VALUES (False, False, NULL);
 CREATE TABLE migracion_facturar (varios_impuestos BIT, nombre_impuesto_pro TEXT(50));
+
+-- 023_PackServicios: the packs and the services they are made of (PackServicios: Tipo 'Pack',
+-- 'Servicio' or 'Subpack'; Estado False = deleted), each pack's services with their share of the
+-- commission (DatosPack), the packs as the code proposal reads them (view TPACKSERVICIOS), and
+-- the settings the window reads (no rows: the code's defaults).
+CREATE TABLE PackServicios (Id COUNTER PRIMARY KEY, IdServicio LONG, Tipo TEXT(20), Servicio TEXT(255), Estado BIT, Numerosincant LONG, ModificadoLocal TEXT(2), Precio DOUBLE, Impuesto DOUBLE, SegundoImpuesto DOUBLE, Color TEXT(20), Foto TEXT(255), MostrarEnCaja BIT, Posicion LONG, Seccion LONG);
+CREATE TABLE DatosPack (Id COUNTER PRIMARY KEY, IdServicio LONG, CodigoServicio LONG, Porcentaje DOUBLE, Manual BIT);
+CREATE VIEW TPACKSERVICIOS AS SELECT IdServicio AS IDPACKSERVICIO, Servicio AS DESCRIPCION, Precio AS PRECIO, Impuesto AS IMPUESTO, SegundoImpuesto AS IVA2, Estado AS ACTIVO, Id AS ID FROM PackServicios WHERE Tipo = 'Pack';
+CREATE TABLE parametrosaplicacion (id LONG, simbolomenos TEXT(5), cadenanegativos TEXT(20), OPC_MandarPedido_Almacen BIT, Nom_AlmacenPedido TEXT(255));
+CREATE TABLE ubicacionempresa (actual BIT, Codigo_PAIS LONG);
+CREATE TABLE semaforofactura (campoenlace TEXT(255), NumArticulos LONG);

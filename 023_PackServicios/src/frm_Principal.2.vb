@@ -53,6 +53,7 @@ Partial Public Class frm_Principal
 
     Sub New(conexion As OleDb.OleDbConnection, disco As String, proc As String, tamaño As Utilidades.Redimensionar, idiomaTrad As String)
         MyBase.New()
+        InitializeComponent()
         Me.ConexionOleDb = conexion
         d10 = disco
         d11 = proc
@@ -68,13 +69,13 @@ Partial Public Class frm_Principal
         DatosBD = obtenerNombreBD()
 
         lanzarPrincipal()
-        InitializeComponent()
 
     End Sub
 
     Sub New()
 
         MyBase.New()
+        InitializeComponent()
 
         'Variables para el manejo de ficheros
         ObtenerDisco_Procesador(d10, d11)
@@ -87,7 +88,6 @@ Partial Public Class frm_Principal
         Redimen = New Utilidades.Redimensionar(ConexionOleDb, d10, d11)
 
         lanzarPrincipal()
-        InitializeComponent()
 
     End Sub
 
@@ -200,8 +200,8 @@ Partial Public Class frm_Principal
         End If
 
         ' The link key is T1p (disk plus processor, built in the constructor) followed by a
-        ' translated suffix. Both are concatenated straight into the SQL.
-        Rs = ConexionBD_Principal.ConsultaBD_DataTableReader("Select * from semaforofactura where campoenlace=" + T1p + MiTraduccion("817"))
+        ' translated suffix, quoted as the text it is.
+        Rs = ConexionBD_Principal.ConsultaBD_DataTableReader("Select * from semaforofactura where campoenlace='" + T1p + MiTraduccion("817") + "'")
         If Rs.Read Then
             NumArticulos = Rs("NumArticulos")
         End If
@@ -249,7 +249,7 @@ Partial Public Class frm_Principal
         ds.Reset()
         adapter.Fill(ds, "Listado")
         ' Filtrar_DataGridView returns early until this DataSource has been set.
-        BS_ListaServiciosDisponibles.DataSource = ds
+        BS_ListaServiciosDisponibles.DataSource = ds.Tables("Listado")
 
 
         grid_ServiciosDisponibles.DataSource = ds.Tables("Listado")

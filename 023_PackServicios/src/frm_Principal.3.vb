@@ -31,7 +31,7 @@ Partial Public Class frm_Principal
                                           "TPACKSERVICIOS.ACTIVO AS ACTIVO_PACK," &
                                           "ID AS ID_PACK FROM TPACKSERVICIOS" &
                                           " ORDER BY TPACKSERVICIOS.IDPACKSERVICIO", False)
-        da = New OleDbDataAdapter(sSql, cnxOledb)
+        da = New OleDbDataAdapter(sSql, ConexionOleDb)
 
         ' Reset drops every table and schema in dsDatos, so Fill builds NOMBRE_TABLA again instead
         ' of appending rows to the old copy.
@@ -105,13 +105,13 @@ Partial Public Class frm_Principal
 
         ' Al pulsar el botón de ayuda pasamos el control a la ayuda
         ' Si el Idioma no es español tendremos que pasar la ruta a la ayuda en inglés.
-        If sIdioma = "en" Then
+        If d1p = "en" Then
 
             sCarpetaWebAyuda = WEB_AYUDA_ENGLISH
 
         End If
 
-        r.AbrirAyuda(sCarpetaWebAyuda, Application.StartupPath & MENU_AYUDA)
+        Redimen.AbrirAyuda(sCarpetaWebAyuda, Application.StartupPath & MENU_AYUDA)
 
     End Sub
 
@@ -119,7 +119,7 @@ Partial Public Class frm_Principal
     Private Sub Bandera_Click(sender As Object, e As EventArgs) Handles Bandera.Click
         ' Each click opens another non-modal window that shares this form's connection and
         ' settings.
-        Dim fConfRegional As New ConfRegional.frm_Principal(cnxOledb, sServidor, sRutaTrabajo, r, sFicheroBD)
+        Dim fConfRegional As New ConfRegional.frm_Principal(ConexionOleDb, d10, d11, Redimen, d1p)
         fConfRegional.Show()
     End Sub
 
@@ -239,7 +239,7 @@ Partial Public Class frm_Principal
         Dim dtReader As DataTableReader
         Dim lCodigoCopia As Long
 
-        dtReader = myConexion.ConsultaBD_DataTableReader(sSql)
+        dtReader = ConexionBD_Principal.ConsultaBD_DataTableReader(sSql)
 
         With dtReader
 
@@ -254,7 +254,7 @@ Partial Public Class frm_Principal
         End With
         sSql = ConfigurarSegunPropietario("SELECT MAX(IDPACKSERVICIO) + 1 AS CODIGO FROM TPACKSERVICIOS", False)
 
-        dtReader = myConexion.ConsultaBD_DataTableReader(sSql)
+        dtReader = ConexionBD_Principal.ConsultaBD_DataTableReader(sSql)
 
         With dtReader
 
@@ -305,7 +305,7 @@ Partial Public Class frm_Principal
         Dim lId As Long
 
         ' Single quotes in sCodigo are doubled before the code joins the query text.
-        dtReader = myConexion.ConsultaBD_DataTableReader("" & Replace(sCodigo, "'", "''") & "" & lCodigoPackServicio & "")
+        dtReader = ConexionBD_Principal.ConsultaBD_DataTableReader("" & Replace(sCodigo, "'", "''") & "" & lCodigoPackServicio & "")
 
         lId = 0
 
@@ -344,7 +344,7 @@ Partial Public Class frm_Principal
     Private Sub txtnombre_GotFocus(sender As Object, e As EventArgs) Handles txtnombre.GotFocus, txtcodigo.GotFocus, txtPrecio.GotFocus, txtImpuesto.GotFocus, txtSegundoImpuesto.GotFocus, txtPCent.GotFocus
         ' The sender is late-bound, so only controls with a BackColor may be added to this
         ' handler.
-        sender.BackColor = objColores.ObtenerColor_Foco()
+        sender.BackColor = Coloreo.ObtenerColor_Foco()
     End Sub
 
 End Class

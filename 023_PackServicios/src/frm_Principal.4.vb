@@ -11,14 +11,14 @@ Partial Public Class frm_Principal
 
     Private Sub txt_LostFocus(sender As Object, e As EventArgs) Handles txtSegundoImpuesto.LostFocus, txtImpuesto.LostFocus, txtPrecio.LostFocus, txtnombre.LostFocus, txtcodigo.LostFocus, txtPCent.LostFocus
         ' sender is Object, so BackColor is resolved late bound at run time.
-        sender.BackColor = ObtenercolorTextBox
+        sender.BackColor = Coloreo.ObtenercolorTextBox
     End Sub
 
     Private Sub txtnombre_TextChanged(sender As Object, e As EventArgs) Handles txtSegundoImpuesto.TextChanged, txtImpuesto.TextChanged, txtPrecio.TextChanged, txtnombre.TextChanged, txtcodigo.TextChanged, lblSeccionSeleccionada.TextChanged
-        ' Edits switch the form into change mode only when PrimeraVez is set and chequeoCampos
-        ' holds.
-        If PrimeraVez Then
-            If chequeoCampos Then
+        ' Edits switch the form into change mode only when EjecutandoCodigo is set and
+        ' clickSobreEstadoCuenta holds.
+        If EjecutandoCodigo Then
+            If clickSobreEstadoCuenta Then
                 ModoCambios()
             End If
         End If
@@ -26,7 +26,7 @@ Partial Public Class frm_Principal
 
     Public Sub ModoCambios()
         'Nuevo
-        fm_boton.Top = cmdGuardar.Top
+        fm_boton.Top = cmdAceptar.Top
         fm_boton.Left = cmdPrimero.Left
         fm_boton.Visible = cmdPrimero.Visible
         ' An existing state is kept, so only an empty one becomes Modo_Nuevo.
@@ -37,12 +37,12 @@ Partial Public Class frm_Principal
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         salirModoEdicion()
-        PrimeraVez = ObtenerRestriccionModificar(Me.Name)
+        EjecutandoCodigo = Coloreo.ObtenerRestriccionModificar(Me.Name)
     End Sub
 
     Private Sub salirModoEdicion()
-        fm_boton.Visible = cmdAceptar.Visible
-        Label5.Visible = cmdAceptar.Visible
+        fm_boton.Visible = False
+        Label5.Visible = False
         MostrarPackServicios()
     End Sub
 
@@ -57,7 +57,7 @@ Partial Public Class frm_Principal
                 If (codigo = cPackServicios) Then
                     If (guardar_datos()) Then
                         salirModoEdicion()
-                        PrimeraVez = ObtenerRestriccionModificar(Me.Name)
+                        EjecutandoCodigo = Coloreo.ObtenerRestriccionModificar(Me.Name)
 
                     End If
                 ElseIf (codigo = cImpuestos) Then
@@ -157,8 +157,8 @@ Partial Public Class frm_Principal
                 picColor.Tag = Clr
                 picColor.BackColor = ColorDiag.Color
 
-                If PrimeraVez = True Then
-                    If chequeoCampos Then
+                If EjecutandoCodigo = True Then
+                    If clickSobreEstadoCuenta Then
                         ModoCambios()
                     End If
                 End If
@@ -169,9 +169,9 @@ Partial Public Class frm_Principal
     Private Sub ca_borrar_PackServicios()
 
         'Borrar PackServicios
-        C_BD_Local.Update_BD_Local("PackServicios", "Estado=" & Estados.Borrado & ",ModificadoLocal='SI'", "IdServicio='" & txtcodigo.Text.Replace("'", "''") & "'", "IdServicio='" & txtcodigo.Text.Replace("'", "''") & "'", "", "", "", False, Estados.Borrado, "", "", handle)
-        C_BD_Local.Delete_BD_Local("DatosPack", "IdServicio='" & txtcodigo.Text.Replace("'", "''") & "'", "IdServicio='" & txtcodigo.Text.Replace("'", "''") & "'")
-        ca_refrescar()
+        ConexionBD_Principal.Update_BD_Local("PackServicios", "Estado=" & Estados.Borrado & ",ModificadoLocal='SI'", "", False, "IdServicio='" & txtcodigo.Text.Replace("'", "''") & "'", False, "", "", "", 0)
+        ConexionBD_Principal.Delete_BD_Local("DatosPack", "", False, "IdServicio='" & txtcodigo.Text.Replace("'", "''") & "'")
+        MostrarPack_O_Servicios()
 
         MostrarPackServicios()
     End Sub
@@ -205,15 +205,15 @@ Partial Public Class frm_Principal
 
         Dim tamLetra As Integer = 14
 
-        Dim drd As DataTableReader = C_BD_Local.ConsultaBD_DataTableReader("SELECT IdSeccionPack,NombreSeccionPack,ColorSeccionPack,ColorMarcoSeccionPack,TamañoImagenSeccionPack FROM SeccionesPack")
+        Dim drd As DataTableReader = ConexionBD_Principal.ConsultaBD_DataTableReader("SELECT IdSeccionPack,NombreSeccionPack,ColorSeccionPack,ColorMarcoSeccionPack,TamañoImagenSeccionPack FROM SeccionesPack")
         While drd.Read
 
-            Dim a1 As New Seccion(drd("NombreSeccionPack").ToString, drd("ColorSeccionPack").ToString, drd("ColorMarcoSeccionPack").ToString, drd("TamañoImagenSeccionPack").ToString, drd("IdSeccionPack").ToString)
+            Dim a1 As New DatosServicio(drd("NombreSeccionPack").ToString, drd("ColorSeccionPack").ToString, drd("ColorMarcoSeccionPack").ToString, drd("TamañoImagenSeccionPack").ToString, drd("IdSeccionPack").ToString)
             objpanel_Secc_Mto = New PanelTactil.ObjetoPanel
 
             objpanel_Secc_Mto = CrearObjetoPanel(a1, Cont, tamLetra)
 
-            AddHandler objpanel_Secc_Mto.ClickBoton, AddressOf ClickBotonAbrirServiciosSeccion
+            AddHandler objpanel_Secc_Mto.ClickBoton, AddressOf panelSecciones_Seleccion
 
             objetospanel.Add(objpanel_Secc_Mto)
 
@@ -230,16 +230,16 @@ Partial Public Class frm_Principal
     Public Function CrearObjetoPanel(valor As Object, i As Integer, ByVal tamLetra As Integer) As PanelTactil.ObjetoPanel
 
         Dim objetopanel_Secc_Mto_aux As New PanelTactil.ObjetoPanel
-        Dim a1_aux As New Seccion
+        Dim a1_aux As DatosServicio
         a1_aux = valor
 
         objetopanel_Secc_Mto_aux = New PanelTactil.ObjetoPanel
         objetopanel_Secc_Mto_aux.VisibleLabel = True
 
-        If (a1_aux.colorSeccion.Length > 6) Then
+        If (a1_aux.Dato2.Length > 6) Then
             ' The stored text is converted to Integer, and the alpha is then forced to 1 whatever
             ' alpha was stored.
-            objetopanel_Secc_Mto_aux.ColorBoton = System.Drawing.Color.FromArgb(1, System.Drawing.Color.FromArgb(a1_aux.colorSeccion))
+            objetopanel_Secc_Mto_aux.ColorBoton = System.Drawing.Color.FromArgb(1, System.Drawing.Color.FromArgb(a1_aux.Dato2))
 
         Else
             ' Sections without a colour cycle through five defaults by reading order, e.g. the
@@ -252,8 +252,8 @@ Partial Public Class frm_Principal
         objetopanel_Secc_Mto_aux.ColorLetraLabel = lblTitulo.ForeColor
         objetopanel_Secc_Mto_aux.ModoTamañoImagenPictureBox = PictureBoxSizeMode.StretchImage
         objetopanel_Secc_Mto_aux.FuenteTextoBoton = New Font("SketchBlock", tamLetra, FontStyle.Regular)
-        objetopanel_Secc_Mto_aux.TextoBoton = a1_aux.nombreSeccion
-        objetopanel_Secc_Mto_aux.ColorMarcoBoton = obtnerColorMarcoSeccionDefecto(0)
+        objetopanel_Secc_Mto_aux.TextoBoton = a1_aux.Dato1
+        objetopanel_Secc_Mto_aux.ColorMarcoBoton = ColorMarcoBoton
         objetopanel_Secc_Mto_aux.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         objetopanel_Secc_Mto_aux.Valor = a1_aux
 
@@ -274,7 +274,7 @@ Partial Public Class frm_Principal
 
         ' Any index other than 0 to 3, including the 4 that i Mod 5 can give, falls through to the
         ' panel background.
-        Return pn_Secciones.BackColor
+        Return panelSeccionesMto.BackColor
     End Function
 
 End Class

@@ -22,16 +22,16 @@ Partial Public Class frm_Principal
             ' "%" in Tag marks "no section". comprobarCampos rejects it.
             Me.lblSeccionSeleccionada.Tag = "%"
         Else
-            Dim seccion As frm_Principal.DatosSeccion = CType(objeto.Valor, frm_Principal.DatosSeccion)
-            Me.lblSeccionSeleccionada.Tag = seccion.codigo
-            Me.lblSeccionSeleccionada.Text = seccion.nombre
+            Dim seccion As DatosServicio = CType(objeto.Valor, DatosServicio)
+            Me.lblSeccionSeleccionada.Tag = seccion.Dato5
+            Me.lblSeccionSeleccionada.Text = seccion.Dato1
         End If
     End Sub
 
     Private Sub Seleccionar_PackServicios(sender As Object, e As EventArgs) Handles cmdRecuperar.Click
         Dim cod As String
         Dim recuperar As New Recuperar.PackServicios
-        cod = recuperar.Recuperar(conComp)
+        cod = recuperar.Recuperar(ConexionOleDb)
         ' "%" means nothing was chosen. Any other result is expected as "code,name".
         If cod <> "%" Then
             Me.MostrarPack_O_Servicios()
@@ -39,8 +39,8 @@ Partial Public Class frm_Principal
             Dim nombrePack As String = Split(cod, ",")(1)
             Dim cadena As String = codigoPack
             Dim valor As String = nombrePack
-            Dim columna As String = "codigoArti"
-            Me.BuscarEnGrid(cadena, valor, columna, "+codigoArti", Me.grid_PackServicios)
+            Dim columna As String = "IdServicio"
+            Me.BuscarEnGrid(cadena, valor, columna, "NombreServicio", Me.grid_PackServicios)
             Me.MostrarPackServicios()
         End If
     End Sub
@@ -96,7 +96,7 @@ Partial Public Class frm_Principal
             Return nompack
         End If
         Dim consul As DataTableReader
-        consul = Me.ConexionApp.ConsultaBD_DataTableReader("select nombreArti  from articulos where codigoarti=" & codigo)
+        consul = ConexionBD_Principal.ConsultaBD_DataTableReader("select nombreArti  from articulos where codigoarti=" & codigo)
         If consul.Read = True Then
             nompack = consul.Item("nombreArti")
         End If
@@ -151,7 +151,7 @@ Partial Public Class frm_Principal
             Return nombre
         End If
         Dim consul As DataTableReader
-        consul = Me.ConexionApp.ConsultaBD_DataTableReader("select nombreArti from articulos where codigoArti=" & cod)
+        consul = ConexionBD_Principal.ConsultaBD_DataTableReader("select nombreArti from articulos where codigoArti=" & cod)
         If consul.Read = True Then
             nombre = consul.Item("nombreArti")
         End If
@@ -297,7 +297,7 @@ Partial Public Class frm_Principal
     End Sub
 
     Private Sub lblEjemploColor_Click(sender As Object, e As EventArgs) Handles lblEjemploColor.Click
-        Me.selColor()
+        Me.elegirColor()
     End Sub
 
     ''' <summary>
@@ -306,7 +306,7 @@ Partial Public Class frm_Principal
     ''' </summary>
     Private Sub frm_Principal_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         If Me.comprobarCaducidadPrograma = True Then
-            Dim modCaducado As New Avisos.frmModCaducado(Me.conComp, Me.rutaBDClientes, Me.rutavariables, Me._Redimensionador, Me.rutaBDConfiguracion)
+            Dim modCaducado As New Avisos.frmModCaducado(ConexionOleDb, d10, d11, Redimen, d1p)
             modCaducado.ShowDialog()
             frm_Principal.instancia = Nothing
             Me.Close()
@@ -314,7 +314,7 @@ Partial Public Class frm_Principal
     End Sub
 
     Private Function comprobarCaducidadPrograma() As Boolean
-        Dim UtilidadesVarias As New Utilidades.Utilidades1(Me.ConexionApp, Me.rutaBDClientes, rutavariables, Me.rutaBDAnuladas, Application.StartupPath)
+        Dim UtilidadesVarias As New Utilidades.Utilidades1(ConexionBD_Principal, d10, d11, DatosBD, Application.StartupPath)
         Dim tipoLic As String
         Dim devolver As Boolean = False
         tipoLic = UtilidadesVarias.ObtenerTipoLic

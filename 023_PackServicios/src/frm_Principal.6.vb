@@ -15,7 +15,7 @@ Partial Public Class frm_Principal
         Dim H_Actual As Double = Me.Height
         Me.Width = FormActual_Width
         Me.Height = FormActual_Height
-        CambiarTamaño(Me, FormActual_Width, FormActual_Height, W_Actual, H_Actual, PantallaTactilView)
+        Redimen.CambiarTamaño(Me, FormActual_Width, FormActual_Height, W_Actual, H_Actual, PantallaTactilView)
         ' Stores the size left after scaling as the new starting point, so the next resize scales
         ' from here and not from the older size.
         FormActual_Width = Me.Width
@@ -33,14 +33,14 @@ Partial Public Class frm_Principal
             Dim H_Actual As Double = Me.Height
             Me.Width = FormActual_Width
             Me.Height = FormActual_Height
-            CambiarTamaño(Me, FormActual_Width, FormActual_Height, W_Actual, H_Actual, PantallaTactilView)
+            Redimen.CambiarTamaño(Me, FormActual_Width, FormActual_Height, W_Actual, H_Actual, PantallaTactilView)
             FormActual_Width = Me.Width
             FormActual_Height = Me.Height
         End If
     End Sub
 
     Private Sub fr_Zoom1_Click(sender As Object, e As EventArgs) Handles fr_Zoom1.Click
-        ReducirResolucion(Me)
+        Redimen.ReducirResolucion(Me)
     End Sub
 
     Private Sub fr_Zoom1_MouseMove(sender As Object, e As MouseEventArgs) Handles fr_Zoom1.MouseMove
@@ -91,8 +91,8 @@ Partial Public Class frm_Principal
     ''' The colour index moves forward before colouring, so each click applies the next theme.
     ''' </summary>
     Private Sub fr_Zoom2_Click(sender As Object, e As EventArgs) Handles fr_Zoom2.Click
-        Colores.AumentarIndicecol()
-        Call Colores.ColorearFormulario(Me)
+        Coloreo.AumentarIndicecol()
+        Call Coloreo.ColorearFormulario(Me)
     End Sub
 
     ''' <summary>
@@ -113,7 +113,7 @@ Partial Public Class frm_Principal
             ' Each single quote in the language name is doubled so it stays inside the quoted SQL
             ' text.
             Dim SQL As String = "Nombre_Idioma = '" & Replace(CStr(lbIdiomas.SelectedItem), "'", "''") & "'"
-            Update_BD_Local("Idiomas", SQL, "", True, "", True, "", "", "", 0)
+            ConexionBD_Principal.Update_BD_Local("Idiomas", SQL, "", True, "", True, "", "", "", 0)
         End If
         ' Shrinks Frame4 to hide the list whether or not the language was saved.
         Frame4.Height = lbIdiomas.Top - 20
@@ -124,10 +124,10 @@ Partial Public Class frm_Principal
     ''' translated.
     ''' </summary>
     Private Sub Traducir()
-        If IdiomaActual <> "" Then
+        If d1p <> "" Then
             Traduciendo = True
-            oIdiomas = New Utilidades.Idiomas()
-            oIdiomas.TraducirFormulario(Conexion, Me)
+            Idiomas = New Utilidades.Idiomas()
+            Idiomas.TraducirFormulario(ConexionOleDb, Me)
             Traduciendo = False
         End If
     End Sub

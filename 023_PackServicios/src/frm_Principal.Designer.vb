@@ -581,17 +581,17 @@ Partial Class frm_Principal
         '
         'CodigoCliente
         '
-        Me.CodigoCliente.DataPropertyName = "CodigoCliente"
+        Me.CodigoCliente.DataPropertyName = "Id"
         resources.ApplyResources(Me.CodigoCliente, "CodigoCliente")
-        Me.CodigoCliente.Name = "CodigoCliente"
+        Me.CodigoCliente.Name = "IdServicio"
         Me.CodigoCliente.ReadOnly = True
         '
         'Nombre
         '
         Me.Nombre.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
-        Me.Nombre.DataPropertyName = "Nombre"
+        Me.Nombre.DataPropertyName = "T"
         resources.ApplyResources(Me.Nombre, "Nombre")
-        Me.Nombre.Name = "Nombre"
+        Me.Nombre.Name = "NombreServicio"
         Me.Nombre.ReadOnly = True
         '
         'Precio
@@ -751,7 +751,7 @@ Partial Class frm_Principal
         Me.servicioNom.DataPropertyName = "Nombre"
         Me.servicioNom.FillWeight = 150.0!
         resources.ApplyResources(Me.servicioNom, "servicioNom")
-        Me.servicioNom.Name = "servicioNom"
+        Me.servicioNom.Name = "columnaNombre"
         Me.servicioNom.ReadOnly = True
         Me.servicioNom.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
@@ -760,7 +760,7 @@ Partial Class frm_Principal
         Me.porcentaje.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.porcentaje.DataPropertyName = "porcentaje"
         resources.ApplyResources(Me.porcentaje, "porcentaje")
-        Me.porcentaje.Name = "porcentaje"
+        Me.porcentaje.Name = "columnaImporte"
         Me.porcentaje.ReadOnly = True
         Me.porcentaje.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
@@ -775,7 +775,7 @@ Partial Class frm_Principal
         'banderaServicio
         '
         resources.ApplyResources(Me.banderaServicio, "banderaServicio")
-        Me.banderaServicio.Name = "banderaServicio"
+        Me.banderaServicio.Name = "manual"
         Me.banderaServicio.ReadOnly = True
         '
         'lblTitulo
