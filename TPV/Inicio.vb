@@ -15,7 +15,15 @@ Public Module Inicio
         {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)},
         {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()},
         {"Servicios", Function(cn, disco, proc, tamaño, idioma) Servicios.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
-        {"PackServicios", Function(cn, disco, proc, tamaño, idioma) PackServicios.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)}
+        {"PackServicios", Function(cn, disco, proc, tamaño, idioma) PackServicios.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Mascotas", Function(cn, disco, proc, tamaño, idioma) Mascotas.frm_Principal.Instance(cn, disco, proc, tamaño, idioma, 0, 0)},
+        {"Stock", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipal(cn, disco, proc, tamaño, idioma)},
+        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)},
+        {"Proveedores", Function(cn, disco, proc, tamaño, idioma) Proveedores.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Productos", Function(cn, disco, proc, tamaño, idioma) Productos.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"ProductoTexTallaColor", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProductoTexTallaColor.Instance(cn, disco, proc, tamaño, idioma)},
+        {"ProductoLibro", Function(cn, disco, proc, tamaño, idioma) New Productos.frm_ProductoLibro(cn, disco, proc, tamaño, idioma)},
+        {"ProdElaborado", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProdElaborado.get_Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer
@@ -25,6 +33,8 @@ Public Module Inicio
             Return If(args.Length = 0, 0, 1)
         End If
         Application.EnableVisualStyles()
+        ' As on Windows, an error in an event handler is shown and the program goes on.
+        AddHandler Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Application.Run(AbrirParte(args(0)))
         Return 0
     End Function

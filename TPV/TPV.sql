@@ -19,8 +19,45 @@ CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
 -- 014_BaseRestaurarCopiaSeguridad: the Director password (DatoA of the row 'Director'), the
 -- employees whose own password may be used instead, and the language of the program.
 CREATE TABLE Relaciones_Fijas (indice TEXT(255), DatoA TEXT(255));
-CREATE TABLE empleados (codigo LONG, nombre TEXT(255), apellidos TEXT(255), imagen TEXT(255), color LONG, codigocliente LONG, clave TEXT(255), baja BIT);
+-- The employees table is shared: 029's columns are here too.
+CREATE TABLE empleados (idempleado COUNTER PRIMARY KEY, nombre TEXT(255), apellido1 TEXT(100), apellido2 TEXT(100), telefono TEXT(50), direccion TEXT(255), n_tarjeta TEXT(50), Color_Tactil TEXT(50), codigo LONG, apellidos TEXT(255), imagen TEXT(255), color LONG, codigocliente LONG, clave TEXT(255), baja BIT);
 CREATE TABLE opciones (idioma TEXT(50));
+-- 019_Mascotas: the pet record (Mascotas.frm_Principal): one row per pet, with its customer and the paths of its photos.
+CREATE TABLE Mascotas (Codigo LONG PRIMARY KEY, CodCliente LONG, Nombre TEXT(255), Especie TEXT(255), Raza TEXT(255), Sexo TEXT(50), FechaNacimiento DATETIME, FechaAlta DATETIME, Peso TEXT(50), Alzada TEXT(50), Color TEXT(255), TipoPelo TEXT(255), Identificacion TEXT(255), Estado BIT, Alergias MEMO, Enfermedades MEMO, Notas MEMO, Foto1 TEXT(255), Foto2 TEXT(255), Foto3 TEXT(255), Foto4 TEXT(255), Foto5 TEXT(255), Foto6 TEXT(255));
+-- 029 Stock: the articles (stock, internal-use stock, cost, price, supplier, section, lot), the
+-- sections and suppliers of the stock screens' tiles, the stock movements of the movement viewer,
+-- the employees of the touch menu's tiles, and what starting an inventory writes: a notice, the
+-- programmed partial counts it closes and the operators it stops.
+CREATE TABLE Articulos (IdArticulo COUNTER PRIMARY KEY, CodArticulo TEXT(50), Descripcion TEXT(255), CodBarra TEXT(50), Stock DOUBLE, StockConsumoInterno DOUBLE, Coste DOUBLE, Precio DOUBLE, PorcentajeIva DOUBLE, CodProveedor LONG, CodSeccion LONG, Lote TEXT(50), NCaducidad TEXT(50), NRegSanitario TEXT(50));
+CREATE TABLE Secciones (C_CodigoSecc COUNTER PRIMARY KEY, nombreSeccion TEXT(255), UlGaleria TEXT(50), RutaImg TEXT(255), CerrarSeccion BIT, OrdenSeccion LONG);
+-- Proveedores: see the 026 block (one table for both parts).
+CREATE TABLE LinStock (IdLinea COUNTER PRIMARY KEY, CodMovimientoT LONG, FechaMovimiento DATETIME, CodArticulo TEXT(50), CodCliente TEXT(50), CodAlmacen LONG, NumBultos DOUBLE, DifNumBultos DOUBLE);
+CREATE TABLE AVI_Avisos (AVI_Codigo COUNTER PRIMARY KEY, CLC_Codigo LONG, CORC_Codigo LONG, TAVI_Codigo LONG, AVI_Fecha DATETIME, USU_Codigo LONG, AVI_Observaciones MEMO);
+CREATE TABLE GA_ProgramacionInventarioParcial (IdProgramacion COUNTER PRIMARY KEY, Estado TEXT(50), FECHAFIN DATETIME, ASUNNOKEY LONG);
+CREATE TABLE OperariosInventario (IdOperario COUNTER PRIMARY KEY, INVENTARIANDO LONG);
+-- 026 Helpers (Proveedores): the suppliers (code, name, address, phone, fax and colour as the stock
+-- screens of 029 read them; the sequence and active flag that the list shows, as its 5th and 6th
+-- columns; the rest of a supplier's record), and the customers' codes, from which the supplier
+-- window proposes a new supplier's code.
+CREATE TABLE PROVEEDORES (COD_USUARIO COUNTER PRIMARY KEY, NOM_USUARIO TEXT(255), DOMICILIO TEXT(255), TELEFONO TEXT(50), ID_SECUENCIA LONG, ACTIVO BIT, FAX TEXT(50), COLOR_FAMILIA TEXT(50), CP TEXT(20), POBLACION TEXT(255), PROVINCIA TEXT(255), PAIS TEXT(255), CONTACTO TEXT(255), NIF TEXT(50), EMAIL TEXT(255), URL TEXT(255), FORMA_PAGO TEXT(255), PAGO TEXT(255), IMPUESTO DOUBLE, REC_EQUIVALENCIA DOUBLE, VENCIMIENTO1 LONG, VENCIMIENTO2 LONG, VENCIMIENTO3 LONG, BANCO TEXT(255), CUENTA1 TEXT(10), CUENTA2 TEXT(10), CUENTA3 TEXT(10), CUENTA4 TEXT(20), CUENTA_BANCARIA TEXT(50), TRANSPORTE TEXT(255), DESCUENTO DOUBLE, PORTES TEXT(50), OBSERVACIONES MEMO, FOTO TEXT(255));
+CREATE TABLE Clientes (Codigo LONG, Nombre TEXT(255));
+
+-- 025 Productos: the products (the list's id CodProducto; code, name, section, supplier, family,
+-- tax, prices, second tax, internal code, stock, unit of measure, season, brand, colour, image;
+-- Baja marks a deleted one); the sections, as the stock screens of 029 read them; the families,
+-- taxes, seasons, brands and sizes of the combos and tiles; the start-up settings (DatosIni:
+-- 1 decimals, 2 restaurant, 3 country (hidden), 4 temporary database, 5 employee); the company's
+-- fiscal identification (CONSECUENCIA) that the writes carry; the books.
+CREATE TABLE Productos (CodProducto COUNTER PRIMARY KEY, Codigo TEXT(50), Nombre TEXT(255), Seccion LONG, Proveedor LONG, Familia LONG, Impuesto LONG, PrecioCompra DOUBLE, PrecioVenta DOUBLE, SegundoImpuesto DOUBLE, CodigoInterno TEXT(50), Stock DOUBLE, StockMinimo DOUBLE, UnidadMedida TEXT(50), Temporada LONG, Marca LONG, Color TEXT(50), Imagen TEXT(255), Baja BIT);
+-- Secciones: see the 029 block.
+CREATE TABLE Familias (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Impuestos (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Temporadas (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Marcas (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Tallas (Codigo LONG, Nombre TEXT(50));
+CREATE TABLE DatosIni (CodigoIni LONG, Valor TEXT(255));
+CREATE TABLE CONSECUENCIA (Cod_consecuencia LONG, TipoIdFiscal TEXT(10), NIF TEXT(50));
+CREATE TABLE Libros (CodLibro COUNTER PRIMARY KEY, Isbn TEXT(20), Editorial TEXT(255), Genero TEXT(255), Autor TEXT(255), Lengua TEXT(50), Encuadernacion TEXT(100), NroPaginas LONG, Ubicacion TEXT(255), Sinopsis MEMO);
 
 -- 028_Servicios: the services (Servicio; Estado False = deleted), shown to the code through the
 -- views Servicios and TPV_SER (the first seven letters of the data file's name, then _SER), the
@@ -36,11 +73,15 @@ CREATE TABLE migracion_facturar (varios_impuestos BIT, nombre_impuesto_pro TEXT(
 
 -- 023_PackServicios: the packs and the services they are made of (PackServicios: Tipo 'Pack',
 -- 'Servicio' or 'Subpack'; Estado False = deleted), each pack's services with their share of the
--- commission (DatosPack), the packs as the code proposal reads them (view TPACKSERVICIOS), and
+-- commission (DatosPack), the packs as the code proposal reads them (view TPACKSERVICIOS: ID and
+-- IDPACKSERVICIO are both the pack's code), and
 -- the settings the window reads (no rows: the code's defaults).
 CREATE TABLE PackServicios (Id COUNTER PRIMARY KEY, IdServicio LONG, Tipo TEXT(20), Servicio TEXT(255), Estado BIT, Numerosincant LONG, ModificadoLocal TEXT(2), Precio DOUBLE, Impuesto DOUBLE, SegundoImpuesto DOUBLE, Color TEXT(20), Foto TEXT(255), MostrarEnCaja BIT, Posicion LONG, Seccion LONG);
 CREATE TABLE DatosPack (Id COUNTER PRIMARY KEY, IdServicio LONG, CodigoServicio LONG, Porcentaje DOUBLE, Manual BIT);
-CREATE VIEW TPACKSERVICIOS AS SELECT IdServicio AS IDPACKSERVICIO, Servicio AS DESCRIPCION, Precio AS PRECIO, Impuesto AS IMPUESTO, SegundoImpuesto AS IVA2, Estado AS ACTIVO, Id AS ID FROM PackServicios WHERE Tipo = 'Pack';
+CREATE VIEW TPACKSERVICIOS AS SELECT IdServicio AS IDPACKSERVICIO, Servicio AS DESCRIPCION, Precio AS PRECIO, Impuesto AS IMPUESTO, SegundoImpuesto AS IVA2, Estado AS ACTIVO, IdServicio AS ID FROM PackServicios WHERE Tipo = 'Pack';
 CREATE TABLE parametrosaplicacion (id LONG, simbolomenos TEXT(5), cadenanegativos TEXT(20), OPC_MandarPedido_Almacen BIT, Nom_AlmacenPedido TEXT(255));
 CREATE TABLE ubicacionempresa (actual BIT, Codigo_PAIS LONG);
 CREATE TABLE semaforofactura (campoenlace TEXT(255), NumArticulos LONG);
+-- The articles' code and name that 023 shows in its reserved-code message.
+ALTER TABLE Articulos ADD COLUMN codigoArti LONG;
+ALTER TABLE Articulos ADD COLUMN nombreArti TEXT(255);

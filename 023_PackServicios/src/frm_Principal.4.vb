@@ -54,7 +54,7 @@ Partial Public Class frm_Principal
 
         Select Case (estado_anterior)
             Case Modo_Nuevo
-                If (codigo = cPackServicios) Then
+                If (codigo = lCodigoPackServicio) Then
                     If (guardar_datos()) Then
                         salirModoEdicion()
                         EjecutandoCodigo = Coloreo.ObtenerRestriccionModificar(Me.Name)
@@ -66,7 +66,7 @@ Partial Public Class frm_Principal
                     Dim resp As MsgBoxResult = MsgBox("Está intentando guardar un servicio usando el código reservado para el control de impuestos, elija otro código" & obtenernomPackXCodigo(Str(codigo)), MsgBoxStyle.OkOnly, "Error al crear el servicio")
                 End If
             Case Modo_Edicion
-                If (codigo = cPackServicios) Then
+                If (codigo = lCodigoPackServicio) Then
                     Dim resp As MsgBoxResult = MsgBox("Está intentando guardar un servicio usando el código reservado para el control de impuestos, elija otro código" & obtenernomPackXCodigo(Str(codigo)), MsgBoxStyle.OkOnly, "Error al modificar el servicio")
                 ElseIf (codigo = cImpuestos) Then
                     mostrarRepartoComisiones()

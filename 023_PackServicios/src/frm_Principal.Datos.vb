@@ -28,8 +28,6 @@ Partial Public Class frm_Principal
 
     ''' <summary>The pending change: "", Modo_Nuevo (a change to save) or Modo_Borrar.</summary>
     Private estado_anterior As String = ""
-    ''' <summary>The code of the pack shown: a change is saved when the code box still holds it.</summary>
-    Private cPackServicios As String = ""
     Private FormActual_Width, FormActual_Height As Double
     Private PantallaTactilView As Boolean
     Private Traduciendo As Boolean
@@ -98,8 +96,9 @@ Partial Public Class frm_Principal
 
     ''' <summary>
     ''' Shows the grid's current pack in the boxes (code, name, price, taxes, colour, photo, till
-    ''' flag and position, section) with its services and their share of the commission. Nothing
-    ''' is pending afterwards, and showing it is no change.
+    ''' flag and position, section) with its services and their share of the commission. Its
+    ''' code is kept in lCodigoPackServicio, as a new pack's is: a change is saved when the code box
+    ''' still holds it. Nothing is pending afterwards, and showing it is no change.
     ''' </summary>
     Private Sub MostrarPackServicios()
         If grid_PackServicios.CurrentRow Is Nothing OrElse grid_PackServicios.CurrentRow.DataBoundItem Is Nothing Then Return
@@ -108,8 +107,8 @@ Partial Public Class frm_Principal
         Dim p = pack.Rows(0)
         Dim cambios = clickSobreEstadoCuenta
         clickSobreEstadoCuenta = False
-        cPackServicios = p("IdServicio").ToString
-        txtcodigo.Text = cPackServicios
+        lCodigoPackServicio = p("IdServicio")
+        txtcodigo.Text = p("IdServicio").ToString
         txtnombre.Text = p("Servicio").ToString
         txtPrecio.Text = p("Precio").ToString
         txtImpuesto.Text = p("Impuesto").ToString
@@ -129,7 +128,7 @@ Partial Public Class frm_Principal
 
     ''' <summary>The services of the pack shown, with their share of the commission (DatosPack).</summary>
     Private Function ServiciosDelPack() As DataTable
-        Return Consulta("SELECT d.Id, d.CodigoServicio, s.Servicio, d.Porcentaje, d.Manual FROM DatosPack AS d LEFT JOIN PackServicios AS s ON s.IdServicio = d.CodigoServicio WHERE d.IdServicio = ? ORDER BY d.Id", cPackServicios)
+        Return Consulta("SELECT d.Id, d.CodigoServicio, s.Servicio, d.Porcentaje, d.Manual FROM DatosPack AS d LEFT JOIN PackServicios AS s ON s.IdServicio = d.CodigoServicio WHERE d.IdServicio = ? ORDER BY d.Id", lCodigoPackServicio)
     End Function
 
     ''' <summary>Fills the grid of the services that the pack shown holds.</summary>

@@ -89,13 +89,19 @@ Public Class PackServiciosPruebas
     End Sub
 
     <Fact>
-    Public Sub NuevoProponeElCodigoSiguienteYSeDetieneEnLaConsultaOculta()
+    Public Sub UnPackNuevoTomaElCodigoSiguienteYSeGuarda()
         Dim f = AbrirEnElPack()
-        Dim e = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(f, "cmdNuevo_Click", f, EventArgs.Empty))
-        Assert.Contains("BuscarIdPackServicio", e.InnerException.StackTrace)
+        Pulsar(f, "cmdNuevo")
         Assert.Equal("11", Control(Of TextBox)(f, "txtcodigo").Text)
         Assert.Equal("", Control(Of TextBox)(f, "txtnombre").Text)
         Assert.Equal(0, Control(Of DataGridView)(f, "grid_ServiciosUtilizados").Rows.Count)
+        Assert.True(Control(Of Panel)(f, "fm_boton").Visible)
+        Control(Of TextBox)(f, "txtnombre").Text = "Pack fiesta"
+        Control(Of TextBox)(f, "txtPrecio").Text = "60"
+        Pulsar(f, "cmdAceptar")
+        Assert.Equal("Pack", Valor("SELECT Tipo FROM PackServicios WHERE IdServicio = 11 AND Servicio = 'Pack fiesta' AND Precio = 60 AND Estado = True"))
+        Assert.Equal("Pack fiesta", Control(Of TextBox)(f, "txtnombre").Text)
+        Assert.Contains("Pack fiesta", Nombres(f, "grid_PackServicios", "NombreServicio"))
     End Sub
 
     <Fact>
