@@ -7,12 +7,10 @@ Namespace Recuperar
     ''' </summary>
     Public Class Servicios
         Public Function Recuperar(conexion As OleDbConnection) As String
-            Using ventana As New Buscar.frmBuscarLista(conexion, "Recuperar servicios", "SELECT Id, Código, Nombre, Seccion FROM Servicio WHERE Estado = False ORDER BY Nombre", "Código", "Nombre")
-                If ventana.ShowDialog() <> DialogResult.OK Then Return ""
-                Dim s = ventana.Elegido
-                Volver(conexion, "UPDATE Servicio SET Estado = True WHERE Id = ?", s("Id"))
-                Return s("Id").ToString & "¬" & s("Seccion").ToString & "¬" & s("Código").ToString
-            End Using
+            Dim s = Volver(conexion, "Recuperar servicios", "SELECT Id, Código, Nombre, Seccion FROM Servicio WHERE Estado = False ORDER BY Nombre",
+                           "UPDATE Servicio SET Estado = True WHERE Id = ?", "Código", "Nombre")
+            If s Is Nothing Then Return ""
+            Return s("Id").ToString & "¬" & s("Seccion").ToString & "¬" & s("Código").ToString
         End Function
     End Class
 
@@ -23,22 +21,28 @@ Namespace Recuperar
     ''' </summary>
     Public Class PackServicios
         Public Function Recuperar(conexion As OleDbConnection) As String
-            Using ventana As New Buscar.frmBuscarLista(conexion, "Recuperar packs de servicios", "SELECT Id, IdServicio, Servicio, Tipo FROM PackServicios WHERE Estado = False ORDER BY Servicio", "IdServicio", "Servicio")
-                If ventana.ShowDialog() <> DialogResult.OK Then Return "%"
-                Dim p = ventana.Elegido
-                Volver(conexion, "UPDATE PackServicios SET Estado = True, ModificadoLocal = 'SI' WHERE Id = ?", p("Id"))
-                Return p("IdServicio").ToString & "," & p("Servicio").ToString
-            End Using
+            Dim p = Volver(conexion, "Recuperar packs de servicios", "SELECT Id, IdServicio, Servicio, Tipo FROM PackServicios WHERE Estado = False ORDER BY Servicio",
+                           "UPDATE PackServicios SET Estado = True, ModificadoLocal = 'SI' WHERE Id = ?", "IdServicio", "Servicio")
+            If p Is Nothing Then Return "%"
+            Return p("IdServicio").ToString & "," & p("Servicio").ToString
         End Function
     End Class
 
     Friend Module Recuperacion
-        ''' <summary>Runs the update that puts the chosen row back in use.</summary>
-        Friend Sub Volver(conexion As OleDbConnection, sql As String, id As Object)
-            Using cmd As New OleDbCommand(sql, conexion)
-                cmd.Parameters.Add(New OleDbParameter("", id))
-                cmd.ExecuteNonQuery()
+        ''' <summary>
+        ''' Lists the deleted rows that lista reads, narrowed by the text typed in the given columns;
+        ''' the chosen row is put back in use by the update actualizar (its Id as the parameter) and
+        ''' returned. Nothing when the window is left without a choice.
+        ''' </summary>
+        Friend Function Volver(conexion As OleDbConnection, titulo As String, lista As String, actualizar As String, ParamArray columnas As String()) As DataRowView
+            Using ventana As New Buscar.frmBuscarLista(conexion, titulo, lista, columnas)
+                If ventana.ShowDialog() <> DialogResult.OK Then Return Nothing
+                Using cmd As New OleDbCommand(actualizar, conexion)
+                    cmd.Parameters.Add(New OleDbParameter("", ventana.Elegido("Id")))
+                    cmd.ExecuteNonQuery()
+                End Using
+                Return ventana.Elegido
             End Using
-        End Sub
+        End Function
     End Module
 End Namespace

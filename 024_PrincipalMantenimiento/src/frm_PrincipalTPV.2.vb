@@ -79,11 +79,11 @@ Partial Public Class frm_PrincipalTPV
     End Sub
 
     ''' <summary>
-    ''' OpenConnection comes first because the name lookup and the colouriser both read
-    ''' _dbConnection.
+    ''' OpenConnection comes first, when no connection was given, because the name lookup and the
+    ''' colouriser both read _dbConnection.
     ''' </summary>
     Public Sub lanzarPrincipal()
-        OpenConnection()
+        If _dbConnection Is Nothing Then OpenConnection()
 
         ' String.Contains is ordinal and case-sensitive, and the backslashes on both sides mean
         ' the folder must be a whole path segment.
@@ -140,7 +140,7 @@ Partial Public Class frm_PrincipalTPV
             nombreBD = _dbConnection.Database
         End If
 
-        Return UCase(nombreBD)
+        Return nombreBD
     End Function
 
 End Class

@@ -147,7 +147,7 @@ Partial Public Class frm_PrincipalTPV
 
         ' This runs before the shop-type button changes below, so those later assignments win on
         ' the same buttons.
-        presentar_Maestros()
+        CargaFormularios()
 
 
         ' Contains also matches suffixed names, so Peluqueria editions relabel the Talleres button

@@ -79,6 +79,7 @@ Partial Public Class frm_PrincipalTPV
     ''' <param name="tamaño">objeto redimensionar para modificar el tamaño de los controles</param>
     ''' <param name="idiomaTrad">idioma de traducción</param>
     Public Sub New(conexion As System.Data.OleDb.OleDbConnection, disco As String, proc As String, tamaño As Utilidades.Redimensionar, idiomaTrad As String)
+        InitializeComponent()
         'Inicializo el objeto de tipo Conexion
         _connectionHelper = New ConexionBD(conexion)
 
@@ -105,6 +106,7 @@ Partial Public Class frm_PrincipalTPV
     ''' los controles.
     ''' </summary>
     Public Sub New()
+        InitializeComponent()
         ' Called before the two fields are read, because both the join below and the resizer use
         ' them.
         ObtenerDisco_Procesador(_userName, _password)

@@ -3,11 +3,10 @@
 ''' and a pack made of them. Its modal windows are answered from a timer, as a user would.
 ''' </summary>
 Public Class PackServiciosPruebas
-    Implements IDisposable
-
-    Private ReadOnly bd As ConexionBD = Base.Nueva()
+    Inherits PruebasDeVentana
 
     Public Sub New()
+        MyBase.New("PackServicios")
         Item(1, "Servicio", "Corte", True)
         Item(2, "Servicio", "Tinte", True)
         Item(3, "Servicio", "Peinado", True)
@@ -17,34 +16,9 @@ Public Class PackServiciosPruebas
         Next
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Close()
-        Next
-    End Sub
-
     Private Sub Item(codigo As Integer, tipo As String, nombre As String, activo As Boolean)
         bd.GrabacionBD("INSERT INTO PackServicios (IdServicio, Tipo, Servicio, Estado, Precio, Impuesto, MostrarEnCaja, Posicion) VALUES (" &
                        codigo & ", '" & tipo & "', '" & nombre & "', " & activo & ", 20, 21, True, 101)")
-    End Sub
-
-    Private Function Valor(sql As String) As Object
-        Return bd.ConsultaBD_DataTable(sql).Rows(0)(0)
-    End Function
-
-    Private Shared Function Abrir() As Form
-        Dim f = TPV.Inicio.AbrirParte("PackServicios")
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Function Control(Of T As Control)(f As Form, nombre As String) As T
-        Return CType(f.Controls.Find(nombre, True).Single(), T)
-    End Function
-
-    Private Shared Sub Pulsar(f As Form, nombre As String)
-        Control(Of Button)(f, nombre).PerformClick()
     End Sub
 
     Private Shared Function Nombres(f As Form, grid As String, columna As String) As String()
@@ -52,7 +26,7 @@ Public Class PackServiciosPruebas
     End Function
 
     ''' <summary>Opens the window on the pack (the last row).</summary>
-    Private Shared Function AbrirEnElPack() As Form
+    Private Function AbrirEnElPack() As Form
         Dim f = Abrir()
         Pulsar(f, "cmdUltimo")
         Return f
@@ -184,18 +158,11 @@ Public Class PackServiciosPruebas
 
     <Fact>
     Public Sub ElColorYLaFotoDelPackSeGuardan()
-        Dim foto = IO.Path.Combine(IO.Path.GetTempPath(), "pack.jpg")
-        Using b As New Bitmap(8, 8)
-            b.Save(foto, Imaging.ImageFormat.Jpeg)
-        End Using
+        Dim foto = Imagen("pack.jpg")
         Dim f = AbrirEnElPack()
         Dialogo.Responder(Sub() Base.Lanzar(f, "lblEjemploColor_Click", f, EventArgs.Empty), Sub(c) Dialogo.Boton(c, "OK").PerformClick())
         Assert.Equal(Color.Black.ToArgb().ToString(), Control(Of PictureBox)(f, "picColor").Tag)
-        Dialogo.Responder(Sub() Base.Lanzar(f, "PicFoto_Click", f, EventArgs.Empty),
-                          Sub(d)
-                              d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = foto
-                              CType(d.AcceptButton, Button).PerformClick()
-                          End Sub)
+        Dialogo.Responder(Sub() Base.Lanzar(f, "PicFoto_Click", f, EventArgs.Empty), Sub(d) Dialogo.ElegirArchivo(d, foto))
         Assert.NotNull(Control(Of PictureBox)(f, "PicFoto").Image)
         Pulsar(f, "cmdAceptar")
         Assert.Equal(Color.Black.ToArgb().ToString(), Valor("SELECT Color FROM PackServicios WHERE IdServicio = 10"))

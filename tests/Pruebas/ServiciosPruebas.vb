@@ -5,11 +5,10 @@ Imports PanelTactil
 ''' sections and three services. Its modal windows are answered from a timer, as a user would.
 ''' </summary>
 Public Class ServiciosPruebas
-    Implements IDisposable
-
-    Private ReadOnly bd As ConexionBD = Base.Nueva()
+    Inherits PruebasDeVentana
 
     Public Sub New()
+        MyBase.New("Servicios")
         bd.GrabacionBD("INSERT INTO Seccion (Código, Descripción) VALUES (1, 'Corte')")
         bd.GrabacionBD("INSERT INTO Seccion (Código, Descripción) VALUES (2, 'Color')")
         Servicio(10, "Corte caballero", 1, True)
@@ -17,34 +16,9 @@ Public Class ServiciosPruebas
         Servicio(30, "Tinte", 2, True)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Close()
-        Next
-    End Sub
-
     Private Sub Servicio(codigo As Integer, nombre As String, seccion As Integer, activo As Boolean)
         bd.GrabacionBD("INSERT INTO Servicio (Código, Nombre, Precio, Impuesto, Duracion, Seccion, MostrarEnCaja, Posicion, Estado) VALUES (" &
                        codigo & ", '" & nombre & "', 12.5, 21, 30, " & seccion & ", True, 101, " & activo & ")")
-    End Sub
-
-    Private Function Valor(sql As String) As Object
-        Return bd.ConsultaBD_DataTable(sql).Rows(0)(0)
-    End Function
-
-    Private Shared Function Abrir() As Form
-        Dim f = TPV.Inicio.AbrirParte("Servicios")
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Function Control(Of T As Control)(f As Form, nombre As String) As T
-        Return CType(f.Controls.Find(nombre, True).Single(), T)
-    End Function
-
-    Private Shared Sub Pulsar(f As Form, nombre As String)
-        Control(Of Button)(f, nombre).PerformClick()
     End Sub
 
     Private Shared Function Filas(f As Form) As String()
@@ -182,22 +156,15 @@ Public Class ServiciosPruebas
 
     <Fact>
     Public Sub ElColorYLaImagenDelServicioSeGuardan()
-        Dim imagen = IO.Path.Combine(IO.Path.GetTempPath(), "servicio.jpg")
-        Using b As New Bitmap(8, 8)
-            b.Save(imagen, Imaging.ImageFormat.Jpeg)
-        End Using
+        Dim archivo = Imagen("servicio.jpg")
         Dim f = Abrir()
         Dialogo.Responder(Sub() Base.Lanzar(f, "PickColor"), Sub(c) Dialogo.Boton(c, "OK").PerformClick())
         Assert.Equal(Color.Black.ToArgb().ToString(), Control(Of PictureBox)(f, "picImagen").Tag)
-        Dialogo.Responder(Sub() Base.Lanzar(f, "ObtenerFoto"),
-                          Sub(d)
-                              d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = imagen
-                              CType(d.AcceptButton, Button).PerformClick()
-                          End Sub)
+        Dialogo.Responder(Sub() Base.Lanzar(f, "ObtenerFoto"), Sub(d) Dialogo.ElegirArchivo(d, archivo))
         Assert.NotNull(Control(Of PictureBox)(f, "picImagenTPV").Image)
         Pulsar(f, "cmdAceptar")
         Assert.Equal(Color.Black.ToArgb().ToString(), Valor("SELECT Color FROM Servicio WHERE Código = 10"))
-        Assert.Equal(imagen, Valor("SELECT Imagen FROM Servicio WHERE Código = 10"))
+        Assert.Equal(archivo, Valor("SELECT Imagen FROM Servicio WHERE Código = 10"))
         Pulsar(f, "cmdQuitarImagen")
         Assert.Null(Control(Of PictureBox)(f, "picImagenTPV").Image)
         Assert.Equal("", Control(Of PictureBox)(f, "picImagenTPV").Tag)
@@ -232,6 +199,55 @@ Public Class ServiciosPruebas
     End Sub
 End Class
 
+''' <summary>
+''' The tests of a part's window as the start opens it (parte), on a fresh data file; every window
+''' left open is closed after each test.
+''' </summary>
+Public MustInherit Class PruebasDeVentana
+    Implements IDisposable
+
+    Protected ReadOnly bd As ConexionBD = Base.Nueva()
+    Private ReadOnly _parte As String
+
+    Protected Sub New(parte As String)
+        _parte = parte
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Close()
+        Next
+    End Sub
+
+    Protected Function Valor(sql As String) As Object
+        Return bd.ConsultaBD_DataTable(sql).Rows(0)(0)
+    End Function
+
+    Protected Function Abrir() As Form
+        Dim f = TPV.Inicio.AbrirParte(_parte)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Protected Shared Function Control(Of T As Control)(f As Form, nombre As String) As T
+        Return CType(f.Controls.Find(nombre, True).Single(), T)
+    End Function
+
+    Protected Shared Sub Pulsar(f As Form, nombre As String)
+        Control(Of Button)(f, nombre).PerformClick()
+    End Sub
+
+    ''' <summary>A small image file to pick as a photo.</summary>
+    Protected Shared Function Imagen(nombre As String) As String
+        Dim ruta = IO.Path.Combine(IO.Path.GetTempPath(), nombre)
+        Using b As New Bitmap(8, 8)
+            b.Save(ruta, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return ruta
+    End Function
+End Class
+
 ''' <summary>Answers the modal window that an action opens, from a timer, as a user would.</summary>
 Friend Module Dialogo
     Public Sub Responder(accion As Action, conDialogo As Action(Of Form))
@@ -252,6 +268,12 @@ Friend Module Dialogo
     Public Function Boton(f As Control, texto As String) As Button
         Return f.Controls.OfType(Of Button)().Concat(f.Controls.Cast(Of Control)().Select(Function(c) Boton(c, texto))).FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text = texto)
     End Function
+
+    ''' <summary>Picks the file ruta in an open-file dialog.</summary>
+    Public Sub ElegirArchivo(d As Form, ruta As String)
+        d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
+        CType(d.AcceptButton, Button).PerformClick()
+    End Sub
 
     ''' <summary>The text of a message box.</summary>
     Public Function TextoMensaje(f As Form) As String
