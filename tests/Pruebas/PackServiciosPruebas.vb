@@ -160,7 +160,7 @@ Public Class PackServiciosPruebas
     Public Sub ElColorYLaFotoDelPackSeGuardan()
         Dim foto = Imagen("pack.jpg")
         Dim f = AbrirEnElPack()
-        Dialogo.Responder(Sub() Base.Lanzar(f, "lblEjemploColor_Click", f, EventArgs.Empty), Sub(c) Dialogo.Boton(c, "OK").PerformClick())
+        Dialogo.Responder(Sub() Base.Lanzar(f, "lblEjemploColor_Click", f, EventArgs.Empty), Sub(c) Dialogo.BotonConTexto(c, "OK").PerformClick())
         Assert.Equal(Color.Black.ToArgb().ToString(), Control(Of PictureBox)(f, "picColor").Tag)
         Dialogo.Responder(Sub() Base.Lanzar(f, "PicFoto_Click", f, EventArgs.Empty), Sub(d) Dialogo.ElegirArchivo(d, foto))
         Assert.NotNull(Control(Of PictureBox)(f, "PicFoto").Image)
@@ -194,7 +194,8 @@ Public Class PackServiciosPruebas
         Assert.Equal("PackServicios", Control(Of Label)(f, "lblDll").Text)
         Base.Lanzar(f, "Bandera_Click", f, EventArgs.Empty)
         Assert.Single(Application.OpenForms.OfType(Of ConfRegional.frm_Principal)())
+        Dim abiertas = Application.OpenForms.Count
         Pulsar(f, "cmdAyudaHtml")
-        Assert.Equal(2, Application.OpenForms.Count)
+        Assert.Equal(abiertas, Application.OpenForms.Count)
     End Sub
 End Class

@@ -158,7 +158,7 @@ Public Class ServiciosPruebas
     Public Sub ElColorYLaImagenDelServicioSeGuardan()
         Dim archivo = Imagen("servicio.jpg")
         Dim f = Abrir()
-        Dialogo.Responder(Sub() Base.Lanzar(f, "PickColor"), Sub(c) Dialogo.Boton(c, "OK").PerformClick())
+        Dialogo.Responder(Sub() Base.Lanzar(f, "PickColor"), Sub(c) Dialogo.BotonConTexto(c, "OK").PerformClick())
         Assert.Equal(Color.Black.ToArgb().ToString(), Control(Of PictureBox)(f, "picImagen").Tag)
         Dialogo.Responder(Sub() Base.Lanzar(f, "ObtenerFoto"), Sub(d) Dialogo.ElegirArchivo(d, archivo))
         Assert.NotNull(Control(Of PictureBox)(f, "picImagenTPV").Image)
@@ -194,8 +194,9 @@ Public Class ServiciosPruebas
         Assert.Equal(CInt(ancho * 0.8), f.Width)
         Base.Lanzar(f, "OnConfigClicked", f, EventArgs.Empty)
         Assert.Single(Application.OpenForms.OfType(Of ConfRegional.frm_Principal)())
+        Dim abiertas = Application.OpenForms.Count
         Pulsar(f, "cmd_Ayuda")
-        Assert.Equal(2, Application.OpenForms.Count)
+        Assert.Equal(abiertas, Application.OpenForms.Count)
     End Sub
 End Class
 
@@ -214,8 +215,10 @@ Public MustInherit Class PruebasDeVentana
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' A window that closed itself while opening may stay listed; disposing it takes it away.
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
+            f.Dispose()
         Next
     End Sub
 
@@ -253,7 +256,7 @@ Friend Module Dialogo
     Public Sub Responder(accion As Action, conDialogo As Action(Of Form))
         Dim reloj As New Timer With {.Interval = 50}
         AddHandler reloj.Tick, Sub()
-                                   Dim abierto = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
+                                   Dim abierto = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
                                    If abierto IsNot Nothing Then reloj.Stop() : conDialogo(abierto)
                                End Sub
         reloj.Start()
@@ -265,8 +268,8 @@ Friend Module Dialogo
     End Sub
 
     ''' <summary>The button of a window (at any depth) whose caption is texto.</summary>
-    Public Function Boton(f As Control, texto As String) As Button
-        Return f.Controls.OfType(Of Button)().Concat(f.Controls.Cast(Of Control)().Select(Function(c) Boton(c, texto))).FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text = texto)
+    Public Function BotonConTexto(f As Control, texto As String) As Button
+        Return f.Controls.OfType(Of Button)().Concat(f.Controls.Cast(Of Control)().Select(Function(c) BotonConTexto(c, texto))).FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text = texto)
     End Function
 
     ''' <summary>Picks the file ruta in an open-file dialog.</summary>
