@@ -16,6 +16,7 @@ Public Module Inicio
         {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()},
         {"Servicios", Function(cn, disco, proc, tamaño, idioma) Servicios.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
         {"PackServicios", Function(cn, disco, proc, tamaño, idioma) PackServicios.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Mantenimiento", Function(cn, disco, proc, tamaño, idioma) PrincipalMantenimiento.frm_PrincipalTPV.Instance(cn, disco, proc, tamaño, idioma)},
         {"Mascotas", Function(cn, disco, proc, tamaño, idioma) Mascotas.frm_Principal.Instance(cn, disco, proc, tamaño, idioma, 0, 0)},
         {"Stock", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipal(cn, disco, proc, tamaño, idioma)},
         {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)},
