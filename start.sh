@@ -12,5 +12,6 @@ if [ -z "${DISPLAY:-}" ]; then
   for _ in $(seq 100); do [ -s "$pantalla" ] && break; sleep 0.1; done
   export DISPLAY=":$(cat "$pantalla")"
 fi
+./impresora.sh || echo "No printer: printouts will fail" >&2
 cd TPV/bin/Debug
 MONO_IOMAP=all mono TPV.exe "$@"

@@ -23,7 +23,7 @@ CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
 -- and the reprint window lists, the ticket layout, and the reprint window's user options.
 CREATE TABLE Impresoras (Documento TEXT(50) PRIMARY KEY, Impresora TEXT(255), NumCaracteres LONG, SecuenciaCorte TEXT(255), ModoImpresion LONG);
 INSERT INTO Impresoras (Documento, Impresora, NumCaracteres, SecuenciaCorte, ModoImpresion) VALUES ('TICKET', '', 40, '', 0);
-INSERT INTO Impresoras (Documento, Impresora, NumCaracteres, SecuenciaCorte, ModoImpresion) VALUES ('FACTURA', '', 80, '', 0);
+INSERT INTO Impresoras (Documento, Impresora, NumCaracteres, SecuenciaCorte, ModoImpresion) VALUES ('FACTURA', '', 64, '', 0);
 CREATE TABLE Configuracion (Id_Tienda LONG, Dispositivo TEXT(255), PosImpresora TEXT(255), CajetinPaginas TEXT(255));
 INSERT INTO Configuracion (Id_Tienda, Dispositivo, PosImpresora) VALUES (1, '', '');
 CREATE TABLE ticket_datos (descripcion TEXT(255), devolucioneshor TEXT(255), denominacion TEXT(255), direccion TEXT(255), identificador TEXT(50), fveserie TEXT(50));

@@ -25,15 +25,22 @@ Public Class CajonMonedas
         Return nombre.StartsWith("COM", StringComparison.OrdinalIgnoreCase) OrElse nombre.StartsWith("/dev/")
     End Function
 
-    ''' <summary>Writes the codes to the serial port destino, or prints them on the printer destino.</summary>
+    ''' <summary>
+    ''' Writes the codes to the port destino (a device file is written as it is, a COM port through
+    ''' SerialPort), or prints them on the printer destino.
+    ''' </summary>
     Friend Shared Sub Enviar(destino As String, codigos As Byte())
-        If EsPuerto(destino) Then
+        If destino.StartsWith("/dev/") Then
+            Using puerto As New IO.FileStream(destino, IO.FileMode.Open, IO.FileAccess.Write)
+                puerto.Write(codigos, 0, codigos.Length)
+            End Using
+        ElseIf EsPuerto(destino) Then
             Using puerto As New SerialPort(destino)
                 puerto.Open()
                 puerto.Write(codigos, 0, codigos.Length)
             End Using
         Else
-            Call New TextoImpreso(Text.Encoding.GetEncoding(28591).GetString(codigos)).Imprimir(destino, "Cajon")
+            Call New TextoImpreso(Text.Encoding.GetEncoding(28591).GetString(codigos)).Imprimir(destino, "Secuencia")
         End If
     End Sub
 End Class

@@ -123,7 +123,7 @@ Partial Public Class Imprimir
         CajonMonedas.Enviar(If(puerto <> "", puerto, impresora), CajonMonedas.Codigos(secuencia.Split("/"c)))
     End Sub
 
-    ''' <summary>Wraps texto at word breaks into lines of at most ancho characters (longer words are cut), joined by vbCrLf.</summary>
+    ''' <summary>Wraps texto at word breaks into lines of at most ancho characters (longer words are cut), one per text line.</summary>
     Friend Shared Function WrapText(ancho As Integer, texto As String) As String
         Dim lineas As New List(Of String)
         Dim actual = ""
@@ -143,7 +143,7 @@ Partial Public Class Imprimir
             End If
         Next
         lineas.Add(actual)
-        Return String.Join(vbCrLf, lineas)
+        Return String.Join(Environment.NewLine, lineas)
     End Function
 
     Private Sub OnPrintPage(sender As Object, e As PrintPageEventArgs)

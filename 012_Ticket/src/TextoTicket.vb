@@ -21,18 +21,18 @@ Friend Module TextoTicket
 
     Public Function Centrar(texto As String, ancho As Integer) As String
         Dim lineas = Partir(Imprimir.WrapText(ancho, texto))
-        Return String.Join(vbCrLf, lineas.Select(Function(l) New String(" "c, Math.Max(0, (ancho - l.Length) \ 2)) & l))
+        Return String.Join(Environment.NewLine, lineas.Select(Function(l) New String(" "c, Math.Max(0, (ancho - l.Length) \ 2)) & l))
     End Function
 
     ''' <summary>texto on the left and valor at the right edge; a text too long for the line wraps above.</summary>
     Public Function Columnas(texto As String, valor As String, ancho As Integer) As String
         Dim lineas = Partir(Imprimir.WrapText(Math.Max(1, ancho - valor.Length - 1), texto))
         lineas(lineas.Length - 1) = lineas(lineas.Length - 1).PadRight(ancho - valor.Length) & valor
-        Return String.Join(vbCrLf, lineas)
+        Return String.Join(Environment.NewLine, lineas)
     End Function
 
     Private Function Partir(texto As String) As String()
-        Return texto.Split({vbCrLf}, StringSplitOptions.None)
+        Return texto.Split({Environment.NewLine}, StringSplitOptions.None)
     End Function
 
     Private Function Cifra(valor As Object) As Double

@@ -39,7 +39,7 @@ Partial Public Class frm_DiseñoTicket
         ' Runs before any insert, so the rows written below are not touched by this delete.
         _database.Delete_BD_Local(tDiseñoTicket, "", AvisoErrores, "")
 
-        Dim dr As Data.DataTableReader = _database.ConsultaBD_DataTableReader("SELECT descripcion FROM ticket_datos")
+        Dim dr As Data.DataTableReader = _database.ConsultaBD_DataTableReader("SELECT descripcion, devolucioneshor, denominacion, direccion, identificador, fveserie FROM ticket_datos")
 
         Dim Linea As String
 
@@ -49,19 +49,19 @@ Partial Public Class frm_DiseñoTicket
         If dr.Read Then
             'BOTICA
             Linea = ItemDiseñoTicket & numPredefinido & "', "
-            Linea = Linea & "'" & dr("descripcion").ToString.Replace("'", Delimitado) & "', "
+            Linea = Linea & "'', '" & dr("descripcion").ToString.Replace("'", Delimitado) & "', "
 
             _database.Insert_BD_Local(tDiseñoTicket, Linea, "", AvisoErrores, "")
 
             'Horario
             Linea = ItemDiseñoTicket & (numPredefinido + 1) & "', "
-            Linea = Linea & "'" & TextoSQL(dr("devolucioneshor")) & "', "
+            Linea = Linea & "'', '" & TextoSQL(dr("devolucioneshor")) & "', "
 
             _database.Insert_BD_Local(tDiseñoTicket, Linea, "", AvisoErrores, "")
 
             'Local
             Linea = ItemDiseñoTicket & (numPredefinido + 2) & "', "
-            Linea = Linea & "'" & TextoSQL(dr("denominacion")) & Delimitado & TextoSQL(dr("direccion")) & "', "
+            Linea = Linea & "'', '" & TextoSQL(dr("denominacion")) & Delimitado & TextoSQL(dr("direccion")) & "', "
 
             _database.Insert_BD_Local(tDiseñoTicket, Linea, "", AvisoErrores, "")
 

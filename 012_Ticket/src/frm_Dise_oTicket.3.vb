@@ -9,8 +9,8 @@ Partial Public Class frm_DiseñoTicket
     Private Const ItemDiseñoTicket As String = "'"
     ''' <summary>The number of the first line of the default layout.</summary>
     Private Const numPredefinido As Integer = 0
-    ''' <summary>What a quote in the shop's description becomes inside the SQL text.</summary>
-    Private Const Delimitado As String = "''"
+    ''' <summary>What parts the shop's name from its address, and what a quote in its description becomes.</summary>
+    Private Const Delimitado As String = " "
     ''' <summary>The flag the layout writes hand to ConexionBD.</summary>
     Private Const AvisoErrores As Boolean = True
     ''' <summary>Whether the header may be edited while the default layout is rebuilt.</summary>
