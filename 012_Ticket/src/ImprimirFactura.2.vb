@@ -16,7 +16,7 @@ Partial Public Class ImprimirFactura
     ''' printing message, the colours, the sizing and the last argument (the caller's code) are
     ''' taken and not used: the documents are printed as text, with no report and no message.
     ''' </summary>
-    Public Sub New(conexion As OleDbConnection, conexionInformes As OleDbConnection, posicion As Point, tamaño As Size, colores As Colorear, redimensionar As Redimensionar, codigo As String)
+    Public Sub New(conexion As OleDbConnection, conexionInformes As OleDbConnection, posicion As Point, tamaño As Size, colores As Colorear, tamañoFormularios As Redimensionar, codigo As String)
         conexionBD = New ConexionBD(conexion)
     End Sub
 

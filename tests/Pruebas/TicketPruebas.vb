@@ -157,6 +157,7 @@ Public Class TicketPruebas
         bd.GrabacionBD("CREATE TABLE Hist_cab (estado TEXT(20), HistCabTipoDoc TEXT(20), situacion TEXT(5))")
         bd.GrabacionBD("INSERT INTO Hist_cab VALUES ('cobrado', 'BONO', 'X')")
         bd.GrabacionBD("INSERT INTO Hist_cab VALUES ('reserva', 'BONO', 'N')")
+        Vender(bd, 1, "PARTE TICKET", "CORTE")
         ' The query is cut at blanks, tokens 6 and 9, 13 … 49 are replaced and the rest joined with
         ' nothing between them: here the tokens after the filter fall in a comment.
         Dim consulta = "SELECT(situacion)AS[status]FROM[Hist_cab]      6 <>''-- " & String.Join(" ", Enumerable.Repeat("x", 43))
