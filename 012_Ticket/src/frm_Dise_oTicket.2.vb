@@ -3,12 +3,12 @@ Imports Utilidades
 Partial Public Class frm_DiseñoTicket
     Inherits System.Windows.Forms.Form
 
-    Private Sub DecreaseLineCount(sender As Object, e As EventArgs)
+    Private Sub DecreaseLineCount(sender As Object, e As EventArgs) Handles cmdMenos.Click
         ' CInt throws if the label text is not a whole number.
         lblNumLineas.Text = (CInt(lblNumLineas.Text) - 1)
     End Sub
 
-    Private Sub HandleFormLoad(sender As Object, e As EventArgs)
+    Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The header panel stays locked during the rebuild unless AutoDiseñar is set, and is
         ' re-enabled afterwards either way.
         fr_cabecera.Enabled = AutoDiseñar
@@ -39,7 +39,7 @@ Partial Public Class frm_DiseñoTicket
         ' Runs before any insert, so the rows written below are not touched by this delete.
         _database.Delete_BD_Local(tDiseñoTicket, "", AvisoErrores, "")
 
-        Dim dr As Data.DataTableReader = _database.ConsultaBD_DataTableReader("SELECT descripcion FROM ticket_datos")
+        Dim dr As Data.DataTableReader = _database.ConsultaBD_DataTableReader("SELECT descripcion, devolucioneshor, denominacion, direccion, identificador, fveserie FROM ticket_datos")
 
         Dim Linea As String
 
@@ -49,19 +49,19 @@ Partial Public Class frm_DiseñoTicket
         If dr.Read Then
             'BOTICA
             Linea = ItemDiseñoTicket & numPredefinido & "', "
-            Linea = Linea & "'" & dr("descripcion").ToString.Replace("'", Delimitado) & "', "
+            Linea = Linea & "'', '" & dr("descripcion").ToString.Replace("'", Delimitado) & "', "
 
             _database.Insert_BD_Local(tDiseñoTicket, Linea, "", AvisoErrores, "")
 
             'Horario
             Linea = ItemDiseñoTicket & (numPredefinido + 1) & "', "
-            Linea = Linea & "'" & TextoSQL(dr("devolucioneshor")) & "', "
+            Linea = Linea & "'', '" & TextoSQL(dr("devolucioneshor")) & "', "
 
             _database.Insert_BD_Local(tDiseñoTicket, Linea, "", AvisoErrores, "")
 
             'Local
             Linea = ItemDiseñoTicket & (numPredefinido + 2) & "', "
-            Linea = Linea & "'" & TextoSQL(dr("denominacion")) & Delimitado & TextoSQL(dr("direccion")) & "', "
+            Linea = Linea & "'', '" & TextoSQL(dr("denominacion")) & Delimitado & TextoSQL(dr("direccion")) & "', "
 
             _database.Insert_BD_Local(tDiseñoTicket, Linea, "", AvisoErrores, "")
 
