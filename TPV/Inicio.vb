@@ -16,8 +16,18 @@ Public Module Inicio
         {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()},
         {"Mascotas", Function(cn, disco, proc, tamaño, idioma) Mascotas.frm_Principal.Instance(cn, disco, proc, tamaño, idioma, 0, 0)},
         {"Stock", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipal(cn, disco, proc, tamaño, idioma)},
-        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)}
+        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)},
+        {"ListadosEstadisticas", Function(cn, disco, proc, tamaño, idioma) AbrirListado(GetType(Listados_Estadisticas_Stock_Agenda_Bonos.Listados_Estadisticas), cn, disco, proc, tamaño, idioma)},
+        {"ListadosAgendaBonos", Function(cn, disco, proc, tamaño, idioma) AbrirListado(GetType(Listados_Estadisticas_Stock_Agenda_Bonos.Listados_Agenda_Bonos), cn, disco, proc, tamaño, idioma)},
+        {"GraficosVentasEmpleados", AddressOf AbrirGraficosVentasEmpleados}
     }
+
+    ''' <summary>
+    ''' What follows the part's name on the command line. The listings (013) and charts (015) have no
+    ''' window of their own (the listings menu that ran them is missing): here they name the public
+    ''' method to run and its values, e.g. ListadosEstadisticas CrearListadoGastos 2024-01-01 2024-12-31 "".
+    ''' </summary>
+    Public Argumentos As String() = {}
 
     Public Function Main(args As String()) As Integer
         If args.Length = 0 OrElse Not Partes.ContainsKey(args(0)) Then
@@ -28,6 +38,7 @@ Public Module Inicio
         Application.EnableVisualStyles()
         ' As on Windows, an error in an event handler is shown and the program goes on.
         AddHandler Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Argumentos = args.Skip(1).ToArray()
         Application.Run(AbrirParte(args(0)))
         Return 0
     End Function
@@ -45,6 +56,12 @@ Public Module Inicio
         Dim idioma = bd.ConsultaBD_DataTable("SELECT Idioma FROM UltimaConexion")
         Dim letra As String = If(idioma.Rows.Count > 0 AndAlso Not IsDBNull(idioma.Rows(0)(0)), CStr(idioma.Rows(0)(0)), Idiomas.CASTELLANO)
         Return Partes(nombre)(bd._conexion, disco, proc, tamaño, letra)
+    End Function
+
+    ''' <summary>Builds the named part's window as AbrirParte does, with what follows the name (see Argumentos).</summary>
+    Public Function AbrirParte(nombre As String, ParamArray argumentos As String()) As Form
+        Inicio.Argumentos = argumentos
+        Return AbrirParte(nombre)
     End Function
 
     ''' <summary>Creates the data file at ruta from the schema TPV.sql (or the one named) beside the program.</summary>
@@ -72,5 +89,69 @@ Public Module Inicio
         ListasPrecios.A.ce8c856690701f64832462bbc5287cfcc.c010df4054a3440f976116b4e82a67aac = tamaño
         ListasPrecios.A.ce8c856690701f64832462bbc5287cfcc.c1f0f05b2cad43004687908cb6a642499 = idioma
         Return New ListasPrecios.frmAltaTarifa(0)
+    End Function
+
+    ''' <summary>
+    ''' Opens the reports file beside the program for a listing. 029's report window (frmGrafico),
+    ''' which the listings open, reads its table through 029's shared state, set here as 029's menus set it.
+    ''' </summary>
+    Private Function AbrirInformes(cn As OleDbConnection, color As Colorear, tamaño As Redimensionar) As OleDbConnection
+        Dim informes As New OleDbConnection(ConexionBD.ObtenerConexionUtilidades(IO.Path.Combine(Application.StartupPath, "Informes.accdb")))
+        informes.Open()
+        AppShared.AppState.MainConnection = cn
+        AppShared.AppState.SecondaryConnection = informes
+        AppShared.AppState.ColorSettings = color
+        AppShared.AppState.ResizeSettings = tamaño
+        Return informes
+    End Function
+
+    ''' <summary>The area that a listing's wait window covers: a strip across the middle of the screen.</summary>
+    Private Function AreaEspera() As Rectangle
+        Dim pantalla = Screen.PrimaryScreen.WorkingArea
+        Return New Rectangle(pantalla.Left + pantalla.Width \ 4, pantalla.Top + pantalla.Height * 2 \ 5, pantalla.Width \ 2, pantalla.Height \ 5)
+    End Function
+
+    ''' <summary>Builds one of 013's listings (the main and reports connections, the wait area, colours, sizes, language, program type, no migration) and runs it.</summary>
+    Private Function AbrirListado(clase As Type, cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String) As Form
+        Dim color As New Colorear(cn, disco, proc, clase.FullName)
+        Dim area = AreaEspera()
+        Return Listar(Activator.CreateInstance(clase, cn, AbrirInformes(cn, color, tamaño), area.Location, area.Size, color, tamaño, idioma, Application.ProductName, False), cn)
+    End Function
+
+    ''' <summary>Sets the charts' program-wide values (015's DatosGlobales; their temporary tables are in the reports file) and runs a chart.</summary>
+    Private Function AbrirGraficosVentasEmpleados(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String) As Form
+        Dim color As New Colorear(cn, disco, proc, GetType(Graficos.GraficosVentasEmpleados).FullName)
+        Graficos.DatosGlobales.conGlobal = cn
+        Graficos.DatosGlobales.contmp = AbrirInformes(cn, color, tamaño)
+        Graficos.DatosGlobales.MiConfiguracion = color
+        Graficos.DatosGlobales.MiReDimension = tamaño
+        Graficos.DatosGlobales.IdiomaTraduccion = idioma
+        Dim area = AreaEspera()
+        Return Listar(New Graficos.GraficosVentasEmpleados(area.Location, area.Size, idioma, False), cn)
+    End Function
+
+    ''' <summary>
+    ''' Runs the listing's public method that Argumentos names with the values that follow it (dates
+    ''' as yyyy-MM-dd, True or False, numbers, texts; an employee by code, "" for none), as the
+    ''' listings menu did, and hands on the window it leaves open: the report or the no-data notice.
+    ''' </summary>
+    Private Function Listar(listado As Object, cn As OleDbConnection) As Form
+        Dim metodos = listado.GetType().GetMethods().Where(Function(m) m.DeclaringType Is listado.GetType()).ToList()
+        Dim metodo = metodos.FirstOrDefault(Function(m) Argumentos.Length > 0 AndAlso m.Name = Argumentos(0) AndAlso m.GetParameters().Length = Argumentos.Length - 1)
+        If metodo Is Nothing Then Throw New ArgumentException("Give the listing and its values, one of: " & String.Join("; ", metodos.Select(Function(m) m.Name & " " & String.Join(" ", m.GetParameters().Select(Function(p) p.Name)))))
+        metodo.Invoke(listado, metodo.GetParameters().Select(Function(p, i) Valor(Argumentos(i + 1), p.ParameterType, cn)).ToArray())
+        Return Application.OpenForms(Application.OpenForms.Count - 1)
+    End Function
+
+    Private Function Valor(texto As String, tipo As Type, cn As OleDbConnection) As Object
+        If tipo IsNot GetType(Graficos.Empleado) Then Return Convert.ChangeType(texto, tipo, Globalization.CultureInfo.InvariantCulture)
+        If texto = "" Then Return Nothing
+        Using cmd As New OleDbCommand("SELECT nombre, apellidos FROM empleados WHERE codigo = ?", cn)
+            cmd.Parameters.Add(New OleDbParameter("", CLng(texto)))
+            Using dr = cmd.ExecuteReader()
+                dr.Read()
+                Return New Graficos.Empleado With {.nombre = dr("nombre") & "", .apellidos = dr("apellidos") & ""}
+            End Using
+        End Using
     End Function
 End Module

@@ -35,3 +35,56 @@ CREATE TABLE LinStock (IdLinea COUNTER PRIMARY KEY, CodMovimientoT LONG, FechaMo
 CREATE TABLE AVI_Avisos (AVI_Codigo COUNTER PRIMARY KEY, CLC_Codigo LONG, CORC_Codigo LONG, TAVI_Codigo LONG, AVI_Fecha DATETIME, USU_Codigo LONG, AVI_Observaciones MEMO);
 CREATE TABLE GA_ProgramacionInventarioParcial (IdProgramacion COUNTER PRIMARY KEY, Estado TEXT(50), FECHAFIN DATETIME, ASUNNOKEY LONG);
 CREATE TABLE OperariosInventario (IdOperario COUNTER PRIMARY KEY, INVENTARIANDO LONG);
+
+-- 013_ListadosEstadisticasStockAgendaB: what the statistics, appointment and voucher listings
+-- read: the company heading (opciones); appointments, customers, services and their families;
+-- vouchers and their use; invoices (also the auxiliary and the voided ones) with their lines,
+-- payment methods, pending payments and their collection; credit notes; the opening cash,
+-- expenses and withdrawals; products with their suppliers, authors, brands, sizes and colours;
+-- repairs with their workshops. A voucher names the invoice it was sold on.
+ALTER TABLE opciones ADD COLUMN nombre TEXT(255);
+ALTER TABLE opciones ADD COLUMN direccion TEXT(255);
+ALTER TABLE opciones ADD COLUMN CIF TEXT(50);
+ALTER TABLE opciones ADD COLUMN modulofacturas BIT;
+ALTER TABLE empleados ADD COLUMN tienda TEXT(50);
+ALTER TABLE Proveedores ADD COLUMN codigo LONG;
+ALTER TABLE Proveedores ADD COLUMN nombre TEXT(255);
+ALTER TABLE Proveedores ADD COLUMN tienda TEXT(50);
+CREATE TABLE agenda (num_cita COUNTER PRIMARY KEY, empleado LONG, cliente LONG, servicio LONG, fecha DATETIME, hora_inicio DATETIME, motivo TEXT(255), anulado BIT, tienda TEXT(50));
+CREATE TABLE clientes (codigo LONG PRIMARY KEY, nombre TEXT(255), apellidos TEXT(255), ultimavisita DATETIME, tienda TEXT(50));
+CREATE TABLE familias (codigo LONG PRIMARY KEY, nombre TEXT(255));
+CREATE TABLE servicios (codigo LONG PRIMARY KEY, nombre TEXT(255), familia LONG);
+CREATE TABLE cabecera_bonos (numbono LONG PRIMARY KEY, cliente LONG, servicio LONG, familia LONG, fecha_alta DATETIME, fecha_desde DATETIME, fecha_hasta DATETIME, num_sesiones LONG, estado BIT, num_factura LONG, tienda TEXT(50));
+CREATE TABLE detalle_bono (num_bono LONG, fecha_consumo DATETIME, empleado LONG, tienda TEXT(50));
+CREATE TABLE cabecera_factura (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE cabecera_factura_1 (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE cabecera_factura_anulaciones (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE detalle_factura (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE detalle_factura_1 (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE detalle_factura_anulaciones (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE formapago (codigo LONG, nombre TEXT(255), tienda TEXT(50));
+CREATE TABLE cabecera_pago (num_factura LONG, importe DOUBLE, estado LONG, tienda TEXT(50));
+CREATE TABLE detalle_pago (importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+CREATE TABLE cabecera_abono (numero LONG, fechaventa DATETIME, cliente LONG, pago LONG, empleado LONG, num_factura LONG, tienda TEXT(50));
+CREATE TABLE detalle_abono (num_abono LONG, num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipo_venta TEXT(10), NombreEmpleado TEXT(255), codproductotextil TEXT(50), tienda TEXT(50));
+CREATE TABLE caja_inicial (empleado LONG, importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+CREATE TABLE gastos (fecha DATETIME, empleado LONG, motivo TEXT(255), importe DOUBLE, tienda TEXT(50));
+CREATE TABLE retiradas (importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+CREATE TABLE productos (codigo LONG PRIMARY KEY, nombre TEXT(255), codigobarras TEXT(50), codigocliente TEXT(50), isbn TEXT(50), coste DOUBLE, proveedor LONG, autor LONG, marca LONG, familia LONG, eslibro BIT, tienda TEXT(50));
+CREATE TABLE productos_tallacolor (codigo LONG, codproducto LONG, talla TEXT(50), color TEXT(50), coste DOUBLE);
+CREATE TABLE marcas (codigo LONG PRIMARY KEY, nombre TEXT(255), tienda TEXT(50));
+CREATE TABLE autor (codigo LONG PRIMARY KEY, nombre TEXT(255), apellidos TEXT(255), tienda TEXT(50));
+CREATE TABLE Talleres (Codigo LONG PRIMARY KEY, Nombre TEXT(255));
+CREATE TABLE Arreglos (Codigo LONG PRIMARY KEY, Nombre TEXT(255));
+CREATE TABLE Arreglos_Productos (Num_Arreglo LONG, cod_Arreglo LONG, cod_taller LONG, Telefono_recogida TEXT(50), Nom_cliente_recogida TEXT(255));
+
+-- 015_Graficos: the company of the sales charts and the sales they add up per employee, day or
+-- month: tickets (TiquetsT, their headers cabeceraTicket), rectifying tickets (TiquetsE,
+-- CabeceraTicketE) and restaurant tickets (TPVCabecera, TPVTickets).
+CREATE TABLE Empresa (Empresa TEXT(255), Nif TEXT(50));
+CREATE TABLE TiquetsT (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE cabeceraTicket (Ticket LONG);
+CREATE TABLE TiquetsE (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE CabeceraTicketE (Ticket LONG);
+CREATE TABLE TPVCabecera (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE TPVTickets (Ticket LONG);

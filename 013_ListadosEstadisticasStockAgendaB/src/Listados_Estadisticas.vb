@@ -728,6 +728,7 @@ Public Class Listados_Estadisticas
         mCargarDatos.tiendaSel = tiendaSel
         mCargarDatos.desde = desde
         mCargarDatos.hasta = hasta
+        mCargarDatos.list_completo = List_Completo
 
         mThreadCarga = New Thread(AddressOf mCargarDatos.CrearListadoRankingFacturacion)
 

@@ -73,4 +73,14 @@ Public Class frmEspera
 
     End Sub
 
+    ''' <summary>Ends the wait: the name 013's listings call it by.</summary>
+    Public Sub Cerrar()
+        FinishWait()
+    End Sub
+
+    ''' <summary>Ends the wait: the name 015's charts call it by.</summary>
+    Public Sub CloseMe()
+        FinishWait()
+    End Sub
+
 End Class

@@ -66,7 +66,7 @@ Partial Class frmGrafico
 
     End Sub
 
-    Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
+    Public WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
     Friend WithEvents InformesBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents InformesDataSet As Stock.InformesDataSet
     Friend WithEvents InformesTableAdapter As Stock.InformesDataSetTableAdapters.InformesTableAdapter

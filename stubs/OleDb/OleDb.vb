@@ -109,6 +109,20 @@ Namespace Global.System.Data.OleDb
             Return t
         End Function
 
+        ''' <summary>
+        ''' The provider's description that a command builder reads (DataSourceInformation): as with
+        ''' Access, parameters are ? markers with no names, so the builder numbers them.
+        ''' </summary>
+        Public Overrides Function GetSchema(collectionName As String) As DataTable
+            If collectionName <> DbMetaDataCollectionNames.DataSourceInformation Then Return MyBase.GetSchema(collectionName)
+            Dim t As New DataTable(collectionName)
+            t.Columns.Add(DbMetaDataColumnNames.ParameterMarkerFormat, GetType(String))
+            t.Columns.Add(DbMetaDataColumnNames.ParameterNameMaxLength, GetType(Integer))
+            t.Columns.Add(DbMetaDataColumnNames.ParameterNamePattern, GetType(String))
+            t.Rows.Add("?", 0, Nothing)
+            Return t
+        End Function
+
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing AndAlso Interna IsNot Nothing Then Interna.Dispose() : Interna = Nothing
             MyBase.Dispose(disposing)

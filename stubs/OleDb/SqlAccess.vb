@@ -226,4 +226,12 @@ Namespace Global.System.Data.OleDb
             Return If(EsNulo(a(0)), CObj(DBNull.Value), CStr(a(0)).ToUpper())
         End Function
     End Class
+
+    <SqliteFunction(Name:="Hour", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionHour
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), CObj(DBNull.Value), AFecha(a(0)).Hour)
+        End Function
+    End Class
 End Namespace

@@ -7,7 +7,7 @@ Namespace Global.AppShared
 ''' Members of a Module are shared across the whole application. Any form that changes them changes
 ''' them for every other form.
 ''' </summary>
-Module AppState
+Public Module AppState
     '--COMANDOS ABRIR BLOQUEAR MESA
     Public MainConnection, SecondaryConnection As OleDbConnection
 
