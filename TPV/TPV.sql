@@ -40,7 +40,7 @@ CREATE TABLE OperariosInventario (IdOperario COUNTER PRIMARY KEY, INVENTARIANDO 
 -- columns; the rest of a supplier's record), and the customers' codes, from which the supplier
 -- window proposes a new supplier's code.
 CREATE TABLE PROVEEDORES (COD_USUARIO COUNTER PRIMARY KEY, NOM_USUARIO TEXT(255), DOMICILIO TEXT(255), TELEFONO TEXT(50), ID_SECUENCIA LONG, ACTIVO BIT, FAX TEXT(50), COLOR_FAMILIA TEXT(50), CP TEXT(20), POBLACION TEXT(255), PROVINCIA TEXT(255), PAIS TEXT(255), CONTACTO TEXT(255), NIF TEXT(50), EMAIL TEXT(255), URL TEXT(255), FORMA_PAGO TEXT(255), PAGO TEXT(255), IMPUESTO DOUBLE, REC_EQUIVALENCIA DOUBLE, VENCIMIENTO1 LONG, VENCIMIENTO2 LONG, VENCIMIENTO3 LONG, BANCO TEXT(255), CUENTA1 TEXT(10), CUENTA2 TEXT(10), CUENTA3 TEXT(10), CUENTA4 TEXT(20), CUENTA_BANCARIA TEXT(50), TRANSPORTE TEXT(255), DESCUENTO DOUBLE, PORTES TEXT(50), OBSERVACIONES MEMO, FOTO TEXT(255));
-CREATE TABLE Clientes (Codigo LONG, Nombre TEXT(255));
+-- Clientes: see the 013 block (one customers table).
 
 -- 025 Productos: the products (the list's id CodProducto; code, name, section, supplier, family,
 -- tax, prices, second tax, internal code, stock, unit of measure, season, brand, colour, image;
@@ -50,10 +50,10 @@ CREATE TABLE Clientes (Codigo LONG, Nombre TEXT(255));
 -- fiscal identification (CONSECUENCIA) that the writes carry; the books.
 CREATE TABLE Productos (CodProducto COUNTER PRIMARY KEY, Codigo TEXT(50), Nombre TEXT(255), Seccion LONG, Proveedor LONG, Familia LONG, Impuesto LONG, PrecioCompra DOUBLE, PrecioVenta DOUBLE, SegundoImpuesto DOUBLE, CodigoInterno TEXT(50), Stock DOUBLE, StockMinimo DOUBLE, UnidadMedida TEXT(50), Temporada LONG, Marca LONG, Color TEXT(50), Imagen TEXT(255), Baja BIT);
 -- Secciones: see the 029 block.
-CREATE TABLE Familias (Codigo LONG, Nombre TEXT(255));
+-- Familias: see the 013 block.
 CREATE TABLE Impuestos (Codigo LONG, Nombre TEXT(255));
 CREATE TABLE Temporadas (Codigo LONG, Nombre TEXT(255));
-CREATE TABLE Marcas (Codigo LONG, Nombre TEXT(255));
+-- Marcas: see the 013 block.
 CREATE TABLE Tallas (Codigo LONG, Nombre TEXT(50));
 CREATE TABLE DatosIni (CodigoIni LONG, Valor TEXT(255));
 CREATE TABLE CONSECUENCIA (Cod_consecuencia LONG, TipoIdFiscal TEXT(10), NIF TEXT(50));
@@ -73,3 +73,63 @@ CREATE TABLE SERIES_VENTAS (SERIE_VENTAS TEXT(50), NUMERO_VENTAS LONG, FRACCION 
 CREATE TABLE tDiseñoTicket (Linea LONG, Etiqueta TEXT(50), Texto TEXT(255));
 CREATE TABLE ConfiguracionUsuario (TickRegalo BIT, TickTicket BIT, TickFactura BIT, TickFacturaA5 BIT, TickAbono BIT, TickAbonoA4 BIT, TickConsumoBonos BIT, TickConsumoBonosConsul MEMO, VerDll BIT);
 INSERT INTO ConfiguracionUsuario (TickRegalo, TickTicket, TickFactura, TickFacturaA5, TickAbono, TickAbonoA4, TickConsumoBonos, VerDll) VALUES (True, True, True, False, True, False, False, False);
+
+-- 013_ListadosEstadisticasStockAgendaB: what the statistics, appointment and voucher listings
+-- read: the company heading (opciones); appointments, customers, services and their families;
+-- vouchers and their use; invoices (also the auxiliary and the voided ones) with their lines,
+-- payment methods, pending payments and their collection; credit notes; the opening cash,
+-- expenses and withdrawals; products with their suppliers, authors, brands, sizes and colours;
+-- repairs with their workshops. A voucher names the invoice it was sold on.
+ALTER TABLE opciones ADD COLUMN nombre TEXT(255);
+ALTER TABLE opciones ADD COLUMN direccion TEXT(255);
+ALTER TABLE opciones ADD COLUMN CIF TEXT(50);
+ALTER TABLE opciones ADD COLUMN modulofacturas BIT;
+ALTER TABLE empleados ADD COLUMN tienda TEXT(50);
+ALTER TABLE Proveedores ADD COLUMN codigo LONG;
+ALTER TABLE Proveedores ADD COLUMN nombre TEXT(255);
+ALTER TABLE Proveedores ADD COLUMN tienda TEXT(50);
+CREATE TABLE agenda (num_cita COUNTER PRIMARY KEY, empleado LONG, cliente LONG, servicio LONG, fecha DATETIME, hora_inicio DATETIME, motivo TEXT(255), anulado BIT, tienda TEXT(50));
+CREATE TABLE clientes (codigo LONG PRIMARY KEY, nombre TEXT(255), apellidos TEXT(255), ultimavisita DATETIME, tienda TEXT(50));
+CREATE TABLE familias (codigo LONG PRIMARY KEY, nombre TEXT(255));
+CREATE TABLE servicios (codigo LONG PRIMARY KEY, nombre TEXT(255), familia LONG);
+CREATE TABLE cabecera_bonos (numbono LONG PRIMARY KEY, cliente LONG, servicio LONG, familia LONG, fecha_alta DATETIME, fecha_desde DATETIME, fecha_hasta DATETIME, num_sesiones LONG, estado BIT, num_factura LONG, tienda TEXT(50));
+CREATE TABLE detalle_bono (num_bono LONG, fecha_consumo DATETIME, empleado LONG, tienda TEXT(50));
+CREATE TABLE cabecera_factura (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE cabecera_factura_1 (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE cabecera_factura_anulaciones (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE detalle_factura (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE detalle_factura_1 (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE detalle_factura_anulaciones (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE formapago (codigo LONG, nombre TEXT(255), tienda TEXT(50));
+CREATE TABLE cabecera_pago (num_factura LONG, importe DOUBLE, estado LONG, tienda TEXT(50));
+CREATE TABLE detalle_pago (importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+CREATE TABLE cabecera_abono (numero LONG, fechaventa DATETIME, cliente LONG, pago LONG, empleado LONG, num_factura LONG, tienda TEXT(50));
+CREATE TABLE detalle_abono (num_abono LONG, num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipo_venta TEXT(10), NombreEmpleado TEXT(255), codproductotextil TEXT(50), tienda TEXT(50));
+CREATE TABLE caja_inicial (empleado LONG, importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+CREATE TABLE gastos (fecha DATETIME, empleado LONG, motivo TEXT(255), importe DOUBLE, tienda TEXT(50));
+CREATE TABLE retiradas (importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+-- productos is 025's table; the listings' columns are added to it.
+ALTER TABLE productos ADD COLUMN codigobarras TEXT(50);
+ALTER TABLE productos ADD COLUMN codigocliente TEXT(50);
+ALTER TABLE productos ADD COLUMN isbn TEXT(50);
+ALTER TABLE productos ADD COLUMN coste DOUBLE;
+ALTER TABLE productos ADD COLUMN autor LONG;
+ALTER TABLE productos ADD COLUMN eslibro BIT;
+ALTER TABLE productos ADD COLUMN tienda TEXT(50);
+CREATE TABLE productos_tallacolor (codigo LONG, codproducto LONG, talla TEXT(50), color TEXT(50), coste DOUBLE);
+CREATE TABLE marcas (codigo LONG PRIMARY KEY, nombre TEXT(255), tienda TEXT(50));
+CREATE TABLE autor (codigo LONG PRIMARY KEY, nombre TEXT(255), apellidos TEXT(255), tienda TEXT(50));
+CREATE TABLE Talleres (Codigo LONG PRIMARY KEY, Nombre TEXT(255));
+CREATE TABLE Arreglos (Codigo LONG PRIMARY KEY, Nombre TEXT(255));
+CREATE TABLE Arreglos_Productos (Num_Arreglo LONG, cod_Arreglo LONG, cod_taller LONG, Telefono_recogida TEXT(50), Nom_cliente_recogida TEXT(255));
+
+-- 015_Graficos: the company of the sales charts and the sales they add up per employee, day or
+-- month: tickets (TiquetsT, their headers cabeceraTicket), rectifying tickets (TiquetsE,
+-- CabeceraTicketE) and restaurant tickets (TPVCabecera, TPVTickets).
+CREATE TABLE Empresa (Empresa TEXT(255), Nif TEXT(50));
+CREATE TABLE TiquetsT (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE cabeceraTicket (Ticket LONG);
+CREATE TABLE TiquetsE (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE CabeceraTicketE (Ticket LONG);
+CREATE TABLE TPVCabecera (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE TPVTickets (Ticket LONG);
