@@ -12,7 +12,9 @@ Public Module Inicio
         {"AcercaDe", Function(cn, disco, proc, tamaño, idioma) New AcercaDe.frm_Principal(cn, disco, proc, proc, tamaño, idioma)},
         {"AltaTarifa", AddressOf AbrirAltaTarifa},
         {"DiseñoFolio", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frmDiseñoFolio()},
-        {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)}
+        {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)},
+        {"Stock", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipal(cn, disco, proc, tamaño, idioma)},
+        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer
