@@ -14,7 +14,9 @@ Public Module Inicio
         {"DiseñoFolio", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frmDiseñoFolio()},
         {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)},
         {"Stock", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipal(cn, disco, proc, tamaño, idioma)},
-        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)}
+        {"StockTPV", Function(cn, disco, proc, tamaño, idioma) New Stock.frmPrincipalTPV(cn, disco, proc, tamaño, idioma)},
+        {"AltaClientes", Function(cn, disco, proc, tamaño, idioma) New Clientes.frmAltaClientesCaja(cn, disco, proc, tamaño, New Size(800, 600), idioma, 0, "", Point.Empty)},
+        {"Clientes", Function(cn, disco, proc, tamaño, idioma) Clientes.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer

@@ -28,3 +28,8 @@ CREATE TABLE Empleados (idempleado COUNTER PRIMARY KEY, nombre TEXT(100), apelli
 CREATE TABLE AVI_Avisos (AVI_Codigo COUNTER PRIMARY KEY, CLC_Codigo LONG, CORC_Codigo LONG, TAVI_Codigo LONG, AVI_Fecha DATETIME, USU_Codigo LONG, AVI_Observaciones MEMO);
 CREATE TABLE GA_ProgramacionInventarioParcial (IdProgramacion COUNTER PRIMARY KEY, Estado TEXT(50), FECHAFIN DATETIME, ASUNNOKEY LONG);
 CREATE TABLE OperariosInventario (IdOperario COUNTER PRIMARY KEY, INVENTARIANDO LONG);
+
+-- 007_Clientes: the customers (the customers window lists them by Codigo) and the customers'
+-- events, whose highest IDHISTORIAL and Nº comunicación give a new customer's proposed code.
+CREATE TABLE Clientes (Codigo LONG PRIMARY KEY, Nombre TEXT(255), Apellidos TEXT(255));
+CREATE TABLE EventosClientes (IDHISTORIAL LONG, [Nº comunicación] LONG);

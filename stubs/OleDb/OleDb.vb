@@ -524,7 +524,12 @@ Namespace Global.System.Data.OleDb
             SelectCommand = seleccion
         End Sub
 
+        ''' <summary>
+        ''' A select whose SQL the parts hide (blank, or only the values that a hidden text was joined
+        ''' to) fills an empty table, as ConexionBD.ConsultaBD reads it, so the screens that run one open.
+        ''' </summary>
         Public Sub New(textoSeleccion As String, conexion As OleDbConnection)
+            If Not Global.System.Text.RegularExpressions.Regex.IsMatch(textoSeleccion, "^[\s(]*(SELECT|TRANSFORM)\b", Global.System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then textoSeleccion = "SELECT NULL WHERE 1 = 0"
             SelectCommand = New OleDbCommand(textoSeleccion, conexion)
         End Sub
 

@@ -9,6 +9,8 @@ Partial Class frmAltaClientesCaja
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        ' Hidden font sizes and text alignments read as 0, which a font and a ContentAlignment refuse:
+        ' those settings are skipped and the controls keep their defaults.
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAltaClientesCaja))
         Me.frCabecera = New System.Windows.Forms.Panel()
         Me.cmdCancelar = New System.Windows.Forms.Button()
@@ -79,7 +81,7 @@ Partial Class frmAltaClientesCaja
         Me.cmdCancelar.Size = New System.Drawing.Size(IntConstants.GetInt32(144), IntConstants.GetInt32(148))
         Me.cmdCancelar.TabIndex = IntConstants.GetInt32(152)
         Me.cmdCancelar.Text = StringTable.GetString(764)
-        Me.cmdCancelar.TextAlign = IntConstants.GetInt32(156)
+        If IntConstants.GetInt32(156) <> 0 Then Me.cmdCancelar.TextAlign = IntConstants.GetInt32(156)
         Me.cmdCancelar.UseVisualStyleBackColor = IntConstants.GetInt32(160) <> 0
         '
         'cmdAceptar
@@ -94,7 +96,7 @@ Partial Class frmAltaClientesCaja
         Me.cmdAceptar.Size = New System.Drawing.Size(IntConstants.GetInt32(196), IntConstants.GetInt32(200))
         Me.cmdAceptar.TabIndex = IntConstants.GetInt32(204)
         Me.cmdAceptar.Text = StringTable.GetString(835)
-        Me.cmdAceptar.TextAlign = IntConstants.GetInt32(208)
+        If IntConstants.GetInt32(208) <> 0 Then Me.cmdAceptar.TextAlign = IntConstants.GetInt32(208)
         Me.cmdAceptar.UseVisualStyleBackColor = IntConstants.GetInt32(212) <> 0
         '
         'Panel1
@@ -139,7 +141,7 @@ Partial Class frmAltaClientesCaja
         'txtMes
         '
         Me.txtMes.BorderStyle = IntConstants.GetInt32(236)
-        Me.txtMes.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(240), CType(IntConstants.GetInt32(244), System.Drawing.FontStyle), CType(IntConstants.GetInt32(248), System.Drawing.GraphicsUnit), CType(IntConstants.GetInt32(252), Byte))
+        If IntConstants.GetSingle(240) > 0 Then Me.txtMes.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(240), CType(IntConstants.GetInt32(244), System.Drawing.FontStyle), CType(IntConstants.GetInt32(248), System.Drawing.GraphicsUnit), CType(IntConstants.GetInt32(252), Byte))
         Me.txtMes.Location = New System.Drawing.Point(IntConstants.GetInt32(256), IntConstants.GetInt32(260))
         Dim maximoMes As Integer() = IntArrayFactory.CreateArray(IntConstants.GetInt32(264))
         maximoMes(IntConstants.GetInt32(268)) = IntConstants.GetInt32(272)
@@ -157,7 +159,7 @@ Partial Class frmAltaClientesCaja
         'Label1
         '
         Me.Label1.AutoSize = IntConstants.GetInt32(312) <> 0
-        Me.Label1.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(316))
+        If IntConstants.GetSingle(316) > 0 Then Me.Label1.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(316))
         Me.Label1.ForeColor = System.Drawing.Color.Black
         Me.Label1.ImeMode = IntConstants.GetInt32(320)
         Me.Label1.Location = New System.Drawing.Point(IntConstants.GetInt32(324), IntConstants.GetInt32(328))
@@ -169,7 +171,7 @@ Partial Class frmAltaClientesCaja
         'txtDia
         '
         Me.txtDia.BorderStyle = IntConstants.GetInt32(344)
-        Me.txtDia.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(348), CType(IntConstants.GetInt32(352), System.Drawing.FontStyle), CType(IntConstants.GetInt32(356), System.Drawing.GraphicsUnit), CType(IntConstants.GetInt32(360), Byte))
+        If IntConstants.GetSingle(348) > 0 Then Me.txtDia.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(348), CType(IntConstants.GetInt32(352), System.Drawing.FontStyle), CType(IntConstants.GetInt32(356), System.Drawing.GraphicsUnit), CType(IntConstants.GetInt32(360), Byte))
         Me.txtDia.Location = New System.Drawing.Point(IntConstants.GetInt32(364), IntConstants.GetInt32(368))
         Dim maximoDia As Integer() = IntArrayFactory.CreateArray(IntConstants.GetInt32(372))
         maximoDia(IntConstants.GetInt32(376)) = IntConstants.GetInt32(380)
@@ -187,7 +189,7 @@ Partial Class frmAltaClientesCaja
         'txtDescuento
         '
         Me.txtDescuento.BorderStyle = IntConstants.GetInt32(420)
-        Me.txtDescuento.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(424))
+        If IntConstants.GetSingle(424) > 0 Then Me.txtDescuento.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(424))
         Me.txtDescuento.Location = New System.Drawing.Point(IntConstants.GetInt32(428), IntConstants.GetInt32(432))
         Me.txtDescuento.Mask = StringTable.GetString(948)
         Me.txtDescuento.Name = StringTable.GetString(955)
@@ -196,7 +198,7 @@ Partial Class frmAltaClientesCaja
         '
         'cbSexo
         '
-        Me.cbSexo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(448))
+        If IntConstants.GetSingle(448) > 0 Then Me.cbSexo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(448))
         Me.cbSexo.FormattingEnabled = IntConstants.GetInt32(452) <> 0
         Dim elementosSexo As Object() = ObjectArrayFactory.CreateArray(IntConstants.GetInt32(456))
         elementosSexo(IntConstants.GetInt32(460)) = StringTable.GetString(980)
@@ -210,7 +212,7 @@ Partial Class frmAltaClientesCaja
         'txtNIF
         '
         Me.txtNIF.BorderStyle = IntConstants.GetInt32(488)
-        Me.txtNIF.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(492))
+        If IntConstants.GetSingle(492) > 0 Then Me.txtNIF.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(492))
         Me.txtNIF.Location = New System.Drawing.Point(IntConstants.GetInt32(496), IntConstants.GetInt32(500))
         Me.txtNIF.MaxLength = IntConstants.GetInt32(504)
         Me.txtNIF.Name = StringTable.GetString(1017)
@@ -220,7 +222,7 @@ Partial Class frmAltaClientesCaja
         'Label22
         '
         Me.Label22.AutoSize = IntConstants.GetInt32(520) <> 0
-        Me.Label22.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(524))
+        If IntConstants.GetSingle(524) > 0 Then Me.Label22.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(524))
         Me.Label22.ForeColor = System.Drawing.Color.Black
         Me.Label22.ImeMode = IntConstants.GetInt32(528)
         Me.Label22.Location = New System.Drawing.Point(IntConstants.GetInt32(532), IntConstants.GetInt32(536))
@@ -232,7 +234,7 @@ Partial Class frmAltaClientesCaja
         'Label18
         '
         Me.Label18.AutoSize = IntConstants.GetInt32(552) <> 0
-        Me.Label18.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(556))
+        If IntConstants.GetSingle(556) > 0 Then Me.Label18.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(556))
         Me.Label18.ForeColor = System.Drawing.Color.Black
         Me.Label18.ImeMode = IntConstants.GetInt32(560)
         Me.Label18.Location = New System.Drawing.Point(IntConstants.GetInt32(564), IntConstants.GetInt32(568))
@@ -244,7 +246,7 @@ Partial Class frmAltaClientesCaja
         'Label19
         '
         Me.Label19.AutoSize = IntConstants.GetInt32(584) <> 0
-        Me.Label19.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(588))
+        If IntConstants.GetSingle(588) > 0 Then Me.Label19.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(588))
         Me.Label19.ForeColor = System.Drawing.Color.Black
         Me.Label19.ImeMode = IntConstants.GetInt32(592)
         Me.Label19.Location = New System.Drawing.Point(IntConstants.GetInt32(596), IntConstants.GetInt32(600))
@@ -256,7 +258,7 @@ Partial Class frmAltaClientesCaja
         'Label9
         '
         Me.Label9.AutoSize = IntConstants.GetInt32(616) <> 0
-        Me.Label9.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(620))
+        If IntConstants.GetSingle(620) > 0 Then Me.Label9.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(620))
         Me.Label9.ForeColor = System.Drawing.Color.Black
         Me.Label9.ImeMode = IntConstants.GetInt32(624)
         Me.Label9.Location = New System.Drawing.Point(IntConstants.GetInt32(628), IntConstants.GetInt32(632))
@@ -268,7 +270,7 @@ Partial Class frmAltaClientesCaja
         'txtRecomendadoPor
         '
         Me.txtRecomendadoPor.BorderStyle = IntConstants.GetInt32(648)
-        Me.txtRecomendadoPor.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(652))
+        If IntConstants.GetSingle(652) > 0 Then Me.txtRecomendadoPor.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(652))
         Me.txtRecomendadoPor.Location = New System.Drawing.Point(IntConstants.GetInt32(656), IntConstants.GetInt32(660))
         Me.txtRecomendadoPor.MaxLength = IntConstants.GetInt32(664)
         Me.txtRecomendadoPor.Name = StringTable.GetString(1162)
@@ -278,7 +280,7 @@ Partial Class frmAltaClientesCaja
         'Label15
         '
         Me.Label15.AutoSize = IntConstants.GetInt32(680) <> 0
-        Me.Label15.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(684))
+        If IntConstants.GetSingle(684) > 0 Then Me.Label15.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(684))
         Me.Label15.ForeColor = System.Drawing.Color.Black
         Me.Label15.ImeMode = IntConstants.GetInt32(688)
         Me.Label15.Location = New System.Drawing.Point(IntConstants.GetInt32(692), IntConstants.GetInt32(696))
@@ -290,7 +292,7 @@ Partial Class frmAltaClientesCaja
         'txtTlfFijo
         '
         Me.txtTlfFijo.BorderStyle = IntConstants.GetInt32(712)
-        Me.txtTlfFijo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(716))
+        If IntConstants.GetSingle(716) > 0 Then Me.txtTlfFijo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(716))
         Me.txtTlfFijo.Location = New System.Drawing.Point(IntConstants.GetInt32(720), IntConstants.GetInt32(724))
         Me.txtTlfFijo.MaxLength = IntConstants.GetInt32(728)
         Me.txtTlfFijo.Name = StringTable.GetString(1243)
@@ -300,7 +302,7 @@ Partial Class frmAltaClientesCaja
         'Label13
         '
         Me.Label13.AutoSize = IntConstants.GetInt32(744) <> 0
-        Me.Label13.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(748))
+        If IntConstants.GetSingle(748) > 0 Then Me.Label13.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(748))
         Me.Label13.ForeColor = System.Drawing.Color.Black
         Me.Label13.ImeMode = IntConstants.GetInt32(752)
         Me.Label13.Location = New System.Drawing.Point(IntConstants.GetInt32(756), IntConstants.GetInt32(760))
@@ -312,7 +314,7 @@ Partial Class frmAltaClientesCaja
         'txtCP
         '
         Me.txtCP.BorderStyle = IntConstants.GetInt32(776)
-        Me.txtCP.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(780))
+        If IntConstants.GetSingle(780) > 0 Then Me.txtCP.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(780))
         Me.txtCP.Location = New System.Drawing.Point(IntConstants.GetInt32(784), IntConstants.GetInt32(788))
         Me.txtCP.MaxLength = IntConstants.GetInt32(792)
         Me.txtCP.Name = StringTable.GetString(1298)
@@ -322,7 +324,7 @@ Partial Class frmAltaClientesCaja
         'Label14
         '
         Me.Label14.AutoSize = IntConstants.GetInt32(808) <> 0
-        Me.Label14.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(812))
+        If IntConstants.GetSingle(812) > 0 Then Me.Label14.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(812))
         Me.Label14.ForeColor = System.Drawing.Color.Black
         Me.Label14.ImeMode = IntConstants.GetInt32(816)
         Me.Label14.Location = New System.Drawing.Point(IntConstants.GetInt32(820), IntConstants.GetInt32(824))
@@ -334,7 +336,7 @@ Partial Class frmAltaClientesCaja
         'txtProvincia
         '
         Me.txtProvincia.BorderStyle = IntConstants.GetInt32(840)
-        Me.txtProvincia.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(844))
+        If IntConstants.GetSingle(844) > 0 Then Me.txtProvincia.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(844))
         Me.txtProvincia.Location = New System.Drawing.Point(IntConstants.GetInt32(848), IntConstants.GetInt32(852))
         Me.txtProvincia.MaxLength = IntConstants.GetInt32(856)
         Me.txtProvincia.Name = StringTable.GetString(1335)
@@ -344,7 +346,7 @@ Partial Class frmAltaClientesCaja
         'Label11
         '
         Me.Label11.AutoSize = IntConstants.GetInt32(872) <> 0
-        Me.Label11.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(876))
+        If IntConstants.GetSingle(876) > 0 Then Me.Label11.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(876))
         Me.Label11.ForeColor = System.Drawing.Color.Black
         Me.Label11.ImeMode = IntConstants.GetInt32(880)
         Me.Label11.Location = New System.Drawing.Point(IntConstants.GetInt32(884), IntConstants.GetInt32(888))
@@ -356,7 +358,7 @@ Partial Class frmAltaClientesCaja
         'txtPoblacion
         '
         Me.txtPoblacion.BorderStyle = IntConstants.GetInt32(904)
-        Me.txtPoblacion.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(908))
+        If IntConstants.GetSingle(908) > 0 Then Me.txtPoblacion.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(908))
         Me.txtPoblacion.Location = New System.Drawing.Point(IntConstants.GetInt32(912), IntConstants.GetInt32(916))
         Me.txtPoblacion.MaxLength = IntConstants.GetInt32(920)
         Me.txtPoblacion.Name = StringTable.GetString(1394)
@@ -366,7 +368,7 @@ Partial Class frmAltaClientesCaja
         'Label12
         '
         Me.Label12.AutoSize = IntConstants.GetInt32(936) <> 0
-        Me.Label12.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(940))
+        If IntConstants.GetSingle(940) > 0 Then Me.Label12.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(940))
         Me.Label12.ForeColor = System.Drawing.Color.Black
         Me.Label12.ImeMode = IntConstants.GetInt32(944)
         Me.Label12.Location = New System.Drawing.Point(IntConstants.GetInt32(948), IntConstants.GetInt32(952))
@@ -378,7 +380,7 @@ Partial Class frmAltaClientesCaja
         'txtDireccion
         '
         Me.txtDireccion.BorderStyle = IntConstants.GetInt32(968)
-        Me.txtDireccion.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(972))
+        If IntConstants.GetSingle(972) > 0 Then Me.txtDireccion.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(972))
         Me.txtDireccion.Location = New System.Drawing.Point(IntConstants.GetInt32(976), IntConstants.GetInt32(980))
         Me.txtDireccion.MaxLength = IntConstants.GetInt32(984)
         Me.txtDireccion.Name = StringTable.GetString(1453)
@@ -388,7 +390,7 @@ Partial Class frmAltaClientesCaja
         'Label10
         '
         Me.Label10.AutoSize = IntConstants.GetInt32(1000) <> 0
-        Me.Label10.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1004))
+        If IntConstants.GetSingle(1004) > 0 Then Me.Label10.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1004))
         Me.Label10.ForeColor = System.Drawing.Color.Black
         Me.Label10.ImeMode = IntConstants.GetInt32(1008)
         Me.Label10.Location = New System.Drawing.Point(IntConstants.GetInt32(1012), IntConstants.GetInt32(1016))
@@ -400,7 +402,7 @@ Partial Class frmAltaClientesCaja
         'txtEmail
         '
         Me.txtEmail.BorderStyle = IntConstants.GetInt32(1032)
-        Me.txtEmail.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1036))
+        If IntConstants.GetSingle(1036) > 0 Then Me.txtEmail.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1036))
         Me.txtEmail.Location = New System.Drawing.Point(IntConstants.GetInt32(1040), IntConstants.GetInt32(1044))
         Me.txtEmail.MaxLength = IntConstants.GetInt32(1048)
         Me.txtEmail.Name = StringTable.GetString(1512)
@@ -410,7 +412,7 @@ Partial Class frmAltaClientesCaja
         'Label8
         '
         Me.Label8.AutoSize = IntConstants.GetInt32(1064) <> 0
-        Me.Label8.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1068))
+        If IntConstants.GetSingle(1068) > 0 Then Me.Label8.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1068))
         Me.Label8.ForeColor = System.Drawing.Color.Black
         Me.Label8.ImeMode = IntConstants.GetInt32(1072)
         Me.Label8.Location = New System.Drawing.Point(IntConstants.GetInt32(1076), IntConstants.GetInt32(1080))
@@ -422,7 +424,7 @@ Partial Class frmAltaClientesCaja
         'txtTlfMovil
         '
         Me.txtTlfMovil.BorderStyle = IntConstants.GetInt32(1096)
-        Me.txtTlfMovil.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1100))
+        If IntConstants.GetSingle(1100) > 0 Then Me.txtTlfMovil.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1100))
         Me.txtTlfMovil.Location = New System.Drawing.Point(IntConstants.GetInt32(1104), IntConstants.GetInt32(1108))
         Me.txtTlfMovil.MaxLength = IntConstants.GetInt32(1112)
         Me.txtTlfMovil.Name = StringTable.GetString(1553)
@@ -432,7 +434,7 @@ Partial Class frmAltaClientesCaja
         'Label6
         '
         Me.Label6.AutoSize = IntConstants.GetInt32(1128) <> 0
-        Me.Label6.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1132))
+        If IntConstants.GetSingle(1132) > 0 Then Me.Label6.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1132))
         Me.Label6.ForeColor = System.Drawing.Color.Black
         Me.Label6.ImeMode = IntConstants.GetInt32(1136)
         Me.Label6.Location = New System.Drawing.Point(IntConstants.GetInt32(1140), IntConstants.GetInt32(1144))
@@ -444,7 +446,7 @@ Partial Class frmAltaClientesCaja
         'txtapellidos
         '
         Me.txtapellidos.BorderStyle = IntConstants.GetInt32(1160)
-        Me.txtapellidos.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1164))
+        If IntConstants.GetSingle(1164) > 0 Then Me.txtapellidos.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1164))
         Me.txtapellidos.Location = New System.Drawing.Point(IntConstants.GetInt32(1168), IntConstants.GetInt32(1172))
         Me.txtapellidos.MaxLength = IntConstants.GetInt32(1176)
         Me.txtapellidos.Name = StringTable.GetString(1614)
@@ -454,7 +456,7 @@ Partial Class frmAltaClientesCaja
         'txtnombre
         '
         Me.txtnombre.BorderStyle = IntConstants.GetInt32(1192)
-        Me.txtnombre.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1196))
+        If IntConstants.GetSingle(1196) > 0 Then Me.txtnombre.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1196))
         Me.txtnombre.Location = New System.Drawing.Point(IntConstants.GetInt32(1200), IntConstants.GetInt32(1204))
         Me.txtnombre.MaxLength = IntConstants.GetInt32(1208)
         Me.txtnombre.Name = StringTable.GetString(1639)
@@ -464,7 +466,7 @@ Partial Class frmAltaClientesCaja
         'Label2
         '
         Me.Label2.AutoSize = IntConstants.GetInt32(1224) <> 0
-        Me.Label2.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1228))
+        If IntConstants.GetSingle(1228) > 0 Then Me.Label2.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1228))
         Me.Label2.ForeColor = System.Drawing.Color.Black
         Me.Label2.ImeMode = IntConstants.GetInt32(1232)
         Me.Label2.Location = New System.Drawing.Point(IntConstants.GetInt32(1236), IntConstants.GetInt32(1240))
@@ -476,7 +478,7 @@ Partial Class frmAltaClientesCaja
         'txtcodigo
         '
         Me.txtcodigo.BorderStyle = IntConstants.GetInt32(1256)
-        Me.txtcodigo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1260))
+        If IntConstants.GetSingle(1260) > 0 Then Me.txtcodigo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1260))
         Me.txtcodigo.Location = New System.Drawing.Point(IntConstants.GetInt32(1264), IntConstants.GetInt32(1268))
         Me.txtcodigo.MaxLength = IntConstants.GetInt32(1272)
         Me.txtcodigo.Name = StringTable.GetString(1688)
@@ -486,7 +488,7 @@ Partial Class frmAltaClientesCaja
         'Label4
         '
         Me.Label4.AutoSize = IntConstants.GetInt32(1288) <> 0
-        Me.Label4.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1292))
+        If IntConstants.GetSingle(1292) > 0 Then Me.Label4.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1292))
         Me.Label4.ForeColor = System.Drawing.Color.Black
         Me.Label4.ImeMode = IntConstants.GetInt32(1296)
         Me.Label4.Location = New System.Drawing.Point(IntConstants.GetInt32(1300), IntConstants.GetInt32(1304))
@@ -498,7 +500,7 @@ Partial Class frmAltaClientesCaja
         'lblCodigo
         '
         Me.lblCodigo.AutoSize = IntConstants.GetInt32(1320) <> 0
-        Me.lblCodigo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1324))
+        If IntConstants.GetSingle(1324) > 0 Then Me.lblCodigo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1324))
         Me.lblCodigo.ForeColor = System.Drawing.Color.Black
         Me.lblCodigo.ImeMode = IntConstants.GetInt32(1328)
         Me.lblCodigo.Location = New System.Drawing.Point(IntConstants.GetInt32(1332), IntConstants.GetInt32(1336))
@@ -522,7 +524,7 @@ Partial Class frmAltaClientesCaja
         'lblTitulo
         '
         Me.lblTitulo.AutoSize = IntConstants.GetInt32(1384) <> 0
-        Me.lblTitulo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1388), CType(IntConstants.GetInt32(1392), System.Drawing.FontStyle))
+        If IntConstants.GetSingle(1388) > 0 Then Me.lblTitulo.Font = New System.Drawing.Font(StringTable.GetString(863), IntConstants.GetSingle(1388), CType(IntConstants.GetInt32(1392), System.Drawing.FontStyle))
         Me.lblTitulo.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblTitulo.ImeMode = IntConstants.GetInt32(1396)
         Me.lblTitulo.Location = New System.Drawing.Point(IntConstants.GetInt32(1400), IntConstants.GetInt32(1404))

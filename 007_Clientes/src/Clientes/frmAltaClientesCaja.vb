@@ -97,7 +97,8 @@ Public Class frmAltaClientesCaja
         Dim ResolucionActual_Ancho As Double = CDbl(tamaño.Width) / CDbl((Me.Width))
         Dim ResolucionActual_Alto As Double = CDbl(tamaño.Height) / CDbl((Me.Height))
         Dim TipoResolucion As Double = (ResolucionActual_Alto + ResolucionActual_Ancho) / IntConstants.GetDouble(52)
-        ts.CambiarTamañoHijos(Me, ResolucionActual_Ancho, ResolucionActual_Alto, TipoResolucion)
+        ' The designed size is hidden and reads 0: with no size to scale from, the controls keep theirs.
+        If IntConstants.GetInt32(1432) > 0 Then ts.CambiarTamañoHijos(Me, ResolucionActual_Ancho, ResolucionActual_Alto, TipoResolucion)
         Me.Size = tamaño
 
     End Sub
@@ -161,7 +162,8 @@ Public Class frmAltaClientesCaja
         txtEmail.GotFocus, txtEmail.GotFocus, txtTlfMovil.GotFocus, txtTlfFijo.GotFocus, txtProvincia.GotFocus, txtPoblacion.GotFocus, txtDireccion.GotFocus, txtDireccion.GotFocus, _
         txtRecomendadoPor.GotFocus, txtNIF.GotFocus, txtCP.GotFocus
 
-        CallByName(sender, StringTable.GetString(3855), CallType.Let, coloreador.ObtenerColor_Foco)
+        ' The name of the property set is hidden; read as empty, it names none, and nothing is set.
+        If StringTable.GetString(3855) <> "" Then CallByName(sender, StringTable.GetString(3855), CallType.Let, coloreador.ObtenerColor_Foco)
 
     End Sub
     Private Sub txtPrecio_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDescuento.LostFocus, txtnombre.LostFocus, txtcodigo.LostFocus, txtapellidos.LostFocus, _
@@ -169,7 +171,7 @@ Public Class frmAltaClientesCaja
          txtRecomendadoPor.LostFocus, txtNIF.LostFocus, txtCP.LostFocus
 
 
-        CallByName(sender, StringTable.GetString(3855), CallType.Let, coloreador.ObtenercolorTextBox)
+        If StringTable.GetString(3855) <> "" Then CallByName(sender, StringTable.GetString(3855), CallType.Let, coloreador.ObtenercolorTextBox)
 
     End Sub
 

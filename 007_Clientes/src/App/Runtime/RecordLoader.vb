@@ -16,9 +16,9 @@ Namespace App.Runtime
             RegistroConsulta = _cn.ConsultaBD(SQL)
             If RegistroConsulta.Read Then
                 Dim valor As Integer
-                valor = IIf(IsDBNull(RegistroConsulta("IDHISTORIAL")), 0, RegistroConsulta("IDHISTORIAL"))
+                valor = IIf(IsDBNull(RegistroConsulta("NUMERO")), 0, RegistroConsulta("NUMERO"))
                 If valor > 0 Then
-                    idcuaderno = IIf(IsDBNull(Long.Parse(RegistroConsulta("IDHISTORIAL"))), 0, Long.Parse(RegistroConsulta("IDHISTORIAL")) + 1)
+                    idcuaderno = IIf(IsDBNull(Long.Parse(RegistroConsulta("NUMERO"))), 0, Long.Parse(RegistroConsulta("NUMERO")) + 1)
                 Else
                     idcuaderno = 100000
                 End If
@@ -28,7 +28,7 @@ Namespace App.Runtime
 
             RegistroConsulta.Close()
 
-            SQL = "SELECT MAX(Nº comunicación) AS NUMERO FROM EventosClientes"
+            SQL = "SELECT MAX([Nº comunicación]) AS NUMERO FROM EventosClientes"
 
             If LCase(_cn._conexion.ConnectionString).Contains("sqlclient") Or LCase(_cn._conexion.ConnectionString).Contains("mysql") Then
                 SQL = "SELECT MAX(`N COMUNICACION`) AS NUMERO FROM EventosClientes"
