@@ -30,7 +30,9 @@ Public Module Inicio
         {"ConfCajetin", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_ConfCajetin.Instance(cn, disco, proc, tamaño, idioma)},
         {"ListadosEstadisticas", Function(cn, disco, proc, tamaño, idioma) AbrirListado(GetType(Listados_Estadisticas_Stock_Agenda_Bonos.Listados_Estadisticas), cn, disco, proc, tamaño, idioma)},
         {"ListadosAgendaBonos", Function(cn, disco, proc, tamaño, idioma) AbrirListado(GetType(Listados_Estadisticas_Stock_Agenda_Bonos.Listados_Agenda_Bonos), cn, disco, proc, tamaño, idioma)},
-        {"GraficosVentasEmpleados", AddressOf AbrirGraficosVentasEmpleados}
+        {"GraficosVentasEmpleados", AddressOf AbrirGraficosVentasEmpleados},
+        {"AltaClientes", Function(cn, disco, proc, tamaño, idioma) New Clientes.frmAltaClientesCaja(cn, disco, proc, tamaño, New Size(800, 600), idioma, 0, "", Point.Empty)},
+        {"Clientes", Function(cn, disco, proc, tamaño, idioma) Clientes.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     ''' <summary>

@@ -133,3 +133,8 @@ CREATE TABLE TiquetsE (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
 CREATE TABLE CabeceraTicketE (Ticket LONG);
 CREATE TABLE TPVCabecera (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
 CREATE TABLE TPVTickets (Ticket LONG);
+
+-- 007_Clientes: the customers (the customers window lists them by Codigo) and the customers'
+-- events, whose highest IDHISTORIAL and Nº comunicación give a new customer's proposed code.
+-- Clientes: see the 013 block (one customers table).
+CREATE TABLE EventosClientes (IDHISTORIAL LONG, [Nº comunicación] LONG);
