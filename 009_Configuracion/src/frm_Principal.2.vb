@@ -142,6 +142,7 @@ Partial Public Class frm_Principal
         End If
 
         PantallaInicial()
+        CargardatosBalanza()
 
     End Sub
     Sub PantallaInicial()

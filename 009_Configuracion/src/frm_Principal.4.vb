@@ -1,5 +1,7 @@
 Imports Configuracion.Cls_Variables_Globales
 Imports Utilidades.Cls_Cadenas
+Imports System.Data.OleDb
+Imports App
 
 
 Partial Public Class frm_Principal
@@ -70,9 +72,48 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
+    ''' Saves the business data and the options on screen through the queries that
+    ''' MostrarConfiguracion reads them with, each value into the column it is read from (a
+    ''' missing row is added). Returns whether the business data were written.
+    ''' </summary>
+    Private Function guardar_datos() As Boolean
+        Dim si As String = StringDecoder.GetString(16414), no As String = StringDecoder.GetString(20038)
+        Dim logo As String = Replace(CStr(piclogo.Tag) & "", Application.StartupPath & StringDecoder.GetString(16978), "")
+        Dim escritas As Integer = GuardarFila(StringDecoder.GetString(16827), StringDecoder.GetString(16228), txtnombre.Text, StringDecoder.GetString(16872), txtDireccion.Text,
+            StringDecoder.GetString(16891), txtPoblacion.Text, StringDecoder.GetString(16910), txtProvincia.Text, StringDecoder.GetString(16929), txtCP.Text,
+            StringDecoder.GetString(16934), txtCIF.Text, StringDecoder.GetString(16941), txtTelefono.Text, StringDecoder.GetString(16958), txtEmail.Text,
+            StringDecoder.GetString(16969), logo, StringDecoder.GetString(16993), txtNumCopias.Text, StringDecoder.GetString(17029), optFacturas.Checked,
+            StringDecoder.GetString(17046), optAlbaran.Checked, StringDecoder.GetString(17061), optIncluido.Checked, StringDecoder.GetString(17068), chkContraseñas.Checked,
+            StringDecoder.GetString(17099), chkEspDinDep.Checked, StringDecoder.GetString(17116), chkPrivacidad.Checked)
+        GuardarFila(StringDecoder.GetString(17137) & _dataPath & _dataSource & StringDecoder.GetString(6007), StringDecoder.GetString(17248), chkAnimaciones.Checked)
+        GuardarFila(StringDecoder.GetString(17619), StringDecoder.GetString(17736), txtNumFacInicial.Text)
+        GuardarFila(StringDecoder.GetString(17747), StringDecoder.GetString(17736), txtBoletaInicial.Text)
+        GuardarFila(StringDecoder.GetString(17992), StringDecoder.GetString(12557), IIf(chkCajaDiaria.Checked, si, no))
+        GuardarFila(StringDecoder.GetString(18438), StringDecoder.GetString(12557), IIf(chkBloqueoSinStock.Checked, si, no))
+        Return escritas > 0
+    End Function
+
+    ''' <summary>
+    ''' Writes the pairs column, value into the first row that the query reads, or into a new row
+    ''' when it reads none. Returns the rows written.
+    ''' </summary>
+    Private Function GuardarFila(consulta As String, ParamArray camposYValores() As Object) As Integer
+        Using adaptador As New OleDbDataAdapter(consulta, _connection), constructor As New OleDbCommandBuilder(adaptador)
+            Dim tabla As New DataTable()
+            adaptador.Fill(tabla)
+            Dim fila As DataRow = If(tabla.Rows.Count > 0, tabla.Rows(0), tabla.NewRow())
+            For i As Integer = 0 To camposYValores.Length - 2 Step 2
+                fila(CStr(camposYValores(i))) = camposYValores(i + 1)
+            Next
+            If fila.RowState = DataRowState.Detached Then tabla.Rows.Add(fila)
+            Return adaptador.Update(tabla)
+        End Using
+    End Function
+
+    ''' <summary>
     ''' Wired to cmd_Otros, this shows the other-options panel and hides the general one.
     ''' </summary>
-    Private Sub ShowGeneralPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Otros.Click
+    Private Sub ShowGeneralPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Otros.Click, Button1.Click
         fr_Otros.Visible = True
         fr_Generales.Visible = False
     End Sub
@@ -80,7 +121,7 @@ Partial Public Class frm_Principal
     ''' <summary>
     ''' Wired to cmd_Generales, this shows the general panel and hides the other-options one.
     ''' </summary>
-    Private Sub ShowOtherPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Generales.Click
+    Private Sub ShowOtherPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Generales.Click, Button2.Click
         fr_Otros.Visible = False
         fr_Generales.Visible = True
     End Sub

@@ -87,6 +87,19 @@ Partial Class frm_Principal
     End Sub
 
     ''' <summary>
+    ''' Removes the demo data that the program ships with, the rows of the tables that a shop fills
+    ''' first and that the import fills (items, customers and services), and records the removal
+    ''' where HaEliminadoDatosPrueba looks for it, so that the removal button goes.
+    ''' </summary>
+    Private Sub DeleteTestData()
+        For Each tabla As String In {gc_strPRODUCTO, gc_strCLIENTE, gc_strSERVICIO}
+            _dbConnection.Delete_BD_Local(tabla, _languageCode, _isLoaded, "")
+        Next
+        GuardarFila(StringDecoder.GetString(22534))
+        cmdEliminarDatosPrueba.Visible = Not HaEliminadoDatosPrueba()
+    End Sub
+
+    ''' <summary>
     ''' This runs on Shown rather than Load because Focus only takes effect once the form is
     ''' visible.
     ''' </summary>

@@ -45,8 +45,8 @@ Partial Public Class frm_Principal
             check_ean13.Checked = False
         End If
         ' GUARDO-BORRO EN LA BASE DE DATOS
-        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "'BALANZA'")
-        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "'CODBARRA'")
+        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "Codigo='BALANZA'")
+        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "Codigo='CODBARRA'")
         ' The third value is the barcode type (1 = Code 128) and the fourth is the tick state,
         ' e.g. ticking gives ('BALANZA','Balanza',1,1) and unticking gives (…,1,0).
         _dbConnection.Insert_BD_Local("COMUN", "VALUES ('BALANZA','Balanza',1," & IIf(codigocode128, "1", "0") & ")", _languageCode, _isLoaded, "")
@@ -61,8 +61,8 @@ Partial Public Class frm_Principal
         End If
 
         ' GUARDO-BORRO EN LA BASE DE DATOS
-        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "'BALANZA'")
-        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "'CODBARRA'")
+        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "Codigo='BALANZA'")
+        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "Codigo='CODBARRA'")
         ' Type 2 marks EAN-13.
         _dbConnection.Insert_BD_Local("COMUN", "VALUES ('BALANZA','Balanza',2," & IIf(codigoean13, "1", "0") & ")", _languageCode, _isLoaded, "")
 
@@ -102,5 +102,60 @@ Partial Public Class frm_Principal
         Resultado = _dbConnection.GrabacionBD("DELETE FROM COMUN WHERE Codigo='IdentificarCajero'")
         ResultadoUPDATE = _dbConnection.GrabacionBD("INSERT INTO COMUN (Codigo, Descripcion, Valor) VALUES ('IdentificarCajero', 'Identificar Cajero', " & IIf(ChkPedirEmpleado.Checked, "1", "0") & ")")
 
+    End Sub
+
+    ''' <summary>
+    ''' Opens the scale and barcode panel in place of the settings; bt_salir_balanza brings back
+    ''' what this hides.
+    ''' </summary>
+    Private Sub OpenScalePanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cb_balanza.Click
+        fr_balanza.Top = 0
+        fr_balanza.Left = 0
+        fr_botones.Visible = False
+        cmd_Generales.Visible = False
+        cmd_Otros.Visible = False
+        Button1.Visible = False
+        Button2.Visible = False
+        cb_balanza.Visible = False
+        fr_balanza.Visible = True
+    End Sub
+
+    Private Sub OnScaleCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBalanza.CheckedChanged
+        venderConBalanza = chkBalanza.Checked
+    End Sub
+
+    ''' <summary>The second numbering's fields show while it is on, as CargarCheckDobleNumeracion shows them.</summary>
+    Private Sub OnDoubleNumberingCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDobleNumeracion.CheckedChanged
+        Label23.Visible = chkDobleNumeracion.Checked
+        Label26.Visible = chkDobleNumeracion.Checked
+        txtUltBoleta.Visible = chkDobleNumeracion.Checked
+        txtBoletaInicial.Visible = chkDobleNumeracion.Checked
+    End Sub
+
+    ''' <summary>Opens the printing of barcode labels (020).</summary>
+    Private Sub OpenLabels(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdEtiqueta.Click
+        Dim frm As New CodigoBarras.frm_imprimiretiquetas(_connection, _dataPath, _dataSource, _resizer, _configPath)
+        frm.Show()
+    End Sub
+
+    Private Sub OnSqlServerCheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSqlServer.CheckedChanged
+        txtServidorSqlServer.Enabled = chkSqlServer.Checked
+    End Sub
+
+    Private Sub ShowSqlServerHelp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chkSqlServer.MouseMove
+        txtHelp.Text = hlp_SqlServer
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the SQL Server switch in the file that MostrarConfiguracion reads it from: the file
+    ''' holds the server's name while the switch is on and is removed when it is off.
+    ''' </summary>
+    Private Sub SaveSqlServer(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAceptarSqlServer.Click
+        Dim archivo As String = Application.StartupPath & App.StringDecoder.GetString(18584)
+        If chkSqlServer.Checked Then
+            System.IO.File.WriteAllText(archivo, txtServidorSqlServer.Text)
+        ElseIf System.IO.File.Exists(archivo) Then
+            System.IO.File.Delete(archivo)
+        End If
     End Sub
 End Class
