@@ -14,7 +14,13 @@ Public Module Inicio
         {"DiseñoFolio", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frmDiseñoFolio()},
         {"ImprimirEtiquetas", Function(cn, disco, proc, tamaño, idioma) New CodigoBarras.frm_imprimiretiquetas(cn, disco, proc, tamaño, idioma)},
         {"RestaurarCopiaSeguridad", Function(cn, disco, proc, tamaño, idioma) New BaseRestaurarCopiaSeguridad.frm_Principal()},
-        {"Mascotas", Function(cn, disco, proc, tamaño, idioma) Mascotas.frm_Principal.Instance(cn, disco, proc, tamaño, idioma, 0, 0)}
+        {"Mascotas", Function(cn, disco, proc, tamaño, idioma) Mascotas.frm_Principal.Instance(cn, disco, proc, tamaño, idioma, 0, 0)},
+        {"Reimpresion", Function(cn, disco, proc, tamaño, idioma) New Ticket.frmReimpresion(cn, disco, proc, tamaño, idioma)},
+        {"TicketRegalo", Function(cn, disco, proc, tamaño, idioma) New Ticket.frmTicketRegalo()},
+        {"DisTicketOnOff", Function(cn, disco, proc, tamaño, idioma) New Ticket.frm_DisTicketOnOff()},
+        {"DiseñoTicket", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_DiseñoTicket.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Impresoras", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_Impresoras.Instance(cn, disco, proc, tamaño, idioma)},
+        {"ConfCajetin", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_ConfCajetin.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer
