@@ -20,7 +20,9 @@ Public Module Inicio
         {"DisTicketOnOff", Function(cn, disco, proc, tamaño, idioma) New Ticket.frm_DisTicketOnOff()},
         {"DiseñoTicket", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_DiseñoTicket.Instance(cn, disco, proc, tamaño, idioma)},
         {"Impresoras", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_Impresoras.Instance(cn, disco, proc, tamaño, idioma)},
-        {"ConfCajetin", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_ConfCajetin.Instance(cn, disco, proc, tamaño, idioma)}
+        {"ConfCajetin", Function(cn, disco, proc, tamaño, idioma) Ticket.frm_ConfCajetin.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Configuracion", Function(cn, disco, proc, tamaño, idioma) New Configuracion.frm_Principal(cn, disco, proc, tamaño, idioma)},
+        {"Importacion", AddressOf AbrirImportacion}
     }
 
     Public Function Main(args As String()) As Integer
@@ -67,6 +69,15 @@ Public Module Inicio
             Next
         End Using
     End Sub
+
+    ''' <summary>
+    ''' 009's import of items into the program; nothing in the parts opens it, so the start gives it
+    ''' the program's own data file as the file to import from.
+    ''' </summary>
+    Private Function AbrirImportacion(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String) As Form
+        Dim colorear As New Colorear(cn, disco, proc, GetType(Configuracion.frmImportacion).Assembly.GetName.Name & "." & GetType(Configuracion.frmImportacion).ToString)
+        Return New Configuracion.frmImportacion(cn, ConexionBD.RutaBaseDatos(), Configuracion.gc_strPRODUCTO, colorear, tamaño)
+    End Function
 
     ''' <summary>018's price-list window reads the program's state from its class A, which the start sets first; a new tariff has code 0.</summary>
     Private Function AbrirAltaTarifa(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String) As Form

@@ -38,3 +38,20 @@ CREATE TABLE SERIES_VENTAS (SERIE_VENTAS TEXT(50), NUMERO_VENTAS LONG, FRACCION 
 CREATE TABLE tDiseñoTicket (Linea LONG, Etiqueta TEXT(50), Texto TEXT(255));
 CREATE TABLE ConfiguracionUsuario (TickRegalo BIT, TickTicket BIT, TickFactura BIT, TickFacturaA5 BIT, TickAbono BIT, TickAbonoA4 BIT, TickConsumoBonos BIT, TickConsumoBonosConsul MEMO, VerDll BIT);
 INSERT INTO ConfiguracionUsuario (TickRegalo, TickTicket, TickFactura, TickFacturaA5, TickAbono, TickAbonoA4, TickConsumoBonos, VerDll) VALUES (True, True, True, False, True, False, False, False);
+-- 009_Configuracion: the settings rows of the COMUN table (code, description, value; the scale's
+-- barcode row also its tick), the eight background colour schemes ("R,G,B"), each user's chosen
+-- scheme, and the tables that the import fills and the demo-data removal empties.
+CREATE TABLE COMUN (Codigo TEXT(50), Descripcion TEXT(255), Valor LONG, Activo LONG);
+CREATE TABLE colores (id_color LONG PRIMARY KEY, valor_color TEXT(50), comando TEXT(50));
+INSERT INTO colores (id_color, valor_color) VALUES (1, '39,45,74');
+INSERT INTO colores (id_color, valor_color) VALUES (2, '73,79,108');
+INSERT INTO colores (id_color, valor_color) VALUES (3, '210,210,215');
+INSERT INTO colores (id_color, valor_color) VALUES (4, '20,70,110');
+INSERT INTO colores (id_color, valor_color) VALUES (5, '30,95,60');
+INSERT INTO colores (id_color, valor_color) VALUES (6, '110,40,40');
+INSERT INTO colores (id_color, valor_color) VALUES (7, '90,60,120');
+INSERT INTO colores (id_color, valor_color) VALUES (8, '60,60,60');
+CREATE TABLE USUARIO (ID_USUARIO TEXT(255) PRIMARY KEY, COLOR_FONDO TEXT(50));
+CREATE TABLE Productos (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Clientes (Codigo LONG, Nombre TEXT(255));
+CREATE TABLE Servicios (Codigo LONG, Descripcion TEXT(255));

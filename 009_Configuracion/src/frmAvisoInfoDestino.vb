@@ -11,10 +11,10 @@ Public Class frmAvisoInfoDestino
 
     Private Sub cmdSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSalir.Click
         If optEliminar.Checked Then
-            ' Yes means delete the originals; No means keep them.
+            ' Yes means delete the originals; Retry means keep them, and the import numbers on after them.
             Me.DialogResult = Windows.Forms.DialogResult.Yes
         ElseIf optConservar.Checked Then
-            Me.DialogResult = Windows.Forms.DialogResult.No
+            Me.DialogResult = Windows.Forms.DialogResult.Retry
         Else
             ' DialogResult stays None here, so the modal dialog stays open until an option is
             ' picked.

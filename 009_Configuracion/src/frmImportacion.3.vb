@@ -15,7 +15,7 @@ Partial Public Class frmImportacion
         ' -------------------------------
         If IsNothing(_currentButton) = False AndAlso _currentButton.Tag = Nothing Then
             ' Se copia de la columna de los excel y se pega en el botón de destino.
-            _currentButton.Text = _currentButton.Text & ":" & lbOrigen.Text
+            _currentButton.Text = _currentButton.Text & " - " & lbOrigen.Text
 
             'Se guarda en el tag de cada campo el origen, para su posterior tratamiento. El fin de dejar que se vea, es para
             ' que el usuario entienda lo que está pasando con un rastro de su acción.
