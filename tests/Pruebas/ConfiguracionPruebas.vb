@@ -62,7 +62,7 @@ Public Class ConfiguracionPruebas
             Control(Of TextBox)(f, "txtnombre").Text = "Peluquería Ana"
             ' The save and cancel buttons only come up while editing, a flag that the source hides.
             Assert.False(Control(Of Panel)(f, "fm_boton").Visible)
-            ' Saving goes through the hidden query that the business data are read with.
+            ' Saving goes through the hidden query and columns that the business data are read with.
             Assert.IsType(Of ArgumentException)(Falla(f, "cmdAceptar"))
         End Using
     End Sub
@@ -135,7 +135,8 @@ Public Class ConfiguracionPruebas
         bd.GrabacionBD("INSERT INTO Clientes (Codigo, Nombre) VALUES (1, 'Ana')")
         bd.GrabacionBD("INSERT INTO Servicios (Codigo, Descripcion) VALUES (1, 'Corte')")
         Using f = Abrir()
-            Assert.IsType(Of ArgumentException)(Falla(f, "cmdAceptarEliminarDatosPrueba"))
+            ' The removal's mark goes where a hidden query reads it: a table that the stand-in cannot name.
+            Assert.IsType(Of InvalidOperationException)(Falla(f, "cmdAceptarEliminarDatosPrueba"))
             For Each tabla In {"Productos", "Clientes", "Servicios"}
                 Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM " & tabla)))
             Next

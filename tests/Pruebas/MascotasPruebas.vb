@@ -153,17 +153,17 @@ Public Class MascotasPruebas
     End Sub
 
     <Fact>
-    Public Sub LaMascotaNuevaSeDetieneEnLasConsultasOcultas()
+    Public Sub LaMascotaNuevaSeGuardaConElCodigoEscrito()
         Mascota(1, 5, "Toby")
         Using f = Abrir(5, 0)
-            ' The next code's queries are hidden (ResourceStrings): the database gets no SQL.
-            Dim e = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Pulsar(f, "cmdNuevo"))
-            Assert.IsType(Of ArgumentException)(e.InnerException)
+            ' The next code's and the taken code's queries are hidden (ResourceStrings): they read
+            ' no rows, so no code is proposed and the code written is taken as free.
+            Pulsar(f, "cmdNuevo")
             Assert.Equal("", Control(f, "txtnombre").Text)
-            ' Saving it first asks whether the code is taken, through another hidden query.
             Control(f, "txtcodigo").Text = "4"
-            Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Pulsar(f, "cmdAceptar"))
-            Assert.Null(Nombre(4))
+            Control(f, "txtnombre").Text = "Rex"
+            Pulsar(f, "cmdAceptar")
+            Assert.Equal("Rex", Nombre(4))
         End Using
     End Sub
 
