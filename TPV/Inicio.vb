@@ -32,7 +32,9 @@ Public Module Inicio
         {"ListadosAgendaBonos", Function(cn, disco, proc, tamaño, idioma) AbrirListado(GetType(Listados_Estadisticas_Stock_Agenda_Bonos.Listados_Agenda_Bonos), cn, disco, proc, tamaño, idioma)},
         {"GraficosVentasEmpleados", AddressOf AbrirGraficosVentasEmpleados},
         {"AltaClientes", Function(cn, disco, proc, tamaño, idioma) New Clientes.frmAltaClientesCaja(cn, disco, proc, tamaño, New Size(800, 600), idioma, 0, "", Point.Empty)},
-        {"Clientes", Function(cn, disco, proc, tamaño, idioma) Clientes.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)}
+        {"Clientes", Function(cn, disco, proc, tamaño, idioma) Clientes.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Configuracion", Function(cn, disco, proc, tamaño, idioma) New Configuracion.frm_Principal(cn, disco, proc, tamaño, idioma)},
+        {"Importacion", AddressOf AbrirImportacion}
     }
 
     ''' <summary>
@@ -93,6 +95,15 @@ Public Module Inicio
             Next
         End Using
     End Sub
+
+    ''' <summary>
+    ''' 009's import of items into the program; nothing in the parts opens it, so the start gives it
+    ''' the program's own data file as the file to import from.
+    ''' </summary>
+    Private Function AbrirImportacion(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String) As Form
+        Dim colorear As New Colorear(cn, disco, proc, GetType(Configuracion.frmImportacion).Assembly.GetName.Name & "." & GetType(Configuracion.frmImportacion).ToString)
+        Return New Configuracion.frmImportacion(cn, ConexionBD.RutaBaseDatos(), Configuracion.gc_strPRODUCTO, colorear, tamaño)
+    End Function
 
     ''' <summary>018's price-list window reads the program's state from its class A, which the start sets first; a new tariff has code 0.</summary>
     Private Function AbrirAltaTarifa(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String) As Form

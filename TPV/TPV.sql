@@ -138,3 +138,20 @@ CREATE TABLE TPVTickets (Ticket LONG);
 -- events, whose highest IDHISTORIAL and Nº comunicación give a new customer's proposed code.
 -- Clientes: see the 013 block (one customers table).
 CREATE TABLE EventosClientes (IDHISTORIAL LONG, [Nº comunicación] LONG);
+-- 009_Configuracion: the settings rows of the COMUN table (code, description, value; the scale's
+-- barcode row also its tick), the eight background colour schemes ("R,G,B"), each user's chosen
+-- scheme, and the services table, which the import fills and the demo-data removal empties
+-- (as it does the Productos and Clientes tables of the 025 and 026 blocks).
+CREATE TABLE COMUN (Codigo TEXT(50), Descripcion TEXT(255), Valor LONG, Activo LONG);
+CREATE TABLE colores (id_color LONG PRIMARY KEY, valor_color TEXT(50), comando TEXT(50));
+INSERT INTO colores (id_color, valor_color) VALUES (1, '39,45,74');
+INSERT INTO colores (id_color, valor_color) VALUES (2, '73,79,108');
+INSERT INTO colores (id_color, valor_color) VALUES (3, '210,210,215');
+INSERT INTO colores (id_color, valor_color) VALUES (4, '20,70,110');
+INSERT INTO colores (id_color, valor_color) VALUES (5, '30,95,60');
+INSERT INTO colores (id_color, valor_color) VALUES (6, '110,40,40');
+INSERT INTO colores (id_color, valor_color) VALUES (7, '90,60,120');
+INSERT INTO colores (id_color, valor_color) VALUES (8, '60,60,60');
+CREATE TABLE USUARIO (ID_USUARIO TEXT(255) PRIMARY KEY, COLOR_FONDO TEXT(50));
+-- Servicios: see the 013 block; 009's column is added to it.
+ALTER TABLE Servicios ADD COLUMN Descripcion TEXT(255);
