@@ -21,7 +21,13 @@ Public Module Inicio
         {"Productos", Function(cn, disco, proc, tamaño, idioma) Productos.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
         {"ProductoTexTallaColor", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProductoTexTallaColor.Instance(cn, disco, proc, tamaño, idioma)},
         {"ProductoLibro", Function(cn, disco, proc, tamaño, idioma) New Productos.frm_ProductoLibro(cn, disco, proc, tamaño, idioma)},
-        {"ProdElaborado", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProdElaborado.get_Instance(cn, disco, proc, tamaño, idioma)}
+        {"ProdElaborado", Function(cn, disco, proc, tamaño, idioma) Productos.frm_ProdElaborado.get_Instance(cn, disco, proc, tamaño, idioma)},
+        {"EnvioCorreo", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmEnvioCorreo(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
+        {"AltaPlantilla", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmAltaPlantilla(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
+        {"SelPlantilla", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmSelPlantilla(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc, idioma)},
+        {"OpcionesEstadisticas", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmOpcionesEstadisticas(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
+        {"Asistencia", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmPrincipal(cn, disco, proc, tamaño, idioma)},
+        {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)}
     }
 
     Public Function Main(args As String()) As Integer
@@ -39,6 +45,11 @@ Public Module Inicio
 
     ''' <summary>Makes the data file if it is missing, connects, and builds the named part's window.</summary>
     Public Function AbrirParte(nombre As String) As Form
+        ' The windows run without WinForms' SynchronizationContext: Mono's WCF client (027's mail
+        ' credits) may finish its HTTP requests on that context, which the window's thread blocks
+        ' while it waits for the answer, and the call then times out.
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
         Dim ruta = ConexionBD.RutaBaseDatos()
         If Not IO.File.Exists(ruta) Then CrearBaseDatos(ruta)
         Dim informes = IO.Path.Combine(Application.StartupPath, "Informes.accdb")
@@ -50,6 +61,13 @@ Public Module Inicio
         Dim idioma = bd.ConsultaBD_DataTable("SELECT Idioma FROM UltimaConexion")
         Dim letra As String = If(idioma.Rows.Count > 0 AndAlso Not IsDBNull(idioma.Rows(0)(0)), CStr(idioma.Rows(0)(0)), Idiomas.CASTELLANO)
         Return Partes(nombre)(bd._conexion, disco, proc, tamaño, letra)
+    End Function
+
+    ''' <summary>The size stored for the program's windows, for the parts that take it as a width and a height (0, 0 when none is: the windows keep their own).</summary>
+    Private Function Dimensiones(tamaño As Redimensionar) As SizeF
+        Dim ancho, alto As Double
+        tamaño.ObtenerDimensiones(ancho, alto)
+        Return New SizeF(CSng(ancho), CSng(alto))
     End Function
 
     ''' <summary>Creates the data file at ruta from the schema TPV.sql (or the one named) beside the program.</summary>

@@ -58,3 +58,33 @@ CREATE TABLE Tallas (Codigo LONG, Nombre TEXT(50));
 CREATE TABLE DatosIni (CodigoIni LONG, Valor TEXT(255));
 CREATE TABLE CONSECUENCIA (Cod_consecuencia LONG, TipoIdFiscal TEXT(10), NIF TEXT(50));
 CREATE TABLE Libros (CodLibro COUNTER PRIMARY KEY, Isbn TEXT(20), Editorial TEXT(255), Genero TEXT(255), Autor TEXT(255), Lengua TEXT(50), Encuadernacion TEXT(100), NroPaginas LONG, Ubicacion TEXT(255), Sinopsis MEMO);
+
+-- 027 ServicioCorreos (e-mail, reminders, mail statistics) and 002 Asistencia (support requests).
+-- The company (its e-mail is the sender; its phone goes with a support request).
+CREATE TABLE empresa (email_empresa TEXT(255), EMPRESA_TLF TEXT(50));
+-- The account of the mail credits, and the log of the mails sent.
+CREATE TABLE zConfEnvio (SenEmailEndAddr TEXT(255), SenEmailAddress LONG);
+CREATE TABLE MAILS_ENVIOS (EnviosCodigo LONG, EnviosRemite TEXT(255), EnviosDesti MEMO, Enviosmsj TEXT(255), Enviosmsjmail MEMO, EnviosSimpleFech TEXT(20), EnviosSimpleHora TEXT(20), Enviosestado LONG, clicod LONG, tipoenvio TEXT(50));
+-- The counters that the mail windows show.
+CREATE TABLE emails (id LONG, numero_email LONG, numero_envio LONG);
+CREATE TABLE DatosLibres (idempresa TEXT(50), maxCorreos LONG, correosHoy LONG);
+CREATE TABLE TbLimitesImportacion (importaciones LONG, importacionesxplan LONG, cantidadcorreos LONG, cantidadcorreosenviados LONG);
+CREATE TABLE par_programa (per_tit_correo TEXT(255), par_correos_fecha TEXT(50), par_correos_enviados LONG);
+CREATE TABLE programa (nombre TEXT(255), disponibles LONG, max_correos LONG);
+-- Templates and groups of mails.
+CREATE TABLE Plantillas (id COUNTER PRIMARY KEY, Nombre TEXT(255), CreacionFecha DATETIME);
+CREATE TABLE TbEmailsGrupo (nombre TEXT(255), fecha DATETIME);
+-- The mails of the statistics (dates as dd/MM/yyyy text) and the monthly mail traffic.
+CREATE TABLE mailing (fecha_envio TEXT(10), Remitente TEXT(255), Destinatario TEXT(255), Asunto TEXT(255), Mensaje MEMO, Fecha TEXT(10), Hora TEXT(10), Estado TEXT(10), Promocion TEXT(255));
+CREATE TABLE ServicioCorreos_Almacenados_EMails (Trafico TEXT(255), Eq_Num TEXT(50), Ano LONG, Mes LONG);
+-- The daily reminders: which are on and how many days ahead, the runs, and the clients they read.
+CREATE TABLE TB_Maestro_Correos_Recordatorios (RecordatorioCorreo TEXT(50), prestaticaja LONG);
+CREATE TABLE TB_Ejecuciones_Recordtorios (prestaticaja LONG, fecha_ejecucio TEXT(30));
+CREATE TABLE TB_Correos_Recordatorios_Cumple (prestaticaja LONG, estado TEXT(20), dias LONG);
+CREATE TABLE TB_Correos_Recordatorios_Citas (prestaticaja LONG, estado TEXT(20), dias LONG);
+CREATE TABLE TB_Correos_Recordatorios_Bonos (prestaticaja LONG, estado TEXT(20), dias LONG);
+CREATE TABLE TB_Clientes (Codigo LONG, Nombre TEXT(255), Apellido1 TEXT(255), Contacto LONG);
+CREATE TABLE Datos_Personales (Codigo LONG, Nombre TEXT(255), Apellido1 TEXT(255), Dia LONG, mes LONG, email TEXT(255));
+CREATE TABLE Auxiliar_Email (Codigo LONG, email TEXT(255), Tipo TEXT(50));
+CREATE TABLE TB_Gestiones_Llamadas (Codigo_Cliente LONG, email TEXT(255), Fecha_llamada TEXT(30), Fecha_Cita TEXT(30), hora TEXT(10), tipo TEXT(50));
+CREATE TABLE TB_Fichas (Contacto LONG);

@@ -47,13 +47,20 @@ Public Class ConexionBD
         Return Comando(sql).ExecuteReader()
     End Function
 
-    ''' <summary>Runs an insert, update or delete and returns the rows it touched.</summary>
+    ''' <summary>
+    ''' Runs an insert, update or delete and returns the rows it touched. Text that is no SQL
+    ''' statement (the log lines that some callers hand it, such as 027's "Correos disponibles: n")
+    ''' touches nothing and gives 0.
+    ''' </summary>
     Public Function GrabacionBD(sql As String) As Integer
+        If Not Text.RegularExpressions.Regex.IsMatch(sql, "^\s*(INSERT|UPDATE|DELETE|SELECT|CREATE|DROP|ALTER)\b", Text.RegularExpressions.RegexOptions.IgnoreCase) Then Return 0
         Return Comando(sql).ExecuteNonQuery()
     End Function
 
+    ''' <summary>The rows that sql reads. An empty statement (a query that the source hides) reads none.</summary>
     Public Function ConsultaBD_DataTable(sql As String) As DataTable
         Dim tabla As New DataTable()
+        If sql.Trim() = "" Then Return tabla
         Using lector = ConsultaBD(sql)
             tabla.Load(lector)
         End Using
@@ -80,6 +87,7 @@ Public Class ConexionBD
             GrabacionBD("INSERT INTO " & tabla & " " & texto)
             Return
         End If
+        If InsertarPares(tabla, texto) Then Return
         Dim partes = PartirLista(texto)
         If partes.TrueForAll(Function(p) EsAsignacion(p)) Then
             Dim columnas = partes.ConvertAll(Function(p) p.Substring(0, p.IndexOf("="c)).Trim())
@@ -89,6 +97,36 @@ Public Class ConexionBD
             GrabacionBD("INSERT INTO " & tabla & " VALUES (" & texto & ")")
         End If
     End Sub
+
+    ''' <summary>
+    ''' Inserts a list "column,value,column,value" (027's form): each item that names a column of
+    ''' tabla starts a pair, and the items up to the next such name, commas and all, are its value,
+    ''' sent as a parameter. False, with nothing inserted, when the first item names no column.
+    ''' </summary>
+    Private Function InsertarPares(tabla As String, texto As String) As Boolean
+        Dim columnas As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        Using r = Comando("SELECT * FROM " & tabla & " WHERE 1 = 0").ExecuteReader()
+            For i = 0 To r.FieldCount - 1
+                columnas.Add(r.GetName(i))
+            Next
+        End Using
+        Dim items = texto.Split(","c)
+        If Not columnas.Contains(items(0).Trim()) Then Return False
+        Dim pares As New List(Of KeyValuePair(Of String, List(Of String)))
+        For Each item In items
+            If columnas.Contains(item.Trim()) AndAlso (pares.Count = 0 OrElse pares.Last().Value.Count > 0) Then
+                pares.Add(New KeyValuePair(Of String, List(Of String))(item.Trim(), New List(Of String)))
+            Else
+                pares.Last().Value.Add(item)
+            End If
+        Next
+        Dim cmd = Comando("INSERT INTO " & tabla & " (" & String.Join(", ", pares.Select(Function(p) p.Key)) & ") VALUES (" & String.Join(", ", pares.Select(Function(p) "?")) & ")")
+        For Each p In pares
+            cmd.Parameters.Add(New OleDbParameter("", String.Join(",", p.Value)))
+        Next
+        cmd.ExecuteNonQuery()
+        Return True
+    End Function
 
     ''' <summary>
     ''' Updates tabla: campos is a whole UPDATE, or the SET list (pairs split by commas or

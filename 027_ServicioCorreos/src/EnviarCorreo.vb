@@ -48,9 +48,9 @@ Public Class EnviarCorreo
 	Private Shared bloqueo As Object = New Object()
 
 	Public Sub New(bd As Utilidades.ConexionBD, nomRemitente As String, asunto As String, mensaje As String, destinatarios As String, listaAdjuntos As List(Of String), Optional _rutaImagen As String = "", Optional _nom_promocion As String = "Puntual")
-        mailUser = "<SMTP_USER>"
-        mailPassword = "<SMTP_PASSWORD>"
-        smtpServer = "<SMTP_HOST>"
+        mailUser = My.Settings.SmtpUsuario
+        mailPassword = My.Settings.SmtpClave
+        smtpServer = My.Settings.SmtpServidor
         adjuntos = listaAdjuntos
         cuerpoCorreo = mensaje
 		Me.asunto = asunto
@@ -80,7 +80,7 @@ Public Class EnviarCorreo
 	            CargarDatos()
 
 	            Dim binding As New BasicHttpBinding()
-	            Dim endpoint As New EndpointAddress("http://creditos.example/Service1.svc/basic")
+	            Dim endpoint As New EndpointAddress(My.Settings.ServicioCreditos)
 	            Dim channelFactory As New ChannelFactory(Of IService1)(binding, endpoint)
 	            Dim client As IService1 = channelFactory.CreateChannel()
 	            ' When the service reports inactive, codigo keeps the value from an earlier call
@@ -99,8 +99,8 @@ Public Class EnviarCorreo
 					Try
 						SmtpMail.Credentials = New NetworkCredential(mailUser, mailPassword)
 	                    SmtpMail.Host = smtpServer
-	                    SmtpMail.Port = 587
-	                    SmtpMail.EnableSsl = True
+	                    SmtpMail.Port = My.Settings.SmtpPuerto
+	                    SmtpMail.EnableSsl = My.Settings.SmtpSsl
 	                    ' Adding a string accepts several addresses separated by commas; as blind
 	                    ' copies, recipients do not see each other.
 	                    mail.Bcc.Add(destinatarios)
@@ -175,7 +175,7 @@ Public Class EnviarCorreo
 	            CargarDatos()
 
 	            Dim binding As New BasicHttpBinding()
-	            Dim endpoint As New EndpointAddress("http://creditos.example/Service1.svc/basic")
+	            Dim endpoint As New EndpointAddress(My.Settings.ServicioCreditos)
 	            Dim channelFactory As New ChannelFactory(Of IService1)(binding, endpoint)
 	            Dim client As IService1 = channelFactory.CreateChannel()
 	            If client.EstaActivo() Then
@@ -190,8 +190,8 @@ Public Class EnviarCorreo
 					Try
 						SmtpMail.Credentials = New NetworkCredential(mailUser, mailPassword)
 						SmtpMail.Host = smtpServer
-	                    SmtpMail.Port = 587
-	                    SmtpMail.EnableSsl = True
+	                    SmtpMail.Port = My.Settings.SmtpPuerto
+	                    SmtpMail.EnableSsl = My.Settings.SmtpSsl
 	                    mail.Bcc.Add(destinatarios)
 						mail.From = New MailAddress(mailUser, nomRemitente, System.Text.Encoding.UTF8)
 						mail.Subject = asunto
@@ -253,7 +253,7 @@ Public Class EnviarCorreo
                 CargarDatos()
 
                 Dim binding As New BasicHttpBinding()
-                Dim endpoint As New EndpointAddress("http://creditos.example/Service1.svc/basic")
+                Dim endpoint As New EndpointAddress(My.Settings.ServicioCreditos)
                 Dim channelFactory As New ChannelFactory(Of IService1)(binding, endpoint)
                 Dim client As IService1 = channelFactory.CreateChannel()
                 If client.EstaActivo() Then
@@ -268,8 +268,8 @@ Public Class EnviarCorreo
                     Try
                         SmtpMail.Credentials = New NetworkCredential(mailUser, mailPassword)
                         SmtpMail.Host = smtpServer
-                        SmtpMail.Port = 587
-                        SmtpMail.EnableSsl = True
+                        SmtpMail.Port = My.Settings.SmtpPuerto
+                        SmtpMail.EnableSsl = My.Settings.SmtpSsl
                         mail.Bcc.Add(destinatarios)
                         mail.From = New MailAddress(mailUser, nomRemitente, System.Text.Encoding.UTF8)
                         mail.Subject = asunto
@@ -321,6 +321,38 @@ Public Class EnviarCorreo
     End Function
 
 
+    ''' <summary>
+    ''' Sends a support request or a testimonial (002) to the maker's support mailbox, the setting
+    ''' CorreoAsistencia, through the same SMTP account as the other senders, with no credit check,
+    ''' charge or log. Its callers give, where the other senders take the recipients, the header
+    ''' of the message, and in place of the campaign name the caption that goes before the sender
+    ''' (for a request, "the client's phone is" and the phone); header, caption and sender open the
+    ''' body. Returns 0 when the message went out and -1 when it did not.
+    ''' </summary>
+    Public Function EnviarAsistencia() As Integer
+        Try
+            Using mail As New MailMessage(New MailAddress(mailUser, nomRemitente, Encoding.UTF8), New MailAddress(My.Settings.CorreoAsistencia)),
+                  smtp As New SmtpClient(smtpServer, My.Settings.SmtpPuerto)
+                mail.Subject = asunto
+                mail.SubjectEncoding = Encoding.UTF8
+                mail.Body = destinatarios & nom_promocion & nomRemitente & cuerpoCorreo
+                mail.BodyEncoding = Encoding.UTF8
+                mail.IsBodyHtml = True
+                If adjuntos IsNot Nothing Then
+                    For Each archivo As String In adjuntos
+                        mail.Attachments.Add(New Attachment(archivo))
+                    Next
+                End If
+                smtp.Credentials = New NetworkCredential(mailUser, mailPassword)
+                smtp.EnableSsl = My.Settings.SmtpSsl
+                smtp.Send(mail)
+            End Using
+            Return 0
+        Catch ex As Exception
+            Return -1
+        End Try
+    End Function
+
     Public Sub GuardarRegistroCorreos(remitente As String, destinatario As String, asunto As String, mensaje As String, estado As Integer, Optional tipo As String = "Puntual", Optional cliente As Long = -1)
 		' The code comes from a read before the insert; when called from the senders, the shared
 		' lock keeps two inserts from getting the same value.
@@ -343,8 +375,8 @@ Public Class EnviarCorreo
 		campos = String.Concat(campos, "EnviosSimpleHora,", DateTime.Now().ToShortTimeString(), ",")
 		' The stored state is the estadoEnvio field, not the estado argument: -1 from
 		' EnviarSendGrid and 0 from EnviarRecordatorio on success.
-		campos = String.Concat(campos, "Enviosestado,", estadoEnvio, ",")
-		campos = String.Concat(campos, "clicod,", cliente, ",")
+		campos = String.Concat(campos, "Enviosestado,", CStr(estadoEnvio), ",")
+		campos = String.Concat(campos, "clicod,", CStr(cliente), ",")
 		campos = String.Concat(campos, "tipoenvio,", tipo, ",")
         bd.Insert_BD_Local("MAILS_ENVIOS", campos, "", False, "")
     End Sub

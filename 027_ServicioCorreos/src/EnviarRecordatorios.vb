@@ -346,7 +346,7 @@ Public Class EnviarRecordatorios
             Try
                 CargarDatos()
                 Dim b As New BasicHttpBinding
-                Dim ep As New EndpointAddress("https://correos.example/Service1.svc")
+                Dim ep As New EndpointAddress(My.Settings.ServicioCreditos)
                 Dim factory As New ChannelFactory(Of ServicioCorreosWCF.IService1)(b, ep)
                 Dim channel As ServicioCorreosWCF.IService1 = factory.CreateChannel
                 ' numerocorreos is refreshed only when the service reports itself active.
@@ -439,7 +439,7 @@ Public Class EnviarRecordatorios
             Try
                 CargarDatos()
                 Dim b As New BasicHttpBinding
-                Dim ep As New EndpointAddress("https://correos.example/Service1.svc")
+                Dim ep As New EndpointAddress(My.Settings.ServicioCreditos)
                 Dim factory As New ChannelFactory(Of ServicioCorreosWCF.IService1)(b, ep)
                 Dim channel As ServicioCorreosWCF.IService1 = factory.CreateChannel
                 If channel.EstaActivo() Then

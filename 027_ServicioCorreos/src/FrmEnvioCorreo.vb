@@ -93,7 +93,7 @@ Public Class FrmEnvioCorreo
 
             If ValidarCampos(Destinatario) And ValidarCampos(Remitente) And editor.BodyHtml.Length > 0 Then
                 lblEnviado.Visible = True
-                Dim enviar As New EnviarCorreo(conexion, Remitente, Asunto, editor.BodyHtml, Destinatario)
+                Dim enviar As New EnviarCorreo(conexion, Remitente, Asunto, editor.BodyHtml, Destinatario, Nothing)
                 ' estado is Shared, so the send result stays readable from outside this form after
                 ' it closes.
                 estado = enviar.EnviarSendGrid

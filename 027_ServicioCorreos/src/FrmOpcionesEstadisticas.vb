@@ -108,7 +108,7 @@ Public Class FrmOpcionesEstadisticas
         Dim ventana As New FrmFechas(Me.conexion, Me.ancho, Me.alto, Me.disco_num, Me.procesador)
         ' The report opens only when the date dialog returns OK.
         If ventana.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim Estadisticas As New FrmEstadisticas(Me.conexion, Me.ancho, Me.alto, Me.disco_num, Me.procesador, ventana.Fecha_Ini, ventana.Fecha_Fin)
+            Dim Estadisticas As New FrmEstadisticas(Me.conexion, Me.ancho, Me.alto, Me.disco_num, Me.procesador, ventana.Fecha_inicial, ventana.Fecha_Final)
             Estadisticas.Show()
         End If
     End Sub

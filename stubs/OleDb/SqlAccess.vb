@@ -143,7 +143,19 @@ Namespace Global.System.Data.OleDb
             Dim v As Object = a(0)
             Dim d As Date
             If TypeOf v Is String AndAlso Date.TryParseExact(CStr(v), {FormatoFecha, "yyyy-MM-dd"}, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then v = d
+            ' In a date pattern Access reads m as the month, unless it follows an hour or comes before
+            ' seconds (then minutes).
+            If TypeOf v Is Date AndAlso Regex.IsMatch(CStr(a(1)), "^[dmyhs\W]*$") Then Return Microsoft.VisualBasic.Strings.Format(v, Regex.Replace(CStr(a(1)), "(?<!h\W?m*)m(?!m*\W?s)", "M"))
             Return Microsoft.VisualBasic.Strings.Format(v, CStr(a(1)))
+        End Function
+    End Class
+
+    ''' <summary>FormatShort(date): the date as short-date text (what 027's template list shows).</summary>
+    <SqliteFunction(Name:="FormatShort", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FuncionFormatShort
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(a() As Object) As Object
+            Return If(EsNulo(a(0)), CObj(DBNull.Value), AFecha(a(0)).ToShortDateString())
         End Function
     End Class
 
