@@ -116,7 +116,7 @@ Public Class frmPrincipal
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If optConsulta.Checked Or optAveria.Checked Then
-            Panel2.Visible = False
+            Panel2.Visible = True
         End If
     End Sub
 

@@ -71,6 +71,28 @@ Public Class ServicioCorreosPruebas
     End Sub
 
     <Fact>
+    Public Sub LaAsistenciaVaAlBuzonDeSoporteConSuAdjuntoSinCreditos()
+        Dim bd = Base.Nueva()
+        Dim adjunto = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(adjunto, "ana@salon.es")
+        Dim asistencia = Function() New ServicioCorreos.EnviarCorreo(bd, "600112233", "Asistencia técnica TPV 600112233", "<html><body>No imprime</body></html>",
+                                                                     "<p>Tiene un nuevo mensaje de soporte.</p> <p>", New List(Of String) From {adjunto}, "", "EL TELEFONO DEL CLIENTE ES ")
+        Using creditos As New Creditos()
+            Using smtp As New ServidorCorreo()
+                Assert.Equal(0, asistencia().EnviarAsistencia())
+                Dim recibido = smtp.Correos().Single()
+                Assert.Contains("X-RcptTo: asistencia@localhost", recibido)
+                Assert.Contains("Subject: Asistencia técnica TPV 600112233", recibido)
+                Assert.Contains("<p>Tiene un nuevo mensaje de soporte.</p> <p>EL TELEFONO DEL CLIENTE ES 600112233<html><body>No imprime</body></html>", recibido)
+                Assert.Contains(IO.Path.GetFileName(adjunto), recibido)
+                Assert.Contains("ana@salon.es", recibido)
+            End Using
+            Assert.Equal(-1, asistencia().EnviarAsistencia())
+        End Using
+        IO.File.Delete(adjunto)
+    End Sub
+
+    <Fact>
     Public Sub LosRecordatoriosAnotanLaProximaEjecucionYSeParanEnLosSeparadoresOcultos()
         Dim bd = Base.Nueva()
         Dim recordatorios As New ServicioCorreos.EnviarRecordatorios(bd)
@@ -213,8 +235,26 @@ Friend Class ServidorCorreo
     End Function
 
     Private Shared Function Legible(correo As String) As String
-        Dim texto = Text.RegularExpressions.Regex.Replace(correo, "=\?utf-8\?B\?([^?]*)\?=", Function(m) Text.Encoding.UTF8.GetString(Convert.FromBase64String(m.Groups(1).Value)), Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim texto = Text.RegularExpressions.Regex.Replace(correo, "=\?utf-8\?([BQ])\?([^?]*)\?=", AddressOf Palabra, Text.RegularExpressions.RegexOptions.IgnoreCase)
         Return Text.RegularExpressions.Regex.Replace(texto, "(?<=\n\n)(?:[A-Za-z0-9+/=]+\n?)+", Function(m) Text.Encoding.UTF8.GetString(Convert.FromBase64String(m.Value.Replace(vbLf, ""))) & vbLf)
+    End Function
+
+    ''' <summary>An encoded word of a header (RFC 2047), in base64 (B) or quoted-printable (Q).</summary>
+    Private Shared Function Palabra(m As Text.RegularExpressions.Match) As String
+        Dim texto = m.Groups(2).Value
+        If m.Groups(1).Value.ToUpper() = "B" Then Return Text.Encoding.UTF8.GetString(Convert.FromBase64String(texto))
+        Dim bytes As New List(Of Byte)
+        Dim i = 0
+        While i < texto.Length
+            If texto(i) = "="c Then
+                bytes.Add(Convert.ToByte(texto.Substring(i + 1, 2), 16))
+                i += 3
+            Else
+                bytes.Add(CByte(AscW(If(texto(i) = "_"c, " "c, texto(i)))))
+                i += 1
+            End If
+        End While
+        Return Text.Encoding.UTF8.GetString(bytes.ToArray())
     End Function
 
     Public Shared Function PuertoLibre() As Integer
