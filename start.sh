@@ -12,5 +12,11 @@ if [ -z "${DISPLAY:-}" ]; then
   for _ in $(seq 300); do [ -s "$pantalla" ] && break; sleep 0.1; done
   export DISPLAY=":$(cat "$pantalla")"
 fi
+# 027's mail stand-ins, where ServicioCorreos' settings point: Debian's aiosmtpd on 127.0.0.1:2525,
+# keeping the mails it gets in TPV/bin/Debug/Correo (a maildir), and the mail-credits stand-in on
+# 127.0.0.1:8733; each only when its port is free, each stopped when this script ends.
+servir() { "$@" & local p=$!; ( while kill -0 $$ 2>/dev/null; do sleep 1; done; kill $p 2>/dev/null ) & }
+(exec 3<>/dev/tcp/127.0.0.1/2525) 2>/dev/null || servir aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox "$PWD/TPV/bin/Debug/Correo"
+(exec 3<>/dev/tcp/127.0.0.1/8733) 2>/dev/null || servir mono stubs/ServicioCreditos/bin/Debug/ServicioCreditos.exe >/dev/null
 cd TPV/bin/Debug
 MONO_IOMAP=all mono TPV.exe "$@"

@@ -60,7 +60,7 @@ Public Class ConexionBD
     ''' <summary>The rows that sql reads. An empty statement (a query that the source hides) reads none.</summary>
     Public Function ConsultaBD_DataTable(sql As String) As DataTable
         Dim tabla As New DataTable()
-        If sql.Trim() = "" Then Return tabla
+        If String.IsNullOrWhiteSpace(sql) Then Return tabla
         Using lector = ConsultaBD(sql)
             tabla.Load(lector)
         End Using
