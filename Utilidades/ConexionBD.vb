@@ -47,20 +47,13 @@ Public Class ConexionBD
         Return Comando(sql).ExecuteReader()
     End Function
 
-    ''' <summary>
-    ''' Runs an insert, update or delete and returns the rows it touched. Text that is no SQL
-    ''' statement (the log lines that some callers hand it, such as 027's "Correos disponibles: n")
-    ''' touches nothing and gives 0.
-    ''' </summary>
+    ''' <summary>Runs an insert, update or delete and returns the rows it touched.</summary>
     Public Function GrabacionBD(sql As String) As Integer
-        If Not Text.RegularExpressions.Regex.IsMatch(sql, "^\s*(INSERT|UPDATE|DELETE|SELECT|CREATE|DROP|ALTER)\b", Text.RegularExpressions.RegexOptions.IgnoreCase) Then Return 0
         Return Comando(sql).ExecuteNonQuery()
     End Function
 
-    ''' <summary>The rows that sql reads. An empty statement (a query that the source hides) reads none.</summary>
     Public Function ConsultaBD_DataTable(sql As String) As DataTable
         Dim tabla As New DataTable()
-        If String.IsNullOrWhiteSpace(sql) Then Return tabla
         Using lector = ConsultaBD(sql)
             tabla.Load(lector)
         End Using
