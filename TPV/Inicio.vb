@@ -34,7 +34,13 @@ Public Module Inicio
         {"AltaClientes", Function(cn, disco, proc, tamaño, idioma) New Clientes.frmAltaClientesCaja(cn, disco, proc, tamaño, New Size(800, 600), idioma, 0, "", Point.Empty)},
         {"Clientes", Function(cn, disco, proc, tamaño, idioma) Clientes.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
         {"Configuracion", Function(cn, disco, proc, tamaño, idioma) New Configuracion.frm_Principal(cn, disco, proc, tamaño, idioma)},
-        {"Importacion", AddressOf AbrirImportacion}
+        {"Importacion", AddressOf AbrirImportacion},
+        {"EnvioCorreo", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmEnvioCorreo(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
+        {"AltaPlantilla", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmAltaPlantilla(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
+        {"SelPlantilla", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmSelPlantilla(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc, idioma)},
+        {"OpcionesEstadisticas", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmOpcionesEstadisticas(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
+        {"Asistencia", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmPrincipal(cn, disco, proc, tamaño, idioma)},
+        {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)}
     }
 
     ''' <summary>
@@ -60,6 +66,11 @@ Public Module Inicio
 
     ''' <summary>Makes the data file if it is missing, connects, and builds the named part's window.</summary>
     Public Function AbrirParte(nombre As String) As Form
+        ' The windows run without WinForms' SynchronizationContext: Mono's WCF client (027's mail
+        ' credits) may finish its HTTP requests on that context, which the window's thread blocks
+        ' while it waits for the answer, and the call then times out.
+        WindowsFormsSynchronizationContext.AutoInstall = False
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
         Dim ruta = ConexionBD.RutaBaseDatos()
         If Not IO.File.Exists(ruta) Then CrearBaseDatos(ruta)
         Dim informes = IO.Path.Combine(Application.StartupPath, "Informes.accdb")
@@ -77,6 +88,13 @@ Public Module Inicio
     Public Function AbrirParte(nombre As String, ParamArray argumentos As String()) As Form
         Inicio.Argumentos = argumentos
         Return AbrirParte(nombre)
+    End Function
+
+    ''' <summary>The size stored for the program's windows, for the parts that take it as a width and a height (0, 0 when none is: the windows keep their own).</summary>
+    Private Function Dimensiones(tamaño As Redimensionar) As SizeF
+        Dim ancho, alto As Double
+        tamaño.ObtenerDimensiones(ancho, alto)
+        Return New SizeF(CSng(ancho), CSng(alto))
     End Function
 
     ''' <summary>Creates the data file at ruta from the schema TPV.sql (or the one named) beside the program.</summary>
