@@ -34,7 +34,9 @@ Public Module Inicio
         {"AltaClientes", Function(cn, disco, proc, tamaño, idioma) New Clientes.frmAltaClientesCaja(cn, disco, proc, tamaño, New Size(800, 600), idioma, 0, "", Point.Empty)},
         {"Clientes", Function(cn, disco, proc, tamaño, idioma) Clientes.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
         {"Configuracion", Function(cn, disco, proc, tamaño, idioma) New Configuracion.frm_Principal(cn, disco, proc, tamaño, idioma)},
-        {"Importacion", AddressOf AbrirImportacion}
+        {"Importacion", AddressOf AbrirImportacion},
+        {"ConteoCierreCaja", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmPrincipal()},
+        {"CajaInicial", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmCajaInicial(cn, disco, proc, tamaño, idioma, 2)}
     }
 
     ''' <summary>
@@ -64,6 +66,9 @@ Public Module Inicio
         If Not IO.File.Exists(ruta) Then CrearBaseDatos(ruta)
         Dim informes = IO.Path.Combine(Application.StartupPath, "Informes.accdb")
         If Not IO.File.Exists(informes) Then CrearBaseDatos(informes, "Informes.sql")
+        ' 010 (and 028) open the reports file under Datos; it is made from the same schema.
+        Dim informesDatos = IO.Path.Combine(Application.StartupPath, "Datos", "Informes.mdb")
+        If Not IO.File.Exists(informesDatos) Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(informesDatos)) : CrearBaseDatos(informesDatos, "Informes.sql")
         Dim bd = ConexionBD.AbrirConexion()
         Dim proc As String = ""
         Dim disco = New VariablesIniciales().localizarProcesador(proc)

@@ -155,3 +155,48 @@ INSERT INTO colores (id_color, valor_color) VALUES (8, '60,60,60');
 CREATE TABLE USUARIO (ID_USUARIO TEXT(255) PRIMARY KEY, COLOR_FONDO TEXT(50));
 -- Servicios: see the 013 block; 009's column is added to it.
 ALTER TABLE Servicios ADD COLUMN Descripcion TEXT(255);
+
+-- 010 ConteoCierreCaja: the cash count and the till closing. The language setting, the decimals
+-- (a column of Configuracion) and the company (Empresa, by its code Cgemp), the payment types of
+-- the count, the coin and note values (CajaVentasTemp), the opening cash (caja_cod 10), the day's
+-- invoices by payment form, the closings (caja_diaria: code, date, time, counted total, employee,
+-- company) with their coins and who closed, the main company, and the employees with their
+-- passwords (the query qempleados over the employees table).
+CREATE TABLE Configuracion_Idiomas (idiom_cod LONG, idiom_val TEXT(10));
+ALTER TABLE Configuracion ADD COLUMN conf_decim LONG;
+ALTER TABLE Empresa ADD COLUMN Cgemp LONG;
+ALTER TABLE Empresa ADD COLUMN nom_empr TEXT(255);
+CREATE TABLE configuracion_tarjeta_efectivo (ctrend_formaPago TEXT(10));
+CREATE TABLE CajaVentasTemp (Valor DOUBLE, Subida_Bajada LONG, emp_cod LONG, cjd_Valor2 DOUBLE, cjd_Cantidad DOUBLE, fact_fecha DATETIME, con_datos TEXT(1));
+CREATE TABLE configuracionCajaInicial (caja_fecha DATETIME, caja_hora DATETIME, caja_cod LONG, caja_Empleado LONG, caja_precio DOUBLE, emp_cod LONG, con_datos TEXT(1));
+CREATE TABLE Facturas (fact_totalPrimeraForma DOUBLE, fact_totalSegundaForma DOUBLE, ctrend_codigoPrimeraForma LONG, ctrend_codigoSegundaForma LONG, emp_cod LONG, fact_fecha DATETIME, con_datos TEXT(1));
+CREATE TABLE caja_diaria (cjd_codigo LONG, cjd_fecha DATETIME, cjd_hora DATETIME, cjd_total DOUBLE, cjd_empleado LONG, cjd_empresa TEXT(255));
+CREATE TABLE MonedasCierreCaja (emp_cod LONG, codApunte LONG, valor DOUBLE, cantidadTotal DOUBLE, fact_fecha DATETIME, con_datos TEXT(1));
+CREATE TABLE Quien_cierreCaja (emp_cod LONG, codApunte LONG, caja_Empleado LONG, con_datos TEXT(1), fact_fecha DATETIME);
+CREATE TABLE qEmpresaPrincipal (Nombre TEXT(255));
+CREATE VIEW qempleados AS SELECT idempleado AS IdEmpleado, nombre, apellidos AS Descr, imagen AS ImagenCat, color AS ColorCruz, '' AS margenlcd, clave AS PW FROM empleados;
+
+-- 022 Listados_Caja_Ventas_Tpv: what the cash and sales listings read. Till withdrawals, tickets
+-- by payment form, shift and closing, their tax shares, the shifts, the tax rates; the cash
+-- count's refunds and collections; the vouchers, gift cards and credit notes; the accounting
+-- summary's tickets, invoices and customers.
+CREATE TABLE [03_00_Retiradas_de_caja] (Fechoraretirada DATETIME, Turno TEXT(10), IdCierre LONG, prefijo TEXT(10), Usuario TEXT(50), Cajero TEXT(50), idticket LONG, cantidad DOUBLE, Propina DOUBLE, Iva LONG, Cuota DOUBLE, Descuento DOUBLE, neto DOUBLE);
+CREATE TABLE Tickets ([Forma Pago] TEXT(50), Fechaastic DATETIME, fechapago DATETIME, Turno TEXT(10), Turnocobro TEXT(10), IdCierre LONG, prefijo TEXT(10), Usuario TEXT(50), Cajero TEXT(50), Hora DATETIME, idticket LONG, cantidad DOUBLE, Propina DOUBLE, Iva LONG, Cuota DOUBLE);
+CREATE TABLE cuotasiva (idticket LONG, Tipoiva TEXT(50), Total DOUBLE);
+CREATE TABLE Turnos_Mov (Turno LONG, Horaaper TEXT(20), fondocaja DOUBLE, horacierre TEXT(20));
+ALTER TABLE Impuestos ADD COLUMN Valor DOUBLE;
+CREATE TABLE TiketDescTemporada (IdtiketTemporada LONG, FecCac DATETIME, NomTrab TEXT(100), ApeTrab TEXT(100), NumTarj TEXT(50), CantVale DOUBLE, ValeCobrado DOUBLE, VendRea DOUBLE, VendPar DOUBLE, ValEmi DOUBLE, ValCanj DOUBLE, ValRest DOUBLE, ValImpDet DOUBLE, ValEnvDevol DOUBLE, ValFalDevol DOUBLE, Motivo TEXT(255));
+CREATE TABLE TARJETA_REGALO (IdTarjReg LONG, ImporteEntr DOUBLE, GastGestion DOUBLE, ValorTotalEntr DOUBLE, FechaEmision DATETIME, Codigo LONG, Motivo TEXT(255), Nombre TEXT(100), Apelidos TEXT(100), NumTarjeta TEXT(50), importeRecup DOUBLE, Estado TEXT(50));
+CREATE TABLE LIN_FACTURA_CLI (UNIDADES DOUBLE, IMPORTE DOUBLE, IVA DOUBLE, CODARTICULO LONG, NUMSERIE TEXT(50), OBSERVACIONES MEMO, IDTIKET_2 LONG, REFERENCIA_PARTICULAR TEXT(50), FECACTUALIZACION DATETIME, Abonado TEXT(1));
+ALTER TABLE Articulos ADD COLUMN DESCRIPCIO TEXT(255);
+CREATE TABLE CABECERA_FACTURA_CLI (NUMFACTURA LONG, TIPOIVA DOUBLE, NOMFPAGO TEXT(50), NUMABONO LONG, IMPORTE DOUBLE, OBSERVACIONES MEMO, TIPOFACTURA TEXT(1));
+CREATE TABLE IVADEV_FICTICIO_CLI (IdTiket_2 LONG, FECACTUALIZACION DATETIME, Vale TEXT(1));
+CREATE TABLE FPAGO (N_ABONO LONG, FPAGO TEXT(50), FECHA DATETIME);
+CREATE TABLE devoluciones (fecha DATETIME, local LONG, cinterno LONG, fyhoraentrada DATETIME, nombre TEXT(100), total DOUBLE, iva DOUBLE, saldo DOUBLE);
+CREATE TABLE cobros (total DOUBLE, nombre TEXT(100), fecha DATETIME, local LONG, cinterno LONG, tr LONG, pagovale TEXT(100));
+CREATE TABLE cobros_sin_vale (total DOUBLE, fecha DATETIME, local LONG);
+CREATE TABLE cobros_aplazados (total DOUBLE, emision DATETIME);
+CREATE TABLE cobros_deudas (numventa LONG, fecha DATETIME, local LONG, cinterno LONG, nombre TEXT(100), total DOUBLE, saldo DOUBLE);
+CREATE TABLE FaTArtHor (FecFra DATETIME, CodFra LONG, ClienteId LONG);
+CREATE TABLE FaCrApCe (FecFra DATETIME, CodFra LONG, ClienteId LONG);
+CREATE TABLE ClientesVarios (CodCta LONG, CtaVen DOUBLE, TipoIva1 DOUBLE, TipoIva3 DOUBLE, NIF TEXT(20), NombreFiscal TEXT(255), Nombre TEXT(255), Contacto TEXT(255), Cuenta TEXT(50));

@@ -25,7 +25,7 @@ Public Class frmPrincipal
         Me.lanzarPrincipal()
         If LCase(conBD._conexion.ConnectionString).Contains("provider=microsoft.jet.oledb.4.0") Or LCase(conBD._conexion.ConnectionString).Contains("provider=microsoft.ace.oledb.12.0") Then
             esServidorSQL = False
-            formatoFecha = "dd/MM/yyyy"
+            formatoFecha = "MM/dd/yyyy"
         End If
 
     End Sub
@@ -57,7 +57,7 @@ Public Class frmPrincipal
         Me.lanzarPrincipal()
         If LCase(conBD._conexion.ConnectionString).Contains("provider=microsoft.jet.oledb.4.0") Or LCase(conBD._conexion.ConnectionString).Contains("provider=microsoft.ace.oledb.12.0") Then
             esServidorSQL = False
-            formatoFecha = "dd/MM/yyyy"
+            formatoFecha = "MM/dd/yyyy"
         End If
 
     End Sub
@@ -320,7 +320,7 @@ Public Class frmPrincipal
     Sub CargarCajaInicial()
         'Vemos si existe en la fecha de hoy:
         Dim cadenaConsulta As String = "SELECT * FROM configuracionCajaInicial WHERE (caja_fecha = #" & Format(Date.Now, Me.formatoFecha) & _
-        "# and caja_cod = 10 AND emp_cod = " & Me.empresaSel & ")"
+        "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")"
 
         Dim registros As OleDbDataReader = Me.conBD.ConsultaBD(cadenaConsulta)
         If registros.Read Then
@@ -480,7 +480,7 @@ Public Class frmPrincipal
     Private Sub imprimirCierre2(ByVal codApunte As Long)
         Dim posicion As New Point(Me.Left + Me.fr_botones.Left + 2, Me.Top + Me.fr_cabecera.Top + Me.fr_botones.Top + 50)
         Dim tamano As Size = Me.fr_botones.Size
-        Dim listado As New Listados_Caja_Ventas.Listados_Caja(Me.conexionPrincipal, Me.conexionInformes, posicion, tamano, Me.coloreado, Me.redimensionador, Me.idiomaSel, Me.nombreBaseDatos, Me.exportarDatos)
+        Dim listado As New Listados_Caja_Ventas_Tpv.Listados_Caja(Me.conexionPrincipal, Me.conexionInformes, posicion, tamano, Me.coloreado, Me.redimensionador, Me.idiomaSel, Me.nombreBaseDatos, Me.exportarDatos)
         listado.CrearListadoCajaDiariaGeneralFormatoTicket(System.DateTime.Now, System.DateTime.Now, True, dirExportacion, codApunte, Me.empresaSel)
     End Sub
     Sub GuardarCajaInicial(ByVal codigoEmp As Long, ByVal importe As Double)
@@ -490,7 +490,7 @@ Public Class frmPrincipal
             Dim consulta As String = "Update configuracionCajaInicial Set caja_hora = #" & System.DateTime.Now.ToShortTimeString & "#"
             consulta = consulta & ",caja_Empleado = " & codigoEmp & ""
             consulta = consulta & ",caja_precio = " & importe & ""
-            Me.conBD.Update_BD_Local("configuracionCajaInicial", consulta, Me.dirExportacion, Me.exportarDatos, "WHERE (caja_fecha = #" & Date.Now.Date & "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")")
+            Me.conBD.Update_BD_Local("configuracionCajaInicial", consulta, Me.dirExportacion, Me.exportarDatos, "WHERE (caja_fecha = #" & Date.Now.Date & "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")", False, "", "", "", 0)
 
         Else
             Dim consulta As String = "INSERT INTO configuracionCajaInicial (caja_fecha, caja_hora, caja_cod, caja_Empleado, caja_precio, emp_cod) VALUES (#" & Date.Now.Date & "#"
@@ -565,18 +565,18 @@ Public Class frmPrincipal
         cadena = cadena + "'" + Me.empresaSel + "')"
         Me.conBD.Insert_BD_Local("caja_diaria", cadena, Me.dirExportacion, Me.exportarDatos, "")
 
-        Me.conBD.GrabacionBD("DELETE FROM MonedasCierreCaja WHERE codApunte = " & ind & " AND emp_cod = " & Me.empresaSel & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
+        Me.conBD.GrabacionBD("DELETE FROM MonedasCierreCaja WHERE codApunte = " & ind & " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
 
         'QUIEN:
-        Dim totalCajas As Integer = Me.conBD.GrabacionBD("DELETE FROM Quien_cierreCaja WHERE codApunte = " & ind & " AND emp_cod = " & Me.empresaSel & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
+        Dim totalCajas As Integer = Me.conBD.GrabacionBD("DELETE FROM Quien_cierreCaja WHERE codApunte = " & ind & " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
 
         'Ahora copiamos en la caja los datos de la CajaVentasTemp
-        Me.conBD.GrabacionBD("INSERT INTO MonedasCierreCaja SELECT emp_cod, " & ind & " as codApunte, cjd_Valor2 as valor, cjd_Cantidad as cantidadTotal FROM CajaVentasTemp WHERE emp_cod = " & Me.empresaSel & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
+        Me.conBD.GrabacionBD("INSERT INTO MonedasCierreCaja SELECT emp_cod, " & ind & " as codApunte, cjd_Valor2 as valor, cjd_Cantidad as cantidadTotal FROM CajaVentasTemp WHERE emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
 
         'QUIEN
-        Dim totalQuien As Integer = Me.conBD.GrabacionBD("INSERT INTO Quien_cierreCaja SELECT emp_cod, " & ind & " as codApunte, caja_Empleado, con_datos FROM configuracionCajaInicial WHERE emp_cod = " & Me.empresaSel & " AND caja_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
+        Dim totalQuien As Integer = Me.conBD.GrabacionBD("INSERT INTO Quien_cierreCaja SELECT emp_cod, " & ind & " as codApunte, caja_Empleado, con_datos FROM configuracionCajaInicial WHERE emp_cod = " & Me.discoProcesador & " AND caja_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
         'Insertamos la caja inicial:
-        Me.conBD.GrabacionBD("INSERT INTO MonedasCierreCaja SELECT emp_cod, " & ind & " as codApunte, 2 as valor, caja_Precio as cantidadTotal FROM configuracionCajaInicial WHERE emp_cod = " & Me.empresaSel & " AND caja_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
+        Me.conBD.GrabacionBD("INSERT INTO MonedasCierreCaja SELECT emp_cod, " & ind & " as codApunte, 2 as valor, caja_Precio as cantidadTotal FROM configuracionCajaInicial WHERE emp_cod = " & Me.discoProcesador & " AND caja_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
         Return ind
     End Function
 

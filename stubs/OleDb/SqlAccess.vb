@@ -71,7 +71,7 @@ Namespace Global.System.Data.OleDb
                 End If
             End While
             volcar()
-            Dim res = sb.ToString()
+            Dim res = ColumnasInsertSelect(sb.ToString())
             Dim top = Regex.Match(res, "^\s*SELECT\s+(DISTINCT\s+)?TOP\s+(\d+)\s", RegexOptions.IgnoreCase)
             If top.Success Then
                 res = res.Remove(top.Groups(2).Index - 4, top.Groups(2).Length + 5).TrimEnd().TrimEnd(";"c) & " LIMIT " & top.Groups(2).Value
@@ -87,7 +87,59 @@ Namespace Global.System.Data.OleDb
             t = Regex.Replace(t, "\bDELETE\s+\*\s+FROM\b", "DELETE FROM", RegexOptions.IgnoreCase)
             t = Regex.Replace(t, "\bCOUNTER\b(\s+PRIMARY\s+KEY)?", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
             t = Regex.Replace(t, "\b(Left|Right)\s*\(", "Acc$1(", RegexOptions.IgnoreCase)
+            ' Access takes table names that begin with digits (03_00_Retiradas_de_caja) unbracketed.
+            t = Regex.Replace(t, "(?<![\w.])(\d+_\w*)", "[$1]")
             Return t
+        End Function
+
+        ''' <summary>
+        ''' INSERT INTO t SELECT … with no column list: Access fills the columns named as the
+        ''' selected items (by alias or column name), SQLite fills them in order; the names are
+        ''' given to SQLite. Left as it is when an item is * or an expression with no alias.
+        ''' </summary>
+        Private Function ColumnasInsertSelect(sql As String) As String
+            Dim m = Regex.Match(sql, "^\s*INSERT\s+INTO\s+(\[[^\]]+\]|\w+)\s+SELECT\s+(DISTINCT\s+)?", RegexOptions.IgnoreCase)
+            If Not m.Success Then Return sql
+            Dim nombres As New List(Of String)
+            Dim actual As New StringBuilder()
+            Dim nivel As Integer = 0
+            Dim i As Integer = m.Length
+            While i < sql.Length
+                Dim c As Char = sql(i)
+                If c = "'"c Then
+                    Dim fin = sql.IndexOf("'"c, i + 1)
+                    While fin >= 0 AndAlso fin + 1 < sql.Length AndAlso sql(fin + 1) = "'"c
+                        fin = sql.IndexOf("'"c, fin + 2)
+                    End While
+                    If fin < 0 Then Return sql
+                    actual.Append(sql, i, fin - i + 1)
+                    i = fin + 1
+                    Continue While
+                End If
+                If c = "("c Then nivel += 1
+                If c = ")"c Then nivel -= 1
+                Dim finLista = nivel = 0 AndAlso Regex.IsMatch(sql.Substring(i), "^\s+FROM\s", RegexOptions.IgnoreCase)
+                If nivel = 0 AndAlso c = ","c OrElse finLista Then
+                    nombres.Add(NombreColumna(actual.ToString()))
+                    actual.Clear()
+                    If finLista Then Exit While
+                Else
+                    actual.Append(c)
+                End If
+                i += 1
+            End While
+            If nombres.Count = 0 OrElse nombres.Contains(Nothing) Then Return sql
+            Dim finTabla = m.Groups(1).Index + m.Groups(1).Length
+            Return sql.Substring(0, finTabla) & " (" & String.Join(", ", nombres) & ")" & sql.Substring(finTabla)
+        End Function
+
+        ''' <summary>The column a selected item fills: its alias, or the column it reads; Nothing for * or an unnamed expression.</summary>
+        Private Function NombreColumna(item As String) As String
+            Dim conAlias = Regex.Match(item, "\s+AS\s+(\[[^\]]+\]|\w+)\s*$", RegexOptions.IgnoreCase)
+            If conAlias.Success Then Return conAlias.Groups(1).Value
+            Dim columna = Regex.Match(item.Trim(), "^(?:(?:\[[^\]]+\]|\w+)\.)?(\[[^\]]+\]|[A-Za-z_]\w*)$")
+            If columna.Success Then Return columna.Groups(1).Value
+            Return Nothing
         End Function
 
         Friend Sub RegistrarFunciones()
