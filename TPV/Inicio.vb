@@ -40,7 +40,9 @@ Public Module Inicio
         {"SelPlantilla", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmSelPlantilla(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc, idioma)},
         {"OpcionesEstadisticas", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmOpcionesEstadisticas(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
         {"Asistencia", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmPrincipal(cn, disco, proc, tamaño, idioma)},
-        {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)}
+        {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)},
+        {"ConteoCierreCaja", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmPrincipal()},
+        {"CajaInicial", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmCajaInicial(cn, disco, proc, tamaño, idioma, 2)}
     }
 
     ''' <summary>
@@ -75,6 +77,9 @@ Public Module Inicio
         If Not IO.File.Exists(ruta) Then CrearBaseDatos(ruta)
         Dim informes = IO.Path.Combine(Application.StartupPath, "Informes.accdb")
         If Not IO.File.Exists(informes) Then CrearBaseDatos(informes, "Informes.sql")
+        ' 010 (and 028) open the reports file under Datos; it is made from the same schema.
+        Dim informesDatos = IO.Path.Combine(Application.StartupPath, "Datos", "Informes.mdb")
+        If Not IO.File.Exists(informesDatos) Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(informesDatos)) : CrearBaseDatos(informesDatos, "Informes.sql")
         Dim bd = ConexionBD.AbrirConexion()
         Dim proc As String = ""
         Dim disco = New VariablesIniciales().localizarProcesador(proc)
