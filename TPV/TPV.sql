@@ -73,3 +73,34 @@ CREATE TABLE SERIES_VENTAS (SERIE_VENTAS TEXT(50), NUMERO_VENTAS LONG, FRACCION 
 CREATE TABLE tDiseñoTicket (Linea LONG, Etiqueta TEXT(50), Texto TEXT(255));
 CREATE TABLE ConfiguracionUsuario (TickRegalo BIT, TickTicket BIT, TickFactura BIT, TickFacturaA5 BIT, TickAbono BIT, TickAbonoA4 BIT, TickConsumoBonos BIT, TickConsumoBonosConsul MEMO, VerDll BIT);
 INSERT INTO ConfiguracionUsuario (TickRegalo, TickTicket, TickFactura, TickFacturaA5, TickAbono, TickAbonoA4, TickConsumoBonos, VerDll) VALUES (True, True, True, False, True, False, False, False);
+-- 011_FichaTecnica: a customer's technical sheet. The colours of the sheet per branch
+-- (Delegaciones, joined to the machine's row of Productos), the migration device (Dispositivos),
+-- the customer (cliente, the customers of Clientes), the choices of the characteristics combos,
+-- the characteristics (codigo numbers them: obtenerCodigo gives MAX(codigo)+1 as the next ID),
+-- the moldings (columns in the order the grid reads them), the colour works (Col, the 12 values
+-- GrabarColor writes in order), the products a colour work is looked up in (Producto, the
+-- articles of the product search), the notes (tbl_ObservacionesTrabajos, kept in chunks of 500;
+-- TablaObsClientes lists them with the employee's name), the employees of the note's signature
+-- (EMPLEADO, the employees of empleados with their caller number and post) and the setting of
+-- their colours (COLORES, one row).
+CREATE TABLE Delegaciones (Delegacion LONG, ColorFicha TEXT(50), NumAutomaticoTecnico LONG, ColorDiseño TEXT(50), ColorBase TEXT(50));
+ALTER TABLE Productos ADD COLUMN Delegacion LONG;
+ALTER TABLE Productos ADD COLUMN Producto TEXT(255);
+CREATE TABLE Dispositivos (Dispositivo TEXT(255));
+CREATE VIEW cliente AS SELECT Codigo AS id_cliente, Nombre AS Nom_cliente, '' AS cognomsClient FROM Clientes;
+CREATE TABLE TC_TexturaColor (Textura TEXT(255), Eliminado BIT);
+CREATE TABLE TC_CaracTec (caracteristica TEXT(255), Eliminado BIT);
+CREATE TABLE TC_Patologia (Patologia TEXT(255), Eliminado BIT);
+CREATE TABLE TC_Color (Color TEXT(255), Eliminado BIT);
+CREATE TABLE TC_Caracteristica (codigo COUNTER PRIMARY KEY, ID LONG, ID_Cliente LONG, Textura TEXT(255), Caracteristica TEXT(255), Patologia TEXT(255), Color TEXT(255), Fecha TEXT(50), eliminado LONG);
+CREATE TABLE MOLDEADOS (CODIGO LONG, FICHAS_TECNICAS LONG, ZONA LONG, TIPO_DE_MOLDE TEXT(255), TIEMPO_DE_EXPOSICION_S TEXT(50), CON_CALOR BIT, TIEMPO_DE_CALOR TEXT(50), TIPO_DE_CALOR TEXT(255), COLORES_PRODUCTO LONG, OBSERVACIONES MEMO, FECHA_ALTA TEXT(50));
+CREATE TABLE Col (codigo LONG, FICHAS_TECNICAS LONG, PRODUCTO TEXT(255), CANTIDAD TEXT(50), RAIZ TEXT(255), MEDIO TEXT(255), PUNTAS TEXT(255), TIEMPO_CALOR TEXT(50), TIPO_CALOR TEXT(255), OBSERVACIONES MEMO, CodigoEmpleado LONG, FECHA TEXT(50));
+CREATE VIEW Producto AS SELECT CodArticulo AS Codigo, Descripcion AS TextoVariable FROM Articulos;
+ALTER TABLE empleados ADD COLUMN n_llamador LONG;
+ALTER TABLE empleados ADD COLUMN tipo_puesto TEXT(50);
+ALTER TABLE empleados ADD COLUMN nombre_puesto TEXT(255);
+CREATE VIEW EMPLEADO AS SELECT * FROM empleados;
+CREATE TABLE COLORES (we BIT, too BIT);
+INSERT INTO COLORES (we, too) VALUES (True, True);
+CREATE TABLE tbl_ObservacionesTrabajos (CodigoCliente LONG, Fecha DATETIME, CodigoEmpleado TEXT(50), observaciones MEMO, Zona LONG, NumeroObservacion LONG);
+CREATE VIEW TablaObsClientes AS SELECT CodigoCliente AS idObsCliente, observaciones AS observacionObsCliente, Fecha AS fechaentradaObsCliente, CodigoEmpleado AS idEmpleadoObsCliente, NULL AS nombreEmpresa, (SELECT nombre FROM EMPLEADO WHERE n_llamador = CodigoEmpleado) AS nombreEmpleado FROM tbl_ObservacionesTrabajos;

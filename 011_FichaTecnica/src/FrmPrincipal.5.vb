@@ -32,7 +32,7 @@ Partial Public Class frmPrincipal
 
             End With
             GrabarColor()
-            ActualizarDatosRalladoMuestra()
+            CargarTrabajosColor()
             LimpiarCampos()
         End If
     End Sub
@@ -43,7 +43,7 @@ Partial Public Class frmPrincipal
 
         Dim observacionGrid As String
         observacionGrid = txtObservacionesColor.Text
-        observacionGrid = observacionGrid.Replace("", "")
+        observacionGrid = Replace(observacionGrid, "", "")
 
         Dim Cadsql As String = ""
         Cadsql = Cadsql & "VALUES (" & codigo & ""
@@ -58,7 +58,7 @@ Partial Public Class frmPrincipal
         Cadsql = Cadsql & ",'" & Replace(observacionGrid, "'", "''") & "'"
 
         Cadsql = Cadsql & "," & IdUsuario & ""
-        Cadsql = Cadsql & ",'" & Date.Now.ToShortDateString & "'"
+        Cadsql = Cadsql & ",'" & Date.Now.ToShortDateString & "')"
 
         cn.Insert_BD_Local("Col", Cadsql, Usuario, sincronizado, "")
 
@@ -103,7 +103,7 @@ Partial Public Class frmPrincipal
             txtTipoCalorColor.Text = row.Cells("TIPO_CALOR_Col").Value
 
             observacionGrid = row.Cells("OBSERVACIONES_Col").Value
-            observacionGrid = observacionGrid.Replace("", "")
+            observacionGrid = Replace(observacionGrid, "", "")
 
             txtObservacionesColor.Text = observacionGrid
 
@@ -112,13 +112,13 @@ Partial Public Class frmPrincipal
 
             cmdEliminarColor.Visible = True
             cmdEliminarColor.Tag = e.RowIndex
-            nIdVersa = row.Cells(0).Value
+            nIdVersa = row.Cells(4).Value
         End If
     End Sub
 
     Private Sub butEliminarColor_Click(sender As Object, e As EventArgs) Handles cmdEliminarColor.Click
         If cmdEliminarColor.Tag > -1 Then
-            cn.Delete_BD_Local("Col", Usuario, sincronizado, "ID_RALLADORc=" & nId_Fila_Color)
+            cn.Delete_BD_Local("Col", Usuario, sincronizado, "codigo=" & nId_Fila_Color)
             gridColor.Rows.RemoveAt(cmdEliminarColor.Tag)
             cmdEliminarColor.Tag = -1
             LimpiarCampos()
@@ -141,15 +141,15 @@ Partial Public Class frmPrincipal
         If oClienteSelecionado <> "" Then
             Dim sCodCliente As String
             Dim sDesCliente As String
-            sCodCliente = Split(oClienteSelecionado, ".")(0)
-            sDesCliente = Split(oClienteSelecionado, ".")(2)
+            sCodCliente = Split(oClienteSelecionado, ",")(0)
+            sDesCliente = Split(oClienteSelecionado, ",")(1)
 
             MuestraDatosProducto(sCodCliente)
         End If
     End Sub
 
     Private Sub MuestraDatosProducto(sCodProducto As String)
-        Dim jdrArticulo As System.Data.DataTableReader = cn.ConsultaBD_DataTableReader("Select TextoVariable from Producto where Codigo='" + Replace(sCodProducto, "'", "''"))
+        Dim jdrArticulo As System.Data.DataTableReader = cn.ConsultaBD_DataTableReader("Select TextoVariable from Producto where Codigo='" + Replace(sCodProducto, "'", "''") + "'")
 
         If jdrArticulo.Read() Then
             txtProducto.Text = jdrArticulo("TextoVariable")

@@ -106,7 +106,7 @@ Partial Public Class frmPrincipal
 
 #Region "Pantalla Principal"
 
-    Private Sub Terminar(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Terminar(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Salir.Click
         ' The shared reference is cleared before closing.
         formprincipal = Nothing
         Me.Close()
@@ -138,7 +138,7 @@ Partial Public Class frmPrincipal
 
     Public Sub CargarDatosIniciales()
         Dim dr As DataTableReader
-        dr = _ConexionBD.ConsultaBD_DataTableReader("Select * From Delegaciones d Left Join Productos p on d.Delegacion = p.Delegacion Where Producto = " & Replace(_DiscoProc, "'", "''") & "")
+        dr = _ConexionBD.ConsultaBD_DataTableReader("Select * From Delegaciones d Left Join Productos p on d.Delegacion = p.Delegacion Where Producto = '" & Replace(_DiscoProc, "'", "''") & "'")
         ' When no row matches, the colour fields keep "" and TecnicoReporte keeps 0; null columns
         ' map to the same defaults.
         If dr.Read Then
@@ -149,7 +149,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cmdManual_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdManual_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmd_Ayuda.Click
         ' The manual is only opened when a PDF named after the lower-cased title exists in the
         ' startup folder.
         If System.IO.File.Exists(Application.StartupPath & "" & LCase(Replace(lblTitulo.Text, "", "")) & ".pdf") Then
@@ -157,7 +157,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cmdConfRegional_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdConfRegional_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Bandera.Click
         Dim frmConfRegional As New frm_Principal(_conexion, _nombre_disco, _nombre_proc, _Redimensionar, _idiomaTrad)
         frmConfRegional.Show()
 
@@ -203,7 +203,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cmdCaracteristicas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCaracteristicas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCaracteristicas.Click
         ' The previous button must be saved before botonPulsado is overwritten, or the timer could
         ' not shrink and reset it.
         botonUltimo = botonPulsado
@@ -216,7 +216,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub cmdTrabajoColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTrabajoColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTrabajosColor.Click
         botonUltimo = botonPulsado
         botonPulsado = sender
         tmrMoverOpcion.Enabled = True
@@ -231,13 +231,13 @@ Partial Public Class frmPrincipal
         cmdAceptarColor.Left = gridColor.Left
         cmdAceptarColor.Width = gridColor.Width
 
-        cargarColorFichaTecnica()
+        CargarTrabajosColor()
 
         txtProducto.Focus()
     End Sub
 
 
-    Private Sub cmdMoldeados_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdMoldeados_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTrabajosMoldeados.Click
         botonUltimo = botonPulsado
         botonPulsado = sender
         tmrMoverOpcion.Enabled = True
@@ -247,9 +247,9 @@ Partial Public Class frmPrincipal
         frMoldeados.Left = frCaracteristicas.Left
         frMoldeados.Top = frCaracteristicas.Top
 
-        ConfiguracionFormulario(cmdZonaMF, Nothing)
+        SeleccionarZonaMoldeada(cmdZonaMF, Nothing)
 
-        CargarGridMoldeados()
+        cargarDatosMoldeado()
         txtTipoMolde.Focus()
 
         cmdEliminar.Visible = True
@@ -265,7 +265,7 @@ Partial Public Class frmPrincipal
         frObservaciones.Visible = False
     End Sub
 
-    Private Sub cmdObservaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdObservaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdObservaciones.Click
         botonUltimo = botonPulsado
         botonPulsado = sender
         tmrMoverOpcion.Enabled = True

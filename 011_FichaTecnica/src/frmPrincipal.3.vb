@@ -7,7 +7,7 @@ Partial Public Class frmPrincipal
     Private oConexion As Utilidades.ConexionBD
     Private EsMigracion As Boolean
     Private IdDispositivoMigrar As String
-    Private gCodzona As Integer
+    Private gCodzona As String
     Private MiConexionBDAux As OleDbConnection
     Private oRedimensionar As Utilidades.Redimensionar
     Private oColor As Utilidades.Colorear
@@ -18,7 +18,7 @@ Partial Public Class frmPrincipal
     Private IdCliente, IdInstalacion As Int64
     Private Shared gInstance As frmPrincipal
 
-    Private Sub cbAceptarCaracteristicas_Click(sender As Object, e As EventArgs)
+    Private Sub cbAceptarCaracteristicas_Click(sender As Object, e As EventArgs) Handles cmdAceptarCaracteristicas.Click
         If (cbTextura.Text <> "" Or cbCaracteristicas.Text <> "" Or cbPatologia.Text <> "" Or cbColor.Text <> "") Then
 
             gridCaracteristicas.Rows.Add()
@@ -59,11 +59,11 @@ Partial Public Class frmPrincipal
         Dim sCamposSql As String = ""
         sCamposSql = sCamposSql & "ID=" & Id_Carac & cComa
         sCamposSql = sCamposSql & "ID_Cliente=" & IdCliente & cComa
-        sCamposSql = sCamposSql & "texturac='" & TextoLiteralSql(cbTextura.Text) & cComa
-        sCamposSql = sCamposSql & "caracteristica='" & TextoLiteralSql(cbCaracteristicas.Text) & cComa
-        sCamposSql = sCamposSql & "patologia='" & TextoLiteralSql(cbPatologia.Text) & cComa
-        sCamposSql = sCamposSql & "color='" & TextoLiteralSql(cbColor.Text) & cComa
-        sCamposSql = sCamposSql & "fecha='" & Date.Now.ToShortDateString & cComa
+        sCamposSql = sCamposSql & "Textura='" & TextoLiteralSql(cbTextura.Text) & "'" & cComa
+        sCamposSql = sCamposSql & "caracteristica='" & TextoLiteralSql(cbCaracteristicas.Text) & "'" & cComa
+        sCamposSql = sCamposSql & "patologia='" & TextoLiteralSql(cbPatologia.Text) & "'" & cComa
+        sCamposSql = sCamposSql & "color='" & TextoLiteralSql(cbColor.Text) & "'" & cComa
+        sCamposSql = sCamposSql & "fecha='" & Date.Now.ToShortDateString & "'" & cComa
         sCamposSql = sCamposSql & "eliminado=" & IdInstalacion & cComa
         ' The insert and delete calls pass the migration state set by CargarDatosMigracion.
         oConexion.Insert_BD_Local("TC_Caracteristica", sCamposSql, IdDispositivoMigrar, EsMigracion, "")
@@ -235,7 +235,7 @@ Partial Public Class frmPrincipal
         End If
         CargarGridCaracteristicas()
         CargarTrabajosColor()
-        CargarMoldeados()
+        cargarDatosMoldeado()
         cargarObservacionesCli()
     End Sub
     Private Sub RedimensionarFormularios()
@@ -255,7 +255,7 @@ Partial Public Class frmPrincipal
             ' pixels.
             .Top = frMolde.Top - .Height + 3
             .BackColor = oColor.ObtenerColor_Foco
-            ' Tag must convert to Integer. gCodzona is set before gPasarPuntosGrid is called.
+            ' gCodzona takes the zone's Tag and is set before gPasarPuntosGrid is called.
             gCodzona = .Tag
             gPasarPuntosGrid()
             txtTipoMolde.Focus()

@@ -69,14 +69,14 @@ Partial Public Class frmPrincipal
         sql = sql & "CODIGO=" & codigo & ", "
         sql = sql & "FICHAS_TECNICAS=" & ID_FichaTecnica_En_Edicion & ", "
         sql = sql & "ZONA=" & zonaActual & ", "
-        sql = sql & "TIPO_DE_MOLDE=" & txtTipoMolde.Text & ", "
-        sql = sql & "TIEMPO_DE_EXPOSICION_S=" & txtTiempoExposicion.Text & ", "
+        sql = sql & "TIPO_DE_MOLDE='" & txtTipoMolde.Text & "', "
+        sql = sql & "TIEMPO_DE_EXPOSICION_S='" & txtTiempoExposicion.Text & "', "
         sql = sql & "CON_CALOR=" & chkCalor.Checked & ", "
-        sql = sql & "TIEMPO_DE_CALOR=" & txtTiempoCalor.Text & ", "
-        sql = sql & "TIPO_DE_CALOR=" & txtTipoCalor.Text & ", "
-        sql = sql & "OBSERVACIONES=" & txtObservacionesMolde.Text & ", "
+        sql = sql & "TIEMPO_DE_CALOR='" & txtTiempoCalor.Text & "', "
+        sql = sql & "TIPO_DE_CALOR='" & txtTipoCalor.Text & "', "
+        sql = sql & "OBSERVACIONES='" & txtObservacionesMolde.Text & "', "
         sql = sql & "COLORES_PRODUCTO=" & ID_ColorEnEdicion & ", "
-        sql = sql & "FECHA_ALTA=" & Date.Now.ToShortDateString & ", "
+        sql = sql & "FECHA_ALTA='" & Date.Now.ToShortDateString & "', "
         'Grabamos el registro en la BBDD
         ConexionBD.Insert_BD_Local("MOLDEADOS", sql, UsuarioConectado, conexionLocal, "")
 
@@ -111,7 +111,7 @@ Partial Public Class frmPrincipal
                 ponerColorFondoBoton(cmdZonaP, True)
         End Select
 
-        ID_Moldeado = fila.Cells(9).Value
+        ID_Moldeado = fila.Cells(8).Value
 
         txtTipoMolde.Text = fila.Cells(2).Value
         txtTiempoExposicion.Text = fila.Cells(3).Value
@@ -129,15 +129,15 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub cargarDatosMoldeado()
-        Dim sql As String = "SELECT *  FROM TABLA_MOLDEADOS WHERE FICHAS_TECNICAS ='" & ID_FichaTecnica_En_Edicion & "' ORDER BY CODIGO DESC"
+        Dim sql As String = "SELECT *  FROM MOLDEADOS WHERE FICHAS_TECNICAS ='" & ID_FichaTecnica_En_Edicion & "' ORDER BY CODIGO DESC"
 
         Dim reader As DataTableReader = ConexionBD.ConsultaBD_DataTableReader(sql)
         gridMoldeados.Rows.Clear()
         While reader.Read()
             gridMoldeados.Rows.Add()
             Dim fila As DataGridViewRow = gridMoldeados.Rows(gridMoldeados.Rows.Count - 1)
-            fila.Cells(9).Value = reader(0)
-            fila.Cells(0).Value = reader(7)
+            fila.Cells(8).Value = reader(0)
+            fila.Cells(0).Value = reader(10)
             fila.Cells(1).Value = convertirSino(CInt(reader(2)))
             fila.Cells(2).Value = reader(3)
             fila.Cells(3).Value = reader(4)
@@ -150,11 +150,11 @@ Partial Public Class frmPrincipal
 
     Private Sub cmdEliminar_Click(sender As Object, e As EventArgs) Handles cmdEliminar.Click
         If cmdEliminar.Tag > -1 Then
-            ConexionBD.Delete_BD_Local("TABLA_MOLDEADOS", UsuarioConectado, conexionLocal, "CODIGO=" & ID_Moldeado)
+            ConexionBD.Delete_BD_Local("MOLDEADOS", UsuarioConectado, conexionLocal, "CODIGO=" & ID_Moldeado)
             gridMoldeados.Rows.RemoveAt(CInt(cmdEliminar.Tag))
             cmdEliminar.Tag = -1
 
-            cmdTrabajosMoldeados_Click(cmdTrabajosMoldeados, e)
+            cmdMoldeados_Click(cmdTrabajosMoldeados, e)
         End If
 
     End Sub

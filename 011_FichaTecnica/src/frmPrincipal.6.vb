@@ -28,9 +28,9 @@ Partial Public Class frmPrincipal
 
         fecha = ""
         If cargar_obs = True Then
-            Observacion = "SELECT TablaObsClientes.observacionObsCliente, TablaObsClientes.fechaentradaObsCliente, TablaObsClientes.idEmpleadoObsCliente FROM TablaObsClientes WHERE TablaObsClientes.idObsCliente = " & codcliente & " AND " & ultimacadena & " ORDER BY fechaentradaObsCliente DESC"
+            Observacion = "SELECT TablaObsClientes.observacionObsCliente, TablaObsClientes.fechaentradaObsCliente, TablaObsClientes.idEmpleadoObsCliente, TablaObsClientes.nombreEmpresa, TablaObsClientes.nombreEmpleado FROM TablaObsClientes WHERE TablaObsClientes.idObsCliente = " & codcliente & " AND " & ultimacadena & " ORDER BY fechaentradaObsCliente DESC"
         Else
-            Observacion = "SELECT TablaObsClientes.observacionObsCliente, TablaObsClientes.fechaentradaObsCliente, TablaObsClientes.idEmpleadoObsCliente " & "FROM TablaObsClientes WHERE TablaObsClientes.idObsCliente = " & codcliente & " ORDER BY fechaentradaObsCliente DESC;"
+            Observacion = "SELECT TablaObsClientes.observacionObsCliente, TablaObsClientes.fechaentradaObsCliente, TablaObsClientes.idEmpleadoObsCliente, TablaObsClientes.nombreEmpresa, TablaObsClientes.nombreEmpleado " & "FROM TablaObsClientes WHERE TablaObsClientes.idObsCliente = " & codcliente & " ORDER BY fechaentradaObsCliente DESC;"
         End If
 
         Observacion = Observacion + ";"
@@ -162,13 +162,13 @@ Partial Public Class frmPrincipal
     End Sub
 
 
-    Private Sub txtObservaciones_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtObservaciones_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtObservaciones.GotFocus
         txtObservaciones.BackColor = colorear.ObtenerColor_Foco
         txtObservaciones.SelectionStart = frm_Constantes.ESTABLECER_CURSOR_POSICION_CERO
         txtObservaciones.SelectionLength = Len(txtObservaciones.Text)
     End Sub
 
-    Private Sub txtObservaciones_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtObservaciones_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtObservaciones.LostFocus
         txtObservaciones.BackColor = colorear.ObtenercolorTextBox
     End Sub
 

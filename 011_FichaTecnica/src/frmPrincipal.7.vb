@@ -80,7 +80,7 @@ Partial Public Class frmPrincipal
                 ' The Zona column stores the 1-based chunk index within the note.
                 strsql = strsql + "" + CStr(i + 1) + ", "
                 strsql = strsql + "" + CStr(numobservacion) + ")"
-                _conexion.Insert_BD_Local("tbl_ObservacionesTrabajos", strsql, _nombreBD, esStandard, "")
+                _ConexionBD.Insert_BD_Local("tbl_ObservacionesTrabajos", strsql, _nombreBD, esStandard, "")
             Next i
         End If
 
@@ -91,7 +91,7 @@ Partial Public Class frmPrincipal
         Dim lista As DataTableReader
         ' MAX over no rows returns NULL, which leaves the number at 1. Otherwise it is the
         ' client's highest number plus one.
-        lista = _conexion.ConsultaBD_DataTableReader("Select MAX(NumeroObservacion) from tbl_ObservacionesTrabajos where CodigoCliente = " + CStr(Val(cod)))
+        lista = _ConexionBD.ConsultaBD_DataTableReader("Select MAX(NumeroObservacion) from tbl_ObservacionesTrabajos where CodigoCliente = " + CStr(Val(cod)))
         If lista.Read = True Then
             ' Access names an unaliased computed column Expr1000.
             If IsDBNull(lista.Item("Expr1000")) = True Then
@@ -172,7 +172,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub tmrResaltoMoldeado_Tick(sender As Object, e As EventArgs)
+    Private Sub tmrResaltoMoldeado_Tick(sender As Object, e As EventArgs) Handles tmrResaltoMoldeado.Tick
         ' The button alternates each tick between the exit button's colour and the focus colour.
         If cmdAceptarMoldeados.BackColor = cmd_Salir.BackColor Then
             cmdAceptarMoldeados.BackColor = _colorear.ObtenerColor_Foco
@@ -185,7 +185,7 @@ Partial Public Class frmPrincipal
         cmdAceptarMoldeados_Click(cmdTrabajosMoldeados, e)
     End Sub
 
-    Private Sub cmdImprimir_Click(sender As Object, e As EventArgs)
+    Private Sub cmdImprimir_Click(sender As Object, e As EventArgs) Handles bt_imprimir.Click
         ' With no sheet serial, the printer warning form is shown instead of printing.
         If serialFicha.Length > 0 Then
             Dim i As New Ticket.Imprimir(_conexion, idiomaApp, True)
@@ -202,7 +202,7 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Sub frmPrincipal_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub frmPrincipal_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
 
     End Sub
 
@@ -212,7 +212,7 @@ Partial Public Class frmPrincipal
         _instance = Nothing
     End Sub
 
-    Private Sub lblDll_Click(sender As Object, e As EventArgs)
+    Private Sub lblDll_Click(sender As Object, e As EventArgs) Handles lblDll.Click
         lblDll.Text = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
         lblDll.Visible = False
     End Sub
@@ -223,6 +223,7 @@ Partial Public Class frmPrincipal
 
         ' The colour scheme is looked up by assembly name plus form type name.
         Me._colorear = New Colorear(Me.ConexBBDD, Me.disco, Me.proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name & "." & Me.GetType().ToString)
+        oColor = _colorear : foco = _colorear : colorear = _colorear
         Me._colorear.ColorearFormulario(Me)
         aplicarColoresFormulario()
 
@@ -268,11 +269,11 @@ Partial Public Class frmPrincipal
 
         Dim ruta As String = ""
 
-        ruta = Split(IO.Path.GetFileName(ConexBBDD.DataSource), "\")(2)
+        ruta = Split(IO.Path.GetFileName(_conexion.DataSource), "\")(0)
         ' For connections containing "anejos" or "outputfile", the database name is used instead
         ' of the path segment.
-        If LCase(_conexion._conexion.ConnectionString).Contains("anejos") Or LCase(_conexion._conexion.ConnectionString).Contains("outputfile") Then
-            ruta = ConexBBDD.Database
+        If LCase(_ConexionBD._conexion.ConnectionString).Contains("anejos") Or LCase(_ConexionBD._conexion.ConnectionString).Contains("outputfile") Then
+            ruta = _conexion.Database
         End If
         Return UCase(ruta)
     End Function

@@ -748,7 +748,7 @@ Partial Class frmPrincipal
         Me.FechaColor.DefaultCellStyle = DataGridViewCellStyle6
         Me.FechaColor.FillWeight = 60.0!
         resources.ApplyResources(Me.FechaColor, "FechaColor")
-        Me.FechaColor.Name = "FechaColor"
+        Me.FechaColor.Name = "FECHA_Col"
         Me.FechaColor.ReadOnly = True
         '
         'Producto
@@ -756,7 +756,7 @@ Partial Class frmPrincipal
         Me.Producto.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.Producto.DataPropertyName = "Producto"
         resources.ApplyResources(Me.Producto, "Producto")
-        Me.Producto.Name = "Producto"
+        Me.Producto.Name = "PRODUCTO_Col"
         Me.Producto.ReadOnly = True
         '
         'CantidadColor
@@ -765,7 +765,7 @@ Partial Class frmPrincipal
         Me.CantidadColor.DataPropertyName = "caracteristicas"
         Me.CantidadColor.FillWeight = 60.0!
         resources.ApplyResources(Me.CantidadColor, "CantidadColor")
-        Me.CantidadColor.Name = "CantidadColor"
+        Me.CantidadColor.Name = "CANTIDAD_Col"
         Me.CantidadColor.ReadOnly = True
         '
         'Raiz
@@ -773,13 +773,13 @@ Partial Class frmPrincipal
         Me.Raiz.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.Raiz.FillWeight = 70.0!
         resources.ApplyResources(Me.Raiz, "Raiz")
-        Me.Raiz.Name = "Raiz"
+        Me.Raiz.Name = "RAIZ_Col"
         Me.Raiz.ReadOnly = True
         '
         'codigoCol
         '
         resources.ApplyResources(Me.codigoCol, "codigoCol")
-        Me.codigoCol.Name = "codigoCol"
+        Me.codigoCol.Name = "ID_RALLADORc"
         Me.codigoCol.ReadOnly = True
         '
         'Medio
@@ -787,7 +787,7 @@ Partial Class frmPrincipal
         Me.Medio.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.Medio.FillWeight = 70.0!
         resources.ApplyResources(Me.Medio, "Medio")
-        Me.Medio.Name = "Medio"
+        Me.Medio.Name = "MEDIO_Col"
         Me.Medio.ReadOnly = True
         '
         'Puntas
@@ -795,7 +795,7 @@ Partial Class frmPrincipal
         Me.Puntas.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.Puntas.FillWeight = 70.0!
         resources.ApplyResources(Me.Puntas, "Puntas")
-        Me.Puntas.Name = "Puntas"
+        Me.Puntas.Name = "PUNTAS_Col"
         Me.Puntas.ReadOnly = True
         '
         'TiempoCalorColor
@@ -803,7 +803,7 @@ Partial Class frmPrincipal
         Me.TiempoCalorColor.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.TiempoCalorColor.FillWeight = 70.0!
         resources.ApplyResources(Me.TiempoCalorColor, "TiempoCalorColor")
-        Me.TiempoCalorColor.Name = "TiempoCalorColor"
+        Me.TiempoCalorColor.Name = "TIEMPO_CALOR_Col"
         Me.TiempoCalorColor.ReadOnly = True
         '
         'TipoCalorColor
@@ -811,13 +811,13 @@ Partial Class frmPrincipal
         Me.TipoCalorColor.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.TipoCalorColor.FillWeight = 60.0!
         resources.ApplyResources(Me.TipoCalorColor, "TipoCalorColor")
-        Me.TipoCalorColor.Name = "TipoCalorColor"
+        Me.TipoCalorColor.Name = "TIPO_CALOR_Col"
         Me.TipoCalorColor.ReadOnly = True
         '
         'observacionescolor
         '
         resources.ApplyResources(Me.observacionescolor, "observacionescolor")
-        Me.observacionescolor.Name = "observacionescolor"
+        Me.observacionescolor.Name = "OBSERVACIONES_Col"
         Me.observacionescolor.ReadOnly = True
         '
         'Label18
@@ -1021,7 +1021,7 @@ Partial Class frmPrincipal
         Me.caracteristicas.DataPropertyName = "caracteristicas"
         Me.caracteristicas.FillWeight = 60.0!
         resources.ApplyResources(Me.caracteristicas, "caracteristicas")
-        Me.caracteristicas.Name = "caracteristicas"
+        Me.caracteristicas.Name = "Caracteristica"
         Me.caracteristicas.ReadOnly = True
         '
         'Patologia
@@ -1043,7 +1043,7 @@ Partial Class frmPrincipal
         'codigoCarac
         '
         resources.ApplyResources(Me.codigoCarac, "codigoCarac")
-        Me.codigoCarac.Name = "codigoCarac"
+        Me.codigoCarac.Name = "ID"
         Me.codigoCarac.ReadOnly = True
         '
         'cbColor

@@ -109,7 +109,7 @@ Partial Public Class frmPrincipal
     ''' handlers from the old control and hooks them to the new one. Assigning Nothing leaves them
     ''' unhooked.
     ''' </summary>
-    Friend WithEvents tmrIdiomas As Timer
+    Friend WithEvents tmrIdiomas As System.Windows.Forms.Timer
     Friend WithEvents LblInfo_Zoom3 As Label
     Friend WithEvents LblInfo_Zoom4 As Label
     Friend WithEvents LblInfo_Zoom1 As Label
@@ -146,7 +146,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Friend WithEvents Color As DataGridViewTextBoxColumn
     Friend WithEvents codigoCarac As DataGridViewTextBoxColumn
-    Friend WithEvents tmrResaltoMoldeado As Timer
+    Friend WithEvents tmrResaltoMoldeado As System.Windows.Forms.Timer
     Friend WithEvents cmdNuevoMoldeado As Button
     Friend WithEvents bt_imprimir As Button
     Friend WithEvents lblDll As Label

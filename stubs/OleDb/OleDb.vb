@@ -349,6 +349,7 @@ Namespace Global.System.Data.OleDb
         Inherits DbDataReader
 
         Private ReadOnly _r As SqliteDataReader
+        Private _nombres As String()
 
         Friend Sub New(r As SqliteDataReader)
             _r = r
@@ -465,15 +466,34 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Overrides Function GetName(ordinal As Integer) As String
-            Return _r.GetName(ordinal)
+            Return NombresAccess()(ordinal)
         End Function
 
         Public Overrides Function GetOrdinal(name As String) As Integer
-            Return _r.GetOrdinal(name)
+            Dim i = Array.FindIndex(NombresAccess(), Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase))
+            Return If(i >= 0, i, _r.GetOrdinal(name))
         End Function
 
         Public Overrides Function GetSchemaTable() As DataTable
-            Return _r.GetSchemaTable()
+            Dim t = _r.GetSchemaTable()
+            t.Columns("ColumnName").ReadOnly = False
+            For i = 0 To t.Rows.Count - 1
+                t.Rows(i)("ColumnName") = NombresAccess()(i)
+            Next
+            Return t
+        End Function
+
+        ''' <summary>The columns' names as Access gives them: a computed column with no alias is Expr1000, Expr1001…</summary>
+        Private Function NombresAccess() As String()
+            If _nombres Is Nothing Then
+                _nombres = New String(_r.FieldCount - 1) {}
+                Dim siguiente = 1000
+                For i = 0 To _r.FieldCount - 1
+                    _nombres(i) = _r.GetName(i)
+                    If Text.RegularExpressions.Regex.IsMatch(_nombres(i), "[()*/+|=<>']") Then _nombres(i) = "Expr" & siguiente : siguiente += 1
+                Next
+            End If
+            Return _nombres
         End Function
 
         Public Overrides Function GetString(ordinal As Integer) As String
