@@ -42,7 +42,8 @@ Public Module Inicio
         {"Asistencia", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmPrincipal(cn, disco, proc, tamaño, idioma)},
         {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)},
         {"ConteoCierreCaja", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmPrincipal()},
-        {"CajaInicial", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmCajaInicial(cn, disco, proc, tamaño, idioma, 2)}
+        {"CajaInicial", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmCajaInicial(cn, disco, proc, tamaño, idioma, 2)},
+        {"FichaTecnica", Function(cn, disco, proc, tamaño, idioma) FichaTecnica.frmPrincipal.Instance(cn, disco, proc, tamaño, idioma, 1, 1)}
     }
 
     ''' <summary>
