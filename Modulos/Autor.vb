@@ -1,6 +1,6 @@
 Namespace Autor
-    ''' <summary>The books' authors window that the maintenance menu (024) opens.</summary>
+    ''' <summary>The books' authors window that the maintenance menu (024) opens (see VentanaModulo).</summary>
     Public Class frmPrincipal
-        Inherits Mantenimiento.VentanaMantenimiento(Of frmPrincipal)
+        Inherits VentanaModulo(Of frmPrincipal)
     End Class
 End Namespace

@@ -64,13 +64,13 @@ End Namespace
 Namespace Buscar
 
     ''' <summary>
-    ''' The services search (028): a window listing the services in use (table Servicio), narrowed
+    ''' The services search (028): a window listing the services in use (table servicios), narrowed
     ''' by the text typed (code or name). Buscar returns the chosen service as "code¬section", or
     ''' "" when the window is left without a choice.
     ''' </summary>
     Public Class Servicios
         Public Function Buscar(conexion As OleDbConnection) As String
-            Using ventana As New frmBuscarLista(conexion, "Buscar servicios", "SELECT Código, Nombre, Seccion FROM Servicio WHERE Estado = True ORDER BY Nombre", "Código", "Nombre")
+            Using ventana As New frmBuscarLista(conexion, "Buscar servicios", "SELECT codigo AS Código, nombre AS Nombre, Seccion FROM servicios WHERE Estado = True ORDER BY nombre", "Código", "Nombre")
                 If ventana.ShowDialog() = DialogResult.OK Then Return ventana.Elegido("Código").ToString & "¬" & ventana.Elegido("Seccion").ToString
             End Using
             Return ""

@@ -2,13 +2,13 @@ Namespace Recuperar
 
     ''' <summary>
     ''' Recovers a deleted service (028): a window listing the services marked deleted in the
-    ''' table Servicio; the chosen one is put back in use. Recuperar returns it as
+    ''' table servicios; the chosen one is put back in use. Recuperar returns it as
     ''' "id¬section¬code", or "" when nothing is recovered.
     ''' </summary>
     Public Class Servicios
         Public Function Recuperar(conexion As OleDbConnection) As String
-            Dim s = Volver(conexion, "Recuperar servicios", "SELECT Id, Código, Nombre, Seccion FROM Servicio WHERE Estado = False ORDER BY Nombre",
-                           "UPDATE Servicio SET Estado = True WHERE Id = ?", "Código", "Nombre")
+            Dim s = Volver(conexion, "Recuperar servicios", "SELECT codigo AS Id, codigo AS Código, nombre AS Nombre, Seccion FROM servicios WHERE Estado = False ORDER BY nombre",
+                           "UPDATE servicios SET Estado = True WHERE codigo = ?", "Código", "Nombre")
             If s Is Nothing Then Return ""
             Return s("Id").ToString & "¬" & s("Seccion").ToString & "¬" & s("Código").ToString
         End Function

@@ -40,7 +40,7 @@ CREATE TABLE OperariosInventario (IdOperario COUNTER PRIMARY KEY, INVENTARIANDO 
 -- columns; the rest of a supplier's record), and the customers' codes, from which the supplier
 -- window proposes a new supplier's code.
 CREATE TABLE PROVEEDORES (COD_USUARIO COUNTER PRIMARY KEY, NOM_USUARIO TEXT(255), DOMICILIO TEXT(255), TELEFONO TEXT(50), ID_SECUENCIA LONG, ACTIVO BIT, FAX TEXT(50), COLOR_FAMILIA TEXT(50), CP TEXT(20), POBLACION TEXT(255), PROVINCIA TEXT(255), PAIS TEXT(255), CONTACTO TEXT(255), NIF TEXT(50), EMAIL TEXT(255), URL TEXT(255), FORMA_PAGO TEXT(255), PAGO TEXT(255), IMPUESTO DOUBLE, REC_EQUIVALENCIA DOUBLE, VENCIMIENTO1 LONG, VENCIMIENTO2 LONG, VENCIMIENTO3 LONG, BANCO TEXT(255), CUENTA1 TEXT(10), CUENTA2 TEXT(10), CUENTA3 TEXT(10), CUENTA4 TEXT(20), CUENTA_BANCARIA TEXT(50), TRANSPORTE TEXT(255), DESCUENTO DOUBLE, PORTES TEXT(50), OBSERVACIONES MEMO, FOTO TEXT(255));
-CREATE TABLE Clientes (Codigo LONG, Nombre TEXT(255));
+-- Clientes: see the 013 block (one customers table).
 
 -- 025 Productos: the products (the list's id CodProducto; code, name, section, supplier, family,
 -- tax, prices, second tax, internal code, stock, unit of measure, season, brand, colour, image;
@@ -50,22 +50,239 @@ CREATE TABLE Clientes (Codigo LONG, Nombre TEXT(255));
 -- fiscal identification (CONSECUENCIA) that the writes carry; the books.
 CREATE TABLE Productos (CodProducto COUNTER PRIMARY KEY, Codigo TEXT(50), Nombre TEXT(255), Seccion LONG, Proveedor LONG, Familia LONG, Impuesto LONG, PrecioCompra DOUBLE, PrecioVenta DOUBLE, SegundoImpuesto DOUBLE, CodigoInterno TEXT(50), Stock DOUBLE, StockMinimo DOUBLE, UnidadMedida TEXT(50), Temporada LONG, Marca LONG, Color TEXT(50), Imagen TEXT(255), Baja BIT);
 -- Secciones: see the 029 block.
-CREATE TABLE Familias (Codigo LONG, Nombre TEXT(255));
+-- Familias: see the 013 block.
 CREATE TABLE Impuestos (Codigo LONG, Nombre TEXT(255));
 CREATE TABLE Temporadas (Codigo LONG, Nombre TEXT(255));
-CREATE TABLE Marcas (Codigo LONG, Nombre TEXT(255));
+-- Marcas: see the 013 block.
 CREATE TABLE Tallas (Codigo LONG, Nombre TEXT(50));
 CREATE TABLE DatosIni (CodigoIni LONG, Valor TEXT(255));
 CREATE TABLE CONSECUENCIA (Cod_consecuencia LONG, TipoIdFiscal TEXT(10), NIF TEXT(50));
 CREATE TABLE Libros (CodLibro COUNTER PRIMARY KEY, Isbn TEXT(20), Editorial TEXT(255), Genero TEXT(255), Autor TEXT(255), Lengua TEXT(50), Encuadernacion TEXT(100), NroPaginas LONG, Ubicacion TEXT(255), Sinopsis MEMO);
+-- 012_Ticket: the printer of each kind of document (none named: the system's default printer;
+-- ModoImpresion 1 = Utilidades.ModoImpresion.NuevaImpresionExterna), the cash drawer's settings
+-- (the device, the receipt printer, the opening sequence after a first element that the till
+-- skips), the shop's ticket lines, the document lines that tickets, invoices and budgets print
+-- and the reprint window lists, the ticket layout, and the reprint window's user options.
+CREATE TABLE Impresoras (Documento TEXT(50) PRIMARY KEY, Impresora TEXT(255), NumCaracteres LONG, SecuenciaCorte TEXT(255), ModoImpresion LONG);
+INSERT INTO Impresoras (Documento, Impresora, NumCaracteres, SecuenciaCorte, ModoImpresion) VALUES ('TICKET', '', 40, '', 0);
+INSERT INTO Impresoras (Documento, Impresora, NumCaracteres, SecuenciaCorte, ModoImpresion) VALUES ('FACTURA', '', 64, '', 0);
+CREATE TABLE Configuracion (Id_Tienda LONG, Dispositivo TEXT(255), PosImpresora TEXT(255), CajetinPaginas TEXT(255));
+INSERT INTO Configuracion (Id_Tienda, Dispositivo, PosImpresora) VALUES (1, '', '');
+CREATE TABLE ticket_datos (descripcion TEXT(255), devolucioneshor TEXT(255), denominacion TEXT(255), direccion TEXT(255), identificador TEXT(50), fveserie TEXT(50));
+CREATE TABLE SERIES_VENTAS (SERIE_VENTAS TEXT(50), NUMERO_VENTAS LONG, FRACCION TEXT(50), REFERENCIA TEXT(50), CANTIDAD DOUBLE, DESCRIPCION TEXT(255), VALOR DOUBLE, SUBTOTAL DOUBLE, IVA_VENTAS DOUBLE, CAL_IVA DOUBLE, TOTAL_VENTAS DOUBLE);
+CREATE TABLE tDiseñoTicket (Linea LONG, Etiqueta TEXT(50), Texto TEXT(255));
+CREATE TABLE ConfiguracionUsuario (TickRegalo BIT, TickTicket BIT, TickFactura BIT, TickFacturaA5 BIT, TickAbono BIT, TickAbonoA4 BIT, TickConsumoBonos BIT, TickConsumoBonosConsul MEMO, VerDll BIT);
+INSERT INTO ConfiguracionUsuario (TickRegalo, TickTicket, TickFactura, TickFacturaA5, TickAbono, TickAbonoA4, TickConsumoBonos, VerDll) VALUES (True, True, True, False, True, False, False, False);
 
--- 028_Servicios: the services (Servicio; Estado False = deleted), shown to the code through the
--- views Servicios and TPV_SER (the first seven letters of the data file's name, then _SER), the
--- sections, and the settings rows the window reads (tipoiva NULL: the default decimals).
-CREATE TABLE Servicio (Id COUNTER PRIMARY KEY, Código LONG, Nombre TEXT(255), Precio DOUBLE, Impuesto DOUBLE, SegundoImpuesto DOUBLE, Margen DOUBLE, Duracion LONG, Seccion LONG, Color TEXT(20), Imagen TEXT(255), MostrarEnCaja BIT, Posicion LONG, Estado BIT);
+-- 013_ListadosEstadisticasStockAgendaB: what the statistics, appointment and voucher listings
+-- read: the company heading (opciones); appointments, customers, services and their families;
+-- vouchers and their use; invoices (also the auxiliary and the voided ones) with their lines,
+-- payment methods, pending payments and their collection; credit notes; the opening cash,
+-- expenses and withdrawals; products with their suppliers, authors, brands, sizes and colours;
+-- repairs with their workshops. A voucher names the invoice it was sold on.
+ALTER TABLE opciones ADD COLUMN nombre TEXT(255);
+ALTER TABLE opciones ADD COLUMN direccion TEXT(255);
+ALTER TABLE opciones ADD COLUMN CIF TEXT(50);
+ALTER TABLE opciones ADD COLUMN modulofacturas BIT;
+ALTER TABLE empleados ADD COLUMN tienda TEXT(50);
+ALTER TABLE Proveedores ADD COLUMN codigo LONG;
+ALTER TABLE Proveedores ADD COLUMN nombre TEXT(255);
+ALTER TABLE Proveedores ADD COLUMN tienda TEXT(50);
+CREATE TABLE agenda (num_cita COUNTER PRIMARY KEY, empleado LONG, cliente LONG, servicio LONG, fecha DATETIME, hora_inicio DATETIME, motivo TEXT(255), anulado BIT, tienda TEXT(50));
+CREATE TABLE clientes (codigo LONG PRIMARY KEY, nombre TEXT(255), apellidos TEXT(255), ultimavisita DATETIME, tienda TEXT(50));
+CREATE TABLE familias (codigo LONG PRIMARY KEY, nombre TEXT(255));
+CREATE TABLE servicios (codigo LONG PRIMARY KEY, nombre TEXT(255), familia LONG);
+CREATE TABLE cabecera_bonos (numbono LONG PRIMARY KEY, cliente LONG, servicio LONG, familia LONG, fecha_alta DATETIME, fecha_desde DATETIME, fecha_hasta DATETIME, num_sesiones LONG, estado BIT, num_factura LONG, tienda TEXT(50));
+CREATE TABLE detalle_bono (num_bono LONG, fecha_consumo DATETIME, empleado LONG, tienda TEXT(50));
+CREATE TABLE cabecera_factura (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE cabecera_factura_1 (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE cabecera_factura_anulaciones (numero LONG, fechaventa DATETIME, hora DATETIME, total DOUBLE, cliente LONG, pago LONG, empleado LONG, impuestoincluido BIT, borrar BIT, tienda TEXT(50));
+CREATE TABLE detalle_factura (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE detalle_factura_1 (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE detalle_factura_anulaciones (num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, precio_unit DOUBLE, descuento DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipoimpuesto DOUBLE, tipo_venta TEXT(10), codEmpleado LONG, NombreEmpleado TEXT(255), codproductotextil TEXT(50), Num_Arreglo LONG, tienda TEXT(50));
+CREATE TABLE formapago (codigo LONG, nombre TEXT(255), tienda TEXT(50));
+CREATE TABLE cabecera_pago (num_factura LONG, importe DOUBLE, estado LONG, tienda TEXT(50));
+CREATE TABLE detalle_pago (importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+CREATE TABLE cabecera_abono (numero LONG, fechaventa DATETIME, cliente LONG, pago LONG, empleado LONG, num_factura LONG, tienda TEXT(50));
+CREATE TABLE detalle_abono (num_abono LONG, num_factura LONG, codigo LONG, producto TEXT(255), unidades DOUBLE, precio DOUBLE, impuesto DOUBLE, impuesto_2 DOUBLE, tipo_venta TEXT(10), NombreEmpleado TEXT(255), codproductotextil TEXT(50), tienda TEXT(50));
+CREATE TABLE caja_inicial (empleado LONG, importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+CREATE TABLE gastos (fecha DATETIME, empleado LONG, motivo TEXT(255), importe DOUBLE, tienda TEXT(50));
+CREATE TABLE retiradas (importe DOUBLE, fecha DATETIME, tienda TEXT(50));
+-- productos is 025's table; the listings' columns are added to it.
+ALTER TABLE productos ADD COLUMN codigobarras TEXT(50);
+ALTER TABLE productos ADD COLUMN codigocliente TEXT(50);
+ALTER TABLE productos ADD COLUMN isbn TEXT(50);
+ALTER TABLE productos ADD COLUMN coste DOUBLE;
+ALTER TABLE productos ADD COLUMN autor LONG;
+ALTER TABLE productos ADD COLUMN eslibro BIT;
+ALTER TABLE productos ADD COLUMN tienda TEXT(50);
+CREATE TABLE productos_tallacolor (codigo LONG, codproducto LONG, talla TEXT(50), color TEXT(50), coste DOUBLE);
+CREATE TABLE marcas (codigo LONG PRIMARY KEY, nombre TEXT(255), tienda TEXT(50));
+CREATE TABLE autor (codigo LONG PRIMARY KEY, nombre TEXT(255), apellidos TEXT(255), tienda TEXT(50));
+CREATE TABLE Talleres (Codigo LONG PRIMARY KEY, Nombre TEXT(255));
+CREATE TABLE Arreglos (Codigo LONG PRIMARY KEY, Nombre TEXT(255));
+CREATE TABLE Arreglos_Productos (Num_Arreglo LONG, cod_Arreglo LONG, cod_taller LONG, Telefono_recogida TEXT(50), Nom_cliente_recogida TEXT(255));
+
+-- 015_Graficos: the company of the sales charts and the sales they add up per employee, day or
+-- month: tickets (TiquetsT, their headers cabeceraTicket), rectifying tickets (TiquetsE,
+-- CabeceraTicketE) and restaurant tickets (TPVCabecera, TPVTickets).
+CREATE TABLE Empresa (Empresa TEXT(255), Nif TEXT(50), email_empresa TEXT(255), EMPRESA_TLF TEXT(50));
+CREATE TABLE TiquetsT (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE cabeceraTicket (Ticket LONG);
+CREATE TABLE TiquetsE (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE CabeceraTicketE (Ticket LONG);
+CREATE TABLE TPVCabecera (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
+CREATE TABLE TPVTickets (Ticket LONG);
+
+-- 007_Clientes: the customers (the customers window lists them by Codigo) and the customers'
+-- events, whose highest IDHISTORIAL and Nº comunicación give a new customer's proposed code.
+-- Clientes: see the 013 block (one customers table).
+CREATE TABLE EventosClientes (IDHISTORIAL LONG, [Nº comunicación] LONG);
+-- 009_Configuracion: the settings rows of the COMUN table (code, description, value; the scale's
+-- barcode row also its tick), the eight background colour schemes ("R,G,B"), each user's chosen
+-- scheme, and the services table, which the import fills and the demo-data removal empties
+-- (as it does the Productos and Clientes tables of the 025 and 026 blocks).
+CREATE TABLE COMUN (Codigo TEXT(50), Descripcion TEXT(255), Valor LONG, Activo LONG);
+CREATE TABLE colores (id_color LONG PRIMARY KEY, valor_color TEXT(50), comando TEXT(50));
+INSERT INTO colores (id_color, valor_color) VALUES (1, '39,45,74');
+INSERT INTO colores (id_color, valor_color) VALUES (2, '73,79,108');
+INSERT INTO colores (id_color, valor_color) VALUES (3, '210,210,215');
+INSERT INTO colores (id_color, valor_color) VALUES (4, '20,70,110');
+INSERT INTO colores (id_color, valor_color) VALUES (5, '30,95,60');
+INSERT INTO colores (id_color, valor_color) VALUES (6, '110,40,40');
+INSERT INTO colores (id_color, valor_color) VALUES (7, '90,60,120');
+INSERT INTO colores (id_color, valor_color) VALUES (8, '60,60,60');
+CREATE TABLE USUARIO (ID_USUARIO TEXT(255) PRIMARY KEY, COLOR_FONDO TEXT(50));
+-- Servicios: see the 013 block; 009's column is added to it.
+ALTER TABLE Servicios ADD COLUMN Descripcion TEXT(255);
+
+-- 027 ServicioCorreos (e-mail, reminders, mail statistics) and 002 Asistencia (support requests).
+-- The company (its e-mail is the sender; its phone goes with a support request).
+-- empresa: see the 015 block (one company table, with 027's columns).
+-- The account of the mail credits, and the log of the mails sent.
+CREATE TABLE zConfEnvio (SenEmailEndAddr TEXT(255), SenEmailAddress LONG);
+CREATE TABLE MAILS_ENVIOS (EnviosCodigo LONG, EnviosRemite TEXT(255), EnviosDesti MEMO, Enviosmsj TEXT(255), Enviosmsjmail MEMO, EnviosSimpleFech TEXT(20), EnviosSimpleHora TEXT(20), Enviosestado LONG, clicod LONG, tipoenvio TEXT(50));
+-- The counters that the mail windows show.
+CREATE TABLE emails (id LONG, numero_email LONG, numero_envio LONG);
+CREATE TABLE DatosLibres (idempresa TEXT(50), maxCorreos LONG, correosHoy LONG);
+CREATE TABLE TbLimitesImportacion (importaciones LONG, importacionesxplan LONG, cantidadcorreos LONG, cantidadcorreosenviados LONG);
+CREATE TABLE par_programa (per_tit_correo TEXT(255), par_correos_fecha TEXT(50), par_correos_enviados LONG);
+CREATE TABLE programa (nombre TEXT(255), disponibles LONG, max_correos LONG);
+-- Templates and groups of mails.
+CREATE TABLE Plantillas (id COUNTER PRIMARY KEY, Nombre TEXT(255), CreacionFecha DATETIME);
+CREATE TABLE TbEmailsGrupo (nombre TEXT(255), fecha DATETIME);
+-- The mails of the statistics (dates as dd/MM/yyyy text) and the monthly mail traffic.
+CREATE TABLE mailing (fecha_envio TEXT(10), Remitente TEXT(255), Destinatario TEXT(255), Asunto TEXT(255), Mensaje MEMO, Fecha TEXT(10), Hora TEXT(10), Estado TEXT(10), Promocion TEXT(255));
+CREATE TABLE ServicioCorreos_Almacenados_EMails (Trafico TEXT(255), Eq_Num TEXT(50), Ano LONG, Mes LONG);
+-- The daily reminders: which are on and how many days ahead, the runs, and the clients they read.
+CREATE TABLE TB_Maestro_Correos_Recordatorios (RecordatorioCorreo TEXT(50), prestaticaja LONG);
+CREATE TABLE TB_Ejecuciones_Recordtorios (prestaticaja LONG, fecha_ejecucio TEXT(30));
+CREATE TABLE TB_Correos_Recordatorios_Cumple (prestaticaja LONG, estado TEXT(20), dias LONG);
+CREATE TABLE TB_Correos_Recordatorios_Citas (prestaticaja LONG, estado TEXT(20), dias LONG);
+CREATE TABLE TB_Correos_Recordatorios_Bonos (prestaticaja LONG, estado TEXT(20), dias LONG);
+CREATE TABLE TB_Clientes (Codigo LONG, Nombre TEXT(255), Apellido1 TEXT(255), Contacto LONG);
+CREATE TABLE Datos_Personales (Codigo LONG, Nombre TEXT(255), Apellido1 TEXT(255), Dia LONG, mes LONG, email TEXT(255));
+CREATE TABLE Auxiliar_Email (Codigo LONG, email TEXT(255), Tipo TEXT(50));
+CREATE TABLE TB_Gestiones_Llamadas (Codigo_Cliente LONG, email TEXT(255), Fecha_llamada TEXT(30), Fecha_Cita TEXT(30), hora TEXT(10), tipo TEXT(50));
+CREATE TABLE TB_Fichas (Contacto LONG);
+-- 010 ConteoCierreCaja: the cash count and the till closing. The language setting, the decimals
+-- (a column of Configuracion) and the company (Empresa, by its code Cgemp), the payment types of
+-- the count, the coin and note values (CajaVentasTemp), the opening cash (caja_cod 10), the day's
+-- invoices by payment form, the closings (caja_diaria: code, date, time, counted total, employee,
+-- company) with their coins and who closed, the main company, and the employees with their
+-- passwords (the query qempleados over the employees table).
+CREATE TABLE Configuracion_Idiomas (idiom_cod LONG, idiom_val TEXT(10));
+ALTER TABLE Configuracion ADD COLUMN conf_decim LONG;
+ALTER TABLE Empresa ADD COLUMN Cgemp LONG;
+ALTER TABLE Empresa ADD COLUMN nom_empr TEXT(255);
+CREATE TABLE configuracion_tarjeta_efectivo (ctrend_formaPago TEXT(10));
+CREATE TABLE CajaVentasTemp (Valor DOUBLE, Subida_Bajada LONG, emp_cod LONG, cjd_Valor2 DOUBLE, cjd_Cantidad DOUBLE, fact_fecha DATETIME, con_datos TEXT(1));
+CREATE TABLE configuracionCajaInicial (caja_fecha DATETIME, caja_hora DATETIME, caja_cod LONG, caja_Empleado LONG, caja_precio DOUBLE, emp_cod LONG, con_datos TEXT(1));
+CREATE TABLE Facturas (fact_totalPrimeraForma DOUBLE, fact_totalSegundaForma DOUBLE, ctrend_codigoPrimeraForma LONG, ctrend_codigoSegundaForma LONG, emp_cod LONG, fact_fecha DATETIME, con_datos TEXT(1));
+CREATE TABLE caja_diaria (cjd_codigo LONG, cjd_fecha DATETIME, cjd_hora DATETIME, cjd_total DOUBLE, cjd_empleado LONG, cjd_empresa TEXT(255));
+CREATE TABLE MonedasCierreCaja (emp_cod LONG, codApunte LONG, valor DOUBLE, cantidadTotal DOUBLE, fact_fecha DATETIME, con_datos TEXT(1));
+CREATE TABLE Quien_cierreCaja (emp_cod LONG, codApunte LONG, caja_Empleado LONG, con_datos TEXT(1), fact_fecha DATETIME);
+CREATE TABLE qEmpresaPrincipal (Nombre TEXT(255));
+CREATE VIEW qempleados AS SELECT idempleado AS IdEmpleado, nombre, apellidos AS Descr, imagen AS ImagenCat, color AS ColorCruz, '' AS margenlcd, clave AS PW FROM empleados;
+
+-- 022 Listados_Caja_Ventas_Tpv: what the cash and sales listings read. Till withdrawals, tickets
+-- by payment form, shift and closing, their tax shares, the shifts, the tax rates; the cash
+-- count's refunds and collections; the vouchers, gift cards and credit notes; the accounting
+-- summary's tickets, invoices and customers.
+CREATE TABLE [03_00_Retiradas_de_caja] (Fechoraretirada DATETIME, Turno TEXT(10), IdCierre LONG, prefijo TEXT(10), Usuario TEXT(50), Cajero TEXT(50), idticket LONG, cantidad DOUBLE, Propina DOUBLE, Iva LONG, Cuota DOUBLE, Descuento DOUBLE, neto DOUBLE);
+CREATE TABLE Tickets ([Forma Pago] TEXT(50), Fechaastic DATETIME, fechapago DATETIME, Turno TEXT(10), Turnocobro TEXT(10), IdCierre LONG, prefijo TEXT(10), Usuario TEXT(50), Cajero TEXT(50), Hora DATETIME, idticket LONG, cantidad DOUBLE, Propina DOUBLE, Iva LONG, Cuota DOUBLE);
+CREATE TABLE cuotasiva (idticket LONG, Tipoiva TEXT(50), Total DOUBLE);
+CREATE TABLE Turnos_Mov (Turno LONG, Horaaper TEXT(20), fondocaja DOUBLE, horacierre TEXT(20));
+ALTER TABLE Impuestos ADD COLUMN Valor DOUBLE;
+CREATE TABLE TiketDescTemporada (IdtiketTemporada LONG, FecCac DATETIME, NomTrab TEXT(100), ApeTrab TEXT(100), NumTarj TEXT(50), CantVale DOUBLE, ValeCobrado DOUBLE, VendRea DOUBLE, VendPar DOUBLE, ValEmi DOUBLE, ValCanj DOUBLE, ValRest DOUBLE, ValImpDet DOUBLE, ValEnvDevol DOUBLE, ValFalDevol DOUBLE, Motivo TEXT(255));
+CREATE TABLE TARJETA_REGALO (IdTarjReg LONG, ImporteEntr DOUBLE, GastGestion DOUBLE, ValorTotalEntr DOUBLE, FechaEmision DATETIME, Codigo LONG, Motivo TEXT(255), Nombre TEXT(100), Apelidos TEXT(100), NumTarjeta TEXT(50), importeRecup DOUBLE, Estado TEXT(50));
+CREATE TABLE LIN_FACTURA_CLI (UNIDADES DOUBLE, IMPORTE DOUBLE, IVA DOUBLE, CODARTICULO LONG, NUMSERIE TEXT(50), OBSERVACIONES MEMO, IDTIKET_2 LONG, REFERENCIA_PARTICULAR TEXT(50), FECACTUALIZACION DATETIME, Abonado TEXT(1));
+ALTER TABLE Articulos ADD COLUMN DESCRIPCIO TEXT(255);
+CREATE TABLE CABECERA_FACTURA_CLI (NUMFACTURA LONG, TIPOIVA DOUBLE, NOMFPAGO TEXT(50), NUMABONO LONG, IMPORTE DOUBLE, OBSERVACIONES MEMO, TIPOFACTURA TEXT(1));
+CREATE TABLE IVADEV_FICTICIO_CLI (IdTiket_2 LONG, FECACTUALIZACION DATETIME, Vale TEXT(1));
+CREATE TABLE FPAGO (N_ABONO LONG, FPAGO TEXT(50), FECHA DATETIME);
+CREATE TABLE devoluciones (fecha DATETIME, local LONG, cinterno LONG, fyhoraentrada DATETIME, nombre TEXT(100), total DOUBLE, iva DOUBLE, saldo DOUBLE);
+CREATE TABLE cobros (total DOUBLE, nombre TEXT(100), fecha DATETIME, local LONG, cinterno LONG, tr LONG, pagovale TEXT(100));
+CREATE TABLE cobros_sin_vale (total DOUBLE, fecha DATETIME, local LONG);
+CREATE TABLE cobros_aplazados (total DOUBLE, emision DATETIME);
+CREATE TABLE cobros_deudas (numventa LONG, fecha DATETIME, local LONG, cinterno LONG, nombre TEXT(100), total DOUBLE, saldo DOUBLE);
+CREATE TABLE FaTArtHor (FecFra DATETIME, CodFra LONG, ClienteId LONG);
+CREATE TABLE FaCrApCe (FecFra DATETIME, CodFra LONG, ClienteId LONG);
+CREATE TABLE ClientesVarios (CodCta LONG, CtaVen DOUBLE, TipoIva1 DOUBLE, TipoIva3 DOUBLE, NIF TEXT(20), NombreFiscal TEXT(255), Nombre TEXT(255), Contacto TEXT(255), Cuenta TEXT(50));
+-- 011_FichaTecnica: a customer's technical sheet. The colours of the sheet per branch
+-- (Delegaciones, joined to the machine's row of Productos), the migration device (Dispositivos),
+-- the customer (cliente, the customers of Clientes), the choices of the characteristics combos,
+-- the characteristics (codigo numbers them: obtenerCodigo gives MAX(codigo)+1 as the next ID),
+-- the moldings (columns in the order the grid reads them), the colour works (Col, the 12 values
+-- GrabarColor writes in order), the products a colour work is looked up in (Producto, the
+-- articles of the product search), the notes (tbl_ObservacionesTrabajos, kept in chunks of 500;
+-- TablaObsClientes lists them with the employee's name), the employees of the note's signature
+-- (EMPLEADO, the employees of empleados with their caller number and post) and the setting of
+-- their colours (COLORES, one row).
+CREATE TABLE Delegaciones (Delegacion LONG, ColorFicha TEXT(50), NumAutomaticoTecnico LONG, ColorDiseño TEXT(50), ColorBase TEXT(50));
+ALTER TABLE Productos ADD COLUMN Delegacion LONG;
+ALTER TABLE Productos ADD COLUMN Producto TEXT(255);
+CREATE TABLE Dispositivos (Dispositivo TEXT(255));
+CREATE VIEW cliente AS SELECT Codigo AS id_cliente, Nombre AS Nom_cliente, '' AS cognomsClient FROM Clientes;
+CREATE TABLE TC_TexturaColor (Textura TEXT(255), Eliminado BIT);
+CREATE TABLE TC_CaracTec (caracteristica TEXT(255), Eliminado BIT);
+CREATE TABLE TC_Patologia (Patologia TEXT(255), Eliminado BIT);
+CREATE TABLE TC_Color (Color TEXT(255), Eliminado BIT);
+CREATE TABLE TC_Caracteristica (codigo COUNTER PRIMARY KEY, ID LONG, ID_Cliente LONG, Textura TEXT(255), Caracteristica TEXT(255), Patologia TEXT(255), Color TEXT(255), Fecha TEXT(50), eliminado LONG);
+CREATE TABLE MOLDEADOS (CODIGO LONG, FICHAS_TECNICAS LONG, ZONA LONG, TIPO_DE_MOLDE TEXT(255), TIEMPO_DE_EXPOSICION_S TEXT(50), CON_CALOR BIT, TIEMPO_DE_CALOR TEXT(50), TIPO_DE_CALOR TEXT(255), COLORES_PRODUCTO LONG, OBSERVACIONES MEMO, FECHA_ALTA TEXT(50));
+CREATE TABLE Col (codigo LONG, FICHAS_TECNICAS LONG, PRODUCTO TEXT(255), CANTIDAD TEXT(50), RAIZ TEXT(255), MEDIO TEXT(255), PUNTAS TEXT(255), TIEMPO_CALOR TEXT(50), TIPO_CALOR TEXT(255), OBSERVACIONES MEMO, CodigoEmpleado LONG, FECHA TEXT(50));
+CREATE VIEW Producto AS SELECT CodArticulo AS Codigo, Descripcion AS TextoVariable FROM Articulos;
+ALTER TABLE empleados ADD COLUMN n_llamador LONG;
+ALTER TABLE empleados ADD COLUMN tipo_puesto TEXT(50);
+ALTER TABLE empleados ADD COLUMN nombre_puesto TEXT(255);
+CREATE VIEW EMPLEADO AS SELECT * FROM empleados;
+-- COLORES is 009's colores table: 011's settings row (the one with we = True) is added to it.
+ALTER TABLE colores ADD COLUMN we BIT;
+ALTER TABLE colores ADD COLUMN too BIT;
+INSERT INTO colores (id_color, we, too) VALUES (0, True, True);
+CREATE TABLE tbl_ObservacionesTrabajos (CodigoCliente LONG, Fecha DATETIME, CodigoEmpleado TEXT(50), observaciones MEMO, Zona LONG, NumeroObservacion LONG);
+CREATE VIEW TablaObsClientes AS SELECT CodigoCliente AS idObsCliente, observaciones AS observacionObsCliente, Fecha AS fechaentradaObsCliente, CodigoEmpleado AS idEmpleadoObsCliente, NULL AS nombreEmpresa, (SELECT nombre FROM EMPLEADO WHERE n_llamador = CodigoEmpleado) AS nombreEmpleado FROM tbl_ObservacionesTrabajos;
+
+-- 028_Servicios: the services are 013's table servicios (codigo, nombre) with the columns of the
+-- services window (Estado False marks a deleted one; a service added elsewhere is in use), and
+-- codigo_servicio and id_servicio, which the window reads, are its code. The window's grid reads
+-- them through the view TPV_SER (the first seven letters of the data file's name, then _SER). Also
+-- the sections, and the settings rows the window reads (tipoiva NULL: the default decimals).
+ALTER TABLE servicios ADD COLUMN Precio DOUBLE;
+ALTER TABLE servicios ADD COLUMN Impuesto DOUBLE;
+ALTER TABLE servicios ADD COLUMN SegundoImpuesto DOUBLE;
+ALTER TABLE servicios ADD COLUMN Margen DOUBLE;
+ALTER TABLE servicios ADD COLUMN Duracion LONG;
+ALTER TABLE servicios ADD COLUMN Seccion LONG;
+ALTER TABLE servicios ADD COLUMN Color TEXT(20);
+ALTER TABLE servicios ADD COLUMN Imagen TEXT(255);
+ALTER TABLE servicios ADD COLUMN MostrarEnCaja BIT;
+ALTER TABLE servicios ADD COLUMN Posicion LONG;
+ALTER TABLE servicios ADD COLUMN Estado BIT DEFAULT True;
+ALTER TABLE servicios ADD COLUMN codigo_servicio LONG AS (codigo);
+ALTER TABLE servicios ADD COLUMN id_servicio LONG AS (codigo);
 CREATE TABLE Seccion (Código LONG, Descripción TEXT(255), Nombre_Archivo TEXT(255), Ruta_Archivo TEXT(255), Color TEXT(20));
-CREATE VIEW Servicios AS SELECT Id AS id_servicio, Código AS codigo_servicio, Código AS Codigo, Nombre FROM Servicio;
-CREATE VIEW TPV_SER AS SELECT s.Código AS CodigoCliente, s.Nombre, s.Precio, s.Código, s.Seccion, c.Descripción AS NombreSeccion, s.Impuesto, s.SegundoImpuesto, s.Margen, s.Duracion, s.Color, s.Imagen, s.MostrarEnCaja, s.Posicion, s.Id AS id_servicio FROM Servicio AS s LEFT JOIN Seccion AS c ON c.Código = s.Seccion WHERE s.Estado = True ORDER BY s.Código;
+CREATE VIEW TPV_SER AS SELECT s.codigo AS CodigoCliente, s.nombre AS Nombre, s.Precio, s.codigo AS Código, s.Seccion, c.Descripción AS NombreSeccion, s.Impuesto, s.SegundoImpuesto, s.Margen, s.Duracion, s.Color, s.Imagen, s.MostrarEnCaja, s.Posicion, s.id_servicio FROM servicios AS s LEFT JOIN Seccion AS c ON c.Código = s.Seccion WHERE s.Estado = True ORDER BY s.codigo;
 CREATE TABLE configuracion_migracion (tipo_impuesto_oad TEXT(50), nombre_impuesto_oad TEXT(50));
 CREATE TABLE configuracion_servicios (biva BIT, bimporteimpuestoseguro BIT, tipoiva LONG);
 INSERT INTO configuracion_servicios VALUES (False, False, NULL);

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The names and values the services window uses bare: its queries and their columns (the
-''' services are kept in the table Servicio, shown through the views Servicios and
+''' services are kept in the table servicios, shown through the view
 ''' &lt;first seven letters of the data file's name&gt;_SER), the section columns, the help file
 ''' names and the look of the section buttons.
 ''' </summary>
@@ -36,7 +36,7 @@ Public Module Definiciones
     Public Const NOMBRE_GRID_SERVICIO As String = "Servicios"
     Public Const CODIGO_SER_N As Integer = 1
     Public Const BD_Col_Orden As Integer = 1
-    Public Const Str_Campos_Modificados_Servicios As String = "Id = "
+    Public Const Str_Campos_Modificados_Servicios As String = "codigo = "
 
     ' The columns of the catalogue tables (sections, services).
     Public Const NombreCampoCodigo As String = "Código"

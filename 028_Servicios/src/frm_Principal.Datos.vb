@@ -41,16 +41,16 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' Writes the service in the boxes to the table Servicio: a new service when one is being
+    ''' Writes the service in the boxes to the table servicios: a new service when one is being
     ''' added (no action pending), else the one shown (_lastCode). The grid is reloaded and the
     ''' saved service made current. On a failed write the user is told and False returned.
     ''' </summary>
     Function guardar_datos() As Boolean
         Dim sql As String
         If _currentAction = "" Then
-            sql = "INSERT INTO Servicio (Código, Nombre, Precio, Impuesto, SegundoImpuesto, Margen, Duracion, Seccion, Color, Imagen, MostrarEnCaja, Posicion, Estado) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, True)"
+            sql = "INSERT INTO servicios (codigo, nombre, Precio, Impuesto, SegundoImpuesto, Margen, Duracion, Seccion, Color, Imagen, MostrarEnCaja, Posicion, Estado) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, True)"
         Else
-            sql = "UPDATE Servicio SET Código = ?, Nombre = ?, Precio = ?, Impuesto = ?, SegundoImpuesto = ?, Margen = ?, Duracion = ?, Seccion = ?, Color = ?, Imagen = ?, MostrarEnCaja = ?, Posicion = ? WHERE Id = ?"
+            sql = "UPDATE servicios SET codigo = ?, nombre = ?, Precio = ?, Impuesto = ?, SegundoImpuesto = ?, Margen = ?, Duracion = ?, Seccion = ?, Color = ?, Imagen = ?, MostrarEnCaja = ?, Posicion = ? WHERE codigo = ?"
         End If
         Dim valores As New List(Of Object) From {
             CLng(Numero(txtcodigo.Text)), txtnombre.Text, Numero(txtPrecio.Text), Numero(txtImpuesto.Text), Numero(txtSegundoImpuesto.Text),

@@ -109,6 +109,20 @@ Namespace Global.System.Data.OleDb
             Return t
         End Function
 
+        ''' <summary>
+        ''' The provider's description that a command builder reads (DataSourceInformation): as with
+        ''' Access, parameters are ? markers with no names, so the builder numbers them.
+        ''' </summary>
+        Public Overrides Function GetSchema(collectionName As String) As DataTable
+            If collectionName <> DbMetaDataCollectionNames.DataSourceInformation Then Return MyBase.GetSchema(collectionName)
+            Dim t As New DataTable(collectionName)
+            t.Columns.Add(DbMetaDataColumnNames.ParameterMarkerFormat, GetType(String))
+            t.Columns.Add(DbMetaDataColumnNames.ParameterNameMaxLength, GetType(Integer))
+            t.Columns.Add(DbMetaDataColumnNames.ParameterNamePattern, GetType(String))
+            t.Rows.Add("?", 0, Nothing)
+            Return t
+        End Function
+
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing AndAlso Interna IsNot Nothing Then Interna.Dispose() : Interna = Nothing
             MyBase.Dispose(disposing)
@@ -349,6 +363,7 @@ Namespace Global.System.Data.OleDb
         Inherits DbDataReader
 
         Private ReadOnly _r As SqliteDataReader
+        Private _nombres As String()
 
         Friend Sub New(r As SqliteDataReader)
             _r = r
@@ -465,15 +480,34 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Overrides Function GetName(ordinal As Integer) As String
-            Return _r.GetName(ordinal)
+            Return NombresAccess()(ordinal)
         End Function
 
         Public Overrides Function GetOrdinal(name As String) As Integer
-            Return _r.GetOrdinal(name)
+            Dim i = Array.FindIndex(NombresAccess(), Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase))
+            Return If(i >= 0, i, _r.GetOrdinal(name))
         End Function
 
         Public Overrides Function GetSchemaTable() As DataTable
-            Return _r.GetSchemaTable()
+            Dim t = _r.GetSchemaTable()
+            t.Columns("ColumnName").ReadOnly = False
+            For i = 0 To t.Rows.Count - 1
+                t.Rows(i)("ColumnName") = NombresAccess()(i)
+            Next
+            Return t
+        End Function
+
+        ''' <summary>The columns' names as Access gives them: a computed column with no alias is Expr1000, Expr1001…</summary>
+        Private Function NombresAccess() As String()
+            If _nombres Is Nothing Then
+                _nombres = New String(_r.FieldCount - 1) {}
+                Dim siguiente = 1000
+                For i = 0 To _r.FieldCount - 1
+                    _nombres(i) = _r.GetName(i)
+                    If Text.RegularExpressions.Regex.IsMatch(_nombres(i), "[()*/+|=<>']") Then _nombres(i) = "Expr" & siguiente : siguiente += 1
+                Next
+            End If
+            Return _nombres
         End Function
 
         Public Overrides Function GetString(ordinal As Integer) As String

@@ -17,7 +17,7 @@ Public Class ServiciosPruebas
     End Sub
 
     Private Sub Servicio(codigo As Integer, nombre As String, seccion As Integer, activo As Boolean)
-        bd.GrabacionBD("INSERT INTO Servicio (Código, Nombre, Precio, Impuesto, Duracion, Seccion, MostrarEnCaja, Posicion, Estado) VALUES (" &
+        bd.GrabacionBD("INSERT INTO servicios (codigo, nombre, Precio, Impuesto, Duracion, Seccion, MostrarEnCaja, Posicion, Estado) VALUES (" &
                        codigo & ", '" & nombre & "', 12.5, 21, 30, " & seccion & ", True, 101, " & activo & ")")
     End Sub
 
@@ -86,10 +86,10 @@ Public Class ServiciosPruebas
         Assert.True(Control(Of Panel)(f, "fm_boton").Visible)
         Pulsar(f, "cmdAceptar")
         Assert.False(Control(Of Panel)(f, "fm_boton").Visible)
-        Assert.Equal("Tinte y peinado", Valor("SELECT Nombre FROM Servicio WHERE Código = 30"))
-        Assert.Equal(31.5, CDbl(Valor("SELECT Precio FROM Servicio WHERE Código = 30")))
-        Assert.Equal(1L, CLng(Valor("SELECT Seccion FROM Servicio WHERE Código = 30")))
-        Assert.Equal(3L, CLng(Valor("SELECT COUNT(*) FROM Servicio")))
+        Assert.Equal("Tinte y peinado", Valor("SELECT nombre FROM servicios WHERE codigo = 30"))
+        Assert.Equal(31.5, CDbl(Valor("SELECT Precio FROM servicios WHERE codigo = 30")))
+        Assert.Equal(1L, CLng(Valor("SELECT Seccion FROM servicios WHERE codigo = 30")))
+        Assert.Equal(3L, CLng(Valor("SELECT COUNT(*) FROM servicios")))
         Assert.Equal("Tinte y peinado", Control(Of TextBox)(f, "txtnombre").Text)
         Assert.Contains("Tinte y peinado", Filas(f))
     End Sub
@@ -106,7 +106,7 @@ Public Class ServiciosPruebas
                               m.Close()
                           End Sub)
         Assert.Equal("CODIGO DE SERVICIO ASIGNADO A OTRO PRODUCTO Corte caballero", mensaje)
-        Assert.Equal(30L, CLng(Valor("SELECT Código FROM Servicio WHERE Nombre = 'Tinte'")))
+        Assert.Equal(30L, CLng(Valor("SELECT codigo FROM servicios WHERE nombre = 'Tinte'")))
         Assert.True(Control(Of Panel)(f, "fm_boton").Visible)
     End Sub
 
@@ -117,7 +117,7 @@ Public Class ServiciosPruebas
         Pulsar(f, "cmdEliminar")
         Assert.True(Control(Of Label)(f, "lblMensajeEliminar").Visible)
         Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(f, "OnSaveClicked", f, EventArgs.Empty))
-        Assert.Equal(3L, CLng(Valor("SELECT COUNT(*) FROM Servicio WHERE Estado = True")))
+        Assert.Equal(3L, CLng(Valor("SELECT COUNT(*) FROM servicios WHERE Estado = True")))
     End Sub
 
     <Fact>
@@ -127,7 +127,7 @@ Public Class ServiciosPruebas
         Pulsar(f, "cmdCancelar")
         Assert.False(Control(Of Panel)(f, "fm_boton").Visible)
         Assert.Equal("Corte caballero", Control(Of TextBox)(f, "txtnombre").Text)
-        Assert.Equal("Corte caballero", Valor("SELECT Nombre FROM Servicio WHERE Código = 10"))
+        Assert.Equal("Corte caballero", Valor("SELECT nombre FROM servicios WHERE codigo = 10"))
     End Sub
 
     <Fact>
@@ -149,7 +149,7 @@ Public Class ServiciosPruebas
         Dim f = Abrir()
         Assert.DoesNotContain("Mechas", Filas(f))
         Dialogo.Responder(Sub() Pulsar(f, "cmdRecuperar"), Sub(r) Control(Of Button)(r, "cmdAceptar").PerformClick())
-        Assert.True(CBool(Valor("SELECT Estado FROM Servicio WHERE Código = 40")))
+        Assert.True(CBool(Valor("SELECT Estado FROM servicios WHERE codigo = 40")))
         Assert.Contains("Mechas", Filas(f))
         Assert.Equal("Mechas", Control(Of TextBox)(f, "txtnombre").Text)
     End Sub
@@ -163,8 +163,8 @@ Public Class ServiciosPruebas
         Dialogo.Responder(Sub() Base.Lanzar(f, "ObtenerFoto"), Sub(d) Dialogo.ElegirArchivo(d, archivo))
         Assert.NotNull(Control(Of PictureBox)(f, "picImagenTPV").Image)
         Pulsar(f, "cmdAceptar")
-        Assert.Equal(Color.Black.ToArgb().ToString(), Valor("SELECT Color FROM Servicio WHERE Código = 10"))
-        Assert.Equal(archivo, Valor("SELECT Imagen FROM Servicio WHERE Código = 10"))
+        Assert.Equal(Color.Black.ToArgb().ToString(), Valor("SELECT Color FROM servicios WHERE codigo = 10"))
+        Assert.Equal(archivo, Valor("SELECT Imagen FROM servicios WHERE codigo = 10"))
         Pulsar(f, "cmdQuitarImagen")
         Assert.Null(Control(Of PictureBox)(f, "picImagenTPV").Image)
         Assert.Equal("", Control(Of PictureBox)(f, "picImagenTPV").Tag)
