@@ -46,7 +46,8 @@ Public Module Inicio
         {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)},
         {"ConteoCierreCaja", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmPrincipal()},
         {"CajaInicial", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmCajaInicial(cn, disco, proc, tamaño, idioma, 2)},
-        {"FichaTecnica", Function(cn, disco, proc, tamaño, idioma) FichaTecnica.frmPrincipal.Instance(cn, disco, proc, tamaño, idioma, 1, 1)}
+        {"FichaTecnica", Function(cn, disco, proc, tamaño, idioma) FichaTecnica.frmPrincipal.Instance(cn, disco, proc, tamaño, idioma, 1, 1)},
+        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     ''' <summary>
