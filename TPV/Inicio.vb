@@ -33,6 +33,7 @@ Public Module Inicio
         {"GraficosVentasEmpleados", AddressOf AbrirGraficosVentasEmpleados},
         {"AltaClientes", Function(cn, disco, proc, tamaño, idioma) New Clientes.frmAltaClientesCaja(cn, disco, proc, tamaño, New Size(800, 600), idioma, 0, "", Point.Empty)},
         {"Clientes", Function(cn, disco, proc, tamaño, idioma) Clientes.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"ClientesConDeuda", Function(cn, disco, proc, tamaño, idioma) ClientesConDeuda.frmClientesConDeuda.Instance(cn, disco, proc, tamaño, idioma, 0)},
         {"Configuracion", Function(cn, disco, proc, tamaño, idioma) New Configuracion.frm_Principal(cn, disco, proc, tamaño, idioma)},
         {"Importacion", AddressOf AbrirImportacion},
         {"EnvioCorreo", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmEnvioCorreo(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
@@ -76,6 +77,8 @@ Public Module Inicio
         Dim informes = IO.Path.Combine(Application.StartupPath, "Informes.accdb")
         If Not IO.File.Exists(informes) Then CrearBaseDatos(informes, "Informes.sql")
         Dim bd = ConexionBD.AbrirConexion()
+        ' The program's local database, which the parts write to through Comunes.BD_Local (008).
+        Comunes.BD_Local = New Comunes.BaseDatosLocal(bd)
         Dim proc As String = ""
         Dim disco = New VariablesIniciales().localizarProcesador(proc)
         Dim tamaño As New Redimensionar(bd._conexion, disco, proc)

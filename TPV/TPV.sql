@@ -185,3 +185,15 @@ CREATE TABLE Datos_Personales (Codigo LONG, Nombre TEXT(255), Apellido1 TEXT(255
 CREATE TABLE Auxiliar_Email (Codigo LONG, email TEXT(255), Tipo TEXT(50));
 CREATE TABLE TB_Gestiones_Llamadas (Codigo_Cliente LONG, email TEXT(255), Fecha_llamada TEXT(30), Fecha_Cita TEXT(30), hora TEXT(10), tipo TEXT(50));
 CREATE TABLE TB_Fichas (Contacto LONG);
+
+-- 008_ClientesConDeuda: customers with debt. Deudas: a customer's debts (the customer; the series
+-- and number the debt is filed under, which for the debts window is the customer's code; what was
+-- sold, the date, the amount, what is owed, the seller); pagos: the payments against them (the
+-- customer, date, amount, employee, series, payment method and the payment's number, in the order
+-- of the window's payment record); T_MotivosDeuda: the reasons of a customer's debt (id_deuda: the
+-- customer's code); usuarios: the sellers' identity numbers (cédula). The list's customers are the
+-- program's (clientes, the 013 block), the employees those of the 014 block.
+CREATE TABLE Deudas (id_cliente LONG, serieFactura TEXT(50), factura LONG, producto TEXT(255), fecha DATETIME, importe DOUBLE, totaldeuda DOUBLE, vendedor LONG);
+CREATE TABLE pagos (id_cliente LONG, fecha DATETIME, totalPago DOUBLE, codempleado LONG, serieFactura TEXT(50), forma_pago TEXT(50), num_pago COUNTER PRIMARY KEY);
+CREATE TABLE T_MotivosDeuda (id_deuda LONG, producto TEXT(255), motivo TEXT(255), fecha DATETIME, Empleado TEXT(255));
+CREATE TABLE usuarios (cod_vendedor LONG, cedula TEXT(50));

@@ -43,7 +43,7 @@ Partial Public Class frmClientesConDeuda
         lanzarPrincipal()
         ' This is set after lanzarPrincipal, so CargarDatosIniciales still sees the field's
         ' initial value rather than clienteCaja.
-        ClienteSeleccionado = clienteCaja
+        CodigoCliente = clienteCaja
 
         ' Both constructors apply this switch only after lanzarPrincipal, so the first load runs
         ' with the default Caja and print file.

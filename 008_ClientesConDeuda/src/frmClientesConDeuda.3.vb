@@ -145,8 +145,8 @@ Partial Public Class frmClientesConDeuda
     Private Sub fr_Zoom2_Click(sender As Object, e As EventArgs) Handles fr_Zoom2.Click
         ' The index is advanced before repainting, so each click applies the next theme rather
         ' than the current one.
-        col.AumentarIndicecol()
-        col.ColorearFormulario(Me)
+        mColores.AumentarIndicecol()
+        mColores.ColorearFormulario(Me)
     End Sub
 
     Private Sub fr_Zoom3_Click(sender As Object, e As EventArgs) Handles fr_Zoom3.Click

@@ -11,7 +11,7 @@ Partial Public Class frmClientesConDeuda
     Dim CodDeudor As Long
     Dim MontoDeuda As Double
     Dim Cedula As String
-    Dim BSDeudas As BindingSource
+    Dim BSDeudas As New BindingSource
 
     Private Sub cmd_Salir_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles cmd_Salir.Click
@@ -22,7 +22,7 @@ Partial Public Class frmClientesConDeuda
     ''' Clears the shared instance on close, so it never points at a closed form.
     ''' </summary>
     Private Sub frmClientesConDeuda_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        mInstance = Nothing
+        _Instance = Nothing
     End Sub
 
     Private Sub frmClientesConDeuda_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -66,7 +66,7 @@ Partial Public Class frmClientesConDeuda
         ' Selection state and the detail panels are reset on every click, so a header click
         ' (RowIndex -1) leaves them hidden.
         CodigoCliente = 0
-        CodEmpleado = 0
+        codEmpleadoPago = 0
         frMotivos.Visible = False
         frPagos.Visible = False
         cmdModificarDeuda.Visible = False
@@ -87,15 +87,15 @@ Partial Public Class frmClientesConDeuda
                 frm.ShowDialog()
             Else
                 'Di clic encima de la columna Saldo = a ver pagos
-                CodDeudor = grid_Deudas.Rows(e.RowIndex).Cells(Codigo.Index).Value
-                MontoDeuda = grid_Deudas.Rows(e.RowIndex).Cells(codDeuda.Index).Value
+                codClientePago = grid_Deudas.Rows(e.RowIndex).Cells(Codigo.Index).Value
+                deudaPendientePagos = grid_Deudas.Rows(e.RowIndex).Cells(codDeuda.Index).Value
                 lblNomCliente.Text = grid_Deudas.Rows(e.RowIndex).Cells(nombres.Index).Value
-                ' CodigoCliente takes the id_deuda cell, not a customer code, and is passed on to
+                ' CodigoCliente takes the id_deuda cell (the list's customer code) and is passed on to
                 ' TieneDeuda.
                 CodigoCliente = grid_Deudas.Rows(e.RowIndex).Cells("id_deuda").Value
-                CodEmpleado = grid_Deudas.Rows(e.RowIndex).Cells(vendedor.Index).Value
+                codEmpleadoPago = grid_Deudas.Rows(e.RowIndex).Cells(vendedor.Index).Value
 
-                BuscarPagos(grid_Deudas.Rows(e.RowIndex))
+                cargaImporteDeuda(grid_Deudas.Rows(e.RowIndex))
                 LlenarGridPagos()
                 frMotivos.Visible = True
 
@@ -170,7 +170,7 @@ Partial Public Class frmClientesConDeuda
         ' Formatted without a leading zero, parentheses or digit grouping.
         txtPendientePago.Text = FormatNumber(saldo, Decimales, TriState.False, TriState.False, TriState.False)
 
-        Dim Consulta As String = Querys.QBuscarPagos & CodEmpleado
+        Dim Consulta As String = Querys.QBuscarPagos & codEmpleadoPago
 
         If ADM And CodUsuario = VerTodos Then
             Consulta = Consulta & " and usuarios.cod_vendedor ='" & CodUsuario & _

@@ -69,7 +69,7 @@ Partial Public Class frmClientesConDeuda
     End Sub
 
     Private Sub txtImporteNuevo_GotFocus(sender As System.Object, e As System.EventArgs) Handles txtImporteNuevo.GotFocus
-        txtImporteNuevo.BackColor = colorear.ObtenerColor_Foco
+        txtImporteNuevo.BackColor = mColores.ObtenerColor_Foco
         txtImporteNuevo.SelectAll()
     End Sub
 
@@ -79,7 +79,7 @@ Partial Public Class frmClientesConDeuda
     End Sub
 
     Private Sub txtImporteNuevo_LostFocus(sender As Object, e As System.EventArgs) Handles txtImporteNuevo.LostFocus
-        txtImporteNuevo.BackColor = colorear.ObtenercolorTextBox
+        txtImporteNuevo.BackColor = mColores.ObtenercolorTextBox
     End Sub
 
     Private Sub cmdAceptarImporte_Click(sender As System.Object, e As System.EventArgs) Handles cmdAceptarImporte.Click
@@ -187,10 +187,13 @@ Partial Public Class frmClientesConDeuda
                     eliminarNombreEmpleadoVisible(gridPagos.Rows(e.RowIndex))
                 Case gridPagos.Columns(CONST_GRID_PAGOS_EDITAR_COLUMN_STR).Index
                     'Editar el importe del pago
-                    editarImportePago(gridPagos.Rows(e.RowIndex))
+                    ModificarDetallePago(gridPagos.Rows(e.RowIndex))
                 Case gridPagos.Columns(CONST_GRID_PAGOS_BORRAR_COLUMN_STR).Index
                     'Eliminar el importe del pago
                     eliminarPago(gridPagos.Rows(e.RowIndex))
+                Case Reimprimir.Index
+                    'Reimprimir el recibo del pago
+                    MostrarVentanaCobro(gridPagos.Rows(e.RowIndex))
             End Select
         End If
     End Sub

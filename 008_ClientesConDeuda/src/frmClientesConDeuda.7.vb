@@ -90,9 +90,7 @@ Partial Public Class frmClientesConDeuda
 
         If LicenciaCaducada() Then
 
-            Dim Frm As New Avisos.frmModCaducado(miConexion, NumRegistro, RazonSocial, NombreEquipo, _
-                                                     Path_Ficheros, Idioma, Gestor, Usuario, False, _
-                                                     "Llamar", "NumRegistro", objAyuda)
+            Dim Frm As New Avisos.frmModCaducado(A.conexion, A.cDisco, A.cProcesador, A.Dimensiones, A.idioma_trad)
             Dim df As DialogResult = Frm.ShowDialog
 
             ' The form closes whatever the notice returns.

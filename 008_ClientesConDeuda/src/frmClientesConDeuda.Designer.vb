@@ -799,7 +799,7 @@ Partial Class frmClientesConDeuda
         Me.grid_Deudas.BackgroundColor = System.Drawing.Color.White
         Me.grid_Deudas.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.grid_Deudas.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.grid_Deudas.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Numero, Me.nomCliente, Me.fecha, Me.importe, Me.Pagado, Me.codCliente, Me.numPago, Me.Enviar})
+        Me.grid_Deudas.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Numero, Me.nomCliente, Me.fecha, Me.importe, Me.Pagado, Me.codCliente, Me.numPago, Me.Enviar, Me.codDeuda, Me.nombres, Me.Codigo, Me.vendedor})
         DataGridViewCellStyle466.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle466.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle466.Font = New System.Drawing.Font("Arial Rounded MT Bold", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
