@@ -317,3 +317,15 @@ ALTER TABLE Clientes ADD COLUMN PorcDescuento DOUBLE;
 CREATE TABLE Bono (CodItem LONG, DescrProducto TEXT(255), Referencia TEXT(50), CodigoBarras TEXT(50), DescrFamilia TEXT(255), PrecioSinIva DOUBLE, Producto DOUBLE, CodFamilia DOUBLE);
 CREATE TABLE EmpleadoVentaArticulo (Codigo_Empleado TEXT(50), NumVenta LONG, Codigo_Articulo TEXT(50), Importe DOUBLE);
 CREATE TABLE Venta (CODIGO_VENTA COUNTER PRIMARY KEY, Estado TEXT(50), IdSucursal TEXT(50), IDENTIFICADOR_NOMBRE_CLIENTE TEXT(255), OPERADOR_1 TEXT(50), OPERADOR_2 TEXT(50), OPERADOR_3 TEXT(50), ID_ESTADO LONG, ID_TIENDA LONG);
+
+-- 008_ClientesConDeuda: customers with debt. Deudas: a customer's debts (the customer; the series
+-- and number the debt is filed under, which for the debts window is the customer's code; what was
+-- sold, the date, the amount, what is owed, the seller); pagos: the payments against them (the
+-- customer, date, amount, employee, series, payment method and the payment's number, in the order
+-- of the window's payment record); T_MotivosDeuda: the reasons of a customer's debt (id_deuda: the
+-- customer's code); usuarios: the sellers' identity numbers (cédula). The list's customers are the
+-- program's (clientes, the 013 block), the employees those of the 014 block.
+CREATE TABLE Deudas (id_cliente LONG, serieFactura TEXT(50), factura LONG, producto TEXT(255), fecha DATETIME, importe DOUBLE, totaldeuda DOUBLE, vendedor LONG);
+CREATE TABLE pagos (id_cliente LONG, fecha DATETIME, totalPago DOUBLE, codempleado LONG, serieFactura TEXT(50), forma_pago TEXT(50), num_pago COUNTER PRIMARY KEY);
+CREATE TABLE T_MotivosDeuda (id_deuda LONG, producto TEXT(255), motivo TEXT(255), fecha DATETIME, Empleado TEXT(255));
+CREATE TABLE usuarios (cod_vendedor LONG, cedula TEXT(50));
