@@ -325,7 +325,6 @@ Public Class frmOpcionesCaja
 
     Private Sub cmdCambioCliente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCambioCliente.Click
         If objUtilidades.ComprobarLimiteItems("Clientes") = True Then
-#If CLIENTES Then
             Dim frmCliente As New Clientes.frmAltaClientesCaja(DbConnection, UserCode, UserName, Resizer, Me.Size, BranchCode, CLng(cliente.Code), cliente.Name & " " & cliente.Surname, Me.Location)
             Dim dr As DialogResult = frmCliente.ShowDialog()
             If dr = Windows.Forms.DialogResult.OK Then
@@ -334,7 +333,6 @@ Public Class frmOpcionesCaja
                 DialogResult = Windows.Forms.DialogResult.OK
                 Close()
             End If
-#End If
         Else
             Dim frmAviso As New Avisos.frmAvisoLimite(DbConnection, UserCode, UserName, Resizer, BranchCode, "Clientes")
             Dim drAviso As DialogResult = frmAviso.ShowDialog()

@@ -132,7 +132,6 @@ Public Class frmSelClienteFactura
 
         ' False means the "20" limit is not reached, so a new client may be registered.
         If comLimitItems.ComprobarLimiteItems("20") = False Then
-#If CLIENTES Then
             Dim form As Clientes.frmAltaClientesCaja
             Dim pos As Point = Me.Location
             Dim tam As Size = Me.Size
@@ -143,7 +142,6 @@ Public Class frmSelClienteFactura
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Me.Close()
             End If
-#End If
         Else
             Dim form2 As Avisos.frmAvisoLimite
             form2 = New Avisos.frmAvisoLimite(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, "20")

@@ -98,10 +98,8 @@ Partial Public Class frm_Caja
     End Sub
 
     Private Sub ShowClientsWithDebt(sender As System.Object, e As System.EventArgs) Handles cmdClientesDeuda.Click
-#If CLIENTESCONDEUDA Then
         Dim FrmClientesDeuda = ClientesConDeuda.frmClientesConDeuda.Instance(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, CLng(Me.txtnomCliente.Tag))
         Call FrmClientesDeuda.ShowDialog()
-#End If
     End Sub
 
 
@@ -143,10 +141,8 @@ Partial Public Class frm_Caja
             MsgBox("El presupuesto está cerrado, no se pueden realizar cambios", MsgBoxStyle.Exclamation, "")
         Else
 
-#If CLIENTES Then
             Dim FichaCliente = Clientes.frm_Principal.Instance(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, CLng(Me.txtnomCliente.Tag))
             Call FichaCliente.ShowDialog()
-#End If
         End If
 
     End Sub
@@ -188,13 +184,11 @@ Partial Public Class frm_Caja
                 FrmMascotas.Show()
             Else
                 Dim empleadoFicha As SalesGlobals.EmployeeEntry = CType(Me.lbl_Empleado.Tag, SalesGlobals.EmployeeEntry)
-#If FICHATECNICA Then
                 Dim FrmFichaTecnica = FichaTecnica.frmPrincipal.Instance(SalesGlobals.DbConnection, _
                                                                          SalesGlobals.UserCode, _
                                                                          SalesGlobals.UserName, _
                                                                          SalesGlobals.Resizer, SalesGlobals.BranchCode, CLng(Me.txtnomCliente.Tag), CLng(empleadoFicha.Code))
                 FrmFichaTecnica.Show()
-#End If
             End If
         End If
     End Sub

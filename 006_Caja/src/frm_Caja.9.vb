@@ -259,10 +259,8 @@ Partial Public Class frm_Caja
 
         ' CLng throws if the employee code or the client Tag is not numeric. The history window is
         ' modeless, so this screen stays usable.
-#If CLIENTES Then
         Dim _Historial As New Clientes.frmHistorial(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, SalesGlobals.Comment, SalesGlobals.UseRemoteSync, CLng(_varEmp.Code), CLng(txtnomCliente.Tag))
         _Historial.Show()
-#End If
         ' Restores the Consumo button to the height of the Observaciones button.
         cmd_Consumo.Height = cmd_Observaciones.Height
 
