@@ -1,6 +1,11 @@
 Imports System.IO.Ports
 
 Namespace Visor
+    ''' <summary>The window of the settings of the customer display, which 009's settings open (see VentanaModulo).</summary>
+    Public Class frmPrincipal
+        Inherits VentanaModulo(Of frmPrincipal)
+    End Class
+
     ''' <summary>
     ''' The customer pole display: a two-line, 20-column display on a serial port. The connection
     ''' names the port, optionally with its speed ("COM1", "/dev/ttyS0:9600"). MostrarTexto clears

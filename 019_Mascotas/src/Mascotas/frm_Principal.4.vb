@@ -55,7 +55,7 @@ Partial Class frm_Principal
 
     Private Sub cmdAceptar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAceptar.Click
         ' A user whom the permissions keep from changing this window's data saves nothing.
-        If _isNew Then Exit Sub
+        If Not _isNew Then Exit Sub
         If _pendingText = ELIMINAR Then
             Comando("DELETE FROM Mascotas WHERE Codigo = ?", _currentId).ExecuteNonQuery()
             _currentId = 0

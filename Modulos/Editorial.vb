@@ -1,0 +1,6 @@
+Namespace Editorial
+    ''' <summary>The publishers window that the maintenance menu (024) opens (see VentanaModulo).</summary>
+    Public Class frmPrincipal
+        Inherits VentanaModulo(Of frmPrincipal)
+    End Class
+End Namespace
