@@ -335,7 +335,9 @@ CREATE TABLE usuarios (cod_vendedor LONG, cedula TEXT(50));
 -- for the e-mailed ticket (p_externos_tienda); the open sale's header and the closed invoice and
 -- boleta headers that the payment writes from it, the payments of a mixed payment and the sales
 -- left in debt (Facturas_*, Boletas_Cabecera, VentasEndeudadas); the closed sales and the open
--- sale each was closed from (ventatempcerrada); the open sales' lines (their keys) and the log and
+-- sale each was closed from (ventatempcerrada), the hours of the till's working day that date a
+-- closed sale (instalacion, by the till's user), the counters of debt payments (valores_maestros:
+-- no row, as its counter column is hidden); the open sales' lines (their keys) and the log and
 -- tickets that cancelling one reads (d_venta_provisional, fac); the vouchers a sale hands out and
 -- a later one takes (Vales: the voucher's code is the invoice that gave it), the gift cards
 -- (TarjetasRegalo, keyed the same way), their movements and the order of an invoice (CABPEDIDO),
@@ -357,6 +359,8 @@ CREATE TABLE Boletas_Cabecera (Num_Factura LONG, Id_Venta_Factura LONG, esBoleta
 CREATE TABLE Facturas_Pagos (FORMA_PAGO TEXT(50), Num_Factura LONG, Importe DOUBLE);
 CREATE TABLE VentasEndeudadas (IdCliente LONG, Identificador TEXT(50), Fecha_Cierre DATETIME);
 CREATE TABLE ventatempcerrada (NumVentaTemporal LONG, NumVentaAnterior LONG, fechahistorica DATETIME, FormaPago LONG);
+CREATE TABLE instalacion (fecha TEXT(255), fini_maniana DATETIME, ffinman DATETIME);
+CREATE TABLE valores_maestros (ultnumbono LONG, ultnumcuenta LONG, ultnumabono LONG);
 CREATE TABLE Facturas_Detalle_Temp (IdVentaFactura LONG, codigo LONG, Id_Item TEXT(50), Codigo_Empleado LONG, Linea LONG);
 CREATE TABLE Facturas_Detalle_Comp_Temp (IdVentaFactura LONG, codigo LONG, Tipo_Item TEXT(50), Codigo_Empleado LONG);
 CREATE TABLE d_venta_provisional (num_factura LONG, codigo LONG, cant DOUBLE, unidades DOUBLE, rate DOUBLE, articulo TEXT(255), dto DOUBLE, pvpsindto DOUBLE, pvpconiva DOUBLE, Revisado LONG, PagoConTar LONG, Factura LONG, InfMov TEXT(255), NumCliente LONG, Sessid TEXT(50), cod_especie LONG, hora TEXT(20), tipo_item TEXT(10), fecha DATETIME, Linea LONG, codEmp LONG, Host_Name TEXT(255));

@@ -136,37 +136,39 @@ End Class
 
 ''' <summary>
 ''' A dialog behind the till's password: the password typed (frmPedirClave) names the employee
-''' (empleados.clave) on whose behalf it writes; a password that names none lets nothing be written.
+''' (empleados.clave) on whose behalf it writes, for this shop (SalesGlobals.LastDocumentCode); a
+''' password that names none lets nothing be written.
 ''' </summary>
 Public Class frmDialogoClave
     Inherits frmDialogoCaja
 
-    Protected ReadOnly Empleado As String = ""
+    Protected ReadOnly CodEmpleado As Long = -1
     Friend ReadOnly txtImporte As TextBox
-    Friend ReadOnly lblEmpleado As New Label With {.Name = "lblEmpleado", .Location = New Point(230, 16), .AutoSize = True}
-
-    Public Sub New()
-    End Sub
+    Friend ReadOnly lblEmpleado As New Label With {.Name = "lblEmpleado", .Text = "Clave incorrecta", .Location = New Point(230, 16), .AutoSize = True}
 
     Public Sub New(ubicacion As Point, tamaño As Size, clave As Object)
         MyBase.New(ubicacion, tamaño)
         txtImporte = CajaImporte("txtImporte")
         Controls.Add(lblEmpleado)
-        Using cmd As New OleDbCommand("SELECT nombre, apellido1 FROM empleados WHERE clave = ?", SalesGlobals.DbConnection)
+        Using cmd As New OleDbCommand("SELECT codigo, nombre, apellido1 FROM empleados WHERE clave = ?", SalesGlobals.DbConnection)
             cmd.Parameters.Add(New OleDbParameter("", CStr(clave)))
             Using lector = cmd.ExecuteReader()
-                If lector.Read() Then Empleado = Trim(lector("nombre").ToString() & " " & lector("apellido1").ToString())
+                If lector.Read() Then
+                    CodEmpleado = CLng(lector("codigo"))
+                    lblEmpleado.Text = Trim(lector("nombre").ToString() & " " & lector("apellido1").ToString())
+                End If
             End Using
         End Using
-        lblEmpleado.Text = If(Empleado = "", "Clave incorrecta", Empleado)
-        cmdAceptar.Enabled = Empleado <> ""
+        cmdAceptar.Enabled = CodEmpleado >= 0
     End Sub
 
-    ''' <summary>Writes sql with the values given, today's date first.</summary>
+    ''' <summary>
+    ''' Writes sql with the values given, then now, the employee and the shop. The till's options
+    ''' open these windows with Show, so their Aceptar closes them too.
+    ''' </summary>
     Protected Sub Grabar(sql As String, ParamArray valores() As Object)
         Using cmd As New OleDbCommand(sql, SalesGlobals.DbConnection)
-            cmd.Parameters.Add(New OleDbParameter("", Date.Now))
-            For Each v In valores
+            For Each v In valores.Concat({Date.Now, CodEmpleado, SalesGlobals.LastDocumentCode})
                 cmd.Parameters.Add(New OleDbParameter("", v))
             Next
             cmd.ExecuteNonQuery()
@@ -174,23 +176,24 @@ Public Class frmDialogoClave
     End Sub
 End Class
 
-''' <summary>An expense paid from the till: its concept and amount, today (Gastos).</summary>
+''' <summary>An expense paid from the till: its reason and amount (gastos).</summary>
 Public Class frmGastos
     Inherits frmDialogoClave
 
-    Friend ReadOnly txtConcepto As New TextBox With {.Name = "txtConcepto", .Location = New Point(12, 52), .Width = 300, .MaxLength = 255}
+    Friend ReadOnly txtMotivo As New TextBox With {.Name = "txtMotivo", .Location = New Point(12, 52), .Width = 300, .MaxLength = 255}
 
     Public Sub New(ubicacion As Point, tamaño As Size, clave As Object)
         MyBase.New(ubicacion, tamaño, clave)
-        Controls.Add(txtConcepto)
+        Controls.Add(txtMotivo)
     End Sub
 
     Private Sub Aceptar(sender As Object, e As EventArgs) Handles cmdAceptar.Click
-        Grabar("INSERT INTO Gastos (Fecha, Concepto, Importe, Empleado) VALUES (?, ?, ?, ?)", txtConcepto.Text, Importe(txtImporte), Empleado)
+        Grabar("INSERT INTO gastos (motivo, importe, fecha, empleado, tienda) VALUES (?, ?, ?, ?, ?)", txtMotivo.Text, Importe(txtImporte))
+        Close()
     End Sub
 End Class
 
-''' <summary>The cash the till opens the day with (CajaInicial).</summary>
+''' <summary>The cash the till opens the day with (caja_inicial).</summary>
 Public Class frmCajaInicial
     Inherits frmDialogoClave
 
@@ -199,7 +202,8 @@ Public Class frmCajaInicial
     End Sub
 
     Private Sub Aceptar(sender As Object, e As EventArgs) Handles cmdAceptar.Click
-        Grabar("INSERT INTO CajaInicial (Fecha, Importe, Empleado) VALUES (?, ?, ?)", Importe(txtImporte), Empleado)
+        Grabar("INSERT INTO caja_inicial (importe, fecha, empleado, tienda) VALUES (?, ?, ?, ?)", Importe(txtImporte))
+        Close()
     End Sub
 End Class
 

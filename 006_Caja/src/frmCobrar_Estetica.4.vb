@@ -169,9 +169,9 @@ Partial Public Class frmCobrar_Estetica
             If txtEntrega.Text.Length > 0 Then Entrega = CDbl(txtEntrega.Text)
         End If
         Dim Total As Double = CDbl(txtTotal.Text)
-        ' Comparison operators bind left to right, so this reads as Not (Entrega >= Total). The
-        ' branch runs when the payment falls short.
-        If Entrega >= Total = False Then
+        ' When what was handed over covers the total, the change shows and the sale may be
+        ' finished.
+        If Entrega >= Total Then
             txtCambio.Text = FormatNumber(Entrega - Total, SalesGlobals.TaxPercent)
             cmdDeuda.Visible = True
             ' For debit payments the panel flashes instead of offering to finish the sale.

@@ -15,11 +15,11 @@ Partial Class frmCobrar_Estetica
     Private Const FP_EFECTIVO As String = COD_EFECTIVO
     ''' <summary>The printer format of a boleta, as optBoleta sets it.</summary>
     Private Const NOM_BOLETA As String = "Estándar"
-    Private Enum EnumFormasPagos
-        Mixto = 1
-        Debito = 4
-        Deposito = 5
-    End Enum
+    Private NotInheritable Class EnumFormasPagos
+        Public Const Mixto As String = COD_EFECTIVO
+        Public Const Debito As String = "4"
+        Public Const Deposito As String = "5"
+    End Class
     Private NotInheritable Class cCaja
         Public Const ValueDelimiter As String = ";"
     End Class
@@ -102,8 +102,10 @@ Partial Class frmCobrar_Estetica
         ElseIf txtEntrega.Text.Length > 0 Then
             entregado = CDbl(txtEntrega.Text)
         End If
+        ' Closing with nothing handed over pays the whole total with the chosen payment.
+        If entregado = 0 And Not _askConfirmation Then entregado = total
         Dim formaPago As String = lblNomFPago.Text
-        If tarjeta > 0 And entregado > tarjeta Then formaPago = FORMA_PAGO_MIXTA
+        If tarjeta > 0 Then formaPago = FORMA_PAGO_MIXTA
         Dim cambio As Double = Math.Max(entregado - total, 0)
         Dim deuda As Double = If(_askConfirmation, Math.Max(total - entregado, 0), 0)
 

@@ -145,10 +145,11 @@ Public Class frmSeleccionVentasCerradas
         If SalesGlobals.Sale.VentaconDeudaXNumFactura(SalesGlobals.Database, CLng(Me.txtNumFactura.Text), Me.conEsta) Then
           Dim rw As MsgBoxResult = MsgBox("¡VENTA CON DEUDA! No se puede modificar.", MsgBoxStyle.OkOnly, "Atención")
         Else
-          Dim esClave As Boolean = False
-          ' A sale dated other than today opens the password dialog. esClave becomes True only
-          ' when that dialog returns OK, and only then is the number returned.
+          Dim esClave As Boolean = True
+          ' A sale of today is returned as it is; one dated other than today opens the password
+          ' dialog, and is returned only when that dialog returns OK.
           If Date.Now.Date <> SalesGlobals.Sale.obtenerFechaVentaYaCerrada(SalesGlobals.Database, CLng(Me.txtNumFactura.Text), Me.conEsta) Then
+            esClave = False
             Dim vclave As New frmPedirClave(Me.Location, Me.Size, False)
             Select Case vclave.ShowDialog
               Case Windows.Forms.DialogResult.OK

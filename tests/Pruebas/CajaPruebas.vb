@@ -39,4 +39,431 @@ Public Class CajaPruebas
         Assert.False(Control(Of Button)(f, "cmdTerminarVenta").Visible)
         f.Dispose()
     End Sub
+
+    ' --- El cobro, las devoluciones, las opciones de la caja y sus diálogos (issue 8) ---
+
+    ''' <summary>
+    ''' Una venta abierta: su fila entre las activas y su cabecera provisional (la que la venta escribe
+    ''' con su SQL oculto), con su total y su cliente.
+    ''' </summary>
+    Private Shared Sub VentaAbierta(bd As ConexionBD, numVenta As Long, total As Double, Optional cliente As Long = 0)
+        bd.GrabacionBD("INSERT INTO Venta (CODIGO_VENTA, Estado, ID_ESTADO) VALUES (" & numVenta & ", 'Abierta', 1)")
+        bd.GrabacionBD("INSERT INTO Facturas_Cabecera_Temp (IdVentaFactura, Num_Factura, Total, Nombre, IdCliente, usuario, VentaEndeudada, Caja_Despues_Medianoche, Centro_Coste) VALUES (" &
+                       numVenta & ", " & numVenta & ", " & total & ", 'Ana', " & cliente & ", 'CAJERA', 'N', 'N', 0)")
+    End Sub
+
+    ''' <summary>
+    ''' La ventana de cobro de la venta 7, como la abre la caja (el inicio prepara su estado con la
+    ''' caja), mostrada.
+    ''' </summary>
+    Private Shared Function Cobro(total As Double, Optional cliente As Object = Nothing) As Caja.frmCobrar_Estetica
+        CajaAbierta()
+        App.SalesGlobals.DefaultRate = 7
+        App.SalesGlobals.MinimumAmount = 0
+        Dim f As New Caja.frmCobrar_Estetica(Point.Empty, New Size(1024, 700), total, cliente, True, Date.Today, Nothing)
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>El estado de la caja abierta, como el inicio lo prepara para sus ventanas.</summary>
+    Private Shared Sub CajaAbierta()
+        TPV.Inicio.AbrirParte("Cobrar").Dispose()
+    End Sub
+
+    ''' <summary>Pulsa el botón táctil de texto dado que haya en c.</summary>
+    Private Shared Sub Pulsar(c As Control, texto As String)
+        Dim boton = Todos(c).OfType(Of PanelTactil.ObjetoPanel)().First(Function(o) o.TextoBoton = texto)
+        Base.Lanzar(boton, "Boton_Click", boton, EventArgs.Empty)
+    End Sub
+
+    Private Shared Function Todos(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(h) {h}.Concat(Todos(h)))
+    End Function
+
+    Private Shared Function Filas(bd As ConexionBD, sql As String) As DataRowCollection
+        Return bd.ConsultaBD_DataTable(sql).Rows
+    End Function
+
+    <Fact>
+    Public Sub Cobrar_EnEfectivoConCambio_EscribeLaFacturaYCierraLaVenta()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30)
+        Dim f = Cobro(30)
+        Pulsar(f, "EFECTIVO")
+        Control(Of TextBox)(f, "txtMixtoEfectivo").Text = "50"
+        Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal({30.0, 50.0, 20.0}, {f.Total, f.Entrega, f.Devolucion})
+        Assert.Equal("EFECTIVO", f.FormaPago)
+        Dim factura = Filas(bd, "SELECT Num_Factura, Total, FORMA_PAGO, CantidadEntregada, CantidadDevuelta, Cierre FROM Facturas_Cabecera").Cast(Of DataRow).Single()
+        Assert.Equal({"1", "30", "EFECTIVO", "50", "20", "N"}, factura.ItemArray.Select(Function(v) CStr(v)))
+        Assert.Equal(0, Filas(bd, "SELECT * FROM Venta").Count)
+        Assert.Equal(1L, CLng(Filas(bd, "SELECT NumVentaAnterior FROM ventatempcerrada WHERE NumVentaTemporal = 7")(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Cobrar_EfectivoYTarjeta_EsUnPagoMixtoConSusDosPagos()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30)
+        Dim f = Cobro(30)
+        Control(Of TextBox)(f, "txtMixtoEfectivo").Text = "10"
+        Assert.Equal(20.0, CDbl(Control(Of TextBox)(f, "txtMixtoTarjeta").Text))
+        Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
+        Assert.Equal("MIXTO", f.FormaPago)
+        Assert.Equal({"EFECTIVO 10", "TARJETA 20"}, Filas(bd, "SELECT FORMA_PAGO, Importe FROM Facturas_Pagos ORDER BY FORMA_PAGO").Cast(Of DataRow).Select(Function(r) r(0) & " " & CDbl(r(1))))
+    End Sub
+
+    <Fact>
+    Public Sub Cobrar_ConTarjetaSinEntrega_PagaElTotal()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30)
+        Dim f = Cobro(30)
+        Pulsar(f, "TARJETA")
+        Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
+        Assert.Equal({30.0, 30.0, 0.0}, {f.Total, f.Entrega, f.Devolucion})
+        Assert.Equal("TARJETA", CStr(Filas(bd, "SELECT FORMA_PAGO FROM Facturas_Cabecera")(0)(0)))
+    End Sub
+
+    ''' <summary>
+    ''' Runs accion, answering each modal window that opens (also one opened from another) with the
+    ''' next of respuestas, in turn.
+    ''' </summary>
+    Private Shared Sub ConDialogos(accion As Action, ParamArray respuestas() As Action(Of Form))
+        Dim vistos As New List(Of Form)
+        Dim reloj As New Timer With {.Interval = 50}
+        AddHandler reloj.Tick, Sub()
+                                   Dim d = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso Not vistos.Contains(x))
+                                   If d IsNot Nothing AndAlso vistos.Count < respuestas.Length Then
+                                       vistos.Add(d)
+                                       Dim respuesta = respuestas(vistos.Count - 1)
+                                       d.BeginInvoke(Sub() respuesta(d))
+                                   End If
+                               End Sub
+        reloj.Start()
+        accion()
+        reloj.Dispose()
+    End Sub
+
+    ''' <summary>Un cliente de la caja, como lo guarda su ficha (código 12, Ana Ruiz), con su depósito.</summary>
+    Private Shared Function Cliente(bd As ConexionBD, deposito As Double) As Object
+        bd.GrabacionBD("INSERT INTO Clientes (Codigo, Nombre, prikod, nOMAPEL1, nOMAPEL2, codigo_provincia, HOjaAbierta, DINERO_DEPOSITO, Email) VALUES (12, 'Ana', 12, 'Ana', 'Ruiz', '28', False, " & deposito & ", 'ana@example.com')")
+        Return New App.SalesGlobals.CommissionEntry(bd._conexion, bd, 12, "Ana", "Ruiz", "28", False, deposito, 0)
+    End Function
+
+    <Fact>
+    Public Sub Cobrar_DejandoDeuda_CierraLaVentaEndeudada()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30, 12)
+        Dim f = Cobro(30, Cliente(bd, 0))
+        Pulsar(f, "TARJETA")
+        Control(Of TextBox)(f, "txtEntrega").Text = "10"
+        Dim importe As String = ""
+        ConDialogos(Sub() Control(Of Button)(f, "cmdDeuda").PerformClick(),
+                    Sub(d)
+                        importe = CType(d, Caja.frmInfoDeuda).lblImporte.Text
+                        CType(d, Caja.frmInfoDeuda).cmdAceptar.PerformClick()
+                    End Sub)
+        Assert.Equal("20", importe)
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Dim factura = Filas(bd, "SELECT CantidadEntregada, Cierre FROM Facturas_Cabecera")(0)
+        Assert.Equal({10.0, "S"}, {CDbl(factura(0)), factura(1)})
+    End Sub
+
+    <Fact>
+    Public Sub Cobrar_ConElDeposito_PagaConEl_OBajaElTotalSiNoAlcanza()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30, 12)
+        Dim f = Cobro(30, Cliente(bd, 50))
+        Control(Of Button)(f, "cmdAceptarDinDep").PerformClick()
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal(20.0, CDbl(Filas(bd, "SELECT DINERO_DEPOSITO FROM Clientes WHERE Codigo = 12")(0)(0)))
+
+        Dim poco = Cobro(30, New App.SalesGlobals.CommissionEntry(bd._conexion, bd, 12, "Ana", "Ruiz", "28", False, 20, 0))
+        Control(Of Button)(poco, "cmdAceptarDinDep").PerformClick()
+        Assert.Equal("10", Control(Of TextBox)(poco, "txtTotal").Text)
+        Assert.False(Control(Of Panel)(poco, "frInfoDinDep").Visible)
+        Assert.Equal(DialogResult.None, poco.DialogResult)
+        poco.Dispose()
+    End Sub
+
+    ''' <summary>Aplica el vale numero en la ventana de cobro.</summary>
+    Private Shared Sub AplicarVale(f As Form, numero As String)
+        Control(Of Button)(f, "cmdapliVale").PerformClick()
+        Control(Of TextBox)(f, "txtnumVale").Text = numero
+        Control(Of Button)(f, "cmdAplicaVale").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Vale_QueCubreElTotal_CierraLaVentaYSeQuedaConLoQueSobra()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 25)
+        bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra, USADO) VALUES (100, 40, #2099-01-01#, 20, False)")
+        Dim f = Cobro(25)
+        AplicarVale(f, "100")
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal(25.0, CDbl(Filas(bd, "SELECT Pago_Vale_Descuento FROM Facturas_Cabecera")(0)(0)))
+        Dim vale = Filas(bd, "SELECT IMPORTE_BASE, NumFacturaAplicado, USADO FROM Vales")(0)
+        Assert.Equal({15.0, 1.0, 0.0}, vale.ItemArray.Select(Function(v) CDbl(v)))
+    End Sub
+
+    <Fact>
+    Public Sub Vale_CaducadoPorDebajoDelMinimoOGastado_NoSeAplica()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra) VALUES (100, 10, #2000-01-01#, 0)")
+        bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra) VALUES (101, 10, #2099-01-01#, 50)")
+        bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra, NumFacturaAplicado) VALUES (102, 0, #2099-01-01#, 0, 5)")
+        bd.GrabacionBD("INSERT INTO Facturas_Cabecera (Num_Factura, Fecha_Cierre, Hora, usu_cierre) VALUES (5, #2026-03-02#, '10:30', 'LUIS')")
+        Dim f = Cobro(30)
+        For Each numero In {"100", "101"}
+            AplicarVale(f, numero)
+            Assert.True(Control(Of Panel)(f, "frNoExisteVale").Visible)
+            Assert.False(Control(Of Panel)(f, "Panel3").Visible)
+            Assert.Equal("30", Control(Of TextBox)(f, "txtTotal").Text)
+        Next
+        AplicarVale(f, "102")
+        Assert.True(Control(Of Panel)(f, "Panel3").Visible)
+        Assert.Equal({"5", "LUIS"}, {Control(Of Label)(f, "lblFactura").Text, Control(Of Label)(f, "lblEmpleado").Text})
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub TarjetaRegalo_QueCubreElTotal_PagaYGuardaSuSaldoYSuMovimiento()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30)
+        bd.GrabacionBD("INSERT INTO TarjetasRegalo (NumFactura, IMPORTE_BASE, saldo) VALUES (200, 50, 50)")
+        Dim f = Cobro(30)
+        Dim noValida As Boolean
+        ConDialogos(Sub() Control(Of Button)(f, "cmdPagoTarjetaRegalo").PerformClick(),
+                    Sub(d)
+                        Dim tarjeta = CType(d, Caja.frmSelTarjetaRegalo)
+                        tarjeta.txtTarjeta.Text = "999"
+                        tarjeta.cmdAceptar.PerformClick()
+                        noValida = tarjeta.lblNoValida.Visible
+                        tarjeta.txtTarjeta.Text = "200"
+                        tarjeta.cmdAceptar.PerformClick()
+                    End Sub)
+        Assert.True(noValida)
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal({20.0, 1.0}, Filas(bd, "SELECT saldo, NumFacturaAplicado FROM TarjetasRegalo")(0).ItemArray.Select(Function(v) CDbl(v)))
+        Dim movimiento = Filas(bd, "SELECT importe, importe_disponible_actu, num_factura FROM Tarjetas_regalo_movim_historico")(0)
+        Assert.Equal({30.0, 20.0, 1.0}, movimiento.ItemArray.Select(Function(v) CDbl(v)))
+        Assert.Equal(30.0, CDbl(Filas(bd, "SELECT Pago_Tarjeta_Regalo FROM Facturas_Cabecera")(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub Factura_ACliente_SeEligeConElBuscador()
+        Dim bd = Base.Nueva()
+        Cliente(bd, 0)
+        Dim f = Cobro(30)
+        ConDialogos(Sub() Control(Of CheckBox)(f, "chkFactura").Checked = True,
+                    Sub(d) Control(Of Button)(d, "cmdBuscarCliente").PerformClick(),
+                    Sub(d) Control(Of Button)(d, "cmdAceptar").PerformClick())
+        Assert.True(Control(Of CheckBox)(f, "chkFactura").Checked)
+        Assert.Equal("Facturar Ana Ruiz", Control(Of Label)(f, "lblNomCliente").Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Cobrar_UnaVentaYaCerradaYReabierta_GuardaSuNumeroDeFactura()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30)
+        bd.GrabacionBD("INSERT INTO ventatempcerrada (NumVentaTemporal, NumVentaAnterior) VALUES (7, 40)")
+        Dim f = Cobro(30)
+        Pulsar(f, "TARJETA")
+        Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
+        Assert.Equal(40L, CLng(Filas(bd, "SELECT Num_Factura FROM Facturas_Cabecera")(0)(0)))
+        Assert.Equal(1, Filas(bd, "SELECT * FROM ventatempcerrada").Count)
+    End Sub
+
+    <Fact>
+    Public Sub Cobrar_ConTicket_LoImprime()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30)
+        Dim f = Cobro(30)
+        Control(Of CheckBox)(f, "chkImprimirTicket").Checked = True
+        Pulsar(f, "TARJETA")
+        Assert.NotNull(TicketPruebas.Pdf(Sub() Control(Of Button)(f, "cmdTerminarVenta").PerformClick()))
+    End Sub
+
+    ''' <summary>
+    ''' Las opciones de la caja, como las abre el inicio, mostradas: su carga guarda el orden de los
+    ''' artículos y avisa (con un texto oculto) de que cambió; el aviso se cierra.
+    ''' </summary>
+    Private Shared Function Opciones() As Caja.frmOpcionesCaja
+        Dim f = CType(TPV.Inicio.AbrirParte("OpcionesCaja"), Caja.frmOpcionesCaja)
+        ConDialogos(Sub() f.Show(), Sub(d) d.Close())
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Opciones_ElOrdenYLosAjustes_SeGuardan()
+        Dim bd = Base.Nueva()
+        Dim f = Opciones()
+        Assert.Equal("Posicion", CStr(Filas(bd, "SELECT OrdenItems FROM CajaConfig")(0)(0)))
+        ConDialogos(Sub() Control(Of RadioButton)(f, "optNombre").Checked = True, Sub(d) d.Close())
+        Assert.Equal("Nombre", CStr(Filas(bd, "SELECT OrdenItems FROM CajaConfig")(0)(0)))
+        Control(Of CheckBox)(f, "chkDefecto").Checked = True
+        Assert.True(App.SalesGlobals.ShowPrices)
+        f.Dispose()
+    End Sub
+
+    Private Shared Sub Clave(d As Form, texto As String)
+        CType(d, Caja.frmPedirClave).txtClave.Text = texto
+        CType(d, Caja.frmPedirClave).cmdAceptar.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Opciones_GastosYCajaInicial_PidenLaClaveDeUnEmpleado()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO empleados (codigo, nombre, apellido1, clave) VALUES (3, 'Ana', 'Ruiz', '1234')")
+        Dim f = Opciones()
+        ConDialogos(Sub() Control(Of Button)(f, "cmdGastos").PerformClick(), Sub(d) Clave(d, "1234"))
+        Dim gasto = Application.OpenForms.OfType(Of Caja.frmGastos)().Single()
+        gasto.txtMotivo.Text = "Toallas"
+        gasto.txtImporte.Text = "15"
+        gasto.cmdAceptar.PerformClick()
+        Assert.Equal({"Toallas", "15", "3"}, Filas(bd, "SELECT motivo, importe, empleado FROM gastos")(0).ItemArray.Select(Function(v) CStr(v)))
+        ConDialogos(Sub() Control(Of Button)(f, "cmdCajaInicial").PerformClick(), Sub(d) Clave(d, "9999"))
+        Dim caja = Application.OpenForms.OfType(Of Caja.frmCajaInicial)().Single()
+        Assert.False(caja.cmdAceptar.Enabled)
+        caja.Dispose()
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Opciones_Devolucion_EligeUnaVentaCerradaDeLaLista()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO Cobradas (numero, importe, cod_emple, fpago, SEriefac, codcliente) VALUES ('5', '30', '3', 'EFECTIVO', '', '0')")
+        bd.GrabacionBD("INSERT INTO facvenci (NFACTURA, Fecha, Vencida) VALUES ('5', #2026-03-02#, False)")
+        Dim f = Opciones()
+        Dim listadas As Integer
+        ConDialogos(Sub() Control(Of Button)(f, "cmdDevolucion").PerformClick(),
+                    Sub(d)
+                        listadas = Control(Of DataGridView)(d, "grid_ventas").Rows.Count
+                        Base.Lanzar(d, "grid_ventas_CellClick", d, New DataGridViewCellEventArgs(0, 0))
+                        Control(Of Button)(d, "cmdAceptar").PerformClick()
+                    End Sub)
+        Assert.Equal(1, listadas)
+        Assert.Equal({"Devolucion", "5"}, {f.Accion, CStr(f.VentaModificar)})
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+    End Sub
+
+    <Fact>
+    Public Sub Opciones_ModificarOBorrarUnaVentaCerrada_SeParanEnLaLicencia()
+        Base.Nueva()
+        Dim f = Opciones()
+        For Each boton In {"cmdModificacion", "cmdBorrar"}
+            Dim aviso As Form = Nothing
+            ConDialogos(Sub() Control(Of Button)(f, boton).PerformClick(),
+                        Sub(d)
+                            aviso = d
+                            d.Close()
+                        End Sub)
+            Assert.IsType(Of Avisos.frmModCaducado)(aviso)
+        Next
+        f.Dispose()
+    End Sub
+
+    ''' <summary>Un botón de empleado como los que la caja muestra.</summary>
+    Private Shared Function Empleado(codigo As String, nombre As String, apellido As String) As PanelTactil.ObjetoPanel
+        Return App.SalesGlobals.BuildPanelObject(New App.SalesGlobals.EmployeeEntry(codigo, nombre, apellido, "", "", "", "", 0), nombre, "", Color.Empty, Color.Empty, Color.Empty, Color.Black)
+    End Function
+
+    <Fact>
+    Public Sub Notas_DeHoy_SeAñadenCambianYBorran()
+        Dim bd = Base.Nueva()
+        Dim f = CType(TPV.Inicio.AbrirParte("ObservacionesCaja"), Caja.frmObservacionesCaja)
+        App.SalesGlobals.PanelItems = New List(Of Object) From {Empleado("3", "Ana", "Ruiz")}
+        f.Show()
+        Control(Of Button)(f, "cmdNueva").PerformClick()
+        Pulsar(f, "Ana")
+        Control(Of TextBox)(f, "txtNuevaObs").Text = "Falta champú"
+        Control(Of Button)(f, "Button1").PerformClick()
+        Dim notas = Control(Of DataGridView)(f, "lbObservaciones")
+        Assert.Equal(1, notas.Rows.Count)
+        Base.Lanzar(f, "lbObservaciones_CellClick", notas, New DataGridViewCellEventArgs(0, 0))
+        Assert.Equal("Falta champú", Control(Of TextBox)(f, "txtModObservacion").Text)
+        Control(Of TextBox)(f, "txtModObservacion").Text = "Champú pedido"
+        Control(Of Button)(f, "cmdAceptarMod").PerformClick()
+        Assert.Equal("Champú pedido", CStr(Filas(bd, "SELECT Observaciones FROM Observaciones WHERE IdTrabajador = -1")(0)(0)))
+        Base.Lanzar(f, "lbObservaciones_CellClick", notas, New DataGridViewCellEventArgs(0, 0))
+        Control(Of TextBox)(f, "txtModObservacion").Text = ""
+        Control(Of Button)(f, "cmdAceptarMod").PerformClick()
+        Assert.Equal(0, Filas(bd, "SELECT * FROM Observaciones").Count)
+        Assert.Equal(0, notas.Rows.Count)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub VentasActivas_MarcaLasCobradas_YDevuelveLaElegida()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO Venta (CODIGO_VENTA, IDENTIFICADOR_NOMBRE_CLIENTE, OPERADOR_1, ID_ESTADO) VALUES (7, 'Ana', 'Luis', 1)")
+        bd.GrabacionBD("INSERT INTO Venta (CODIGO_VENTA, IDENTIFICADOR_NOMBRE_CLIENTE, OPERADOR_1, ID_ESTADO) VALUES (8, 'Eva', 'Luis', 1)")
+        bd.GrabacionBD("INSERT INTO Venta (CODIGO_VENTA, IDENTIFICADOR_NOMBRE_CLIENTE, OPERADOR_1, ID_ESTADO) VALUES (9, 'Rosa', 'Luis', 2)")
+        bd.GrabacionBD("INSERT INTO ventatempcerrada (NumVentaTemporal, NumVentaAnterior) VALUES (8, 3)")
+        Dim f = CType(TPV.Inicio.AbrirParte("VentasActivas"), Caja.frmVentasActivas)
+        f.Show()
+        Dim botones = Todos(f).OfType(Of PanelTactil.ObjetoPanel)().Select(Function(b) b.TextoBoton).ToList()
+        Assert.Equal({"7 Ana Luis" & vbLf, "[COBRADA]8 Eva Luis" & vbLf}, botones)
+        Pulsar(f, botones(0))
+        Assert.Equal(7L, f.Valor)
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+    End Sub
+
+    <Fact>
+    Public Sub Empleados_VariosParaUnaVenta_YElColorDeSusBotones()
+        Dim bd = Base.Nueva()
+        CajaAbierta()
+        Dim f As New Caja.frmEmpleados(Point.Empty, New Size(1024, 700), True)
+        GetType(Caja.frmEmpleados).GetField("PanelesTactiles", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, New List(Of Object) From {Empleado("3", "Ana", "Ruiz"), Empleado("4", "Luis", "Gil")})
+        f.Show()
+        Control(Of PanelTactil.PanelTactil)(f, "panelEmpleados").ColorActivado = Not App.SalesGlobals.UseBarcode
+        Assert.Equal(CStr(App.SalesGlobals.UseBarcode), CStr(Filas(bd, "SELECT Activado FROM Caja")(0)(0)))
+        Pulsar(f, "Ana")
+        Pulsar(f, "Luis")
+        Control(Of Button)(f, "cmdContinuar").PerformClick()
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal({"Ana", "Luis"}, f.Valor.Cast(Of App.SalesGlobals.EmployeeEntry)().Select(Function(e) e.Name))
+    End Sub
+
+    <Fact>
+    Public Sub Catalogo_FotoDeLaBusquedaWeb_SeGuardaYSeBorra()
+        Base.Nueva()
+        Dim carpeta = IO.Path.Combine(Application.StartupPath, "imagenes")
+        If IO.Directory.Exists(carpeta) Then IO.Directory.Delete(carpeta, True)
+        Dim web = IO.Path.Combine(IO.Path.GetTempPath(), "busqueda_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(web)
+        Using foto As New Bitmap(4, 4)
+            foto.Save(IO.Path.Combine(web, "corte_largo.png"))
+            foto.Save(IO.Path.Combine(web, "tinte.png"))
+        End Using
+        Using servicio = BusquedaImagenes.ServidorImagenes.Iniciar(Configuration.ConfigurationManager.AppSettings("BusquedaImagenes"), web)
+            Dim f = CType(TPV.Inicio.AbrirParte("CatalogoPeinados"), Caja.frmCatalogoPeinados)
+            f.Show()
+            Control(Of Button)(f, "cmdNuevo").PerformClick()
+            Control(Of TextBox)(f, "txtBusqueda").Text = "corte"
+            Base.Lanzar(f, "cmdGoogle_Click", Nothing, EventArgs.Empty)
+            Dim encontradas = Control(Of PanelTactil.PanelTactil)(f, "PanelImagenes")
+            Assert.Equal(1, Todos(encontradas).OfType(Of PanelTactil.ObjetoPanel)().Count())
+            Pulsar(encontradas, "")
+            Control(Of Button)(f, "cmdGuardarFoto").PerformClick()
+            Assert.Equal({"corte_largo.png"}, IO.Directory.GetFiles(carpeta).Select(Function(r) IO.Path.GetFileName(r)))
+            Pulsar(Control(Of PanelTactil.PanelTactil)(f, "panelFotos"), "")
+            Control(Of Button)(f, "cmdAceptar").PerformClick()
+            Assert.Empty(IO.Directory.GetFiles(carpeta))
+            f.Dispose()
+        End Using
+        IO.Directory.Delete(web, True)
+    End Sub
+
+    <Fact>
+    Public Sub AbonoVenta_SeAbre_YCancelarDejaLaCajaSinAbono()
+        Base.Nueva()
+        Dim f = TPV.Inicio.AbrirParte("AbonoVenta")
+        App.SalesGlobals.MinimumAmount = 5
+        f.Show()
+        Control(Of Button)(f, "cmdCancelar").PerformClick()
+        Assert.Equal(0L, App.SalesGlobals.MinimumAmount)
+        Assert.True(f.IsDisposed)
+    End Sub
 End Class

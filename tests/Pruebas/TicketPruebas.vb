@@ -15,7 +15,7 @@ Public Class TicketPruebas
     End Sub
 
     ''' <summary>Runs imprimir and waits for the new PDF (Mono gives the jobs no title).</summary>
-    Private Shared Function Pdf(imprimir As Action) As String
+    Friend Shared Function Pdf(imprimir As Action) As String
         Dim carpeta = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         IO.Directory.CreateDirectory(carpeta)
         Dim antes = IO.Directory.GetFiles(carpeta, "*.pdf")

@@ -766,7 +766,8 @@ Namespace Global.App
                 Dim data As New DataSet
                 adapter = New OleDbDataAdapter(query, connection)
                 data.Reset()
-                adapter.Fill(data, StringTable.GetString(104901))
+                ' A hidden table name reads as "", which Fill refuses: the table then keeps its default name.
+                If StringTable.GetString(104901) = "" Then adapter.Fill(data) Else adapter.Fill(data, StringTable.GetString(104901))
                 Return data.Tables(StringTable.GetString(104901))
             End Function
         End Class
