@@ -140,8 +140,9 @@ Public Class ConexionBD
             EjecutarConValores("UPDATE " & tabla & " SET " & String.Join(", ", crudos.ConvertAll(Function(p) p.Key & " = ?")) & Condicion(donde), crudos)
             Return
         End If
-        ' A SET list that names no column (its field and value are hidden) has nothing to write.
-        If Not PartirLista(QuitarSeparadorFinal(campos.Replace(";", ","))).Exists(Function(p) EsAsignacion(p)) Then Return
+        ' A SET list that is a bare value, with no column to put it in (the column is hidden), has
+        ' nothing to write.
+        If Not campos.Contains("=") AndAlso Not campos.Trim().Contains(" ") Then Return
         Dim asignaciones = String.Join(", ", PartirLista(QuitarSeparadorFinal(campos.Replace(";", ","))))
         GrabacionBD("UPDATE " & tabla & " SET " & asignaciones & Condicion(donde))
     End Sub
@@ -162,12 +163,13 @@ Public Class ConexionBD
 
     ''' <summary>
     ''' The pairs of a list of "column = value;" pairs (as 006's sale writes its rows), whose values
-    ''' are written as they are, not as SQL; Nothing when the text is not such a list.
+    ''' are written as they are, not as SQL (no value is quoted); Nothing when the text is not such a
+    ''' list.
     ''' </summary>
     Private Shared Function ParesCrudos(texto As String) As List(Of KeyValuePair(Of String, String))
         If Not texto.TrimEnd().EndsWith(";") Then Return Nothing
         Dim partes = texto.Split(";"c).Select(Function(p) p.Trim()).Where(Function(p) p <> "").ToList()
-        If Not partes.TrueForAll(Function(p) EsAsignacion(p)) Then Return Nothing
+        If Not partes.TrueForAll(Function(p) EsAsignacion(p) AndAlso Not p.Substring(p.IndexOf("="c) + 1).Trim().StartsWith("'")) Then Return Nothing
         Return partes.ConvertAll(Function(p) New KeyValuePair(Of String, String)(p.Substring(0, p.IndexOf("="c)).Trim(), p.Substring(p.IndexOf("="c) + 1).Trim()))
     End Function
 
