@@ -40,7 +40,8 @@ Public Module Inicio
         {"SelPlantilla", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmSelPlantilla(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc, idioma)},
         {"OpcionesEstadisticas", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmOpcionesEstadisticas(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
         {"Asistencia", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmPrincipal(cn, disco, proc, tamaño, idioma)},
-        {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)}
+        {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)},
+        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     ''' <summary>
