@@ -115,4 +115,60 @@ Namespace Buscar
             DialogResult = DialogResult.OK
         End Sub
     End Class
+
+    ''' <summary>
+    ''' The service search of the vouchers' desk: a window listing the services (Servicios), narrowed
+    ''' by the text typed (code or name). Buscar returns the chosen service as "code-name", or
+    ''' "Error" when the window is left without a choice.
+    ''' </summary>
+    Public Class Servicios
+        Public Const CANCELADO As String = "Error"
+
+        Public Function Buscar(conexion As OleDbConnection) As String
+            Using ventana As New frmBuscarServicios(conexion)
+                If ventana.ShowDialog() = DialogResult.OK Then Return ventana.Elegido
+            End Using
+            Return CANCELADO
+        End Function
+    End Class
+
+    Friend Class frmBuscarServicios
+        Inherits Form
+
+        Private ReadOnly _conexion As OleDbConnection
+        Friend Elegido As String = ""
+        Friend WithEvents txtBuscar As New TextBox With {.Name = "txtBuscar", .Location = New Point(12, 12), .Width = 456}
+        Friend WithEvents gridServicios As New DataGridView With {.Name = "gridServicios", .Location = New Point(12, 44), .Size = New Size(456, 300), .ReadOnly = True,
+            .AllowUserToAddRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False, .RowHeadersVisible = False}
+        Friend WithEvents cmdAceptar As New Button With {.Name = "cmdAceptar", .Text = "Aceptar", .Location = New Point(12, 356), .Size = New Size(100, 30)}
+        Friend WithEvents cmdCancelar As New Button With {.Name = "cmdCancelar", .Text = "Cancelar", .Location = New Point(368, 356), .Size = New Size(100, 30), .DialogResult = DialogResult.Cancel}
+
+        Public Sub New(conexion As OleDbConnection)
+            _conexion = conexion
+            Name = "frmBuscarServicios"
+            Text = "Buscar servicios"
+            ClientSize = New Size(480, 398)
+            StartPosition = FormStartPosition.CenterScreen
+            Controls.AddRange({txtBuscar, gridServicios, cmdAceptar, cmdCancelar})
+            AcceptButton = cmdAceptar
+            CancelButton = cmdCancelar
+        End Sub
+
+        ''' <summary>Lists the services whose code or name contains the typed text.</summary>
+        Private Sub Filtrar() Handles MyBase.Load, txtBuscar.TextChanged
+            Dim tabla As New DataTable()
+            Using adaptador As New OleDbDataAdapter("SELECT codigo, nombre FROM Servicios WHERE codigo LIKE ? OR nombre LIKE ? ORDER BY nombre", _conexion)
+                adaptador.SelectCommand.Parameters.AddWithValue("", "%" & txtBuscar.Text & "%")
+                adaptador.SelectCommand.Parameters.AddWithValue("", "%" & txtBuscar.Text & "%")
+                adaptador.Fill(tabla)
+            End Using
+            gridServicios.DataSource = tabla
+        End Sub
+
+        Private Sub Elegir() Handles cmdAceptar.Click, gridServicios.CellDoubleClick
+            If gridServicios.CurrentRow Is Nothing Then Return
+            Elegido = CStr(gridServicios.CurrentRow.Cells("codigo").Value) & "-" & CStr(gridServicios.CurrentRow.Cells("nombre").Value)
+            DialogResult = DialogResult.OK
+        End Sub
+    End Class
 End Namespace

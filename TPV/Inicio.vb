@@ -41,7 +41,9 @@ Public Module Inicio
         {"OpcionesEstadisticas", Function(cn, disco, proc, tamaño, idioma) New ServicioCorreos.FrmOpcionesEstadisticas(cn, Dimensiones(tamaño).Width, Dimensiones(tamaño).Height, disco, proc)},
         {"Asistencia", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmPrincipal(cn, disco, proc, tamaño, idioma)},
         {"Testimonio", Function(cn, disco, proc, tamaño, idioma) New Asistencia.frmTestimonio(cn, disco, proc, tamaño, idioma)},
-        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)}
+        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Bonos", Function(cn, disco, proc, tamaño, idioma) Bonos.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"BonosTPV", Function(cn, disco, proc, tamaño, idioma) Bonos.frm_PrincipalTPV.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     ''' <summary>

@@ -13,9 +13,9 @@ Partial Class frmGrafico
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmGrafico))
         Me.InformesBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.InformesDataSet = New Bonos.InformesDataSet()
+        Me.InformesDataSet = New Stock.InformesDataSet()
         Me.ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer()
-        Me.InformesTableAdapter = New Bonos.InformesDataSetTableAdapters.InformesTableAdapter()
+        Me.InformesTableAdapter = New Stock.InformesDataSetTableAdapters.InformesTableAdapter()
         CType(Me.InformesBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.InformesDataSet, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -62,7 +62,7 @@ Partial Class frmGrafico
     End Sub
     Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
     Friend WithEvents InformesBindingSource As System.Windows.Forms.BindingSource
-    Friend WithEvents InformesDataSet As Bonos.InformesDataSet
-    Friend WithEvents InformesTableAdapter As Bonos.InformesDataSetTableAdapters.InformesTableAdapter
+    Friend WithEvents InformesDataSet As Stock.InformesDataSet
+    Friend WithEvents InformesTableAdapter As Stock.InformesDataSetTableAdapters.InformesTableAdapter
     Friend WithEvents SubInformesBindingSource As System.Windows.Forms.BindingSource
 End Class

@@ -93,11 +93,10 @@ Partial Public Class frm_AltaBono
         Dim IDCliente As String
 
         IDCliente = objBusquedas.Buscar(gConeccionBd)
-        If Not IDCliente = "Error" Then
-            ' The search returns "Error" or "number-description". The text is split on the first
-            ' dash, e.g. "123-Desc" gives "123".
-            Dim NumCliente As String = Split(IDCliente, "-")(0)
-            Dim DesCliente As String = Split(IDCliente, "-")(1)
+        If Not IDCliente = Buscar.Clientes.CANCELADO Then
+            ' The search returns its cancel text or "number:description", e.g. "123:Desc" gives "123".
+            Dim NumCliente As String = Split(IDCliente, ":")(0)
+            Dim DesCliente As String = Split(IDCliente, ":")(1)
 
             txtnombre.Text = obtenernombreCliente(NumCliente)
             ' The customer number is kept in Tag and later passed to frm_VenderBono as the

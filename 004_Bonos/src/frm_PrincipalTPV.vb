@@ -285,7 +285,7 @@ Public Class frm_PrincipalTPV
     End Sub
 
     Private Sub cmdServicios_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdServicios.Click
-        Dim frm As New frm_AltaBono(_codigoInterno, _elemento, _tema, FormScaler, _idiomaTrad)
+        Dim frm As New frm_AltaBono("PACK")
         frm.Show()
     End Sub
 
@@ -372,10 +372,10 @@ Public Class frm_PrincipalTPV
     End Sub
 
     ''' <summary>
-    ''' Opens the same voucher form as the services button.
+    ''' Opens the voucher desk, as the classic menu's pack button does.
     ''' </summary>
     Private Sub cmdPack_Click(sender As Object, e As EventArgs) Handles cmdPack.Click
-        Dim frm As New frm_AltaBono(_codigoInterno, _elemento, _tema, FormScaler, _idiomaTrad)
+        Dim frm As New frm_AltaBono("SERVICIOS")
         frm.Show()
     End Sub
 End Class

@@ -185,13 +185,13 @@ Partial Public Class frm_VenderBono
         Dim cliente As String
         Dim buscador As New Buscar.Clientes
         cliente = buscador.Buscar(AppSettings.NombreBD)
-        ' "-1" means the search was cancelled, and then the form closes. The reply is "code,name",
-        ' and a reply without a comma makes index 1 throw.
-        If cliente <> "-1" Then
+        ' The search's cancel text means it was cancelled, and then the form closes. The reply is
+        ' "code:name", and a reply without a colon makes index 1 throw.
+        If cliente <> Buscar.Clientes.CANCELADO Then
             Dim cod As String
             Dim nombre As String
-            cod = Split(cliente, ",", , CompareMethod.Text)(0)
-            nombre = Split(cliente, ",", , CompareMethod.Text)(1)
+            cod = Split(cliente, ":", , CompareMethod.Text)(0)
+            nombre = Split(cliente, ":", , CompareMethod.Text)(1)
             ' The name shown is read again from the database by code. The name in the search reply
             ' is not used.
             Me.txtCliente.Text = obtenernombreCliente(cod)

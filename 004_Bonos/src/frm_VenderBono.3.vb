@@ -82,6 +82,13 @@ Partial Public Class frm_VenderBono
         txt.BackColor = _colorizer.ObtenercolorTextBox
         tmrResalto.Enabled = True
     End Sub
+
+    ''' <summary>
+    ''' Blinks the debt banner between the focus colour and the colour LoadSaleDetails gives it.
+    ''' </summary>
+    Private Sub OnResaltoTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrResalto.Tick
+        If frBonoDeuda.BackColor = _colorizer.ObtenerColor_Foco Then frBonoDeuda.BackColor = _colorizer.ObtenercolorBisNieto Else frBonoDeuda.BackColor = _colorizer.ObtenerColor_Foco
+    End Sub
 #End Region
 
 

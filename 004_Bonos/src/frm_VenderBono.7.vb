@@ -231,4 +231,17 @@ Partial Public Class frm_VenderBono
 
     End Sub
 
+    ''' <summary>
+    ''' Ends the change of a sale with debt: the invoice's header (FacturasCabecera, where
+    ''' LoadSaleDetails reads the debt) takes the debt as edited, which the two updates above write
+    ''' as the voucher's discount.
+    ''' </summary>
+    Private Sub FinalizeDebtSale()
+        Using cmd As New System.Data.OleDb.OleDbCommand("UPDATE FacturasCabecera SET DeudaCliente = ? WHERE NumeroFactura = ?", Me._dbConnection._conexion)
+            cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("", CDbl(Me.txtDesc.Tag)))
+            cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("", CLng(Me.txtNumFactura.Text)))
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
 End Class

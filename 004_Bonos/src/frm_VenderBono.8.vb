@@ -134,7 +134,7 @@ Partial Public Class frm_VenderBono
         ' Places the waiting dialog over the button panel, matching its size.
         Dim PosForm As Point = New Point(Me.Left + fr_botones.Left + 10, Me.Top + fr_cabecera.Top + fr_botones.Top + 70)
         Dim TamañoForm As Size = fr_botones.Size
-        Dim FormEspera As New frmEspera(AppSettings.UserId, PosForm, TamañoForm, AppSettings.FormScaler, AppSettings.FormColorizer)
+        Dim FormEspera As New Stock.frmEspera(AppSettings.UserId, PosForm, TamañoForm, AppSettings.FormColorizer, AppSettings.FormScaler, AppSettings.idiomaTrad)
         Dim DR As System.Windows.Forms.DialogResult
         ' ShowDialog blocks, so the report opens only after the waiting dialog closes.
         DR = FormEspera.ShowDialog
