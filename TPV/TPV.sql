@@ -201,3 +201,49 @@ ALTER TABLE Clientes ADD COLUMN PorcDescuento DOUBLE;
 CREATE TABLE Bono (CodItem LONG, DescrProducto TEXT(255), Referencia TEXT(50), CodigoBarras TEXT(50), DescrFamilia TEXT(255), PrecioSinIva DOUBLE, Producto DOUBLE, CodFamilia DOUBLE);
 CREATE TABLE EmpleadoVentaArticulo (Codigo_Empleado TEXT(50), NumVenta LONG, Codigo_Articulo TEXT(50), Importe DOUBLE);
 CREATE TABLE Venta (CODIGO_VENTA COUNTER PRIMARY KEY, Estado TEXT(50), IdSucursal TEXT(50), IDENTIFICADOR_NOMBRE_CLIENTE TEXT(255), OPERADOR_1 TEXT(50), OPERADOR_2 TEXT(50), OPERADOR_3 TEXT(50), ID_ESTADO LONG, ID_TIENDA LONG);
+
+-- 004_Bonos: the language the classic menu keeps (Version, one row); the desk's settings (view of
+-- the services, EXTRAS row 1), its services (TiposServicios), the vouchers sold (Bonos: Código,
+-- customer, type, dates, uses, service), their types (TiposBonos: 'Bono Ventas' or 'Bono
+-- Servicio') and uses (BonosUtilizados), and the customers' code as the desk reads it (Código);
+-- the sale's settings (_confTPV, bonos_VentaTratamiento, the till's tax setting datosfiscales),
+-- payment types (TiposFpagos), employees (GBEMPL) and items (the PACK and SERVICIOS tables that
+-- the desk's mode names); the refund's settings, invoices, used sessions, employees, credit-note
+-- counter (valores_maestros) and the vouchers it cancels (bono_medio); the deletion's links and
+-- incidents. The payment types, tax setting and counter ship empty: their rows are read by hidden
+-- column names.
+CREATE TABLE Version (Idioma TEXT(50));
+INSERT INTO Version (Idioma) VALUES (NULL);
+CREATE TABLE Configuraciones (VisualizacionProductos LONG);
+INSERT INTO Configuraciones (VisualizacionProductos) VALUES (0);
+CREATE TABLE EXTRAS (Codigoextra LONG, contenido TEXT(255), contenido_text TEXT(255));
+CREATE TABLE TiposServicios ([Código] LONG PRIMARY KEY, NombreServicio TEXT(255), Foto TEXT(255), Color TEXT(50), [El tipo requiere cita] TEXT(10), Mostrar TEXT(10), [Sección] LONG, [Especial Bonos] TEXT(10), Orden LONG);
+CREATE TABLE Bonos ([Código] LONG PRIMARY KEY, Cliente LONG, [Tipo Bono] LONG, [Fecha de compra] DATETIME, [Fecha inicio uso] DATETIME, [Fecha Lím. Uso] DATETIME, Cantidad LONG, Servicio LONG);
+CREATE TABLE TiposBonos ([Código] LONG PRIMARY KEY, tipo TEXT(50), Precio DOUBLE, [Nombre Servicio] TEXT(255));
+CREATE TABLE BonosUtilizados (Bono LONG);
+ALTER TABLE clientes ADD COLUMN [Código] LONG;
+CREATE TABLE _confTPV (bonos_impFPago TEXT(255), bonos_numVale LONG, bonos_logoVales TEXT(255), bonos_textoDatosCabeceraVales TEXT(255), bonos_pieVales TEXT(255));
+CREATE TABLE bonos_VentaTratamiento (bonos_codCliente TEXT(50));
+CREATE TABLE datosfiscales (impincido BIT);
+CREATE TABLE TiposFpagos (txt_Formapago TEXT(50), orden LONG, Cod_Color TEXT(50));
+CREATE TABLE GBEMPL (EMPEMP LONG, COEMP LONG, CHST0 TEXT(50), ControlPulsera TEXT(255), COLORGB TEXT(50), NOMBRE TEXT(255), ANULADO TEXT(10), Aliasempleado TEXT(50));
+CREATE TABLE PACK (codigo LONG PRIMARY KEY, nombre TEXT(255), importe_servicio DOUBLE, Precio DOUBLE);
+ALTER TABLE servicios ADD COLUMN importe_servicio DOUBLE;
+ALTER TABLE servicios ADD COLUMN Precio DOUBLE;
+CREATE TABLE configuracion_migracion (regularizar_ticket TEXT(50), instituto_regularizar_ticket TEXT(50));
+ALTER TABLE Configuracion ADD COLUMN decimales_presupuesto LONG;
+CREATE TABLE facturas (Id_factura LONG);
+CREATE TABLE lin_fac_lineas_facturas (Id_Bono LONG, Id_factura LONG, EmpleadoID LONG, numfac LONG);
+CREATE TABLE facturas_rectificativas (Id_factura_rectificada LONG, Id_factura_rectificativa LONG);
+CREATE TABLE presupuestos (num_sesion LONG);
+ALTER TABLE empleados ADD COLUMN activo BIT;
+ALTER TABLE empleados ADD COLUMN logo TEXT(255);
+ALTER TABLE empleados ADD COLUMN NIF TEXT(50);
+ALTER TABLE empleados ADD COLUMN EmpleadoID LONG;
+ALTER TABLE empleados ADD COLUMN Abreviatura TEXT(50);
+ALTER TABLE empleados ADD COLUMN pin TEXT(50);
+CREATE TABLE valores_maestros (ultnumabono LONG);
+CREATE TABLE bono_medio (id_bono_medio LONG PRIMARY KEY, estado TEXT(10));
+CREATE TABLE bonos_conexiones (nincidencia LONG);
+CREATE TABLE BI_articulos_incidentes (nincidencia LONG);
+CREATE TABLE BI_reparaciones (nincidencia LONG);

@@ -105,7 +105,8 @@ Partial Class frm_AltaBono
         '
         'tmrIdiomas
         '
-        tmrIdiomas.Interval = NumericConstants.GetInt32(236)
+        ' A hidden number reads as 0, which a timer refuses: it then keeps its default.
+        If NumericConstants.GetInt32(236) > 0 Then tmrIdiomas.Interval = NumericConstants.GetInt32(236)
         '
         'LblInfo_Zoom3
         '
@@ -306,7 +307,8 @@ Partial Class frm_AltaBono
         gridBonos.BackgroundColor = System.Drawing.Color.White
         DataGridViewCellStyle1.Alignment = CType(NumericConstants.GetInt32(468), System.Windows.Forms.DataGridViewContentAlignment)
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
-        DataGridViewCellStyle1.Font = New System.Drawing.Font(ResourceStrings.ReadString(168), NumericConstants.GetSingle(472), CType(NumericConstants.GetInt32(476), System.Drawing.FontStyle), CType(NumericConstants.GetInt32(480), System.Drawing.GraphicsUnit), CByte(NumericConstants.GetInt32(484)))
+        ' A hidden font size reads as 0, which a font refuses: the style then takes the default font.
+        DataGridViewCellStyle1.Font = If(NumericConstants.GetSingle(472) > 0, New System.Drawing.Font(ResourceStrings.ReadString(168), NumericConstants.GetSingle(472), CType(NumericConstants.GetInt32(476), System.Drawing.FontStyle), CType(NumericConstants.GetInt32(480), System.Drawing.GraphicsUnit), CByte(NumericConstants.GetInt32(484))), Control.DefaultFont)
         DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
@@ -332,7 +334,8 @@ Partial Class frm_AltaBono
         bonosColumns.AddRange(bonosColumnArray)
         DataGridViewCellStyle2.Alignment = CType(NumericConstants.GetInt32(556), System.Windows.Forms.DataGridViewContentAlignment)
         DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
-        DataGridViewCellStyle2.Font = New System.Drawing.Font(ResourceStrings.ReadString(1049), NumericConstants.GetSingle(560), CType(NumericConstants.GetInt32(564), System.Drawing.FontStyle), CType(NumericConstants.GetInt32(568), System.Drawing.GraphicsUnit), CByte(NumericConstants.GetInt32(572)))
+        ' A hidden font size reads as 0, which a font refuses: the style then takes the default font.
+        DataGridViewCellStyle2.Font = If(NumericConstants.GetSingle(560) > 0, New System.Drawing.Font(ResourceStrings.ReadString(1049), NumericConstants.GetSingle(560), CType(NumericConstants.GetInt32(564), System.Drawing.FontStyle), CType(NumericConstants.GetInt32(568), System.Drawing.GraphicsUnit), CByte(NumericConstants.GetInt32(572))), Control.DefaultFont)
         DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
@@ -501,8 +504,9 @@ Partial Class frm_AltaBono
         panelServicios.MovimientoActivado = NumericConstants.GetInt32(784) <> 0
         panelServicios.MovimientoVisible = NumericConstants.GetInt32(788) <> 0
         panelServicios.Name = ResourceStrings.ReadString(1660)
-        panelServicios.NumColumnasPanelInterno = NumericConstants.GetInt32(792)
-        panelServicios.NumFilasPanelInterno = NumericConstants.GetInt32(796)
+        ' A hidden number reads as 0, which leaves the panel no cell to show its buttons in: it then keeps its default.
+        If NumericConstants.GetInt32(792) > 0 Then panelServicios.NumColumnasPanelInterno = NumericConstants.GetInt32(792)
+        If NumericConstants.GetInt32(796) > 0 Then panelServicios.NumFilasPanelInterno = NumericConstants.GetInt32(796)
         '
         'btnLista
         '
@@ -621,8 +625,9 @@ Partial Class frm_AltaBono
         panelSecciones.MovimientoActivado = NumericConstants.GetInt32(996) <> 0
         panelSecciones.MovimientoVisible = NumericConstants.GetInt32(1000) <> 0
         panelSecciones.Name = ResourceStrings.ReadString(1962)
-        panelSecciones.NumColumnasPanelInterno = NumericConstants.GetInt32(1004)
-        panelSecciones.NumFilasPanelInterno = NumericConstants.GetInt32(1008)
+        ' A hidden number reads as 0, which leaves the panel no cell to show its buttons in: it then keeps its default.
+        If NumericConstants.GetInt32(1004) > 0 Then panelSecciones.NumColumnasPanelInterno = NumericConstants.GetInt32(1004)
+        If NumericConstants.GetInt32(1008) > 0 Then panelSecciones.NumFilasPanelInterno = NumericConstants.GetInt32(1008)
         '
         'Label1
         '
@@ -721,7 +726,8 @@ Partial Class frm_AltaBono
         idiomasItemArray(NumericConstants.GetInt32(1120)) = resources.GetString(ResourceStrings.ReadString(2371))
         idiomasItemArray(NumericConstants.GetInt32(1124)) = resources.GetString(ResourceStrings.ReadString(2404))
         idiomasItemArray(NumericConstants.GetInt32(1128)) = resources.GetString(ResourceStrings.ReadString(2437))
-        idiomasItems.AddRange(idiomasItemArray)
+        ' The items' hidden keys read as empty, which name no resource: the list then keeps none.
+        If ResourceStrings.ReadString(2241) <> "" Then idiomasItems.AddRange(idiomasItemArray)
         lbIdiomas.Name = ResourceStrings.ReadString(2222)
         '
         'fr_Zoom4

@@ -39,9 +39,10 @@ Partial Public Class frm_AltaBono
     End Sub
 
     Private Sub ScaleOnWindowStateChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        ' Only acts when WindowState matches the constant. Otherwise the size from the last
-        ' ResizeBegin or ResizeEnd stays the reference.
-        If Me.WindowState = NumericConstants.Value(1192) Then
+        ' Only maximizing rescales, as the deletion window's twin handler does; the hidden state
+        ' read as 0 (Normal) rescaled on every size change, its own resets included, without end.
+        ' Otherwise the size from the last ResizeBegin or ResizeEnd stays the reference.
+        If Me.WindowState = FormWindowState.Maximized Then
             Dim ANCHO As Double = CDbl(Me.Width)
             Dim ALTO As Double = CDbl(Me.Height)
             ' Restore the stored size first so CambiarTamaño scales from it to the current ANCHO

@@ -268,12 +268,16 @@ Partial Public Class frm_AltaBono
     Private Sub FillBonosGrid(ByVal sql As String)
         Dim dataAdapter As OleDbDataAdapter
         Dim dataSet0 As New DataSet
+        ' The table's hidden name reads as empty, which a data set refuses: it then takes the
+        ' adapter's own name.
+        Dim tabla As String = ResourceStrings.ReadString(17313)
+        If tabla = "" Then tabla = OleDbDataAdapter.DefaultSourceTableName
         dataAdapter = New OleDbDataAdapter(sql, Conexion_Tabla)
         dataSet0.Reset()
-        dataAdapter.Fill(dataSet0, ResourceStrings.ReadString(17313))
-        gridBonos.DataSource = dataSet0.Tables(ResourceStrings.ReadString(17313))
+        dataAdapter.Fill(dataSet0, tabla)
+        gridBonos.DataSource = dataSet0.Tables(tabla)
 
-        _bindingSource.DataSource = dataSet0.Tables(ResourceStrings.ReadString(17313))
+        _bindingSource.DataSource = dataSet0.Tables(tabla)
     End Sub
 
     ''' <summary>

@@ -65,14 +65,15 @@ Public Class frm_DevolucionBono
     End Sub
 
     ''' <summary>
-    ''' Only in the Normal state: the form goes back to the baseline size and is scaled up to the
-    ''' new size. For example, a baseline of 800x600 resized to 1024x768 scales controls by 1.28.
-    ''' The new size then becomes the baseline.
+    ''' Only when maximized, as the deletion window's twin handler does (in the Normal state it
+    ''' rescaled on every size change, its own resets included, without end): the form goes back to
+    ''' the baseline size and is scaled up to the new size. For example, a baseline of 800x600
+    ''' resized to 1024x768 scales controls by 1.28. The new size then becomes the baseline.
     ''' </summary>
     Private Sub frm_DevolucionBono_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim Anchura, Altura As Double
 
-        If Me.WindowState = FormWindowState.Normal Then
+        If Me.WindowState = FormWindowState.Maximized Then
             Anchura = Me.Width
             Altura = Me.Height
 
@@ -234,7 +235,9 @@ Public Class frm_DevolucionBono
 
         Dim registro1 As OleDb.OleDbDataReader
         registro1 = cn.ConsultaBD("select decimales_presupuesto from configuracion")
-        If registro1.Read Then
+        ' The column's hidden name reads as empty, which names no column: the decimals then keep their
+        ' default, and the window goes on to load.
+        If registro1.Read AndAlso ResourceStrings.ReadString(19094) <> "" Then
             NUM_DECIMALES = IIf(IsDBNull(registro1(ResourceStrings.ReadString(19094))), 2, registro1(ResourceStrings.ReadString(19094)))
         End If
 

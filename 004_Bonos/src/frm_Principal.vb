@@ -149,10 +149,12 @@ Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' Skipped while minimized, because the minimized size is not a layout target.
+    ''' Only maximizing rescales here, as the deletion window's twin handler does: drag resizes are
+    ''' handled by ResizeEnd, and rescaling on every size change of the normal window (its own
+    ''' resets included) never stopped.
     ''' </summary>
     Private Sub frm_Principal_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        If Me.WindowState <> Windows.Forms.FormWindowState.Minimized Then
+        If Me.WindowState = Windows.Forms.FormWindowState.Maximized Then
             ' The new size is kept, the previous size is restored, and the controls are scaled
             ' from old to new. The result is then stored as the baseline.
             Dim ancho_Actual As Double = Me.Width

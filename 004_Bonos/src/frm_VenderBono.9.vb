@@ -28,9 +28,10 @@ Partial Class frm_VenderBono
     End Sub
 
     Private Sub frm_VenderBono_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        ' Only this WindowState value rescales here, since a state change does not raise
-        ' ResizeBegin or ResizeEnd.
-        If WindowState = BonoReferences.NumericConstants.Value(6964) Then
+        ' Only maximizing rescales here, since a state change does not raise ResizeBegin or
+        ' ResizeEnd; the hidden state read as 0 (Normal) rescaled on every size change, its own
+        ' resets included, without end (the deletion window's twin handler names Maximized).
+        If WindowState = FormWindowState.Maximized Then
             Dim anchoActual As Double = Me.Width
             Dim altoActual As Double = Me.Height
             ' Same order as in ResizeEnd: restore the last recorded size, scale to the captured

@@ -847,8 +847,10 @@ Partial Class frm_VenderBono
         Me.panelEmpleados.MovimientoActivado = True
         Me.panelEmpleados.MovimientoVisible = True
         Me.panelEmpleados.Name = "panelEmpleados"
-        Me.panelEmpleados.NumColumnasPanelInterno = 0
-        Me.panelEmpleados.NumFilasPanelInterno = 0
+        ' No cell (0 by 0) left the panel nothing to show its employees in, and it divided by its
+        ' cells: it takes the refund window's employee panel, 4 by 3.
+        Me.panelEmpleados.NumColumnasPanelInterno = 4
+        Me.panelEmpleados.NumFilasPanelInterno = 3
         '
         'cmdSalirEmpleados
         '

@@ -96,10 +96,17 @@ Namespace Global.System.Data.OleDb
             Next
         End Sub
 
-        ''' <summary>Whether sql is a statement: it starts with one, and is not cut off where a hidden value was blanked ("… WHERE x=", "… AND ").</summary>
+        ''' <summary>
+        ''' Whether sql is a statement: it starts with one, and is not cut off where a hidden value was
+        ''' blanked ("… WHERE x=", "… AND ", or parentheses left open: "… WHERE ((x=1"), nor holds a
+        ''' comparison whose blanked value leaves the next clause after it ("… AND x= ORDER BY …").
+        ''' </summary>
         Friend Function EsSentencia(sql As String) As Boolean
+            Dim codigo = Regex.Replace(sql, "'[^']*'|""[^""]*""|\[[^\]]*\]", "")
             Return Regex.IsMatch(sql, "^[\s(]*(SELECT|TRANSFORM|INSERT|UPDATE|DELETE|CREATE|ALTER|DROP|WITH)\b", RegexOptions.IgnoreCase) AndAlso
-                Not Regex.IsMatch(sql, "(=|<|>|\bAND|\bOR|\bWHERE|\bORDER BY)\s*$", RegexOptions.IgnoreCase)
+                Not Regex.IsMatch(sql, "(=|<|>|\bAND|\bOR|\bWHERE|\bORDER BY)\s*$", RegexOptions.IgnoreCase) AndAlso
+                Not Regex.IsMatch(sql, "(=|<|>)\s*(ORDER\s+BY|GROUP\s+BY|AND|OR)\b", RegexOptions.IgnoreCase) AndAlso
+                codigo.Count(Function(c) c = "("c) <= codigo.Count(Function(c) c = ")"c)
         End Function
 
         Friend Function EsNulo(v As Object) As Boolean
