@@ -38,27 +38,18 @@ Namespace Agenda
     ''' <summary>
     ''' The agenda's window that schedules the appointments of a voucher's service for its holders
     ''' (the vouchers' desk opens it with the service and the holders' codes). The module is not part
-    ''' of this source: the window only opens, holding them, and closes.
+    ''' of this source: the window only opens, holding them, and closes, as the agenda's others do.
     ''' </summary>
     Public Class frm_ProgramarCitas
-        Inherits Form
+        Inherits frm_Citas
 
         Public ReadOnly Servicio As Object
         Public ReadOnly Clientes As List(Of Long)
-        Friend WithEvents cmd_Salir As New Button With {.Name = "cmd_Salir", .Text = "Salir", .Location = New Point(312, 60), .Size = New Size(100, 30)}
 
         Public Sub New(conexion As OleDbConnection, servicio As Object, clientes As List(Of Long))
+            MyBase.New(conexion, "", "", Nothing, "")
             Me.Servicio = servicio
             Me.Clientes = clientes
-            Name = Me.GetType.Name
-            Text = "Agenda"
-            ClientSize = New Size(424, 102)
-            Controls.Add(cmd_Salir)
-            CancelButton = cmd_Salir
-        End Sub
-
-        Private Sub cmd_Salir_Click(sender As Object, e As EventArgs) Handles cmd_Salir.Click
-            Close()
         End Sub
     End Class
 End Namespace

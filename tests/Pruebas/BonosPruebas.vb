@@ -8,6 +8,7 @@ Imports Utilidades
 ''' desde un temporizador, como los contestaría el usuario.
 ''' </summary>
 Public Class BonosPruebas
+    Implements IDisposable
 
     ''' <summary>Contesta cada ventana modal que se abre: la acción de su tipo, o la cierra; los mensajes con Sí.</summary>
     Private Class Dialogos
@@ -104,7 +105,8 @@ Public Class BonosPruebas
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Código").Value)).OrderBy(Function(c) c).ToArray()
     End Function
 
-    Private Shared Sub CerrarTodo()
+    ''' <summary>Cierra lo que cada prueba deja abierto.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
         Next
@@ -113,298 +115,250 @@ Public Class BonosPruebas
     <Fact>
     Public Sub MenuClasico_AbreElMostradorEnElModoDeCadaBoton()
         ConBonos()
-        Try
-            Dim menu = Abrir("Bonos")
-            Control(Of Button)(menu, "cmdServicios").PerformClick()
-            Dim mostrador = Application.OpenForms.OfType(Of Bonos.frm_AltaBono)().Single()
-            ' Sin licencia el tipo no es el que caduca por fechas: el mostrador sigue abierto.
-            Application.DoEvents()
-            Assert.True(mostrador.Visible)
-            Assert.Equal("PACK", Base.Campo(mostrador, "_accessMode"))
-            mostrador.Close()
-            Control(Of Button)(menu, "cmdPack").PerformClick()
-            Assert.Equal("SERVICIOS", Base.Campo(Application.OpenForms.OfType(Of Bonos.frm_AltaBono)().Single(), "_accessMode"))
-        Finally
-            CerrarTodo()
-        End Try
+        Dim menu = Abrir("Bonos")
+        Control(Of Button)(menu, "cmdServicios").PerformClick()
+        Dim mostrador = Application.OpenForms.OfType(Of Bonos.frm_AltaBono)().Single()
+        ' Sin licencia el tipo no es el que caduca por fechas: el mostrador sigue abierto.
+        Application.DoEvents()
+        Assert.True(mostrador.Visible)
+        Assert.Equal("PACK", Base.Campo(mostrador, "_accessMode"))
+        mostrador.Close()
+        Control(Of Button)(menu, "cmdPack").PerformClick()
+        Assert.Equal("SERVICIOS", Base.Campo(Application.OpenForms.OfType(Of Bonos.frm_AltaBono)().Single(), "_accessMode"))
     End Sub
 
     <Fact>
     Public Sub MenuTactil_AbreElMostradorYEscondeElPackEnEstaEdicion()
         ConBonos()
-        Try
-            Dim tactil = Abrir("BonosTPV")
-            Assert.False(Control(Of Button)(tactil, "cmdPack").Visible)
-            Control(Of Button)(tactil, "cmdServicios").PerformClick()
-            Dim otro = Application.OpenForms.OfType(Of Bonos.frm_AltaBono)().Single()
-            Application.DoEvents()
-            Assert.True(otro.Visible AndAlso tactil.Visible)
-            Assert.Equal("PACK", Base.Campo(otro, "_accessMode"))
-        Finally
-            CerrarTodo()
-        End Try
+        Dim tactil = Abrir("BonosTPV")
+        Assert.False(Control(Of Button)(tactil, "cmdPack").Visible)
+        Control(Of Button)(tactil, "cmdServicios").PerformClick()
+        Dim otro = Application.OpenForms.OfType(Of Bonos.frm_AltaBono)().Single()
+        Application.DoEvents()
+        Assert.True(otro.Visible AndAlso tactil.Visible)
+        Assert.Equal("PACK", Base.Campo(otro, "_accessMode"))
     End Sub
 
     <Fact>
     Public Sub Mostrador_ListaLosBonosActivosCaducadosEHistoricoOculto()
         ConBonos()
-        Try
-            Dim m = Mostrador()
-            Dim grid = Campo(Of DataGridView)(m, "gridBonos")
-            ' Activos: de servicio, empezados y sin caducar (el de ventas no es de este modo).
-            Assert.Equal({10}, Codigos(grid))
-            Assert.Equal(10, CInt(grid.Rows(0).Cells("Uso").Value))
-            Campo(Of Button)(m, "cmdCaducados").PerformClick()
-            Assert.Equal({11, 12}, Codigos(grid))
-            ' La consulta del histórico está oculta: no da filas.
-            Campo(Of Button)(m, "cmdHistorico").PerformClick()
-            Assert.Empty(Codigos(grid))
-            Campo(Of Button)(m, "cmdBonosActivos").PerformClick()
-            Assert.Equal({10}, Codigos(grid))
-        Finally
-            CerrarTodo()
-        End Try
+        Dim m = Mostrador()
+        Dim grid = Campo(Of DataGridView)(m, "gridBonos")
+        ' Activos: de servicio, empezados y sin caducar (el de ventas no es de este modo).
+        Assert.Equal({10}, Codigos(grid))
+        Assert.Equal(10, CInt(grid.Rows(0).Cells("Uso").Value))
+        Campo(Of Button)(m, "cmdCaducados").PerformClick()
+        Assert.Equal({11, 12}, Codigos(grid))
+        ' La consulta del histórico está oculta: no da filas.
+        Campo(Of Button)(m, "cmdHistorico").PerformClick()
+        Assert.Empty(Codigos(grid))
+        Campo(Of Button)(m, "cmdBonosActivos").PerformClick()
+        Assert.Equal({10}, Codigos(grid))
     End Sub
 
     <Fact>
     Public Sub Mostrador_LaBaldosaDeTodosListaLosServiciosVisiblesYSeParaEnSuTextoOculto()
         ConBonos()
-        Try
-            Dim m = Mostrador()
-            Dim servicios = Campo(Of DataGridView)(m, "gridServicios")
-            ' Las secciones salen de una consulta oculta: solo está la baldosa de todos los servicios.
-            Assert.Single(Baldosas(Campo(Of Control)(m, "panelSecciones")))
-            Dim ex = Assert.ThrowsAny(Of Exception)(Sub() PulsarBaldosa(Campo(Of Control)(m, "panelSecciones"), 0))
-            Assert.IsType(Of IndexOutOfRangeException)(ex)
-            Assert.Equal("Todos los servicios", Campo(Of Label)(m, "lblNomSeccion").Text)
-            Assert.Equal({"Masaje"}, servicios.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("NombreServicio").Value)).ToArray())
-        Finally
-            CerrarTodo()
-        End Try
+        Dim m = Mostrador()
+        Dim servicios = Campo(Of DataGridView)(m, "gridServicios")
+        ' Las secciones salen de una consulta oculta: solo está la baldosa de todos los servicios.
+        Assert.Single(Baldosas(Campo(Of Control)(m, "panelSecciones")))
+        Dim ex = Assert.ThrowsAny(Of Exception)(Sub() PulsarBaldosa(Campo(Of Control)(m, "panelSecciones"), 0))
+        Assert.IsType(Of IndexOutOfRangeException)(ex)
+        Assert.Equal("Todos los servicios", Campo(Of Label)(m, "lblNomSeccion").Text)
+        Assert.Equal({"Masaje"}, servicios.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("NombreServicio").Value)).ToArray())
     End Sub
 
     <Fact>
     Public Sub Mostrador_BuscaClienteYServicioYAbreLaVentaConAmbos()
         ConBonos()
-        Try
-            Dim m = Mostrador()
-            Dim venta As Bonos.frm_VenderBono = Nothing
-            Using d As New Dialogos()
-                d.Al("frmBuscarClientes", Sub(f)
-                                              Dim g = Control(Of DataGridView)(f, "gridClientes")
-                                              g.CurrentCell = g.Rows(0).Cells(0)
-                                              Control(Of Button)(f, "cmdAceptar").PerformClick()
-                                          End Sub)
-                d.Al("frmBuscarServicios", Sub(f) Control(Of Button)(f, "cmdAceptar").PerformClick())
-                d.Al("frm_VenderBono", Sub(f) venta = CType(f, Bonos.frm_VenderBono))
-                Campo(Of Button)(m, "cmdBuscarClientes").PerformClick()
-                ' La clienta no tiene el código con el que la busca el mostrador (Código): público general.
-                Assert.Equal("Público general", Campo(Of TextBox)(m, "txtnombre").Text)
-                Assert.Equal("3", CStr(Campo(Of TextBox)(m, "txtnombre").Tag))
-                Campo(Of Button)(m, "cmdBuscarServicios").PerformClick()
-                Assert.Null(d.Fallo)
-            End Using
-            Assert.Equal("Pack relax", Control(Of TextBox)(venta, "txtServicio").Text)
-            Assert.Equal("Público general", Control(Of TextBox)(venta, "txtCliente").Text)
-            Assert.Equal(3L, CLng(Control(Of TextBox)(venta, "txtCliente").Tag))
-        Finally
-            CerrarTodo()
-        End Try
+        Dim m = Mostrador()
+        Dim venta As Bonos.frm_VenderBono = Nothing
+        Using d As New Dialogos()
+            d.Al("frmBuscarClientes", Sub(f)
+                                          Dim g = Control(Of DataGridView)(f, "gridClientes")
+                                          g.CurrentCell = g.Rows(0).Cells(0)
+                                          Control(Of Button)(f, "cmdAceptar").PerformClick()
+                                      End Sub)
+            d.Al("frmBuscarServicios", Sub(f) Control(Of Button)(f, "cmdAceptar").PerformClick())
+            d.Al("frm_VenderBono", Sub(f) venta = CType(f, Bonos.frm_VenderBono))
+            Campo(Of Button)(m, "cmdBuscarClientes").PerformClick()
+            ' La clienta no tiene el código con el que la busca el mostrador (Código): público general.
+            Assert.Equal("Público general", Campo(Of TextBox)(m, "txtnombre").Text)
+            Assert.Equal("3", CStr(Campo(Of TextBox)(m, "txtnombre").Tag))
+            Campo(Of Button)(m, "cmdBuscarServicios").PerformClick()
+            Assert.Null(d.Fallo)
+        End Using
+        Assert.Equal("Pack relax", Control(Of TextBox)(venta, "txtServicio").Text)
+        Assert.Equal("Público general", Control(Of TextBox)(venta, "txtCliente").Text)
+        Assert.Equal(3L, CLng(Control(Of TextBox)(venta, "txtCliente").Tag))
     End Sub
 
     <Fact>
     Public Sub Venta_PagoCortoDaDeudaMixtoSeRepartePorElPrecioYLaEmpleadaSeAnota()
         ConBonos()
-        Try
-            Mostrador()
-            Using v As New Bonos.frm_VenderBono("PACK", 1, 3, "Ana")
-                v.Show()
-                Application.DoEvents()
-                Dim precio = Control(Of TextBox)(v, "txtPrecio")
-                precio.Text = "50"
-                Control(Of TextBox)(v, "txtEntrega").Text = "30"
-                Assert.Equal(-20.0, CDbl(Control(Of TextBox)(v, "txtCambio").Text))
-                Assert.True(Control(Of Button)(v, "cmdDeuda").Visible)
-                Control(Of TextBox)(v, "txtEntrega").Text = "60"
-                Assert.False(Control(Of Button)(v, "cmdDeuda").Visible)
+        Mostrador()
+        Using v As New Bonos.frm_VenderBono("PACK", 1, 3, "Ana")
+            v.Show()
+            Application.DoEvents()
+            Dim precio = Control(Of TextBox)(v, "txtPrecio")
+            precio.Text = "50"
+            Control(Of TextBox)(v, "txtEntrega").Text = "30"
+            Assert.Equal(-20.0, CDbl(Control(Of TextBox)(v, "txtCambio").Text))
+            Assert.True(Control(Of Button)(v, "cmdDeuda").Visible)
+            Control(Of TextBox)(v, "txtEntrega").Text = "60"
+            Assert.False(Control(Of Button)(v, "cmdDeuda").Visible)
 
-                Control(Of TextBox)(v, "txtMixtoTarjeta").Text = "30"
-                Assert.Equal(20.0, CDbl(Control(Of TextBox)(v, "txtMixtoEfectivo").Text))
-                Control(Of TextBox)(v, "txtMixtoEfectivo").Text = "70"
-                Assert.Equal(0.0, CDbl(Control(Of TextBox)(v, "txtMixtoTarjeta").Text))
-                Assert.Equal(20.0, CDbl(Control(Of TextBox)(v, "txtMixtoCambio").Text))
+            Control(Of TextBox)(v, "txtMixtoTarjeta").Text = "30"
+            Assert.Equal(20.0, CDbl(Control(Of TextBox)(v, "txtMixtoEfectivo").Text))
+            Control(Of TextBox)(v, "txtMixtoEfectivo").Text = "70"
+            Assert.Equal(0.0, CDbl(Control(Of TextBox)(v, "txtMixtoTarjeta").Text))
+            Assert.Equal(20.0, CDbl(Control(Of TextBox)(v, "txtMixtoCambio").Text))
 
-                ' Aceptar solo abre el panel de empleados; elegir una en una venta nueva la anota.
-                Control(Of Button)(v, "cmdAceptar").PerformClick()
-                Assert.True(Control(Of Panel)(v, "frEmpleados").Visible)
-                PulsarBaldosa(Control(Of Control)(v, "panelEmpleados"), 0)
-                Assert.Equal("Eva A", Control(Of Label)(v, "lblNomEmpleado").Text)
-                Assert.False(Control(Of Panel)(v, "frEmpleados").Visible)
+            ' Aceptar solo abre el panel de empleados; elegir una en una venta nueva la anota.
+            Control(Of Button)(v, "cmdAceptar").PerformClick()
+            Assert.True(Control(Of Panel)(v, "frEmpleados").Visible)
+            PulsarBaldosa(Control(Of Control)(v, "panelEmpleados"), 0)
+            Assert.Equal("Eva A", Control(Of Label)(v, "lblNomEmpleado").Text)
+            Assert.False(Control(Of Panel)(v, "frEmpleados").Visible)
 
-                ' El aviso de deuda parpadea con su temporizador.
-                Dim aviso = Control(Of Panel)(v, "frBonoDeuda")
-                Dim reloj = CType(v.GetType().GetProperty("tmrResalto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(v), Timer)
-                Dim tic = Sub() GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(reloj, {EventArgs.Empty})
-                tic()
-                Dim primero = aviso.BackColor
-                tic()
-                Assert.NotEqual(primero, aviso.BackColor)
+            ' El aviso de deuda parpadea con su temporizador.
+            Dim aviso = Control(Of Panel)(v, "frBonoDeuda")
+            Dim reloj = CType(v.GetType().GetProperty("tmrResalto", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(v), Timer)
+            Dim tic = Sub() GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(reloj, {EventArgs.Empty})
+            tic()
+            Dim primero = aviso.BackColor
+            tic()
+            Assert.NotEqual(primero, aviso.BackColor)
 
-                ' La deuda de una venta nueva se calcula con el descuento, que en ella nunca se
-                ' calcula: su Tag sigue siendo el del diseño ("DE").
-                Control(Of TextBox)(v, "txtEntrega").Text = "30"
-                Assert.Throws(Of InvalidCastException)(Sub() Control(Of Button)(v, "cmdDeuda").PerformClick())
-            End Using
-        Finally
-            CerrarTodo()
-        End Try
+            ' La deuda de una venta nueva se calcula con el descuento, que en ella nunca se
+            ' calcula: su Tag sigue siendo el del diseño ("DE").
+            Control(Of TextBox)(v, "txtEntrega").Text = "30"
+            Assert.Throws(Of InvalidCastException)(Sub() Control(Of Button)(v, "cmdDeuda").PerformClick())
+        End Using
     End Sub
 
     <Fact>
     Public Sub Venta_NuevaNoSeGuardaYNadaSeImprime()
         Dim bd = ConBonos()
-        Try
-            Mostrador()
-            Dim pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-            Dim antes = If(IO.Directory.Exists(pdf), IO.Directory.GetFiles(pdf).Length, 0)
-            Using v As New Bonos.frm_VenderBono("PACK", 1, 3, "Ana")
-                v.Show()
-                Application.DoEvents()
-                Control(Of TextBox)(v, "txtPrecio").Text = "50"
-                Control(Of CheckBox)(v, "chkImprimir").Checked = True
-                ' El único botón que guarda es el de cambios, y el descuento de una venta nueva nunca
-                ' se calcula (solo tras cargar una venta ya hecha): su Tag sigue siendo "DE".
-                Assert.Throws(Of InvalidCastException)(Sub() Control(Of Button)(v, "cmdAceptarCambios").PerformClick())
-                Assert.Equal(DialogResult.None, v.DialogResult)
-            End Using
-            Assert.Equal(antes, If(IO.Directory.Exists(pdf), IO.Directory.GetFiles(pdf).Length, 0))
-        Finally
-            CerrarTodo()
-        End Try
+        Mostrador()
+        Dim pdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim antes = If(IO.Directory.Exists(pdf), IO.Directory.GetFiles(pdf).Length, 0)
+        Using v As New Bonos.frm_VenderBono("PACK", 1, 3, "Ana")
+            v.Show()
+            Application.DoEvents()
+            Control(Of TextBox)(v, "txtPrecio").Text = "50"
+            Control(Of CheckBox)(v, "chkImprimir").Checked = True
+            ' El único botón que guarda es el de cambios, y el descuento de una venta nueva nunca
+            ' se calcula (solo tras cargar una venta ya hecha): su Tag sigue siendo "DE".
+            Assert.Throws(Of InvalidCastException)(Sub() Control(Of Button)(v, "cmdAceptarCambios").PerformClick())
+            Assert.Equal(DialogResult.None, v.DialogResult)
+        End Using
+        Assert.Equal(antes, If(IO.Directory.Exists(pdf), IO.Directory.GetFiles(pdf).Length, 0))
     End Sub
 
     <Fact>
     Public Sub Mostrador_ElegirUnBonoMuestraSusBotonesYModificarloSeParaEnConsultasOcultas()
         ConBonos()
-        Try
-            Dim m = Mostrador()
-            Dim grid = Campo(Of DataGridView)(m, "gridBonos")
-            grid.CurrentCell = grid.Rows(0).Cells("Uso")
-            ' Los consumos se leen de numBonoAsignado, columna que la lista de activos no trae.
-            Dim ex = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(m, "OnGridBonosRowSelected", grid, New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, 0)))
-            Assert.Contains("numBonoAsignado", ex.InnerException.Message)
-            For Each b In {"cmdModificarBono", "cmdProgramarCitas", "cmdEliminar", "cmdDevolucion"}
-                Assert.True(Campo(Of Button)(m, b).Visible)
-            Next
-            ' La venta hecha se abre con su consulta, cuyas piezas están ocultas.
-            Assert.ThrowsAny(Of Exception)(Sub() Campo(Of Button)(m, "cmdModificarBono").PerformClick())
-            ' Las citas se programan para los titulares que da una consulta oculta: ninguno, no se abre.
-            Campo(Of Button)(m, "cmdProgramarCitas").PerformClick()
-            Assert.Empty(Application.OpenForms.OfType(Of Agenda.frm_ProgramarCitas)())
-            ' Eliminar lee el código de la columna "Codigo", cuyo nombre de diseño está oculto.
-            Assert.Throws(Of ArgumentException)(Sub() Campo(Of Button)(m, "cmdEliminar").PerformClick())
-        Finally
-            CerrarTodo()
-        End Try
+        Dim m = Mostrador()
+        Dim grid = Campo(Of DataGridView)(m, "gridBonos")
+        grid.CurrentCell = grid.Rows(0).Cells("Uso")
+        ' Los consumos se leen de numBonoAsignado, columna que la lista de activos no trae.
+        Dim ex = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(m, "OnGridBonosRowSelected", grid, New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, 0)))
+        Assert.Contains("numBonoAsignado", ex.InnerException.Message)
+        For Each b In {"cmdModificarBono", "cmdProgramarCitas", "cmdEliminar", "cmdDevolucion"}
+            Assert.True(Campo(Of Button)(m, b).Visible)
+        Next
+        ' La venta hecha se abre con su consulta, cuyas piezas están ocultas.
+        Assert.ThrowsAny(Of Exception)(Sub() Campo(Of Button)(m, "cmdModificarBono").PerformClick())
+        ' Las citas se programan para los titulares que da una consulta oculta: ninguno, no se abre.
+        Campo(Of Button)(m, "cmdProgramarCitas").PerformClick()
+        Assert.Empty(Application.OpenForms.OfType(Of Agenda.frm_ProgramarCitas)())
+        ' Eliminar lee el código de la columna "Codigo", cuyo nombre de diseño está oculto.
+        Assert.Throws(Of ArgumentException)(Sub() Campo(Of Button)(m, "cmdEliminar").PerformClick())
     End Sub
 
     <Fact>
     Public Sub Devolucion_AlElegirEmpleadoSeParaEnLasSesionesQueCargaUnaConsultaOculta()
         Dim bd = ConBonos()
-        Try
-            Dim m = Mostrador()
-            Dim grid = Campo(Of DataGridView)(m, "gridBonos")
-            grid.CurrentCell = grid.Rows(0).Cells("Uso")
-            Using d As New Dialogos()
-                d.Al("frm_DevolucionBono", Sub(f)
-                                               Control(Of Button)(f, "cmdAceptar").PerformClick()
-                                               Assert.True(Control(Of Panel)(f, "frEmpleados").Visible)
-                                               PulsarBaldosa(Control(Of Control)(f, "panelEmpleados"), 0)
-                                           End Sub)
-                Campo(Of Button)(m, "cmdDevolucion").PerformClick()
-                ' Las sesiones compradas y usadas las pone la línea del bono, cuya consulta está oculta.
-                Assert.IsType(Of InvalidCastException)(d.Fallo)
-                Assert.Contains("GuardarDetalleAbono", d.Fallo.StackTrace)
-            End Using
-            Assert.Equal(1, bd.ConsultaBD_DataTable("SELECT * FROM bono_medio WHERE id_bono_medio = 10").Rows.Count)
-        Finally
-            CerrarTodo()
-        End Try
+        Dim m = Mostrador()
+        Dim grid = Campo(Of DataGridView)(m, "gridBonos")
+        grid.CurrentCell = grid.Rows(0).Cells("Uso")
+        Using d As New Dialogos()
+            d.Al("frm_DevolucionBono", Sub(f)
+                                           Control(Of Button)(f, "cmdAceptar").PerformClick()
+                                           Assert.True(Control(Of Panel)(f, "frEmpleados").Visible)
+                                           PulsarBaldosa(Control(Of Control)(f, "panelEmpleados"), 0)
+                                       End Sub)
+            Campo(Of Button)(m, "cmdDevolucion").PerformClick()
+            ' Las sesiones compradas y usadas las pone la línea del bono, cuya consulta está oculta.
+            Assert.IsType(Of InvalidCastException)(d.Fallo)
+            Assert.Contains("GuardarDetalleAbono", d.Fallo.StackTrace)
+        End Using
+        Assert.Equal(1, bd.ConsultaBD_DataTable("SELECT * FROM bono_medio WHERE id_bono_medio = 10").Rows.Count)
     End Sub
 
     <Fact>
     Public Sub Eliminacion_AceptarMuestraEmpleadosQueUnaConsultaOcultaDejaVacios()
         ConBonos()
-        Try
-            Mostrador()
-            Using f As New Bonos.frm_EliminacionBono("PACK", 10)
-                f.Show()
-                Application.DoEvents()
-                Control(Of Button)(f, "cmdAceptar").PerformClick()
-                Assert.True(Control(Of Panel)(f, "frEmpleados").Visible)
-                Assert.Empty(Baldosas(Control(Of Control)(f, "panelEmpleados")))
-            End Using
-        Finally
-            CerrarTodo()
-        End Try
+        Mostrador()
+        Using f As New Bonos.frm_EliminacionBono("PACK", 10)
+            f.Show()
+            Application.DoEvents()
+            Control(Of Button)(f, "cmdAceptar").PerformClick()
+            Assert.True(Control(Of Panel)(f, "frEmpleados").Visible)
+            Assert.Empty(Baldosas(Control(Of Control)(f, "panelEmpleados")))
+        End Using
     End Sub
 
     <Fact>
     Public Sub MenuClasico_ElIdiomaElegidoSeGuardaEnVersionSiSeConfirma()
         Dim bd = ConBonos()
         bd.GrabacionBD("UPDATE Version SET Idioma = 'es'")
-        Try
-            Dim menu = Abrir("Bonos")
-            Dim marco = Control(Of Panel)(menu, "Frame4")
-            Dim lista = Control(Of ListBox)(menu, "lbIdiomas")
-            Base.Lanzar(menu, "fr_Zoom3_Click", menu, EventArgs.Empty)
-            Assert.Equal(lista.Bottom, marco.Height)
-            Using d As New Dialogos()
-                lista.SelectedIndex = 1
-                Assert.Single(d.Vistas)
-            End Using
-            Assert.Equal("", CStr(bd.ConsultaBD_DataTable("SELECT Idioma FROM Version").Rows(0)(0)))
-            Assert.True(marco.Height < lista.Top)
-        Finally
-            CerrarTodo()
-        End Try
+        Dim menu = Abrir("Bonos")
+        Dim marco = Control(Of Panel)(menu, "Frame4")
+        Dim lista = Control(Of ListBox)(menu, "lbIdiomas")
+        Base.Lanzar(menu, "fr_Zoom3_Click", menu, EventArgs.Empty)
+        Assert.Equal(lista.Bottom, marco.Height)
+        Using d As New Dialogos()
+            lista.SelectedIndex = 1
+            Assert.Single(d.Vistas)
+        End Using
+        Assert.Equal("", CStr(bd.ConsultaBD_DataTable("SELECT Idioma FROM Version").Rows(0)(0)))
+        Assert.True(marco.Height < lista.Top)
     End Sub
 
     <Fact>
     Public Sub MenuClasico_ZoomColorTecladoAjustesRegionalesYListados()
         Dim bd = ConBonos()
-        Try
-            Dim menu = Abrir("Bonos")
-            Dim ancho = menu.Width
-            Base.Lanzar(menu, "fr_Zoom1_Click", menu, EventArgs.Empty)
-            Assert.InRange(menu.Width, CInt(ancho * 0.8) - 2, CInt(ancho * 0.8) + 2)
-            Dim color = menu.BackColor
-            Base.Lanzar(menu, "fr_Zoom2_Click", menu, EventArgs.Empty)
-            Assert.NotEqual(color, menu.BackColor)
-            Assert.Equal(1, CInt(bd.ConsultaBD_DataTable("SELECT Indice FROM utlColores WHERE Formulario = 'BonosBonos.frm_Principal'").Rows(0)(0)))
+        Dim menu = Abrir("Bonos")
+        Dim ancho = menu.Width
+        Base.Lanzar(menu, "fr_Zoom1_Click", menu, EventArgs.Empty)
+        Assert.InRange(menu.Width, CInt(ancho * 0.8) - 2, CInt(ancho * 0.8) + 2)
+        Dim color = menu.BackColor
+        Base.Lanzar(menu, "fr_Zoom2_Click", menu, EventArgs.Empty)
+        Assert.NotEqual(color, menu.BackColor)
+        Assert.Equal(1, CInt(bd.ConsultaBD_DataTable("SELECT Indice FROM utlColores WHERE Formulario = 'BonosBonos.frm_Principal'").Rows(0)(0)))
 
-            ' El teclado en pantalla (TECLADO.exe) espera a que se cierre: aquí lo cierra la prueba.
-            Dim inicio = Date.Now
-            Dim visto As Boolean = False
-            Dim cierre = Threading.Tasks.Task.Run(Sub()
-                                                      While (Date.Now - inicio).TotalSeconds < 30 AndAlso Not visto
-                                                          For Each p In Process.GetProcessesByName("xvkbd").Where(Function(x) x.StartTime >= inicio.AddSeconds(-1))
-                                                              visto = True
-                                                              p.Kill()
-                                                          Next
-                                                          Threading.Thread.Sleep(100)
-                                                      End While
-                                                  End Sub)
-            Base.Lanzar(menu, "fr_Zoom4_Click", menu, EventArgs.Empty)
-            cierre.Wait()
-            Assert.True(visto)
+        ' El teclado en pantalla (TECLADO.exe) espera a que se cierre: aquí lo cierra la prueba.
+        Dim inicio = Date.Now
+        Dim visto As Boolean = False
+        Dim cierre = Threading.Tasks.Task.Run(Sub()
+                                                  While (Date.Now - inicio).TotalSeconds < 30 AndAlso Not visto
+                                                      For Each p In Process.GetProcessesByName("xvkbd").Where(Function(x) x.StartTime >= inicio.AddSeconds(-1))
+                                                          visto = True
+                                                          p.Kill()
+                                                      Next
+                                                      Threading.Thread.Sleep(100)
+                                                  End While
+                                              End Sub)
+        Base.Lanzar(menu, "fr_Zoom4_Click", menu, EventArgs.Empty)
+        cierre.Wait()
+        Assert.True(visto)
 
-            Base.Lanzar(menu, "PictureBox2_Click", menu, EventArgs.Empty)
-            Assert.Single(Application.OpenForms.OfType(Of ConfRegional.frm_Principal)())
-            Control(Of Button)(menu, "cmdListados").PerformClick()
-            Assert.Single(Application.OpenForms.OfType(Of Listados_Principal.frmPrincipal)())
-        Finally
-            CerrarTodo()
-        End Try
+        Base.Lanzar(menu, "PictureBox2_Click", menu, EventArgs.Empty)
+        Assert.Single(Application.OpenForms.OfType(Of ConfRegional.frm_Principal)())
+        Control(Of Button)(menu, "cmdListados").PerformClick()
+        Assert.Single(Application.OpenForms.OfType(Of Listados_Principal.frmPrincipal)())
     End Sub
 End Class
