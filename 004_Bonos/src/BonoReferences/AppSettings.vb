@@ -403,8 +403,11 @@ Namespace Global.BonoReferences
         ''' set for it; a window already there keeps its own.
         ''' </summary>
         Public Sub PermisosUsuario(ByVal conexion As OleDbConnection, ByVal nombreFormulario As String)
-            Using cmd As New OleDbCommand("INSERT INTO utlPermisos (Formulario, RestringirModificar) SELECT ?, False WHERE NOT EXISTS (SELECT 1 FROM utlPermisos WHERE Formulario = ?)", conexion)
+            Using cmd As New OleDbCommand("SELECT COUNT(*) FROM utlPermisos WHERE Formulario = ?", conexion)
                 cmd.Parameters.Add(New OleDbParameter("", nombreFormulario))
+                If CInt(cmd.ExecuteScalar()) > 0 Then Return
+            End Using
+            Using cmd As New OleDbCommand("INSERT INTO utlPermisos (Formulario, RestringirModificar) VALUES (?, False)", conexion)
                 cmd.Parameters.Add(New OleDbParameter("", nombreFormulario))
                 cmd.ExecuteNonQuery()
             End Using
