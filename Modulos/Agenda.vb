@@ -34,4 +34,22 @@ Namespace Agenda
             MyBase.New(conexion, disco, proc, tamaño, idioma)
         End Sub
     End Class
+
+    ''' <summary>
+    ''' The agenda's window that schedules the appointments of a voucher's service for its holders
+    ''' (the vouchers' desk opens it with the service and the holders' codes). The module is not part
+    ''' of this source: the window only opens, holding them, and closes, as the agenda's others do.
+    ''' </summary>
+    Public Class frm_ProgramarCitas
+        Inherits frm_Citas
+
+        Public ReadOnly Servicio As Object
+        Public ReadOnly Clientes As List(Of Long)
+
+        Public Sub New(conexion As OleDbConnection, servicio As Object, clientes As List(Of Long))
+            MyBase.New(conexion, "", "", Nothing, "")
+            Me.Servicio = servicio
+            Me.Clientes = clientes
+        End Sub
+    End Class
 End Namespace

@@ -48,7 +48,9 @@ Public Module Inicio
         {"ConteoCierreCaja", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmPrincipal()},
         {"CajaInicial", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmCajaInicial(cn, disco, proc, tamaño, idioma, 2)},
         {"FichaTecnica", Function(cn, disco, proc, tamaño, idioma) FichaTecnica.frmPrincipal.Instance(cn, disco, proc, tamaño, idioma, 1, 1)},
-        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)}
+        {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Bonos", Function(cn, disco, proc, tamaño, idioma) Bonos.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"BonosTPV", Function(cn, disco, proc, tamaño, idioma) Bonos.frm_PrincipalTPV.Instance(cn, disco, proc, tamaño, idioma)}
     }
 
     ''' <summary>

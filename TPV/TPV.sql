@@ -302,6 +302,7 @@ CREATE TABLE semaforofactura (campoenlace TEXT(255), NumArticulos LONG);
 -- The articles' code and name that 023 shows in its reserved-code message.
 ALTER TABLE Articulos ADD COLUMN codigoArti LONG;
 ALTER TABLE Articulos ADD COLUMN nombreArti TEXT(255);
+
 -- 006_Caja: the till's sections (TPVSecciones: the first column holds the section's code, which
 -- the till adds to its item query; ItemFamilia 0 services, 1 products, 2 packs, 3 families; the
 -- tenth column is the tile's border colour), the customer card's columns, the language of the
@@ -329,3 +330,50 @@ CREATE TABLE Deudas (id_cliente LONG, serieFactura TEXT(50), factura LONG, produ
 CREATE TABLE pagos (id_cliente LONG, fecha DATETIME, totalPago DOUBLE, codempleado LONG, serieFactura TEXT(50), forma_pago TEXT(50), num_pago COUNTER PRIMARY KEY);
 CREATE TABLE T_MotivosDeuda (id_deuda LONG, producto TEXT(255), motivo TEXT(255), fecha DATETIME, Empleado TEXT(255));
 CREATE TABLE usuarios (cod_vendedor LONG, cedula TEXT(50));
+-- 004_Bonos: the language the classic menu keeps (Version, one row); the desk's settings (view of
+-- the services, EXTRAS row 1), its services (TiposServicios), the vouchers sold (Bonos: Código,
+-- customer, type, dates, uses, service), their types (TiposBonos: 'Bono Ventas' or 'Bono
+-- Servicio') and uses (BonosUtilizados), and the customers' code as the desk reads it (Código);
+-- the sale's settings (_confTPV, bonos_VentaTratamiento, the till's tax setting datosfiscales),
+-- payment types (TiposFpagos), employees (GBEMPL) and items (the PACK and SERVICIOS tables that
+-- the desk's mode names); the refund's settings, invoices, used sessions, employees, credit-note
+-- counter (valores_maestros) and the vouchers it cancels (bono_medio); the deletion's links and
+-- incidents. The payment types, tax setting and counter ship empty: their rows are read by hidden
+-- column names.
+CREATE TABLE Version (Idioma TEXT(50));
+INSERT INTO Version (Idioma) VALUES (NULL);
+CREATE TABLE Configuraciones (VisualizacionProductos LONG);
+INSERT INTO Configuraciones (VisualizacionProductos) VALUES (0);
+CREATE TABLE EXTRAS (Codigoextra LONG, contenido TEXT(255), contenido_text TEXT(255));
+CREATE TABLE TiposServicios ([Código] LONG PRIMARY KEY, NombreServicio TEXT(255), Foto TEXT(255), Color TEXT(50), [El tipo requiere cita] TEXT(10), Mostrar TEXT(10), [Sección] LONG, [Especial Bonos] TEXT(10), Orden LONG);
+CREATE TABLE Bonos ([Código] LONG PRIMARY KEY, Cliente LONG, [Tipo Bono] LONG, [Fecha de compra] DATETIME, [Fecha inicio uso] DATETIME, [Fecha Lím. Uso] DATETIME, Cantidad LONG, Servicio LONG);
+CREATE TABLE TiposBonos ([Código] LONG PRIMARY KEY, tipo TEXT(50), Precio DOUBLE, [Nombre Servicio] TEXT(255));
+CREATE TABLE BonosUtilizados (Bono LONG);
+ALTER TABLE clientes ADD COLUMN [Código] LONG;
+CREATE TABLE _confTPV (bonos_impFPago TEXT(255), bonos_numVale LONG, bonos_logoVales TEXT(255), bonos_textoDatosCabeceraVales TEXT(255), bonos_pieVales TEXT(255));
+CREATE TABLE bonos_VentaTratamiento (bonos_codCliente TEXT(50));
+CREATE TABLE datosfiscales (impincido BIT);
+CREATE TABLE TiposFpagos (txt_Formapago TEXT(50), orden LONG, Cod_Color TEXT(50));
+CREATE TABLE GBEMPL (EMPEMP LONG, COEMP LONG, CHST0 TEXT(50), ControlPulsera TEXT(255), COLORGB TEXT(50), NOMBRE TEXT(255), ANULADO TEXT(10), Aliasempleado TEXT(50));
+CREATE TABLE PACK (codigo LONG PRIMARY KEY, nombre TEXT(255), importe_servicio DOUBLE, Precio DOUBLE);
+ALTER TABLE servicios ADD COLUMN importe_servicio DOUBLE;
+-- configuracion_migracion is 006's table; 004's columns are added to it.
+ALTER TABLE configuracion_migracion ADD COLUMN regularizar_ticket TEXT(50);
+ALTER TABLE configuracion_migracion ADD COLUMN instituto_regularizar_ticket TEXT(50);
+ALTER TABLE Configuracion ADD COLUMN decimales_presupuesto LONG;
+-- facturas is 010's table; 004's column is added to it.
+ALTER TABLE facturas ADD COLUMN Id_factura LONG;
+CREATE TABLE lin_fac_lineas_facturas (Id_Bono LONG, Id_factura LONG, EmpleadoID LONG, numfac LONG);
+CREATE TABLE facturas_rectificativas (Id_factura_rectificada LONG, Id_factura_rectificativa LONG);
+CREATE TABLE presupuestos (num_sesion LONG);
+ALTER TABLE empleados ADD COLUMN activo BIT;
+ALTER TABLE empleados ADD COLUMN logo TEXT(255);
+ALTER TABLE empleados ADD COLUMN NIF TEXT(50);
+ALTER TABLE empleados ADD COLUMN EmpleadoID LONG;
+ALTER TABLE empleados ADD COLUMN Abreviatura TEXT(50);
+ALTER TABLE empleados ADD COLUMN pin TEXT(50);
+CREATE TABLE valores_maestros (ultnumabono LONG);
+CREATE TABLE bono_medio (id_bono_medio LONG PRIMARY KEY, estado TEXT(10));
+CREATE TABLE bonos_conexiones (nincidencia LONG);
+CREATE TABLE BI_articulos_incidentes (nincidencia LONG);
+CREATE TABLE BI_reparaciones (nincidencia LONG);
