@@ -49,6 +49,8 @@ Public Module Inicio
         {"CajaInicial", Function(cn, disco, proc, tamaño, idioma) New ConteoCierreCaja.frmCajaInicial(cn, disco, proc, tamaño, idioma, 2)},
         {"FichaTecnica", Function(cn, disco, proc, tamaño, idioma) FichaTecnica.frmPrincipal.Instance(cn, disco, proc, tamaño, idioma, 1, 1)},
         {"Caja", Function(cn, disco, proc, tamaño, idioma) Caja.frm_Caja.Instance(cn, disco, proc, tamaño, idioma)},
+        {"Bonos", Function(cn, disco, proc, tamaño, idioma) Bonos.frm_Principal.Instance(cn, disco, proc, tamaño, idioma)},
+        {"BonosTPV", Function(cn, disco, proc, tamaño, idioma) Bonos.frm_PrincipalTPV.Instance(cn, disco, proc, tamaño, idioma)},
         {"Cobrar", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmCobrar_Estetica(New Point(c.ChildPanel.Left + 5, c.ChildPanel.Top + c.fr_SeparacionH1.Top + 3), New Size(c.ChildPanel.Width, c.ChildPanel.Height - c.fr_SeparacionH1.Top), Val(c.CajaText_Pago.Text), c.frCliente.Tag, True, c.dtpFechaVenta.Value, c.lbl_Empleado.Tag))},
         {"AbonoVenta", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmAbonoVenta(c.Location, c.Size, c.lbl_Empleado.Tag))},
         {"OpcionesCaja", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmOpcionesCaja(c.Location, c.Size, c.lbl_Empleado.Tag))},

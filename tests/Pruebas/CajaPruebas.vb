@@ -40,6 +40,117 @@ Public Class CajaPruebas
         f.Dispose()
     End Sub
 
+    ''' <summary>The till as the start opens it, loaded (its handle made, so that closing it runs its closing handler).</summary>
+    Private Shared Function Abierta() As Caja.frm_Caja
+        Base.Nueva()
+        Dim f = CType(TPV.Inicio.AbrirParte("Caja"), Caja.frm_Caja)
+        Dim h = f.Handle
+        Base.Lanzar(f, "HandleFormLoad", f, EventArgs.Empty)
+        Return f
+    End Function
+
+    ''' <summary>A click on the till's control, as the user's (the till is loaded but not shown).</summary>
+    Private Shared Sub Pulsar(f As Form, nombre As String)
+        Dim c = Control(Of Control)(f, nombre)
+        Try
+            c.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Sub
+
+    ''' <summary>Clicks the till's button; the window it opens is recorded and cancelled.</summary>
+    Private Shared Function PulsarYCancelar(f As Form, boton As String) As Form
+        Dim visto As Form = Nothing
+        Dialogo.Responder(Sub() Pulsar(f, boton),
+                          Sub(d)
+                              visto = d
+                              d.DialogResult = DialogResult.Cancel : d.Close()
+                          End Sub)
+        Return visto
+    End Function
+
+    ''' <summary>Sections: the button pressed is raised (its items load).</summary>
+    <Fact>
+    Public Sub Secciones_ResaltanElBoton()
+        Dim f = Abierta()
+        For Each boton In {"cmdProductos", "cmdFamilias", "cmdPack", "cmdServicios"}
+            Pulsar(f, boton)
+            Assert.Equal(5, Control(Of Button)(f, boton).Top)
+        Next
+        f.Close()
+    End Sub
+
+    ''' <summary>The customer search (button, or Enter in the customer box) opens Buscar.Clientes; its answer is compared with a hidden text, so even a cancel reaches the code split and fails.</summary>
+    <Fact>
+    Public Sub BuscarCliente_AbreLaBusqueda_YSeParaEnElTextoOculto()
+        Dim f = Abierta()
+        Dim visto As Form = Nothing
+        Assert.Throws(Of InvalidCastException)(Sub() Dialogo.Responder(Sub() Pulsar(f, "cmdBuscar"), Sub(d)
+                                                                                                   visto = d : d.Close()
+                                                                                               End Sub))
+        Assert.Equal("frmBuscarClientes", visto.GetType().Name)
+        visto = Nothing
+        Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Dialogo.Responder(Sub() Base.Lanzar(f, "SearchCustomerOnEnter", Nothing, New KeyPressEventArgs(ChrW(Keys.Enter))), Sub(d)
+                                                                                                                                                                                       visto = d : d.Close()
+                                                                                                                                                                                   End Sub))
+        Assert.Equal("frmBuscarClientes", visto.GetType().Name)
+        f.Close()
+    End Sub
+
+    ''' <summary>With no customer chosen, the customer's windows and consumptions stop at the till's customer tag, which holds no code.</summary>
+    <Fact>
+    Public Sub VentanasDelCliente_SinClienteSeParan()
+        Dim f = Abierta()
+        For Each boton In {"cmdConsumoBonos", "cmdConsumoPackSpa", "cmdConsumoPackServ", "cmdClientesDeuda", "cmdVerFichaCliente", "cmdFichaTecnica", "cmdHistorialClinico"}
+            Assert.Throws(Of InvalidCastException)(Sub() Pulsar(f, boton))
+        Next
+        f.Close()
+    End Sub
+
+    ''' <summary>The dialogs the till opens: employee change, active sales, both discounts, deposit and gift card amount, new customer.</summary>
+    <Fact>
+    Public Sub Dialogos_SeAbrenYSeCancelan()
+        Dim f = Abierta()
+        Assert.IsType(Of Caja.frmEmpleados)(PulsarYCancelar(f, "cmd_CambioEmpleado"))
+        Assert.IsType(Of Caja.frmVentasActivas)(PulsarYCancelar(f, "cmd_VentasActivas"))
+        Assert.Equal("frmDescuento", PulsarYCancelar(f, "cmdDescuentoXPorcentaje").GetType().Name)
+        Assert.Equal("frmDescuento", PulsarYCancelar(f, "cmdDescuentoXImporte").GetType().Name)
+        Assert.Equal("frmImporteDinDep", PulsarYCancelar(f, "cmdAddNuevoDeposito").GetType().Name)
+        Assert.Equal("frmImporteDinDep", PulsarYCancelar(f, "cmdTarjetaRegalo").GetType().Name)
+        Assert.IsType(Of Clientes.frmAltaClientesCaja)(PulsarYCancelar(f, "cmdNuevoCliente"))
+        Assert.False(f.IsDisposed)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NuevaVenta_PideEmpleado_CancelarCierraLaCaja()
+        Dim f = Abierta()
+        Assert.IsType(Of Caja.frmEmpleados)(PulsarYCancelar(f, "cmdNuevaVenta"))
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub NotaNueva_MuestraLaCajaDeTexto()
+        Dim f = Abierta()
+        Pulsar(f, "cmdNuevaObservacion")
+        Assert.Equal("GUARDAR", Control(Of Button)(f, "cmdNuevaObservacion").Text)
+        f.Close()
+    End Sub
+
+    ''' <summary>The view label switches the items between the touch tiles and the classic list; regional settings open from the flag.</summary>
+    <Fact>
+    Public Sub Vista_Y_ConfiguracionRegional()
+        Dim f = Abierta()
+        Dim antes = Control(Of Control)(f, "lbl_Vista").Text
+        Pulsar(f, "lbl_Vista")
+        Assert.NotEqual(antes, Control(Of Control)(f, "lbl_Vista").Text)
+        Pulsar(f, "Bandera")
+        Dim conf = Application.OpenForms.OfType(Of ConfRegional.frm_Principal)().Single()
+        conf.Close()
+        f.Close()
+    End Sub
+
     ' --- El cobro, las devoluciones, las opciones de la caja y sus diálogos (issue 8) ---
 
     ''' <summary>
@@ -71,7 +182,7 @@ Public Class CajaPruebas
     End Sub
 
     ''' <summary>Pulsa el botón táctil de texto dado que haya en c.</summary>
-    Private Shared Sub Pulsar(c As Control, texto As String)
+    Private Shared Sub PulsarBoton(c As Control, texto As String)
         Dim boton = Todos(c).OfType(Of PanelTactil.ObjetoPanel)().First(Function(o) o.TextoBoton = texto)
         Base.Lanzar(boton, "Boton_Click", boton, EventArgs.Empty)
     End Sub
@@ -89,7 +200,7 @@ Public Class CajaPruebas
         Dim bd = Base.Nueva()
         VentaAbierta(bd, 7, 30)
         Dim f = Cobro(30)
-        Pulsar(f, "EFECTIVO")
+        PulsarBoton(f, "EFECTIVO")
         Control(Of TextBox)(f, "txtMixtoEfectivo").Text = "50"
         Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
         Assert.Equal(DialogResult.OK, f.DialogResult)
@@ -118,7 +229,7 @@ Public Class CajaPruebas
         Dim bd = Base.Nueva()
         VentaAbierta(bd, 7, 30)
         Dim f = Cobro(30)
-        Pulsar(f, "TARJETA")
+        PulsarBoton(f, "TARJETA")
         Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
         Assert.Equal({30.0, 30.0, 0.0}, {f.Total, f.Entrega, f.Devolucion})
         Assert.Equal("TARJETA", CStr(Filas(bd, "SELECT FORMA_PAGO FROM Facturas_Cabecera")(0)(0)))
@@ -155,7 +266,7 @@ Public Class CajaPruebas
         Dim bd = Base.Nueva()
         VentaAbierta(bd, 7, 30, 12)
         Dim f = Cobro(30, Cliente(bd, 0))
-        Pulsar(f, "TARJETA")
+        PulsarBoton(f, "TARJETA")
         Control(Of TextBox)(f, "txtEntrega").Text = "10"
         Dim importe As String = ""
         ConDialogos(Sub() Control(Of Button)(f, "cmdDeuda").PerformClick(),
@@ -269,7 +380,7 @@ Public Class CajaPruebas
         VentaAbierta(bd, 7, 30)
         bd.GrabacionBD("INSERT INTO ventatempcerrada (NumVentaTemporal, NumVentaAnterior) VALUES (7, 40)")
         Dim f = Cobro(30)
-        Pulsar(f, "TARJETA")
+        PulsarBoton(f, "TARJETA")
         Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
         Assert.Equal(40L, CLng(Filas(bd, "SELECT Num_Factura FROM Facturas_Cabecera")(0)(0)))
         Assert.Equal(1, Filas(bd, "SELECT * FROM ventatempcerrada").Count)
@@ -281,7 +392,7 @@ Public Class CajaPruebas
         VentaAbierta(bd, 7, 30)
         Dim f = Cobro(30)
         Control(Of CheckBox)(f, "chkImprimirTicket").Checked = True
-        Pulsar(f, "TARJETA")
+        PulsarBoton(f, "TARJETA")
         Assert.NotNull(TicketPruebas.Pdf(Sub() Control(Of Button)(f, "cmdTerminarVenta").PerformClick()))
     End Sub
 
@@ -376,7 +487,7 @@ Public Class CajaPruebas
         App.SalesGlobals.PanelItems = New List(Of Object) From {Empleado("3", "Ana", "Ruiz")}
         f.Show()
         Control(Of Button)(f, "cmdNueva").PerformClick()
-        Pulsar(f, "Ana")
+        PulsarBoton(f, "Ana")
         Control(Of TextBox)(f, "txtNuevaObs").Text = "Falta champú"
         Control(Of Button)(f, "Button1").PerformClick()
         Dim notas = Control(Of DataGridView)(f, "lbObservaciones")
@@ -405,7 +516,7 @@ Public Class CajaPruebas
         f.Show()
         Dim botones = Todos(f).OfType(Of PanelTactil.ObjetoPanel)().Select(Function(b) b.TextoBoton).ToList()
         Assert.Equal({"7 Ana Luis" & vbLf, "[COBRADA]8 Eva Luis" & vbLf}, botones)
-        Pulsar(f, botones(0))
+        PulsarBoton(f, botones(0))
         Assert.Equal(7L, f.Valor)
         Assert.Equal(DialogResult.OK, f.DialogResult)
     End Sub
@@ -419,8 +530,8 @@ Public Class CajaPruebas
         f.Show()
         Control(Of PanelTactil.PanelTactil)(f, "panelEmpleados").ColorActivado = Not App.SalesGlobals.UseBarcode
         Assert.Equal(CStr(App.SalesGlobals.UseBarcode), CStr(Filas(bd, "SELECT Activado FROM Caja")(0)(0)))
-        Pulsar(f, "Ana")
-        Pulsar(f, "Luis")
+        PulsarBoton(f, "Ana")
+        PulsarBoton(f, "Luis")
         Control(Of Button)(f, "cmdContinuar").PerformClick()
         Assert.Equal(DialogResult.OK, f.DialogResult)
         Assert.Equal({"Ana", "Luis"}, f.Valor.Cast(Of App.SalesGlobals.EmployeeEntry)().Select(Function(e) e.Name))
@@ -445,10 +556,10 @@ Public Class CajaPruebas
             Base.Lanzar(f, "cmdGoogle_Click", Nothing, EventArgs.Empty)
             Dim encontradas = Control(Of PanelTactil.PanelTactil)(f, "PanelImagenes")
             Assert.Equal(1, Todos(encontradas).OfType(Of PanelTactil.ObjetoPanel)().Count())
-            Pulsar(encontradas, "")
+            PulsarBoton(encontradas, "")
             Control(Of Button)(f, "cmdGuardarFoto").PerformClick()
             Assert.Equal({"corte_largo.png"}, IO.Directory.GetFiles(carpeta).Select(Function(r) IO.Path.GetFileName(r)))
-            Pulsar(Control(Of PanelTactil.PanelTactil)(f, "panelFotos"), "")
+            PulsarBoton(Control(Of PanelTactil.PanelTactil)(f, "panelFotos"), "")
             Control(Of Button)(f, "cmdAceptar").PerformClick()
             Assert.Empty(IO.Directory.GetFiles(carpeta))
             f.Dispose()
