@@ -53,7 +53,7 @@ Public Module Inicio
         {"BonosTPV", Function(cn, disco, proc, tamaño, idioma) Bonos.frm_PrincipalTPV.Instance(cn, disco, proc, tamaño, idioma)},
         {"Cobrar", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmCobrar_Estetica(New Point(c.ChildPanel.Left + 5, c.ChildPanel.Top + c.fr_SeparacionH1.Top + 3), New Size(c.ChildPanel.Width, c.ChildPanel.Height - c.fr_SeparacionH1.Top), Val(c.CajaText_Pago.Text), c.frCliente.Tag, True, c.dtpFechaVenta.Value, c.lbl_Empleado.Tag))},
         {"AbonoVenta", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmAbonoVenta(c.Location, c.Size, c.lbl_Empleado.Tag))},
-        {"OpcionesCaja", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmOpcionesCaja(c.Location, c.Size, c.lbl_Empleado.Tag))},
+        {"OpcionesCaja", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmOpcionesCaja(c.Location, c.Size, New App.SalesGlobals.EmployeeEntry(CStr(c.txtnomCliente.Tag), c.txtnomCliente.Text, "", "", "", "", "", 0)))},
         {"ObservacionesCaja", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmObservacionesCaja(c.Location, c.Size))},
         {"VentasActivas", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmVentasActivas(c.Location, c.Size))},
         {"CatalogoPeinados", Function(cn, disco, proc, tamaño, idioma) DesdeLaCaja(cn, disco, proc, tamaño, idioma, Function(c) New Caja.frmCatalogoPeinados())}
