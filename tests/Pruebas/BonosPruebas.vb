@@ -175,8 +175,8 @@ Public Class BonosPruebas
         Dim m = Mostrador()
         Dim venta As Bonos.frm_VenderBono = Nothing
         Using d As New Dialogos()
-            d.Al("frmBuscarClientes", Sub(f)
-                                          Dim g = Control(Of DataGridView)(f, "gridClientes")
+            d.Al("frmBuscarLista", Sub(f)
+                                          Dim g = Control(Of DataGridView)(f, "gridLista")
                                           g.CurrentCell = g.Rows(0).Cells(0)
                                           Control(Of Button)(f, "cmdAceptar").PerformClick()
                                       End Sub)

@@ -89,12 +89,12 @@ Public Class CajaPruebas
         Assert.Throws(Of InvalidCastException)(Sub() Dialogo.Responder(Sub() Pulsar(f, "cmdBuscar"), Sub(d)
                                                                                                    visto = d : d.Close()
                                                                                                End Sub))
-        Assert.Equal("frmBuscarClientes", visto.GetType().Name)
+        Assert.Equal("frmBuscarLista", visto.GetType().Name)
         visto = Nothing
         Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Dialogo.Responder(Sub() Base.Lanzar(f, "SearchCustomerOnEnter", Nothing, New KeyPressEventArgs(ChrW(Keys.Enter))), Sub(d)
                                                                                                                                                                                        visto = d : d.Close()
                                                                                                                                                                                    End Sub))
-        Assert.Equal("frmBuscarClientes", visto.GetType().Name)
+        Assert.Equal("frmBuscarLista", visto.GetType().Name)
         f.Close()
     End Sub
 

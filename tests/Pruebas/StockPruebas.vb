@@ -249,7 +249,7 @@ Public Class StockPruebas
                 ConDialogo(Sub() buscar.PerformClick(),
                     Sub(d)
                         Control(Of TextBox)(d, "txtBuscar").Text = "aceite"
-                        Dim grid = Control(Of DataGridView)(d, "gridProductos")
+                        Dim grid = Control(Of DataGridView)(d, "gridLista")
                         Assert.Equal(1, grid.Rows.Count)
                         grid.CurrentCell = grid.Rows(0).Cells("CodArticulo")
                         Boton(d, "cmdAceptar").PerformClick()
