@@ -94,6 +94,9 @@ Public Module Inicio
         ' 010 (and 028) open the reports file under Datos; it is made from the same schema.
         Dim informesDatos = IO.Path.Combine(Application.StartupPath, "Datos", "Informes.mdb")
         If Not IO.File.Exists(informesDatos) Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(informesDatos)) : CrearBaseDatos(informesDatos, "Informes.sql")
+        ' 006's budget print opens the reports file adbd.mdb beside the program; it is made from the same schema.
+        Dim informesCaja = IO.Path.Combine(Application.StartupPath, "adbd.mdb")
+        If Not IO.File.Exists(informesCaja) Then CrearBaseDatos(informesCaja, "Informes.sql")
         Dim bd = ConexionBD.AbrirConexion()
         ' The program's local database, which the parts write to through Comunes.BD_Local (008).
         Comunes.BD_Local = New Comunes.BaseDatosLocal(bd)

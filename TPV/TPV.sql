@@ -313,7 +313,6 @@ CREATE TABLE parametros (idioma TEXT(50));
 ALTER TABLE Clientes ADD COLUMN Ciudad LONG;
 ALTER TABLE Clientes ADD COLUMN Barrio TEXT(255);
 ALTER TABLE Clientes ADD COLUMN DatosFactElec BIT;
-ALTER TABLE Clientes ADD COLUMN Bonificaciones DOUBLE;
 ALTER TABLE Clientes ADD COLUMN PorcDescuento DOUBLE;
 CREATE TABLE Bono (CodItem LONG, DescrProducto TEXT(255), Referencia TEXT(50), CodigoBarras TEXT(50), DescrFamilia TEXT(255), PrecioSinIva DOUBLE, Producto DOUBLE, CodFamilia DOUBLE);
 CREATE TABLE EmpleadoVentaArticulo (Codigo_Empleado TEXT(50), NumVenta LONG, Codigo_Articulo TEXT(50), Importe DOUBLE);

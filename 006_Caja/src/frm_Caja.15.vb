@@ -37,7 +37,7 @@ Partial Public Class frm_Caja
     Friend Const col_Apellidos As String = "Apellidos"
     Friend Const col_Barrio As String = "Barrio"
     Friend Const col_DatosFactElec As String = "DatosFactElec"
-    Friend Const col_bonificaciones As String = "Bonificaciones"
+    Friend Const col_bonificaciones As String = "DINERO_DEPOSITO"
     Friend Const col_PorcDescuento As String = "PorcDescuento"
     ' The columns of the notes grid (lb_Observaciones) as FillAgendaGrid fills it: the grid's own
     ' text, the note's id, the whole text and the customer.

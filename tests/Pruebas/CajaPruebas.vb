@@ -138,6 +138,62 @@ Public Class CajaPruebas
         f.Close()
     End Sub
 
+    ''' <summary>Taps the employee's tile in the open picker, as the picker's hidden list would show it.</summary>
+    Private Shared Sub ElegirEmpleado(picker As Form)
+        Base.Lanzar(picker, "BtnbotoncseleccionadoPanelFamilia", picker, Empleado("3", "Ana", "Ruiz"))
+    End Sub
+
+    ''' <summary>Opening: the till shows, its licence date check (hidden numbers) lets it through, and it asks for the employee, whose name it then shows.</summary>
+    <Fact>
+    Public Sub Abrir_PideElEmpleado_YMuestraElElegido()
+        Base.Nueva()
+        Dim f = CType(TPV.Inicio.AbrirParte("Caja"), Caja.frm_Caja)
+        Dim visto As Form = Nothing
+        ConDialogos(Sub()
+                        f.Show()
+                        Application.DoEvents()
+                    End Sub, Sub(d)
+                                 visto = d : ElegirEmpleado(d)
+                             End Sub)
+        Assert.IsType(Of Caja.frmEmpleados)(visto)
+        Assert.Equal("Ana Ruiz", Control(Of Label)(f, "lbl_Empleado").Text)
+        f.Close()
+    End Sub
+
+    ''' <summary>Selling an item with no sale open asks for its employee, then stops at the licence's item limit: no sale is opened.</summary>
+    <Fact>
+    Public Sub Vender_SinVentaAbierta_SeParaEnElLimiteDeLaLicencia()
+        Dim f = Abierta()
+        ConDialogos(Sub() Pulsar(f, "cmdNuevaVenta"), AddressOf ElegirEmpleado)
+        Dim aviso As Form = Nothing
+        ConDialogos(Sub() f.Venta(New App.SalesGlobals.ProductLine("1", "Corte", "", "", "", 10, 21, 0, 0)),
+                    AddressOf ElegirEmpleado, Sub(d)
+                                                  aviso = d : d.Close()
+                                              End Sub)
+        Assert.IsType(Of Avisos.frmAvisoLimite)(aviso)
+        Assert.Equal(0, Filas(App.SalesGlobals.Database, "SELECT * FROM Cabecera_Venta").Count)
+        Assert.Equal(0, Control(Of DataGridView)(f, "grid_Detalles").Rows.Count)
+        f.Close()
+    End Sub
+
+    ''' <summary>The tops report stops at its hidden query: the grid gets an empty table, and its hidden column is then missing.</summary>
+    <Fact>
+    Public Sub Tops_SeParanEnSuConsultaOculta()
+        Dim f = Abierta()
+        Assert.Throws(Of NullReferenceException)(Sub() Pulsar(f, "cmd_TopServicios"))
+        Assert.Empty(CType(Control(Of DataGridView)(f, "gridTops").DataSource, DataTable).Rows)
+        f.Close()
+    End Sub
+
+    ''' <summary>The budget prints (to the PDF printer) and the screen is cleared for the next sale.</summary>
+    <Fact>
+    Public Sub Presupuesto_SeImprime_YLimpiaLaPantalla()
+        Dim f = Abierta()
+        Assert.NotNull(TicketPruebas.Pdf(Sub() Pulsar(f, "cmdGenPresupuesto")))
+        Assert.Equal(-1, CInt(Control(Of TextBox)(f, "txtnomCliente").Tag))
+        f.Close()
+    End Sub
+
     ''' <summary>The view label switches the items between the touch tiles and the classic list; regional settings open from the flag.</summary>
     <Fact>
     Public Sub Vista_Y_ConfiguracionRegional()
