@@ -48,7 +48,7 @@ Partial Public Class frm_Caja
 
     ''' <summary>Enter narrows the items list to the codes starting with the typed code.</summary>
     Private Sub SearchItemsByCode(sender As Object, e As KeyPressEventArgs) Handles ct_buscar_c.KeyPress
-        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
+        If e.KeyChar <> ChrW(Keys.Enter) OrElse Not CType(_bindingSource.DataSource, DataTable).Columns.Contains("codigo") Then Exit Sub
         _bindingSource.Filter = "Convert(codigo, 'System.String') LIKE '" & ct_buscar_c.Text.Replace("'", "''") & "%'"
     End Sub
 

@@ -185,6 +185,23 @@ Public Class CajaPruebas
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' The cash drawer's settings are read for the shop's code, which is hidden: with a drawer set up,
+    ''' neither the drawer nor its settings window opens. The item searches narrow a list that its
+    ''' hidden order leaves empty.
+    ''' </summary>
+    <Fact>
+    Public Sub Cajon_Y_BusquedaDeArticulos_SeParanEnValoresOcultos()
+        Dim f = Abierta()
+        App.SalesGlobals.Database.GrabacionBD("UPDATE Configuracion SET CajetinPaginas = '0/27/112/0/25/250'")
+        Pulsar(f, "cmd_Cajetin")
+        Assert.Empty(Application.OpenForms.OfType(Of Ticket.frm_ConfCajetin)())
+        Control(Of TextBox)(f, "ct_buscar_n").Text = "Cor"
+        Base.Lanzar(f, "SearchItemsByCode", Nothing, New KeyPressEventArgs(ChrW(Keys.Enter)))
+        Assert.Equal(0, Control(Of DataGridView)(f, "gridItems").Rows.Count)
+        f.Close()
+    End Sub
+
     ''' <summary>The budget prints (to the PDF printer) and the screen is cleared for the next sale.</summary>
     <Fact>
     Public Sub Presupuesto_SeImprime_YLimpiaLaPantalla()
