@@ -108,7 +108,7 @@ Public Class CajaPruebas
         f.Close()
     End Sub
 
-    ''' <summary>The dialogs the till opens: employee change, active sales, both discounts, deposit and gift card amount, new customer.</summary>
+    ''' <summary>The dialogs the till opens: employee change, active sales, both discounts, deposit and gift card amount, new customer, a sale line's edit.</summary>
     <Fact>
     Public Sub Dialogos_SeAbrenYSeCancelan()
         Dim f = Abierta()
@@ -119,6 +119,13 @@ Public Class CajaPruebas
         Assert.Equal("frmImporteDinDep", PulsarYCancelar(f, "cmdAddNuevoDeposito").GetType().Name)
         Assert.Equal("frmImporteDinDep", PulsarYCancelar(f, "cmdTarjetaRegalo").GetType().Name)
         Assert.IsType(Of Clientes.frmAltaClientesCaja)(PulsarYCancelar(f, "cmdNuevoCliente"))
+        Dim lineas = Control(Of DataGridView)(f, "grid_Detalles")
+        lineas.Rows.Add()
+        Dim lupa As Form = Nothing
+        Dialogo.Responder(Sub() Base.Lanzar(f, "OpenDetailLookup", lineas, New DataGridViewCellEventArgs(0, 0)), Sub(d)
+                                                                                                                  lupa = d : d.Close()
+                                                                                                              End Sub)
+        Assert.Equal("frmLupa", lupa.GetType().Name)
         Assert.False(f.IsDisposed)
         f.Close()
     End Sub
@@ -199,6 +206,16 @@ Public Class CajaPruebas
         Control(Of TextBox)(f, "ct_buscar_n").Text = "Cor"
         Base.Lanzar(f, "SearchItemsByCode", Nothing, New KeyPressEventArgs(ChrW(Keys.Enter)))
         Assert.Equal(0, Control(Of DataGridView)(f, "gridItems").Rows.Count)
+        f.Close()
+    End Sub
+
+    ''' <summary>The colour button moves the till to the next colour scheme and rebuilds its panels in it.</summary>
+    <Fact>
+    Public Sub Color_PasaAlSiguienteEsquema()
+        Dim f = Abierta()
+        Dim antes = f.BackColor
+        Pulsar(f, "fr_Zoom2")
+        Assert.NotEqual(antes, f.BackColor)
         f.Close()
     End Sub
 
