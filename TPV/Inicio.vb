@@ -89,14 +89,12 @@ Public Module Inicio
         Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
         Dim ruta = ConexionBD.RutaBaseDatos()
         If Not IO.File.Exists(ruta) Then CrearBaseDatos(ruta)
-        Dim informes = IO.Path.Combine(Application.StartupPath, "Informes.accdb")
-        If Not IO.File.Exists(informes) Then CrearBaseDatos(informes, "Informes.sql")
-        ' 010 (and 028) open the reports file under Datos; it is made from the same schema.
-        Dim informesDatos = IO.Path.Combine(Application.StartupPath, "Datos", "Informes.mdb")
-        If Not IO.File.Exists(informesDatos) Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(informesDatos)) : CrearBaseDatos(informesDatos, "Informes.sql")
-        ' 006's budget print opens the reports file adbd.mdb beside the program; it is made from the same schema.
-        Dim informesCaja = IO.Path.Combine(Application.StartupPath, "adbd.mdb")
-        If Not IO.File.Exists(informesCaja) Then CrearBaseDatos(informesCaja, "Informes.sql")
+        ' The reports files, each made from the reports schema: beside the program, the one under Datos
+        ' that 010 (and 028) open, and adbd.mdb, which 006's budget print opens.
+        For Each informes In {"Informes.accdb", IO.Path.Combine("Datos", "Informes.mdb"), "adbd.mdb"}
+            Dim rutaInformes = IO.Path.Combine(Application.StartupPath, informes)
+            If Not IO.File.Exists(rutaInformes) Then IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(rutaInformes)) : CrearBaseDatos(rutaInformes, "Informes.sql")
+        Next
         Dim bd = ConexionBD.AbrirConexion()
         ' The program's local database, which the parts write to through Comunes.BD_Local (008).
         Comunes.BD_Local = New Comunes.BaseDatosLocal(bd)
