@@ -61,8 +61,13 @@ Public Class CajaPruebas
 
     ''' <summary>Clicks the till's button; the window it opens is recorded and cancelled.</summary>
     Private Shared Function PulsarYCancelar(f As Form, boton As String) As Form
+        Return Cancelado(Sub() Pulsar(f, boton))
+    End Function
+
+    ''' <summary>Runs accion; the window it opens is recorded and cancelled.</summary>
+    Private Shared Function Cancelado(accion As Action) As Form
         Dim visto As Form = Nothing
-        Dialogo.Responder(Sub() Pulsar(f, boton),
+        Dialogo.Responder(accion,
                           Sub(d)
                               visto = d
                               d.DialogResult = DialogResult.Cancel : d.Close()
@@ -121,11 +126,7 @@ Public Class CajaPruebas
         Assert.IsType(Of Clientes.frmAltaClientesCaja)(PulsarYCancelar(f, "cmdNuevoCliente"))
         Dim lineas = Control(Of DataGridView)(f, "grid_Detalles")
         lineas.Rows.Add()
-        Dim lupa As Form = Nothing
-        Dialogo.Responder(Sub() Base.Lanzar(f, "OpenDetailLookup", lineas, New DataGridViewCellEventArgs(0, 0)), Sub(d)
-                                                                                                                  lupa = d : d.Close()
-                                                                                                              End Sub)
-        Assert.Equal("frmLupa", lupa.GetType().Name)
+        Assert.Equal("frmLupa", Cancelado(Sub() Base.Lanzar(f, "OpenDetailLookup", lineas, New DataGridViewCellEventArgs(0, 0))).GetType().Name)
         Assert.False(f.IsDisposed)
         f.Close()
     End Sub
@@ -204,6 +205,7 @@ Public Class CajaPruebas
         Pulsar(f, "cmd_Cajetin")
         Assert.Empty(Application.OpenForms.OfType(Of Ticket.frm_ConfCajetin)())
         Control(Of TextBox)(f, "ct_buscar_n").Text = "Cor"
+        Control(Of TextBox)(f, "ct_buscar_c").Text = "1"
         Base.Lanzar(f, "SearchItemsByCode", Nothing, New KeyPressEventArgs(ChrW(Keys.Enter)))
         Assert.Equal(0, Control(Of DataGridView)(f, "gridItems").Rows.Count)
         f.Close()
