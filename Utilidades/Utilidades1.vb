@@ -1,7 +1,10 @@
 ''' <summary>
 ''' The program's licence checks. The licence is granted by the maker's licence service, which
 ''' cannot be had here: no licence is on record, so every check answers as for an unlicensed
-''' copy (type 0, expired, no full licence, no room for more items). Nothing passes them.
+''' copy (type 0, expired, no full licence, no room for more items). What a window does with
+''' those answers is its own rule: some gates only stop the licence types they check the dates
+''' of (004, 008, 023, 028, 029's touch menu), and 025 and 026 compare the type with
+''' "Individual", so there an unlicensed copy (type 0) goes on.
 ''' </summary>
 Public Class Utilidades1
     Private ReadOnly _bd As ConexionBD

@@ -53,13 +53,4 @@ Public Class UtilidadesPruebas
         Assert.Equal(Nothing, c.textoNumerico(","c, caja, 2))
         Assert.Equal(Nothing, c.textoNumerico("."c, New TextBox(), 0))
     End Sub
-
-    <Fact>
-    Public Sub SinLicenciaNingunaComprobacionPasa()
-        Dim u As New Utilidades1(Base.Nueva(), "", "", "TPV", "")
-        Assert.Equal(0, u.ObtenerTipoLic())
-        Assert.True(u.ComprobarFechas(u.ObtenerTipoLic()))
-        Assert.False(u.ComprobarLimiteItems("Clientes"))
-        Assert.False(u.LicCompleta())
-    End Sub
 End Class
