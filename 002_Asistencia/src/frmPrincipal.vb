@@ -370,7 +370,7 @@ Public Class frmPrincipal
     Private Function ComprobarConectividad() As Boolean
         Dim retorno As Boolean = False
         If My.Computer.Network.IsAvailable Then
-            If My.Computer.Network.Ping("www.google.es", 200) Then
+            If My.Computer.Network.Ping(Configuration.ConfigurationManager.AppSettings("ServidorConectividad"), 200) Then
                 retorno = True
             End If
         End If

@@ -31,17 +31,45 @@ Public Class AsistenciaPruebas
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The connection check pings the host of the setting ServidorConectividad (this machine); the
+    ''' request then stops at the provinces query, whose SQL Server three-part name is no SQL here.
+    ''' </summary>
     <Fact>
-    Public Sub ElTestimonioVacioSeRechazaYElEscritoSeParaEnElTextoOculto()
+    Public Sub LaSolicitudPasaLaComprobacionDeConexionYSeParaEnLaConsultaDeSqlServer()
         Base.Nueva()
+        Using dialogos As New Dialogos()
+            Using f = TPV.Inicio.AbrirParte("Asistencia")
+                f.Show()
+                Application.DoEvents()
+                Control(Of RadioButton)(f, "optAveria").Checked = True
+                Control(Of Button)(f, "Button1").PerformClick()
+                Control(Of TextBox)(f, "txtConsulta").Text = "No imprime el ticket"
+                Control(Of Button)(f, "Button2").PerformClick()
+                Control(Of TextBox)(f, "txtEmail").Text = "ana.ruiz@salon.es"
+                Dim fallo = Record.Exception(Sub() Control(Of Button)(f, "cmdEnviar").PerformClick())
+                Assert.Contains("syntax error", fallo.Message)
+                Assert.Empty(dialogos.Mensajes)
+                Assert.True(Control(Of Panel)(f, "Panel4").Visible)
+                Assert.Equal(10, Control(Of ProgressBar)(f, "progreso").Value)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElTestimonioSeColoreaRechazaElVacioYSeParaEnElTextoOculto()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO utlColores (Formulario, Indice) VALUES ('Asistencia.Asistencia.frmTestimonio', 5)")
         Using smtp As New ServidorCorreo(), dialogos As New Dialogos()
             Using f = TPV.Inicio.AbrirParte("Testimonio")
                 f.Show()
                 Application.DoEvents()
+                Assert.Equal(New Colorear(bd._conexion, "", "", "Asistencia.Asistencia.frmTestimonio").ObtenerColorPadre(), f.BackColor)
                 Control(Of Button)(f, "cmdEnviar").PerformClick()
                 Assert.Equal({""}, dialogos.Mensajes)
                 Control(Of TextBox)(f, "txtConsulta").Text = "Muy contentos"
                 Assert.Throws(Of ArgumentException)(Sub() Control(Of Button)(f, "cmdEnviar").PerformClick())
+                Assert.Equal(2, Control(Of ProgressBar)(f, "progreso").Value)
             End Using
             Assert.Empty(smtp.Correos())
         End Using
