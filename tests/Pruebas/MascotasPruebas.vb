@@ -167,6 +167,31 @@ Public Class MascotasPruebas
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A new pet under a code held (pet 1 of the same customer, pet 3 of another) and a change under
+    ''' another customer's code write over no pet (the taken code's check is hidden, so the table's
+    ''' key refuses the row).
+    ''' </summary>
+    <Fact>
+    Public Sub NiLaNuevaNiUnCambioEscribenSobreOtraMascota()
+        Mascota(1, 5, "Toby")
+        Mascota(3, 6, "Max")
+        Using f = Abrir(5, 0)
+            For Each codigo In {"1", "3"}
+                Pulsar(f, "cmdNuevo")
+                Control(f, "txtcodigo").Text = codigo
+                Control(f, "txtnombre").Text = "Rex"
+                Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Pulsar(f, "cmdAceptar"))
+            Next
+            Pulsar(f, "cmdCancelar")
+            Control(f, "txtcodigo").Text = "3"
+            Control(f, "txtnombre").Text = "Kira"
+            Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Pulsar(f, "cmdAceptar"))
+        End Using
+        Assert.Equal({"Toby", "Max"}, {Nombre(1), Nombre(3)})
+        Assert.Equal(6L, CLng(bd.ConsultaBD_DataTable("SELECT CodCliente FROM Mascotas WHERE Codigo = 3").Rows(0)(0)))
+    End Sub
+
     <Fact>
     Public Sub ElHistorialSeDetieneEnElNombreOcultoDeSuTabla()
         Using f = Abrir(5, 0)

@@ -131,7 +131,7 @@ Partial Class frm_Principal
         Next
     End Sub
 
-    ''' <summary>Writes the pet shown under the code in txtcodigo: its row is updated, or added for the customer when there is none.</summary>
+    ''' <summary>Writes the pet under the code in txtcodigo: a new pet is added; a change updates the customer's pet with that code, or adds it when the customer has none.</summary>
     Private Sub GuardarMascota()
         Dim campos = CamposMascota()
         Dim valores As New List(Of Object)
@@ -147,8 +147,8 @@ Partial Class frm_Principal
             End If
         Next
         Dim codigo As Long = CLng(Val(txtcodigo.Text))
-        Dim cambio = Comando("UPDATE Mascotas SET " & String.Join(", ", campos.Keys.Select(Function(k) k & " = ?")) & " WHERE Codigo = ?", valores.Concat(New Object() {codigo}).ToArray())
-        If cambio.ExecuteNonQuery() = 0 Then
+        Dim cambio = Comando("UPDATE Mascotas SET " & String.Join(", ", campos.Keys.Select(Function(k) k & " = ?")) & " WHERE Codigo = ? AND CodCliente = ?", valores.Concat(New Object() {codigo, _codCliente}).ToArray())
+        If _pendingText = NUEVO OrElse cambio.ExecuteNonQuery() = 0 Then
             Comando("INSERT INTO Mascotas (Codigo, CodCliente, " & String.Join(", ", campos.Keys) & ") VALUES (?, ?" & String.Concat(Enumerable.Repeat(", ?", campos.Count)) & ")",
                     New Object() {codigo, _codCliente}.Concat(valores).ToArray()).ExecuteNonQuery()
         End If
