@@ -219,6 +219,7 @@ Partial Public Class frm_Principal
         ds_SerPre.Reset()
 
         Dim count As Integer = adapter.Fill(ds_SerPre, "PackServicios")
+        ColumnasDeLosGrids(ds_SerPre.Tables("PackServicios"))
 
         grid_PackServicios.DataSource = ds_SerPre.Tables("PackServicios")
 
@@ -248,6 +249,7 @@ Partial Public Class frm_Principal
 
         ds.Reset()
         adapter.Fill(ds, "Listado")
+        ColumnasDeLosGrids(ds.Tables("Listado"))
         ' Filtrar_DataGridView returns early until this DataSource has been set.
         BS_ListaServiciosDisponibles.DataSource = ds.Tables("Listado")
 

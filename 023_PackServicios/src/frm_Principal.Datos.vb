@@ -126,6 +126,21 @@ Partial Public Class frm_Principal
         clickSobreEstadoCuenta = cambios
     End Sub
 
+    ''' <summary>
+    ''' Gives the rows read from PackServicios the columns that the grids bind: the service's code,
+    ''' name and price (CodigoCliente, Nombre, Precio).
+    ''' </summary>
+    Private Sub ColumnasDeLosGrids(tabla As DataTable)
+        tabla.Columns.Add("CodigoCliente", GetType(Long))
+        tabla.Columns.Add("Nombre", GetType(String), "T")
+        tabla.Columns.Add("Precio", GetType(Double))
+        For Each fila As DataRow In tabla.Rows
+            Dim servicio = Consulta("SELECT IdServicio, Precio FROM PackServicios WHERE Id = ?", fila("Id")).Rows(0)
+            fila("CodigoCliente") = servicio("IdServicio")
+            fila("Precio") = servicio("Precio")
+        Next
+    End Sub
+
     ''' <summary>The services of the pack shown, with their share of the commission (DatosPack).</summary>
     Private Function ServiciosDelPack() As DataTable
         Return Consulta("SELECT d.Id, d.CodigoServicio, s.Servicio, d.Porcentaje, d.Manual FROM DatosPack AS d LEFT JOIN PackServicios AS s ON s.IdServicio = d.CodigoServicio WHERE d.IdServicio = ? ORDER BY d.Id", lCodigoPackServicio)
@@ -174,7 +189,7 @@ Partial Public Class frm_Principal
             Return False
         End Try
         MostrarPack_O_Servicios()
-        BuscarEnGrid(Consulta("SELECT Id FROM PackServicios WHERE IdServicio = ?", codigoPack).Rows(0)(0).ToString, "", CODIGO, "", grid_PackServicios)
+        BuscarEnGrid(codigoPack, "", CODIGO, "", grid_PackServicios)
         Return True
     End Function
 

@@ -581,7 +581,7 @@ Partial Class frm_Principal
         '
         'CodigoCliente
         '
-        Me.CodigoCliente.DataPropertyName = "Id"
+        Me.CodigoCliente.DataPropertyName = "CodigoCliente"
         resources.ApplyResources(Me.CodigoCliente, "CodigoCliente")
         Me.CodigoCliente.Name = "IdServicio"
         Me.CodigoCliente.ReadOnly = True
@@ -589,7 +589,7 @@ Partial Class frm_Principal
         'Nombre
         '
         Me.Nombre.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
-        Me.Nombre.DataPropertyName = "T"
+        Me.Nombre.DataPropertyName = "Nombre"
         resources.ApplyResources(Me.Nombre, "Nombre")
         Me.Nombre.Name = "NombreServicio"
         Me.Nombre.ReadOnly = True
