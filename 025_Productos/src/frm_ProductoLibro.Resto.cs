@@ -212,15 +212,17 @@ namespace Productos
             if (modo == "Nuevo")
                 sql = "INSERT INTO Libros (" + string.Join(", ", Campos.Select(c => c.columna)) + ") VALUES (" + string.Join(", ", Campos.Select(c => "?")) + ")";
             else if (modo == "Modificar")
-                sql = "UPDATE Libros SET " + string.Join(", ", Campos.Select(c => c.columna + " = ?")) + " WHERE CodLibro = " + codLibro;
+                sql = "UPDATE Libros SET " + string.Join(", ", Campos.Select(c => c.columna + " = ?")) + " WHERE CodLibro = ?";
             else if (modo == "Eliminar")
-                sql = "DELETE FROM Libros WHERE CodLibro = " + codLibro;
+                sql = "DELETE FROM Libros WHERE CodLibro = ?";
             else
                 return;
             var comando = new OleDbCommand(sql, c16ddb025bab8dd7bed06e7bc6ff5b905);
             if (modo != "Eliminar")
                 foreach (var (campo, _) in Campos)
                     comando.Parameters.Add(new OleDbParameter("", campo.Text == "" ? (object)DBNull.Value : campo.Text));
+            if (modo != "Nuevo")
+                comando.Parameters.Add(new OleDbParameter("", codLibro));
             comando.ExecuteNonQuery();
             long libro = modo == "Nuevo" ? Conversions.ToLong(new OleDbCommand("SELECT MAX(CodLibro) FROM Libros", c16ddb025bab8dd7bed06e7bc6ff5b905).ExecuteScalar()) : modo == "Eliminar" ? 0 : codLibro;
             PantallaInicial();

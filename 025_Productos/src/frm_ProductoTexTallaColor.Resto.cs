@@ -222,9 +222,11 @@ namespace Productos
             object[] valores = { txtcodigo.Text, txtnombre.Text, lblNomProveedor.Tag, lblNomSeccion.Tag, cbTemporada.SelectedValue, cbMarca.SelectedValue, picColor.Tag, picImagen.Tag };
             var comando = new OleDbCommand(productId == 0
                 ? "INSERT INTO Productos (Codigo, Nombre, Proveedor, Seccion, Temporada, Marca, Color, Imagen, Baja) VALUES (?, ?, ?, ?, ?, ?, ?, ?, False)"
-                : "UPDATE Productos SET Codigo = ?, Nombre = ?, Proveedor = ?, Seccion = ?, Temporada = ?, Marca = ?, Color = ?, Imagen = ? WHERE CodProducto = " + productId, connection);
+                : "UPDATE Productos SET Codigo = ?, Nombre = ?, Proveedor = ?, Seccion = ?, Temporada = ?, Marca = ?, Color = ?, Imagen = ? WHERE CodProducto = ?", connection);
             foreach (object valor in valores)
                 comando.Parameters.Add(new OleDbParameter("", valor ?? DBNull.Value));
+            if (productId != 0)
+                comando.Parameters.Add(new OleDbParameter("", productId));
             comando.ExecuteNonQuery();
             if (productId == 0)
                 productId = Conversions.ToLong(new OleDbCommand("SELECT MAX(CodProducto) FROM Productos", connection).ExecuteScalar());

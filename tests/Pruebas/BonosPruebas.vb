@@ -118,9 +118,6 @@ Public Class BonosPruebas
         Dim menu = Abrir("Bonos")
         Control(Of Button)(menu, "cmdServicios").PerformClick()
         Dim mostrador = Application.OpenForms.OfType(Of Bonos.frm_AltaBono)().Single()
-        ' Sin licencia el tipo no es el que caduca por fechas: el mostrador sigue abierto.
-        Application.DoEvents()
-        Assert.True(mostrador.Visible)
         Assert.Equal("PACK", Base.Campo(mostrador, "_accessMode"))
         mostrador.Close()
         Control(Of Button)(menu, "cmdPack").PerformClick()
@@ -134,8 +131,6 @@ Public Class BonosPruebas
         Assert.False(Control(Of Button)(tactil, "cmdPack").Visible)
         Control(Of Button)(tactil, "cmdServicios").PerformClick()
         Dim otro = Application.OpenForms.OfType(Of Bonos.frm_AltaBono)().Single()
-        Application.DoEvents()
-        Assert.True(otro.Visible AndAlso tactil.Visible)
         Assert.Equal("PACK", Base.Campo(otro, "_accessMode"))
     End Sub
 

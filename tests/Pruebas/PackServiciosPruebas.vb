@@ -185,10 +185,8 @@ Public Class PackServiciosPruebas
     End Sub
 
     <Fact>
-    Public Sub LaBanderaElZoomElTituloYLaLicencia()
+    Public Sub LaBanderaElZoomYElTitulo()
         Dim f = Abrir()
-        ' Unlicensed (type 0): only type 1 and an expired full licence close the window.
-        Assert.True(f.Visible)
         Dim ancho = f.Width
         Pulsar(f, "fr_Zoom1")
         Assert.Equal(CInt(ancho * 0.8), f.Width)

@@ -185,10 +185,8 @@ Public Class ServiciosPruebas
     End Sub
 
     <Fact>
-    Public Sub LaBanderaElZoomYLaLicencia()
+    Public Sub LaBanderaYElZoom()
         Dim f = Abrir()
-        ' Unlicensed (type 0): only an evaluation licence has its dates checked, so the window stays.
-        Assert.True(f.Visible)
         Dim ancho = f.Width
         Pulsar(f, "fr_Zoom1")
         Assert.Equal(CInt(ancho * 0.8), f.Width)

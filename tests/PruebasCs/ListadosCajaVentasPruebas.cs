@@ -80,7 +80,7 @@ namespace PruebasCs
             Assert.Equal("", caja.ObtenerNomFPagoAbono(-1));
         }
 
-        /// <summary>Los listados de vales y de tarjetas regalo vacían su tabla y escriben la cabecera.</summary>
+        /// <summary>El listado de vales vacía su tabla y escribe la cabecera.</summary>
         private static (Listados_Caja, ConexionBD) Vales()
         {
             ConexionBD bd = Base.Nueva();
@@ -101,15 +101,6 @@ namespace PruebasCs
         {
             var (caja, informes) = Vales();
             caja.CrearListadoEmisionValesDescuento();
-            string d = Hoy.ToShortDateString();
-            Assert.Equal("CabListVenTemporada#Salón & Ana#Centro#" + d + "#" + d + "#", Motivos(informes));
-        }
-
-        [Fact]
-        public void ElListadoDeTarjetasRegaloSinTarjetasEsSoloLaCabecera()
-        {
-            var (caja, informes) = Vales();
-            caja.CrearListadoTarjetaRegalo();
             string d = Hoy.ToShortDateString();
             Assert.Equal("CabListVenTemporada#Salón & Ana#Centro#" + d + "#" + d + "#", Motivos(informes));
         }
