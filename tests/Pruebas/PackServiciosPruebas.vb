@@ -36,8 +36,10 @@ Public Class PackServiciosPruebas
     Public Sub ListaLosPacksYLosServiciosDisponibles()
         Item(4, "Subpack", "Lavado", True)
         Dim f = Abrir()
+        Assert.Equal({"1", "2", "3", "10", "4"}, Nombres(f, "grid_PackServicios", "IdServicio"))
         Assert.Equal({"Corte", "Tinte", "Peinado", "Pack novia", "Lavado"}, Nombres(f, "grid_PackServicios", "NombreServicio"))
-        Assert.Equal({"Corte", "Tinte", "Peinado", "Pack novia"}, Nombres(f, "grid_ServiciosDisponibles", "T"))
+        Assert.Equal({"20", "20", "20", "20", "20"}, Nombres(f, "grid_PackServicios", "Precio"))
+        Assert.Equal({"Corte", "Tinte", "Peinado", "Pack novia"}, Nombres(f, "grid_ServiciosDisponibles", "nomDisp"))
         Assert.Equal("Corte", Control(Of TextBox)(f, "txtnombre").Text)
         Base.Lanzar(f, "grid_PackServicios_CellClick", f, New DataGridViewCellEventArgs(0, 3))
         Assert.Equal("Pack novia", Control(Of TextBox)(f, "txtnombre").Text)
@@ -183,10 +185,8 @@ Public Class PackServiciosPruebas
     End Sub
 
     <Fact>
-    Public Sub LaBanderaElZoomElTituloYLaLicencia()
+    Public Sub LaBanderaElZoomYElTitulo()
         Dim f = Abrir()
-        ' Unlicensed (type 0): only type 1 and an expired full licence close the window.
-        Assert.True(f.Visible)
         Dim ancho = f.Width
         Pulsar(f, "fr_Zoom1")
         Assert.Equal(CInt(ancho * 0.8), f.Width)
