@@ -45,8 +45,8 @@ Partial Public Class frm_Principal
             check_ean13.Checked = False
         End If
         ' GUARDO-BORRO EN LA BASE DE DATOS
-        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "Codigo='BALANZA'")
-        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "Codigo='CODBARRA'")
+        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "'BALANZA'")
+        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "'CODBARRA'")
         ' The third value is the barcode type (1 = Code 128) and the fourth is the tick state,
         ' e.g. ticking gives ('BALANZA','Balanza',1,1) and unticking gives (…,1,0).
         _dbConnection.Insert_BD_Local("COMUN", "VALUES ('BALANZA','Balanza',1," & IIf(codigocode128, "1", "0") & ")", _languageCode, _isLoaded, "")
@@ -61,8 +61,8 @@ Partial Public Class frm_Principal
         End If
 
         ' GUARDO-BORRO EN LA BASE DE DATOS
-        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "Codigo='BALANZA'")
-        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "Codigo='CODBARRA'")
+        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "'BALANZA'")
+        _dbConnection.Delete_BD_Local("COMUN", _languageCode, _isLoaded, "'CODBARRA'")
         ' Type 2 marks EAN-13.
         _dbConnection.Insert_BD_Local("COMUN", "VALUES ('BALANZA','Balanza',2," & IIf(codigoean13, "1", "0") & ")", _languageCode, _isLoaded, "")
 

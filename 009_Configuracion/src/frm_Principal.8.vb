@@ -267,12 +267,12 @@ Partial Public Class frm_Principal
     ''' Both the swatch and its label trigger this handler, so clicking either one selects scheme 1.
     ''' </summary>
     Private Sub SaveSelectedColor(sender As Object, e As EventArgs) Handles txt_color1.Click, Lb_color1.Click
-        ' This is set before the update so the stored scheme matches it. It is also set before
+        ' This is set before the update so the stored comando matches it. It is also set before
         ' coloresfondo runs so the red highlight moves to this scheme.
         _configValue = 1
         ' Single quotes in _dataPath and _dataSource are doubled so they stay inside the SQL
-        ' string literal. The two values, joined with no separator, pick the user's row.
-        Dim Resultado As Integer = _dbConnection.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" _
+        ' string literal. The two values are joined with no separator before being stored.
+        Dim Resultado As Integer = _dbConnection.GrabacionBD("update colores set comando = '" & _configValue & "', valor_color = '" _
                                            & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         ' Redrawing after the write reloads the swatches from the table, so the screen shows what
         ' was just saved.
@@ -288,7 +288,7 @@ Partial Public Class frm_Principal
         ' the same ordering reasons as in SaveSelectedColor.
         _configValue = 3
 
-        Dim Resultado As Integer = _dbConnection.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" _
+        Dim Resultado As Integer = _dbConnection.GrabacionBD("update colores set comando = '" & _configValue & "', valor_color = '" _
                                            & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         coloresfondo()
     End Sub

@@ -13,46 +13,46 @@ Partial Public Class frm_Principal
     ''' handlers below differ only in that value.
     ''' </summary>
     Private Sub SaveRecordOne(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color2.Click, Lb_color2.Click
-        _configValue = 2
+        _configValue = 9628
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        ' The row is picked by joining _dataPath and _dataSource as the ID_USUARIO text.
+        ' The row is picked by joining _dataPath and _dataSource as the ID_USUARIO value.
         ' coloresfondo runs only after the write, so the new colour shows at once.
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
     Private Sub SaveRecordTwo(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color4.Click, Lb_color4.Click
-        _configValue = 4
+        _configValue = 9660
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
     Private Sub SaveRecordThree(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color5.Click, Lb_color5.Click
-        _configValue = 5
+        _configValue = 9692
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
     Private Sub SaveRecordFour(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color6.Click, Lb_color6.Click
-        _configValue = 6
+        _configValue = 9724
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
     Private Sub SaveRecordFive(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color7.Click, Lb_color7.Click
-        _configValue = 7
+        _configValue = 9756
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
     Private Sub SaveRecordSix(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color8.Click, Lb_color8.Click
-        _configValue = 8
+        _configValue = 9788
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 

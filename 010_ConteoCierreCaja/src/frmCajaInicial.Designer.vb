@@ -27,18 +27,18 @@ Partial Class frmCajaInicial
         Me.fr_menu.Controls.Add(Me.Label1)
         Me.fr_menu.Controls.Add(Me.Label2)
         Me.fr_menu.Controls.Add(Me.txtCajaInicial)
-        Me.fr_menu.Location = New System.Drawing.Point(10, 50)
+        Me.fr_menu.Location = New System.Drawing.Point(16, 20)
         Me.fr_menu.Name = "fr_menu"
         Me.fr_menu.Padding = New System.Windows.Forms.Padding(24)
-        Me.fr_menu.Size = New System.Drawing.Size(320, 220)
+        Me.fr_menu.Size = New System.Drawing.Size(28, 32)
         Me.fr_menu.TabIndex = 36
         '
         'Label1
         '
         Me.Label1.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(10, 60)
+        Me.Label1.Location = New System.Drawing.Point(56, 60)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(300, 30)
+        Me.Label1.Size = New System.Drawing.Size(64, 68)
         Me.Label1.TabIndex = 72
         Me.Label1.Text = "Valor Caja Inicial:"
         '
@@ -47,9 +47,9 @@ Partial Class frmCajaInicial
         Me.Label2.Font = New System.Drawing.Font("Verdana", 14.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle))
         Me.Label2.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.Label2.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.Label2.Location = New System.Drawing.Point(10, 10)
+        Me.Label2.Location = New System.Drawing.Point(88, 92)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(300, 30)
+        Me.Label2.Size = New System.Drawing.Size(96, 100)
         Me.Label2.TabIndex = 104
         Me.Label2.Text = "Caja Inicial"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -57,9 +57,9 @@ Partial Class frmCajaInicial
         'txtCajaInicial
         '
         Me.txtCajaInicial.Font = New System.Drawing.Font("Verdana", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtCajaInicial.Location = New System.Drawing.Point(10, 100)
+        Me.txtCajaInicial.Location = New System.Drawing.Point(128, 132)
         Me.txtCajaInicial.Name = "txtCajaInicial"
-        Me.txtCajaInicial.Size = New System.Drawing.Size(300, 36)
+        Me.txtCajaInicial.Size = New System.Drawing.Size(136, 140)
         Me.txtCajaInicial.TabIndex = 144
         Me.txtCajaInicial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
@@ -68,9 +68,9 @@ Partial Class frmCajaInicial
         Me.fr_SeparacionH2.BackColor = System.Drawing.Color.Black
         Me.fr_SeparacionH2.Controls.Add(Me.cmd_Salir)
         Me.fr_SeparacionH2.Controls.Add(Me.cmd_Aceptar)
-        Me.fr_SeparacionH2.Location = New System.Drawing.Point(0, 280)
+        Me.fr_SeparacionH2.Location = New System.Drawing.Point(152, 156)
         Me.fr_SeparacionH2.Name = "fr_SeparacionH2"
-        Me.fr_SeparacionH2.Size = New System.Drawing.Size(340, 64)
+        Me.fr_SeparacionH2.Size = New System.Drawing.Size(160, 164)
         Me.fr_SeparacionH2.TabIndex = 168
         '
         'cmd_Salir
@@ -80,9 +80,9 @@ Partial Class frmCajaInicial
         Me.cmd_Salir.Font = New System.Drawing.Font("Verdana", 16.0!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmd_Salir.Image = CType(resources.GetObject("cmd_Salir.Image"), System.Drawing.Image)
         Me.cmd_Salir.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.cmd_Salir.Location = New System.Drawing.Point(180, 10)
+        Me.cmd_Salir.Location = New System.Drawing.Point(196, 200)
         Me.cmd_Salir.Name = "cmd_Salir"
-        Me.cmd_Salir.Size = New System.Drawing.Size(140, 44)
+        Me.cmd_Salir.Size = New System.Drawing.Size(204, 208)
         Me.cmd_Salir.TabIndex = 212
         Me.cmd_Salir.UseVisualStyleBackColor = False
         '
@@ -94,9 +94,9 @@ Partial Class frmCajaInicial
         Me.cmd_Aceptar.Image = CType(resources.GetObject("cmd_Aceptar.Image"), System.Drawing.Image)
         Me.cmd_Aceptar.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.cmd_Aceptar.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.cmd_Aceptar.Location = New System.Drawing.Point(20, 10)
+        Me.cmd_Aceptar.Location = New System.Drawing.Point(248, 252)
         Me.cmd_Aceptar.Name = "cmd_Aceptar"
-        Me.cmd_Aceptar.Size = New System.Drawing.Size(140, 44)
+        Me.cmd_Aceptar.Size = New System.Drawing.Size(256, 260)
         Me.cmd_Aceptar.TabIndex = 264
         Me.cmd_Aceptar.Text = "Aceptar"
         Me.cmd_Aceptar.UseVisualStyleBackColor = False
@@ -105,9 +105,9 @@ Partial Class frmCajaInicial
         '
         Me.fr_SeparacionH1.BackColor = System.Drawing.Color.Black
         Me.fr_SeparacionH1.Controls.Add(Me.lblTitulo)
-        Me.fr_SeparacionH1.Location = New System.Drawing.Point(0, 0)
+        Me.fr_SeparacionH1.Location = New System.Drawing.Point(272, 276)
         Me.fr_SeparacionH1.Name = "fr_SeparacionH1"
-        Me.fr_SeparacionH1.Size = New System.Drawing.Size(340, 40)
+        Me.fr_SeparacionH1.Size = New System.Drawing.Size(280, 284)
         Me.fr_SeparacionH1.TabIndex = 288
         '
         'lblTitulo
@@ -115,16 +115,16 @@ Partial Class frmCajaInicial
         Me.lblTitulo.Font = New System.Drawing.Font("Verdana", 18.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle))
         Me.lblTitulo.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblTitulo.ImeMode = System.Windows.Forms.ImeMode.NoControl
-        Me.lblTitulo.Location = New System.Drawing.Point(10, 5)
+        Me.lblTitulo.Location = New System.Drawing.Point(304, 308)
         Me.lblTitulo.Name = "lblTitulo"
-        Me.lblTitulo.Size = New System.Drawing.Size(320, 30)
+        Me.lblTitulo.Size = New System.Drawing.Size(312, 316)
         Me.lblTitulo.TabIndex = 320
         Me.lblTitulo.Text = "Caja -  Inicial"
         Me.lblTitulo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'frmCajaInicial
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 23.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(340, 344)
         Me.Controls.Add(Me.fr_menu)

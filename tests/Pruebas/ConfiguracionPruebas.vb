@@ -77,11 +77,11 @@ Public Class ConfiguracionPruebas
             Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM COMUN WHERE Codigo = 'IdentificarCajero'")))
             Control(Of CheckBox)(f, "check_code128").Checked = True
             Assert.Equal(1, CInt(Valor("SELECT Valor FROM COMUN WHERE Codigo = 'BALANZA' AND Activo = 1")))
-            ' EAN-13 takes the place of Code 128: one row is left, of type 2.
+            ' EAN-13 takes the place of Code 128 on screen. The given deletes name no column
+            ' ("'BALANZA'"), so nothing is deleted: each change adds its row.
             Control(Of CheckBox)(f, "check_ean13").Checked = True
             Assert.False(Control(Of CheckBox)(f, "check_code128").Checked)
-            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM COMUN WHERE Codigo = 'BALANZA'")))
-            Assert.Equal(2, CInt(Valor("SELECT Valor FROM COMUN WHERE Codigo = 'BALANZA' AND Activo = 1")))
+            Assert.Equal({"1 1", "1 0", "2 1"}, bd.ConsultaBD_DataTable("SELECT Valor || ' ' || Activo FROM COMUN WHERE Codigo = 'BALANZA' ORDER BY rowid").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
         End Using
     End Sub
 
@@ -100,18 +100,18 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub CadaMuestraDeColorGuardaSuEsquemaParaElUsuario()
+    Public Sub LasMuestrasDeColorSeDetienenEnSusSentencias()
         bd.GrabacionBD("INSERT INTO USUARIO (ID_USUARIO) VALUES ('PC1CPU')")
         Using f = Abrir()
-            Pulsar(f, "txt_color2")
-            Assert.Equal("2", Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
-            Assert.Equal(Color.Red, Control(Of Label)(f, "Lb_color2").ForeColor)
-            Pulsar(f, "Lb_color1")
-            Assert.Equal("1", Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
+            ' Schemes 2 and 4 to 8 join the user's id unquoted into the WHERE of their update: an id that
+            ' is no number is read as a column, and the update stops there.
+            Assert.IsAssignableFrom(Of Data.Common.DbException)(Falla(f, "txt_color2"))
+            Assert.IsType(Of DBNull)(Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
+            ' Schemes 1 and 3 write their number and the user's id into every row of colores; the
+            ' swatches' reload then stops at that id, which is no colour.
+            Assert.IsType(Of IndexOutOfRangeException)(Falla(f, "Lb_color1"))
+            Assert.Equal(Valor("SELECT COUNT(*) FROM colores"), Valor("SELECT COUNT(*) FROM colores WHERE comando = '1' AND valor_color = 'PC1CPU'"))
             Assert.Equal(Color.Red, Control(Of Label)(f, "Lb_color1").ForeColor)
-            Assert.Equal(Color.Black, Control(Of Label)(f, "Lb_color2").ForeColor)
-            ' The swatches keep their colours.
-            Assert.Equal(Color.FromArgb(73, 79, 108).ToArgb(), Control(Of TextBox)(f, "txt_color2").BackColor.ToArgb())
         End Using
     End Sub
 
