@@ -133,7 +133,7 @@ Public Class ConexionBD
     ''' the sync state and the record of the change. Pairs each ended by ";" hold plain values,
     ''' which are bound as parameters.
     ''' </summary>
-    Public Sub Update_BD_Local(tabla As String, campos As String, usuario As String, sincronizar As Boolean, donde As String, espejo As Boolean, s7 As String, s8 As String, s9 As String, registro As Long)
+    Public Sub Update_BD_Local(tabla As String, campos As String, usuario As String, sincronizar As Boolean, donde As String, Optional espejo As Boolean = False, Optional s7 As String = "", Optional s8 As String = "", Optional s9 As String = "", Optional registro As Long = 0)
         If EsSentencia(campos) Then GrabacionBD(campos) : Return
         Dim crudos = ParesCrudos(campos)
         If crudos IsNot Nothing Then

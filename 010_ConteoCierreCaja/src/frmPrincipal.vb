@@ -490,7 +490,7 @@ Public Class frmPrincipal
             Dim consulta As String = "Update configuracionCajaInicial Set caja_hora = #" & System.DateTime.Now.ToShortTimeString & "#"
             consulta = consulta & ",caja_Empleado = " & codigoEmp & ""
             consulta = consulta & ",caja_precio = " & importe & ""
-            Me.conBD.Update_BD_Local("configuracionCajaInicial", consulta, Me.dirExportacion, Me.exportarDatos, "WHERE (caja_fecha = #" & Date.Now.Date & "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")", False, "", "", "", 0)
+            Me.conBD.Update_BD_Local("configuracionCajaInicial", consulta, Me.dirExportacion, Me.exportarDatos, "WHERE (caja_fecha = #" & Date.Now.Date & "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")")
 
         Else
             Dim consulta As String = "INSERT INTO configuracionCajaInicial (caja_fecha, caja_hora, caja_cod, caja_Empleado, caja_precio, emp_cod) VALUES (#" & Date.Now.Date & "#"

@@ -224,6 +224,24 @@ Public Class ConteoCierreCajaPruebas
     End Sub
 
     <Fact>
+    Public Sub UnEmpleadoConContraseñaLaEscribeEnSuCasillaSobreLaLista()
+        Dim bd = Datos()
+        Empleados(bd)
+        Using dlg As New ConteoCierreCaja.frmSelEmpleado(bd._conexion, "1", "", New Redimensionar(bd._conexion, "1", ""), "es")
+            dlg.Show()
+            Application.DoEvents()
+            Dim eva = BuscarObjeto(dlg, "Eva")
+            Base.Lanzar(dlg, "BotonPanelTactil_Empleado", eva, eva)
+            Dim pw = Control(Of TextBox)(dlg, "txtPW")
+            ' Nothing of the list lies over the box and its label, and the box takes what is typed.
+            For Each c In {pw, Control(Of Label)(dlg, "Label1")}
+                Assert.Same(c, c.Parent.GetChildAtPoint(New Point(c.Left + c.Width \ 2, c.Top + c.Height \ 2)))
+            Next
+            Assert.Same(pw, dlg.ActiveControl)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LaCajaInicialDevuelveElImporteYSinImporteAvisa()
         Dim bd = Base.Nueva()
         Dim avisos = 0
@@ -249,7 +267,8 @@ Public Class ConteoCierreCajaPruebas
         Datos()
         Using frm = Abrir()
             Base.Lanzar(frm, "Bandera_Click", Nothing, EventArgs.Empty)
-            Dim regional = Application.OpenForms.OfType(Of ConfRegional.frm_Principal)().Single()
+            Dim regional = Assert.Single(Application.OpenForms.OfType(Of ConfRegional.frm_Principal)())
+            Assert.True(regional.Visible)
             regional.Close()
         End Using
     End Sub
