@@ -233,12 +233,13 @@ CREATE TABLE ClientesVarios (CodCta LONG, CtaVen DOUBLE, TipoIva1 DOUBLE, TipoIv
 -- (Delegaciones, joined to the machine's row of Productos), the migration device (Dispositivos),
 -- the customer (cliente, the customers of Clientes), the choices of the characteristics combos,
 -- the characteristics (codigo numbers them: obtenerCodigo gives MAX(codigo)+1 as the next ID),
--- the moldings (columns in the order the grid reads them), the colour works (Col, the 12 values
--- GrabarColor writes in order), the products a colour work is looked up in (Producto, the
--- articles of the product search), the notes (tbl_ObservacionesTrabajos, kept in chunks of 500;
--- TablaObsClientes lists them with the employee's name), the employees of the note's signature
--- (EMPLEADO, the employees of empleados with their caller number and post) and the setting of
--- their colours (COLORES, one row).
+-- the moldings (MOLDEADOS, columns in the order the grid reads them; listed and deleted under the
+-- name TABLA_MOLDEADOS, a view whose delete deletes in MOLDEADOS), the colour works (Col, the 12
+-- values GrabarColor writes in order; deleted by ID_RALLADORc, the row's codigo), the products a
+-- colour work is looked up in (Producto, the articles of the product search), the notes
+-- (tbl_ObservacionesTrabajos, kept in chunks of 500; TablaObsClientes lists them with the
+-- employee's name), the employees of the note's signature (EMPLEADO, the employees of empleados
+-- with their caller number and post) and the setting of their colours (COLORES, one row).
 CREATE TABLE Delegaciones (Delegacion LONG, ColorFicha TEXT(50), NumAutomaticoTecnico LONG, ColorDiseño TEXT(50), ColorBase TEXT(50));
 ALTER TABLE Productos ADD COLUMN Delegacion LONG;
 ALTER TABLE Productos ADD COLUMN Producto TEXT(255);
@@ -250,7 +251,9 @@ CREATE TABLE TC_Patologia (Patologia TEXT(255), Eliminado BIT);
 CREATE TABLE TC_Color (Color TEXT(255), Eliminado BIT);
 CREATE TABLE TC_Caracteristica (codigo COUNTER PRIMARY KEY, ID LONG, ID_Cliente LONG, Textura TEXT(255), Caracteristica TEXT(255), Patologia TEXT(255), Color TEXT(255), Fecha TEXT(50), eliminado LONG);
 CREATE TABLE MOLDEADOS (CODIGO LONG, FICHAS_TECNICAS LONG, ZONA LONG, TIPO_DE_MOLDE TEXT(255), TIEMPO_DE_EXPOSICION_S TEXT(50), CON_CALOR BIT, TIEMPO_DE_CALOR TEXT(50), TIPO_DE_CALOR TEXT(255), COLORES_PRODUCTO LONG, OBSERVACIONES MEMO, FECHA_ALTA TEXT(50));
-CREATE TABLE Col (codigo LONG, FICHAS_TECNICAS LONG, PRODUCTO TEXT(255), CANTIDAD TEXT(50), RAIZ TEXT(255), MEDIO TEXT(255), PUNTAS TEXT(255), TIEMPO_CALOR TEXT(50), TIPO_CALOR TEXT(255), OBSERVACIONES MEMO, CodigoEmpleado LONG, FECHA TEXT(50));
+CREATE VIEW TABLA_MOLDEADOS AS SELECT * FROM MOLDEADOS;
+CREATE TRIGGER TABLA_MOLDEADOS_Borrar INSTEAD OF DELETE ON TABLA_MOLDEADOS BEGIN DELETE FROM MOLDEADOS WHERE CODIGO = OLD.CODIGO; END;
+CREATE TABLE Col (codigo LONG, FICHAS_TECNICAS LONG, PRODUCTO TEXT(255), CANTIDAD TEXT(50), RAIZ TEXT(255), MEDIO TEXT(255), PUNTAS TEXT(255), TIEMPO_CALOR TEXT(50), TIPO_CALOR TEXT(255), OBSERVACIONES MEMO, CodigoEmpleado LONG, FECHA TEXT(50), ID_RALLADORc LONG AS (codigo));
 CREATE VIEW Producto AS SELECT CodArticulo AS Codigo, Descripcion AS TextoVariable FROM Articulos;
 ALTER TABLE empleados ADD COLUMN n_llamador LONG;
 ALTER TABLE empleados ADD COLUMN tipo_puesto TEXT(50);

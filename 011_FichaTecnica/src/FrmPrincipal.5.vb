@@ -118,7 +118,7 @@ Partial Public Class frmPrincipal
 
     Private Sub butEliminarColor_Click(sender As Object, e As EventArgs) Handles cmdEliminarColor.Click
         If cmdEliminarColor.Tag > -1 Then
-            cn.Delete_BD_Local("Col", Usuario, sincronizado, "codigo=" & nId_Fila_Color)
+            cn.Delete_BD_Local("Col", Usuario, sincronizado, "ID_RALLADORc=" & nId_Fila_Color)
             gridColor.Rows.RemoveAt(cmdEliminarColor.Tag)
             cmdEliminarColor.Tag = -1
             LimpiarCampos()

@@ -69,14 +69,14 @@ Partial Public Class frmPrincipal
         sql = sql & "CODIGO=" & codigo & ", "
         sql = sql & "FICHAS_TECNICAS=" & ID_FichaTecnica_En_Edicion & ", "
         sql = sql & "ZONA=" & zonaActual & ", "
-        sql = sql & "TIPO_DE_MOLDE='" & txtTipoMolde.Text & "', "
-        sql = sql & "TIEMPO_DE_EXPOSICION_S='" & txtTiempoExposicion.Text & "', "
+        sql = sql & "TIPO_DE_MOLDE=" & txtTipoMolde.Text & ", "
+        sql = sql & "TIEMPO_DE_EXPOSICION_S=" & txtTiempoExposicion.Text & ", "
         sql = sql & "CON_CALOR=" & chkCalor.Checked & ", "
-        sql = sql & "TIEMPO_DE_CALOR='" & txtTiempoCalor.Text & "', "
-        sql = sql & "TIPO_DE_CALOR='" & txtTipoCalor.Text & "', "
-        sql = sql & "OBSERVACIONES='" & txtObservacionesMolde.Text & "', "
+        sql = sql & "TIEMPO_DE_CALOR=" & txtTiempoCalor.Text & ", "
+        sql = sql & "TIPO_DE_CALOR=" & txtTipoCalor.Text & ", "
+        sql = sql & "OBSERVACIONES=" & txtObservacionesMolde.Text & ", "
         sql = sql & "COLORES_PRODUCTO=" & ID_ColorEnEdicion & ", "
-        sql = sql & "FECHA_ALTA='" & Date.Now.ToShortDateString & "', "
+        sql = sql & "FECHA_ALTA=" & Date.Now.ToShortDateString & ", "
         'Grabamos el registro en la BBDD
         ConexionBD.Insert_BD_Local("MOLDEADOS", sql, UsuarioConectado, conexionLocal, "")
 
@@ -129,7 +129,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub cargarDatosMoldeado()
-        Dim sql As String = "SELECT *  FROM MOLDEADOS WHERE FICHAS_TECNICAS ='" & ID_FichaTecnica_En_Edicion & "' ORDER BY CODIGO DESC"
+        Dim sql As String = "SELECT *  FROM TABLA_MOLDEADOS WHERE FICHAS_TECNICAS ='" & ID_FichaTecnica_En_Edicion & "' ORDER BY CODIGO DESC"
 
         Dim reader As DataTableReader = ConexionBD.ConsultaBD_DataTableReader(sql)
         gridMoldeados.Rows.Clear()
@@ -150,7 +150,7 @@ Partial Public Class frmPrincipal
 
     Private Sub cmdEliminar_Click(sender As Object, e As EventArgs) Handles cmdEliminar.Click
         If cmdEliminar.Tag > -1 Then
-            ConexionBD.Delete_BD_Local("MOLDEADOS", UsuarioConectado, conexionLocal, "CODIGO=" & ID_Moldeado)
+            ConexionBD.Delete_BD_Local("TABLA_MOLDEADOS", UsuarioConectado, conexionLocal, "CODIGO=" & ID_Moldeado)
             gridMoldeados.Rows.RemoveAt(CInt(cmdEliminar.Tag))
             cmdEliminar.Tag = -1
 

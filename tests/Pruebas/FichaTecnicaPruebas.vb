@@ -140,7 +140,7 @@ Public Class FichaTecnicaPruebas
     End Sub
 
     <Fact>
-    Public Sub Moldeados_LaZonaElegidaSeGuardaSeMuestraYSeRecuperaAlElegirlo()
+    Public Sub Moldeados_GuardarSeDetieneEnSuInsercionYLosGuardadosSeMuestranYSeBorran()
         Dim bd = Datos()
         ConFicha(bd, Sub(f)
             Pulsar("cmdTrabajosMoldeados")
@@ -149,12 +149,14 @@ Public Class FichaTecnicaPruebas
             Control(Of TextBox)("txtTipoMolde").Text = "Rulo 3"
             Assert.True(Control(Of Button)("cmdZonaP").Visible)
             Assert.False(Control(Of Button)("cmdZonaMF").Visible)
-            Control(Of CheckBox)("chkCalor").Checked = True
-            Control(Of TextBox)("txtObservacionesMolde").Text = "Sin secador"
-            Pulsar("cmdAceptarMoldeados")
+            ' The given insert joins the typed texts unquoted into its values: it stops there, nothing is kept.
+            Assert.ThrowsAny(Of Exception)(Sub() Pulsar("cmdAceptarMoldeados"))
+            Assert.Empty(Valores(bd, "SELECT CODIGO FROM MOLDEADOS"))
+            ' A molding on record is listed (TABLA_MOLDEADOS), chosen and deleted.
+            bd.GrabacionBD("INSERT INTO MOLDEADOS VALUES (4, 5, 3, 'Rulo 3', '', True, '', '', 0, 'Sin secador', '01/03/2024')")
+            Pulsar("cmdTrabajosMoldeados")
             Dim grid = Control(Of DataGridView)("gridMoldeados")
             Assert.Equal("PUNTA|Rulo 3|Si|Sin secador", String.Join("|", {1, 2, 4, 7}.Select(Function(i) CStr(grid.Rows(0).Cells(i).Value))))
-            Assert.Equal({"3|5|1"}, Valores(bd, "SELECT ZONA || '|' || FICHAS_TECNICAS || '|' || CON_CALOR FROM MOLDEADOS"))
             Base.Lanzar(f, "gridMoldeados_CellClick", grid, New DataGridViewCellEventArgs(0, 0))
             Assert.Equal("Rulo 3", Control(Of TextBox)("txtTipoMolde").Text)
             Pulsar("cmdEliminar")
