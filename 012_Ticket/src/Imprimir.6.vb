@@ -57,11 +57,12 @@ Partial Public Class Imprimir
 
     ''' <summary>
     ''' Prints the receipt of a payment against a debt on impresora (the ticket printer when it is
-    ''' empty): who collects it, the payment type, the debt before, the amount paid, what is still
-    ''' owed and the operator. pendiente (the same debt as a number) and the path separator are
-    ''' taken and not used.
+    ''' empty): who collects it, the payment type, what is pending, the amount paid, the rest (deuda)
+    ''' and the operator. As 008 passes them, pagado is the payment's amount (its row's "pagado")
+    ''' and pendienteTexto the customer's balance. pendiente and the path separator are taken and
+    ''' not used.
     ''' </summary>
-    Public Sub ImprimirTicketCobroDeuda(gestor As String, impresora As String, codTipoPago As Long, pendiente As Double, deuda As String, pendienteTexto As String, pagado As String, operario As String, separador As String)
+    Public Sub ImprimirTicketCobroDeuda(gestor As String, impresora As String, codTipoPago As Long, pendiente As Double, deuda As String, pagado As String, pendienteTexto As String, operario As String, separador As String)
         Dim a = Ajustes()
         Dim t As New Text.StringBuilder(Cabecera(_dbConnection, a.NumCaracteres))
         t.AppendLine(Columnas("COBRO DE DEUDA", Now.ToString("g"), a.NumCaracteres))

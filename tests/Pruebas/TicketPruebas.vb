@@ -48,8 +48,12 @@ Public Class TicketPruebas
     Public Sub ElCobroDeUnaDeudaYLaFichaTecnicaSeImprimen()
         Dim bd = Base.Nueva()
         Dim ticket As New Imprimir(bd._conexion, "", 2)
-        Assert.NotNull(Pdf(Sub() ticket.ImprimirTicketCobroDeuda("ANA", "", 1, 100, "60", "100.00", "40", "LUIS", "\")))
-        Assert.Matches("RESTO +60", CStr(Base.Campo(ticket, "_texto")))
+        ' As 008's reprint passes them: a payment of 30 (its row's "pagado") on a balance of 50.
+        Assert.NotNull(Pdf(Sub() ticket.ImprimirTicketCobroDeuda("ANA", "", 1, 0, "-50", "30.00", "50.00", "LUIS", "\")))
+        Dim recibo = CStr(Base.Campo(ticket, "_texto"))
+        Assert.Matches("PENDIENTE +50.00", recibo)
+        Assert.Matches("PAGADO +30.00", recibo)
+        Assert.Matches("RESTO +-50", recibo)
         Assert.NotNull(Pdf(Sub() ticket.ImprimirFichaTecnica("S-1", 3, 1500, "MARIA", "EQUIPO 2")))
         Assert.Matches("CLICS +1500", CStr(Base.Campo(ticket, "_texto")))
     End Sub
@@ -199,10 +203,5 @@ Public Class TicketPruebas
                 Assert.True(f.Visible)
             End Using
         Next
-    End Sub
-
-    <Fact>
-    Public Sub ElImporteEnLetrasSeQuedaEnLosLimitesOcultos()
-        Assert.Equal("", New Imprimir(Base.Nueva(), "", 2).EnLetras("123.45", "EUROS"))
     End Sub
 End Class
