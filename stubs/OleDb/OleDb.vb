@@ -193,7 +193,7 @@ Namespace Global.System.Data.OleDb
             If _conexion Is Nothing OrElse _conexion.State <> ConnectionState.Open Then Throw New InvalidOperationException("The connection is not open.")
             ' Text that holds no statement (SQL the program hides, blank or only the values joined
             ' to it) has nothing to run: it reads as an empty result and writes nothing.
-            Dim texto = If(SqlAccess.EsSentencia(CommandText), SqlAccess.Traducir(CommandText), "SELECT NULL WHERE 1 = 0")
+            Dim texto = If(SqlAccess.EsSentencia(CommandText), SqlAccess.FechasEscritas(SqlAccess.Traducir(CommandText), _conexion.Interna), "SELECT NULL WHERE 1 = 0")
             Dim cmd As New SqliteCommand(texto, _conexion.Interna)
             For Each p As OleDbParameter In _parametros
                 cmd.Parameters.Add(New SqliteParameter() With {.Value = SqlAccess.ValorSqlite(p.Value)})

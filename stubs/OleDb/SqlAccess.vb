@@ -93,6 +93,70 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
+        ''' As Access does, a quoted date written into a Date/Time column (INSERT INTO t (…) VALUES (…),
+        ''' UPDATE t SET column = '…') is stored as a date: the text, read in the current culture as the
+        ''' program wrote it, becomes ISO text. The columns' declared types tell which are Date/Time;
+        ''' text that is no date is left as it is.
+        ''' </summary>
+        Friend Function FechasEscritas(sql As String, cn As SqliteConnection) As String
+            Dim m = Regex.Match(sql, "^\s*(?:INSERT\s+INTO\s+(\[[^\]]+\]|\w+)\s*\(([^)]*)\)\s*VALUES\s*\((.*)\)|UPDATE\s+(\[[^\]]+\]|\w+)\s+SET\s+(.*))\s*;?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If Not m.Success Then Return sql
+            Dim fechas As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            Using cmd As New SqliteCommand("PRAGMA table_info(" & If(m.Groups(1).Success, m.Groups(1), m.Groups(4)).Value & ")", cn)
+                Using r = cmd.ExecuteReader()
+                    While r.Read()
+                        If Regex.IsMatch(CStr(r("type")), "DATE|TIME", RegexOptions.IgnoreCase) Then fechas.Add(CStr(r("name")))
+                    End While
+                End Using
+            End Using
+            If fechas.Count = 0 Then Return sql
+            Dim fecha = Function(columna As String, texto As String) As Date?
+                            Dim d As Date
+                            If fechas.Contains(columna.Trim().Trim("["c, "]"c)) AndAlso Date.TryParse(texto.Replace("''", "'"), CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
+                            Return Nothing
+                        End Function
+            Dim lista = If(m.Groups(1).Success, m.Groups(3), m.Groups(5))
+            Dim items = Elementos(lista.Value)
+            If m.Groups(1).Success Then
+                Dim columnas = Elementos(m.Groups(2).Value)
+                If columnas.Count <> items.Count Then Return sql
+                For i = 0 To items.Count - 1
+                    Dim texto = Regex.Match(items(i), "^\s*'((?:[^']|'')*)'\s*$")
+                    Dim d = If(texto.Success, fecha(columnas(i), texto.Groups(1).Value), Nothing)
+                    If d.HasValue Then items(i) = " '" & ACadenaFecha(d.Value) & "'"
+                Next
+            Else
+                ' Each column = 'text' of the SET list (the last item holds the WHERE that follows).
+                For i = 0 To items.Count - 1
+                    Dim par = Regex.Match(items(i), "^(\s*(\[[^\]]+\]|\w+)\s*=\s*)'((?:[^']|'')*)'(.*)$", RegexOptions.Singleline)
+                    Dim d = If(par.Success, fecha(par.Groups(2).Value, par.Groups(3).Value), Nothing)
+                    If d.HasValue Then items(i) = par.Groups(1).Value & "'" & ACadenaFecha(d.Value) & "'" & par.Groups(4).Value
+                Next
+            End If
+            Return sql.Substring(0, lista.Index) & String.Join(",", items) & sql.Substring(lista.Index + lista.Length)
+        End Function
+
+        ''' <summary>The items of a comma list, split at the commas outside quotes and parentheses.</summary>
+        Private Function Elementos(lista As String) As List(Of String)
+            Dim items As New List(Of String)
+            Dim actual As New StringBuilder()
+            Dim nivel As Integer = 0
+            Dim enTexto As Boolean = False
+            For Each c As Char In lista
+                If c = "'"c Then enTexto = Not enTexto
+                If Not enTexto AndAlso c = "("c Then nivel += 1
+                If Not enTexto AndAlso c = ")"c Then nivel -= 1
+                If Not enTexto AndAlso nivel = 0 AndAlso c = ","c Then
+                    items.Add(actual.ToString()) : actual.Clear()
+                Else
+                    actual.Append(c)
+                End If
+            Next
+            items.Add(actual.ToString())
+            Return items
+        End Function
+
+        ''' <summary>
         ''' INSERT INTO t SELECT … with no column list: Access fills the columns named as the
         ''' selected items (by alias or column name), SQLite fills them in order; the names are
         ''' given to SQLite. Left as it is when an item is * or an expression with no alias.

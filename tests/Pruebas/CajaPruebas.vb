@@ -410,12 +410,10 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub Vale_CaducadoPorDebajoDelMinimoOGastado_NoSeAplica()
+    Public Sub Vale_CaducadoOPorDebajoDelMinimo_NoSeAplica()
         Dim bd = Base.Nueva()
         bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra) VALUES (100, 10, #2000-01-01#, 0)")
         bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra) VALUES (101, 10, #2099-01-01#, 50)")
-        bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra, NumFacturaAplicado) VALUES (102, 0, #2099-01-01#, 0, 5)")
-        bd.GrabacionBD("INSERT INTO Facturas_Cabecera (Num_Factura, Fecha_Cierre, Hora, usu_cierre) VALUES (5, #2026-03-02#, '10:30', 'LUIS')")
         Dim f = Cobro(30)
         For Each numero In {"100", "101"}
             AplicarVale(f, numero)
@@ -423,10 +421,32 @@ Public Class CajaPruebas
             Assert.False(Control(Of Panel)(f, "Panel3").Visible)
             Assert.Equal("30", Control(Of TextBox)(f, "txtTotal").Text)
         Next
-        AplicarVale(f, "102")
-        Assert.True(Control(Of Panel)(f, "Panel3").Visible)
-        Assert.Equal({"5", "LUIS"}, {Control(Of Label)(f, "lblFactura").Text, Control(Of Label)(f, "lblEmpleado").Text})
         f.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' A voucher smaller than the total lowers it and is spent when the sale is paid; entered again,
+    ''' it shows the invoice it was spent on (whose date the payment wrote as quoted text), its
+    ''' employee and date.
+    ''' </summary>
+    <Fact>
+    Public Sub Vale_GastadoEnUnCobro_MuestraDondeSeGasto()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30)
+        bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra, USADO) VALUES (104, 10, #2099-01-01#, 0, False)")
+        Dim f = Cobro(30)
+        AplicarVale(f, "104")
+        Assert.Equal("20", Control(Of TextBox)(f, "txtTotal").Text)
+        PulsarBoton(f, "TARJETA")
+        Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
+        Assert.Equal({0.0, 1.0}, Filas(bd, "SELECT IMPORTE_BASE, NumFacturaAplicado FROM Vales")(0).ItemArray.Select(Function(v) CDbl(v)))
+        Dim otro = Cobro(30)
+        AplicarVale(otro, "104")
+        Assert.True(Control(Of Panel)(otro, "Panel3").Visible)
+        Assert.Equal({"1", "CAJERA"}, {Control(Of Label)(otro, "lblFactura").Text, Control(Of Label)(otro, "lblEmpleado").Text})
+        Assert.StartsWith(Date.Today.ToShortDateString(), Control(Of Label)(otro, "lblFecha").Text)
+        Assert.Equal("30", Control(Of TextBox)(otro, "txtTotal").Text)
+        otro.Dispose()
     End Sub
 
     <Fact>
