@@ -115,6 +115,14 @@ Partial Class frmCobrar_Estetica
             Next
             cmd.ExecuteNonQuery()
         End Using
+        ' The invoice customer picked (frmSelClienteFactura) is the header's.
+        If chkFactura.Checked Then
+            Using cmd As New OleDbCommand("UPDATE Facturas_Cabecera_Temp SET IdCliente = ? WHERE Num_Factura = ?", SalesGlobals.DbConnection)
+                cmd.Parameters.Add(New OleDbParameter("", _currentSale.RecordId))
+                cmd.Parameters.Add(New OleDbParameter("", numVenta))
+                cmd.ExecuteNonQuery()
+            End Using
+        End If
 
         ' A sale reopened after closing keeps its invoice number; a new one is recorded as closed
         ' into its invoice (ventatempcerrada, which VentaYaCerrada reads).

@@ -473,17 +473,21 @@ Public Class CajaPruebas
         Assert.Equal(30.0, CDbl(Filas(bd, "SELECT Pago_Tarjeta_Regalo FROM Facturas_Cabecera")(0)(0)))
     End Sub
 
+    ''' <summary>The invoice customer is picked with the customer search, and the invoice written is theirs.</summary>
     <Fact>
-    Public Sub Factura_ACliente_SeEligeConElBuscador()
+    Public Sub Factura_AlClienteElegidoConElBuscador()
         Dim bd = Base.Nueva()
         Cliente(bd, 0)
+        VentaAbierta(bd, 7, 30)
         Dim f = Cobro(30)
         ConDialogos(Sub() Control(Of CheckBox)(f, "chkFactura").Checked = True,
                     Sub(d) Control(Of Button)(d, "cmdBuscarCliente").PerformClick(),
                     Sub(d) Control(Of Button)(d, "cmdAceptar").PerformClick())
         Assert.True(Control(Of CheckBox)(f, "chkFactura").Checked)
         Assert.Equal("Facturar Ana Ruiz", Control(Of Label)(f, "lblNomCliente").Text)
-        f.Dispose()
+        PulsarBoton(f, "TARJETA")
+        Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
+        Assert.Equal(12L, CLng(Filas(bd, "SELECT IdCliente FROM Facturas_Cabecera")(0)(0)))
     End Sub
 
     <Fact>
