@@ -151,15 +151,27 @@ Public Class frmInfoConsumos
     End Property
 End Class
 
-''' <summary>A password, asked before the till's protected options. Valor is the text typed.</summary>
+''' <summary>
+''' A password, asked before the till's protected options: only an employee's (empleados.clave)
+''' closes it with OK; another leaves it open with its message. Valor is the text typed.
+''' </summary>
 Public Class frmPedirClave
     Inherits frmDialogoCaja
 
     Friend ReadOnly txtClave As New TextBox With {.Name = "txtClave", .Location = New Point(12, 12), .Width = 200, .UseSystemPasswordChar = True}
+    Friend ReadOnly lblClave As New Label With {.Name = "lblClave", .Text = "Clave incorrecta", .Location = New Point(230, 16), .AutoSize = True, .Visible = False}
 
     Public Sub New(ubicacion As Point, tamaño As Size, soloNumeros As Boolean)
         MyBase.New(ubicacion, tamaño)
-        Controls.Add(txtClave)
+        Controls.AddRange({txtClave, lblClave})
+        cmdAceptar.DialogResult = DialogResult.None
+    End Sub
+
+    Private Sub Aceptar(sender As Object, e As EventArgs) Handles cmdAceptar.Click
+        Using cmd As New OleDb.OleDbCommand("SELECT codigo FROM empleados WHERE clave = ?", SalesGlobals.DbConnection)
+            cmd.Parameters.Add(New OleDb.OleDbParameter("", txtClave.Text))
+            If cmd.ExecuteScalar() IsNot Nothing Then DialogResult = DialogResult.OK Else lblClave.Visible = True
+        End Using
     End Sub
 
     Public ReadOnly Property Valor As String

@@ -550,10 +550,15 @@ Public Class CajaPruebas
         gasto.txtImporte.Text = "15"
         gasto.cmdAceptar.PerformClick()
         Assert.Equal({"Toallas", "15", "3"}, Filas(bd, "SELECT motivo, importe, empleado FROM gastos")(0).ItemArray.Select(Function(v) CStr(v)))
-        ConDialogos(Sub() Control(Of Button)(f, "cmdCajaInicial").PerformClick(), Sub(d) Clave(d, "9999"))
-        Dim caja = Application.OpenForms.OfType(Of Caja.frmCajaInicial)().Single()
-        Assert.False(caja.cmdAceptar.Enabled)
-        caja.Dispose()
+        Dim abierta As Boolean
+        ConDialogos(Sub() Control(Of Button)(f, "cmdCajaInicial").PerformClick(),
+                    Sub(d)
+                        Clave(d, "9999")
+                        abierta = d.DialogResult = DialogResult.None
+                        d.Close()
+                    End Sub)
+        Assert.True(abierta)
+        Assert.Empty(Application.OpenForms.OfType(Of Caja.frmCajaInicial)())
         f.Dispose()
     End Sub
 
@@ -573,6 +578,34 @@ Public Class CajaPruebas
         Assert.Equal(1, listadas)
         Assert.Equal({"Devolucion", "5"}, {f.Accion, CStr(f.VentaModificar)})
         Assert.Equal(DialogResult.OK, f.DialogResult)
+    End Sub
+
+    ''' <summary>
+    ''' Returning a closed sale of another day asks for the password: one that no employee has leaves
+    ''' the password window open with its message; an employee's returns the sale.
+    ''' </summary>
+    <Fact>
+    Public Sub Opciones_DevolucionDeOtroDia_SoloConLaClaveDeUnEmpleado()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO empleados (codigo, nombre, apellido1, clave) VALUES (3, 'Ana', 'Ruiz', '1234')")
+        bd.GrabacionBD("INSERT INTO Cobradas (numero, importe, cod_emple, fpago, SEriefac, codcliente) VALUES ('6', '30', '3', 'EFECTIVO', '', '0')")
+        bd.GrabacionBD("INSERT INTO Facturas_Cabecera (Num_Factura, Fecha_Inicio) VALUES (6, #2026-01-10#)")
+        Dim f = Opciones()
+        Dim abierta, aviso As Boolean
+        ConDialogos(Sub() Control(Of Button)(f, "cmdDevolucion").PerformClick(),
+                    Sub(d)
+                        Control(Of TextBox)(d, "txtNumFactura").Text = "6"
+                        Control(Of Button)(d, "cmdAceptar").PerformClick()
+                    End Sub,
+                    Sub(d)
+                        Clave(d, "0000")
+                        abierta = d.DialogResult = DialogResult.None
+                        aviso = Control(Of Label)(d, "lblClave").Visible
+                        Clave(d, "1234")
+                    End Sub)
+        Assert.True(abierta)
+        Assert.True(aviso)
+        Assert.Equal({"Devolucion", "6"}, {f.Accion, CStr(f.VentaModificar)})
     End Sub
 
     <Fact>
