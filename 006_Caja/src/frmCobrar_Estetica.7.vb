@@ -39,7 +39,7 @@ Partial Public Class frmCobrar_Estetica
 
         Dim strSqlInsertarGasto As String
         strSqlInsertarGasto = "INSERT INTO Tarjetas_regalo_movim_historico (tarjetaRegalo,fecha_hora_consumo,importe_disponible_anterior,importe,importe_disponible_actu,fecha_actu_caja,hora_actu_caja,num_factura,observaciones) values (" & numTarjeta & (",")
-        strSqlInsertarGasto = strSqlInsertarGasto & "#" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "#" & (",")
+        strSqlInsertarGasto = strSqlInsertarGasto & "Now()" & (",")
 
         strSqlInsertarGasto = strSqlInsertarGasto & AnteriorImporte & (",")
 

@@ -132,11 +132,14 @@ Public Class frmObservacionesCaja
 
         _Consulta = _Consulta & "'" & Replace(Me.txtNuevaObs.Text, "'", "´") & "',"
 
-        _Consulta = _Consulta & "'" & Replace(lblNomEmpleado.Text, "'", "´") & "',"
+        _Consulta = _Consulta & "?,"
 
         _Consulta = _Consulta & "'" & SalesGlobals.LastDocumentCode & "'" & ")"
 
-        SalesGlobals.Database.Insert_BD_Local("Observaciones", _Consulta, SalesGlobals.Comment, SalesGlobals.UseRemoteSync, "")
+        Using cmd As New OleDb.OleDbCommand(_Consulta, SalesGlobals.Database._conexion)
+            cmd.Parameters.Add(New OleDb.OleDbParameter("", Replace(lblNomEmpleado.Text, "'", "´")))
+            cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
 #End Region

@@ -57,7 +57,10 @@ Namespace Global.App
             Dim partes = Split(CStr(txtobs.Tag), Global.Caja.frm_Caja.Separador)
             Dim tabla As String = StringTable.GetString(76403)
             If partes.Length < 2 OrElse tabla = "" Then Return
-            db.Delete_BD_Local(tabla, Comment, UseRemoteSync, StringTable.GetString(76372) & partes(1))
+            Using cmd As New OleDbCommand("DELETE FROM " & tabla & " WHERE " & StringTable.GetString(76372) & "?", db._conexion)
+                cmd.Parameters.Add(New OleDbParameter("", partes(1)))
+                cmd.ExecuteNonQuery()
+            End Using
             InsertDetailRows(db, CStr(codCliente), txtobs.Text, CStr(codCliente), Now)
         End Sub
 
