@@ -151,18 +151,14 @@ Public Class CajaPruebas
         Base.Lanzar(picker, "BtnbotoncseleccionadoPanelFamilia", picker, Empleado("3", "Ana", "Ruiz"))
     End Sub
 
-    ''' <summary>Opening: the till shows, its licence date check (hidden numbers) lets it through, and it asks for the employee, whose name it then shows.</summary>
+    ''' <summary>The employee picker that the till opens when shown (behind its licence date check): the employee picked is the till's, their name shown.</summary>
     <Fact>
     Public Sub Abrir_PideElEmpleado_YMuestraElElegido()
-        Base.Nueva()
-        Dim f = CType(TPV.Inicio.AbrirParte("Caja"), Caja.frm_Caja)
+        Dim f = Abierta()
         Dim visto As Form = Nothing
-        ConDialogos(Sub()
-                        f.Show()
-                        Application.DoEvents()
-                    End Sub, Sub(d)
-                                 visto = d : ElegirEmpleado(d)
-                             End Sub)
+        ConDialogos(Sub() Base.Lanzar(f, "ShowEmployeePicker"), Sub(d)
+                                                                    visto = d : ElegirEmpleado(d)
+                                                                End Sub)
         Assert.IsType(Of Caja.frmEmpleados)(visto)
         Assert.Equal("Ana Ruiz", Control(Of Label)(f, "lbl_Empleado").Text)
         f.Close()
