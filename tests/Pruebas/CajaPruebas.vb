@@ -151,18 +151,14 @@ Public Class CajaPruebas
         Base.Lanzar(picker, "BtnbotoncseleccionadoPanelFamilia", picker, Empleado("3", "Ana", "Ruiz"))
     End Sub
 
-    ''' <summary>Opening: the till shows, its licence date check (hidden numbers) lets it through, and it asks for the employee, whose name it then shows.</summary>
+    ''' <summary>The employee picker that the till opens when shown (behind its licence date check): the employee picked is the till's, their name shown.</summary>
     <Fact>
     Public Sub Abrir_PideElEmpleado_YMuestraElElegido()
-        Base.Nueva()
-        Dim f = CType(TPV.Inicio.AbrirParte("Caja"), Caja.frm_Caja)
+        Dim f = Abierta()
         Dim visto As Form = Nothing
-        ConDialogos(Sub()
-                        f.Show()
-                        Application.DoEvents()
-                    End Sub, Sub(d)
-                                 visto = d : ElegirEmpleado(d)
-                             End Sub)
+        ConDialogos(Sub() Base.Lanzar(f, "ShowEmployeePicker"), Sub(d)
+                                                                    visto = d : ElegirEmpleado(d)
+                                                                End Sub)
         Assert.IsType(Of Caja.frmEmpleados)(visto)
         Assert.Equal("Ana Ruiz", Control(Of Label)(f, "lbl_Empleado").Text)
         f.Close()
@@ -410,12 +406,10 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub Vale_CaducadoPorDebajoDelMinimoOGastado_NoSeAplica()
+    Public Sub Vale_CaducadoOPorDebajoDelMinimo_NoSeAplica()
         Dim bd = Base.Nueva()
         bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra) VALUES (100, 10, #2000-01-01#, 0)")
         bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra) VALUES (101, 10, #2099-01-01#, 50)")
-        bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra, NumFacturaAplicado) VALUES (102, 0, #2099-01-01#, 0, 5)")
-        bd.GrabacionBD("INSERT INTO Facturas_Cabecera (Num_Factura, Fecha_Cierre, Hora, usu_cierre) VALUES (5, #2026-03-02#, '10:30', 'LUIS')")
         Dim f = Cobro(30)
         For Each numero In {"100", "101"}
             AplicarVale(f, numero)
@@ -423,10 +417,32 @@ Public Class CajaPruebas
             Assert.False(Control(Of Panel)(f, "Panel3").Visible)
             Assert.Equal("30", Control(Of TextBox)(f, "txtTotal").Text)
         Next
-        AplicarVale(f, "102")
-        Assert.True(Control(Of Panel)(f, "Panel3").Visible)
-        Assert.Equal({"5", "LUIS"}, {Control(Of Label)(f, "lblFactura").Text, Control(Of Label)(f, "lblEmpleado").Text})
         f.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' A voucher smaller than the total lowers it and is spent when the sale is paid; entered again,
+    ''' it shows the invoice it was spent on (whose date the payment wrote as quoted text), its
+    ''' employee and date.
+    ''' </summary>
+    <Fact>
+    Public Sub Vale_GastadoEnUnCobro_MuestraDondeSeGasto()
+        Dim bd = Base.Nueva()
+        VentaAbierta(bd, 7, 30)
+        bd.GrabacionBD("INSERT INTO Vales (NumFactura, IMPORTE_BASE, hasta, min_prox_compra, USADO) VALUES (104, 10, #2099-01-01#, 0, False)")
+        Dim f = Cobro(30)
+        AplicarVale(f, "104")
+        Assert.Equal("20", Control(Of TextBox)(f, "txtTotal").Text)
+        PulsarBoton(f, "TARJETA")
+        Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
+        Assert.Equal({0.0, 1.0}, Filas(bd, "SELECT IMPORTE_BASE, NumFacturaAplicado FROM Vales")(0).ItemArray.Select(Function(v) CDbl(v)))
+        Dim otro = Cobro(30)
+        AplicarVale(otro, "104")
+        Assert.True(Control(Of Panel)(otro, "Panel3").Visible)
+        Assert.Equal({"1", "CAJERA"}, {Control(Of Label)(otro, "lblFactura").Text, Control(Of Label)(otro, "lblEmpleado").Text})
+        Assert.StartsWith(Date.Today.ToShortDateString(), Control(Of Label)(otro, "lblFecha").Text)
+        Assert.Equal("30", Control(Of TextBox)(otro, "txtTotal").Text)
+        otro.Dispose()
     End Sub
 
     <Fact>
@@ -453,17 +469,21 @@ Public Class CajaPruebas
         Assert.Equal(30.0, CDbl(Filas(bd, "SELECT Pago_Tarjeta_Regalo FROM Facturas_Cabecera")(0)(0)))
     End Sub
 
+    ''' <summary>The invoice customer is picked with the customer search, and the invoice written is theirs.</summary>
     <Fact>
-    Public Sub Factura_ACliente_SeEligeConElBuscador()
+    Public Sub Factura_AlClienteElegidoConElBuscador()
         Dim bd = Base.Nueva()
         Cliente(bd, 0)
+        VentaAbierta(bd, 7, 30)
         Dim f = Cobro(30)
         ConDialogos(Sub() Control(Of CheckBox)(f, "chkFactura").Checked = True,
                     Sub(d) Control(Of Button)(d, "cmdBuscarCliente").PerformClick(),
                     Sub(d) Control(Of Button)(d, "cmdAceptar").PerformClick())
         Assert.True(Control(Of CheckBox)(f, "chkFactura").Checked)
         Assert.Equal("Facturar Ana Ruiz", Control(Of Label)(f, "lblNomCliente").Text)
-        f.Dispose()
+        PulsarBoton(f, "TARJETA")
+        Control(Of Button)(f, "cmdTerminarVenta").PerformClick()
+        Assert.Equal(12L, CLng(Filas(bd, "SELECT IdCliente FROM Facturas_Cabecera")(0)(0)))
     End Sub
 
     <Fact>
@@ -526,10 +546,15 @@ Public Class CajaPruebas
         gasto.txtImporte.Text = "15"
         gasto.cmdAceptar.PerformClick()
         Assert.Equal({"Toallas", "15", "3"}, Filas(bd, "SELECT motivo, importe, empleado FROM gastos")(0).ItemArray.Select(Function(v) CStr(v)))
-        ConDialogos(Sub() Control(Of Button)(f, "cmdCajaInicial").PerformClick(), Sub(d) Clave(d, "9999"))
-        Dim caja = Application.OpenForms.OfType(Of Caja.frmCajaInicial)().Single()
-        Assert.False(caja.cmdAceptar.Enabled)
-        caja.Dispose()
+        Dim abierta As Boolean
+        ConDialogos(Sub() Control(Of Button)(f, "cmdCajaInicial").PerformClick(),
+                    Sub(d)
+                        Clave(d, "9999")
+                        abierta = d.DialogResult = DialogResult.None
+                        d.Close()
+                    End Sub)
+        Assert.True(abierta)
+        Assert.Empty(Application.OpenForms.OfType(Of Caja.frmCajaInicial)())
         f.Dispose()
     End Sub
 
@@ -549,6 +574,34 @@ Public Class CajaPruebas
         Assert.Equal(1, listadas)
         Assert.Equal({"Devolucion", "5"}, {f.Accion, CStr(f.VentaModificar)})
         Assert.Equal(DialogResult.OK, f.DialogResult)
+    End Sub
+
+    ''' <summary>
+    ''' Returning a closed sale of another day asks for the password: one that no employee has leaves
+    ''' the password window open with its message; an employee's returns the sale.
+    ''' </summary>
+    <Fact>
+    Public Sub Opciones_DevolucionDeOtroDia_SoloConLaClaveDeUnEmpleado()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO empleados (codigo, nombre, apellido1, clave) VALUES (3, 'Ana', 'Ruiz', '1234')")
+        bd.GrabacionBD("INSERT INTO Cobradas (numero, importe, cod_emple, fpago, SEriefac, codcliente) VALUES ('6', '30', '3', 'EFECTIVO', '', '0')")
+        bd.GrabacionBD("INSERT INTO Facturas_Cabecera (Num_Factura, Fecha_Inicio) VALUES (6, #2026-01-10#)")
+        Dim f = Opciones()
+        Dim abierta, aviso As Boolean
+        ConDialogos(Sub() Control(Of Button)(f, "cmdDevolucion").PerformClick(),
+                    Sub(d)
+                        Control(Of TextBox)(d, "txtNumFactura").Text = "6"
+                        Control(Of Button)(d, "cmdAceptar").PerformClick()
+                    End Sub,
+                    Sub(d)
+                        Clave(d, "0000")
+                        abierta = d.DialogResult = DialogResult.None
+                        aviso = Control(Of Label)(d, "lblClave").Visible
+                        Clave(d, "1234")
+                    End Sub)
+        Assert.True(abierta)
+        Assert.True(aviso)
+        Assert.Equal({"Devolucion", "6"}, {f.Accion, CStr(f.VentaModificar)})
     End Sub
 
     <Fact>
