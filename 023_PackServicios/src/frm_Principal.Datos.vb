@@ -134,8 +134,9 @@ Partial Public Class frm_Principal
         tabla.Columns.Add("CodigoCliente", GetType(Long))
         tabla.Columns.Add("Nombre", GetType(String), "T")
         tabla.Columns.Add("Precio", GetType(Double))
+        Dim servicios = Consulta("SELECT Id, IdServicio, Precio FROM PackServicios").Rows.Cast(Of DataRow).ToDictionary(Function(r) CLng(r("Id")))
         For Each fila As DataRow In tabla.Rows
-            Dim servicio = Consulta("SELECT IdServicio, Precio FROM PackServicios WHERE Id = ?", fila("Id")).Rows(0)
+            Dim servicio = servicios(CLng(fila("Id")))
             fila("CodigoCliente") = servicio("IdServicio")
             fila("Precio") = servicio("Precio")
         Next

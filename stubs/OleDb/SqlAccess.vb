@@ -100,7 +100,7 @@ Namespace Global.System.Data.OleDb
         ''' </summary>
         Friend Function FechasEscritas(sql As String, cn As SqliteConnection) As String
             Dim m = Regex.Match(sql, "^\s*(?:INSERT\s+INTO\s+(\[[^\]]+\]|\w+)\s*\(([^)]*)\)\s*VALUES\s*\((.*)\)|UPDATE\s+(\[[^\]]+\]|\w+)\s+SET\s+(.*))\s*;?\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
-            If Not m.Success Then Return sql
+            If Not m.Success OrElse Not sql.Contains("'") Then Return sql
             Dim fechas As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             Using cmd As New SqliteCommand("PRAGMA table_info(" & If(m.Groups(1).Success, m.Groups(1), m.Groups(4)).Value & ")", cn)
                 Using r = cmd.ExecuteReader()
