@@ -851,7 +851,7 @@ namespace Listados_Caja_Ventas_Tpv
             if (Operators.CompareString(nombreCliente, Cadenas.Leer(63858), false) == 0)
                 conexionListados.GrabacionBD(Cadenas.Leer(64033));
             // The employee setting is saved only for a non-empty employee, using the escaped copy.
-            if (empleado.Length > 0)
+            if (!string.IsNullOrEmpty(empleado))
                 conexionListados.GrabacionBD(Cadenas.Leer(64110) + empleadoSql + Cadenas.Leer(1098));
             conexionListados.GrabacionBD(Cadenas.Leer(64191));
             conexionListados.GrabacionBD(Cadenas.Leer(64302));
