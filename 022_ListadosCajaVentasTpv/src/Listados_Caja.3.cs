@@ -140,12 +140,12 @@ namespace Listados_Caja_Ventas_Tpv
                 DataRow r = tabla.NewRow();
                 r["Cantidad"] = RuntimeHelpers.GetObjectValue(lector["idticket"]);
                 r["Ticket"] = "DEVOLUCION";
-                // The refund amount is negated; without included tax the tip is added after
-                // negation, e.g. cantidad 30 and Propina 3 give -27, not -33.
+                // The refund amount is negated; without included tax the tip is added before
+                // negation, e.g. cantidad 30 and Propina 3 give -33.
                 if (impuestoincluido)
                     r["Importe"] = Operators.NegateObject(lector["cantidad"]);
                 else
-                    r["Importe"] = Operators.AddObject(Operators.NegateObject(lector["cantidad"]), lector["Propina"]);
+                    r["Importe"] = Operators.NegateObject(Operators.AddObject(lector["cantidad"], lector["Propina"]));
 
                 tabla.Rows.Add(r);
                 // The refund tax detail takes the full amount negated, e.g. cantidad 30 is written
@@ -229,9 +229,8 @@ namespace Listados_Caja_Ventas_Tpv
             if (DateTime.Compare(this.Fechaini, this.FechaFin) == 0)
             {
                 // Totals use the payment date fechapago and Turnocobro instead of the issue date,
-                // and Turnocobro is always compared, even when Turno is -1 and the Turno filter is
-                // dropped.
-                consulta = "Select sum(cantidad) as Total from Tickets where [Forma Pago]<>'CONFACTURA' and [Forma Pago] Is Not Null and [Forma pago]<>'ANTICIPO'  and fechapago=#" + Strings.Format(Fechaini, FormatoFecha) + "# and Turnocobro='" + Conversions.ToString(Turno) + "'" +
+                // and Turnocobro is only compared when Turno is not -1, like the Turno filter.
+                consulta = "Select sum(cantidad) as Total from Tickets where [Forma Pago]<>'CONFACTURA' and [Forma Pago] Is Not Null and [Forma pago]<>'ANTICIPO'  and fechapago=#" + Strings.Format(Fechaini, FormatoFecha) + "#" + (Turno > -1 ? (" and Turnocobro='" + Conversions.ToString(Turno) + "'") : "") +
                 (Turno > -1 ? (" and Turno = '" + Conversions.ToString(Turno) + "'") : "");
                 if (Operators.CompareString(this.Usuario, "", false) != 0)
                     consulta = consulta + " and [Usuario]='" + usuarioSql + "'";
@@ -239,7 +238,7 @@ namespace Listados_Caja_Ventas_Tpv
                 if (lector.Read())
                     if (!Information.IsDBNull(RuntimeHelpers.GetObjectValue(lector["Total"])))
                         TotalVentas = Conversions.ToDouble(lector["Total"]);
-                consulta = "Select sum(propina) as propina from Tickets where [Forma Pago]<>'CONFACTURA' and [Forma Pago] Is Not Null and [Forma pago]<>'ANTICIPO'  and fechapago=#" + Strings.Format(Fechaini, FormatoFecha) + "# and Turnocobro='" + Conversions.ToString(Turno) + "'" +
+                consulta = "Select sum(propina) as propina from Tickets where [Forma Pago]<>'CONFACTURA' and [Forma Pago] Is Not Null and [Forma pago]<>'ANTICIPO'  and fechapago=#" + Strings.Format(Fechaini, FormatoFecha) + "#" + (Turno > -1 ? (" and Turnocobro='" + Conversions.ToString(Turno) + "'") : "") +
                 (Turno > -1 ? (" and Turno = '" + Conversions.ToString(Turno) + "'") : "");
                 if (Operators.CompareString(this.Usuario, "", false) != 0)
                     consulta = consulta + " and [Usuario]='" + usuarioSql + "'";
@@ -247,7 +246,7 @@ namespace Listados_Caja_Ventas_Tpv
                 if (lector.Read())
                     if (!Information.IsDBNull(RuntimeHelpers.GetObjectValue(lector["propina"])))
                         QuitarPropinas = Conversions.ToDouble(lector["propina"]);
-                consulta = "Select sum(cantidad) as TotalConfactura from Tickets where [Forma Pago]='CONFACTURA' and fechapago=#" + Strings.Format(Fechaini, FormatoFecha) + "# and Turnocobro='" + Conversions.ToString(Turno) + "'" +
+                consulta = "Select sum(cantidad) as TotalConfactura from Tickets where [Forma Pago]='CONFACTURA' and fechapago=#" + Strings.Format(Fechaini, FormatoFecha) + "#" + (Turno > -1 ? (" and Turnocobro='" + Conversions.ToString(Turno) + "'") : "") +
                 (Turno > -1 ? (" and Turno = '" + Conversions.ToString(Turno) + "'") : "");
                 if (Operators.CompareString(this.Usuario, "", false) != 0)
                     consulta = consulta + " and [Usuario]='" + usuarioSql + "'";

@@ -52,6 +52,19 @@ namespace PruebasCs
         }
 
         [Fact]
+        public void ElListadoDeUnDiaDeTodosLosTurnosSumaLasVentasYDevuelveLaPropina()
+        {
+            ConexionBD bd = Base.Nueva();
+            ConexionBD informes = Datos.Informes();
+            Datos.Grabar(bd, "INSERT INTO Tickets ([Forma Pago], Fechaastic, fechapago, Turnocobro, IdCierre, prefijo, idticket, cantidad, Propina, Iva, Cuota) VALUES ('EFECTIVO', ?, ?, '1', 5, '', 3, 30, 3, 0, 0)", Hoy, Hoy);
+
+            Caja(bd, informes).CrearListadoCajaDiariaGeneralFormatoTicket(Hoy, Hoy, false, "", 5, "Salón Ana");
+
+            DataRow fila = Datos.Filas(informes, "SELECT * FROM Listado_Caja WHERE Ticket = 'DEVOLUCION'").Cast<DataRow>().Single();
+            Assert.Equal(new object[] { -33.0, 30.0, 3.0 }, Fila(fila, "Importe", "TotalVentas", "Propinas"));
+        }
+
+        [Fact]
         public void ElArqueoDetallaDevolucionesYSumaCobrosDeTarjetaRegalo()
         {
             ConexionBD bd = Base.Nueva();
