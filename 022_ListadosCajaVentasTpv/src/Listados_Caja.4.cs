@@ -50,12 +50,11 @@ namespace Listados_Caja_Ventas_Tpv {
                 // still appear in the listing and the total.
                 if (Convert.ToDouble(f["saldo"]) > 0) {
                     string key = Funciones.DatosFactura(c2d6e5dabdf7328c5b29a691c69f75f72, Convert.ToInt64(f["cinterno"]));
-                    // The first refund for a document stores total with a positive sign; later
-                    // refunds for the same key subtract total when tax is included, or add the
-                    // negative fcuota otherwise, so the first entry and the rest move in opposite
-                    // directions.
+                    // Every refund for a document subtracts total when tax is included, or adds
+                    // the negative fcuota otherwise, so the first entry and the rest move in the
+                    // same direction.
                     if (!ca9aedda5e47ba9f18428e2ffd3cf002b.Keys.Contains(key))
-                        ca9aedda5e47ba9f18428e2ffd3cf002b.Add(key, Convert.ToDouble(f["total"]));
+                        ca9aedda5e47ba9f18428e2ffd3cf002b.Add(key, impuestoincluido ? -Convert.ToDouble(f["total"]) : fcuota);
                     else {
                         if (impuestoincluido)
                             ca9aedda5e47ba9f18428e2ffd3cf002b[key] -= Convert.ToDouble(f["total"]);
@@ -83,7 +82,7 @@ namespace Listados_Caja_Ventas_Tpv {
             sSql += "";
             f = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(sSql);
             while (f.Read())
-                otrosD += Convert.ToDouble(f["total"]);
+                otrosD += Convert.ToDouble(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(f["total"])), 0, f["total"]));
             f.Close();
             return otrosD;
         }

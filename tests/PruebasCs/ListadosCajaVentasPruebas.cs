@@ -77,7 +77,8 @@ namespace PruebasCs
 
             Assert.Equal("Devoluciones Ticket 9: -30.00<br>Devoluciones Ticket 9b: -12.00<br>", caja.ObtenerDevoluciones());
             Assert.Equal(42.0, Datos.Leer(caja, "cf13e914241d0257c2c28592686941c47"));
-            Assert.Equal(new Dictionary<string, double> { { "Venta 9", 30 } }, Datos.Leer(caja, "ca9aedda5e47ba9f18428e2ffd3cf002b"));
+            Assert.Equal(new Dictionary<string, double> { { "Venta 9", -30 } }, Datos.Leer(caja, "ca9aedda5e47ba9f18428e2ffd3cf002b"));
+            Assert.Equal(0.0, caja.ObtenerEmisionDeVales());
             Assert.Equal(20.0, caja.ObtenerCobrosTRegalo());
             Assert.Equal(20.0, Datos.Leer(caja, "c078889b4075bdb91c6df7e9f8aa1628e"));
         }
