@@ -18,8 +18,8 @@ namespace Listados_Caja_Ventas_Tpv
 
             string SQL_HCD;
 
-            SQL_HCD = "SELECT IdtiketTemporada,FecCac,NomTrab,NumTarj,CantVale,ValeCobrado,VendRea,VendPar," 
-                      + "ValEmi,ValCanj,ValRest,ValImpDet,ValEnvDevol,ValFalDevol from TiketDescTemporada where FecCac >= " 
+            SQL_HCD = "SELECT IdtiketTemporada,FecCac,NomTrab,ApeTrab,NumTarj,CantVale,ValeCobrado,VendRea,VendPar," 
+                      + "ValEmi,ValCanj,ValRest,ValImpDet,ValEnvDevol,ValFalDevol,Motivo from TiketDescTemporada where FecCac >= " 
                       + "#" + Strings.Format(FInicio, FormatFecha) + "# and FecCac<= " + "#" + Strings.Format(FFin, FormatFecha) + "# ORDER BY FecCac,IdtiketTemporada";
 
             DataTableReader DR_Ventas = ConBDEmp.ConsultaBD_DataTableReader(SQL_HCD);
@@ -31,7 +31,7 @@ namespace Listados_Caja_Ventas_Tpv
                 string NomTrabIniline = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(DR_Ventas["NomTrab"], (object)" "), DR_Ventas["ApeTrab"]));
                 if (Strings.Trim(NomTrabIniline) == "")
                     NomTrabIniline = "---";
-                ConBD.GrabacionBD(Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject("INSERT INTO Listad_EmisionValesDesc ( IdFicTemporada, FecCac, NomApeTrab, NumTarj, CantVale, ValeCobrado, VendRea, VendPar, ValEmi, ValCanj, ValRest, ValImpDet, ValEnvDevol, ValFalDevol, Motivo ) values (", DR_Ventas["IdtiketTemporada"]), (object)"','"), DR_Ventas["FecCac"]), (object)"','"), (object)TextoSQL(NomTrabIniline)), (object)"','"), DR_Ventas["FecCac"]), (object)"','"), (object)TextoSQL(DR_Ventas["NumTarj"])), (object)"','"), DR_Ventas["CantVale"]), (object)"','"), (object)TextoSQL(Mot)), (object)"')")));
+                ConBD.GrabacionBD("INSERT INTO Listad_EmisionValesDesc ( IdFicTemporada, FecCac, NomApeTrab, NumTarj, CantVale, ValeCobrado, VendRea, VendPar, ValEmi, ValCanj, ValRest, ValImpDet, ValEnvDevol, ValFalDevol, Motivo ) values ('" + TextoSQL(DR_Ventas["IdtiketTemporada"]) + "','" + TextoSQL(DR_Ventas["FecCac"]) + "','" + TextoSQL(NomTrabIniline) + "','" + TextoSQL(DR_Ventas["NumTarj"]) + "','" + TextoSQL(DR_Ventas["CantVale"]) + "','" + TextoSQL(DR_Ventas["ValeCobrado"]) + "','" + TextoSQL(DR_Ventas["VendRea"]) + "','" + TextoSQL(DR_Ventas["VendPar"]) + "','" + TextoSQL(DR_Ventas["ValEmi"]) + "','" + TextoSQL(DR_Ventas["ValCanj"]) + "','" + TextoSQL(DR_Ventas["ValRest"]) + "','" + TextoSQL(DR_Ventas["ValImpDet"]) + "','" + TextoSQL(DR_Ventas["ValEnvDevol"]) + "','" + TextoSQL(DR_Ventas["ValFalDevol"]) + "','" + TextoSQL(Mot) + "')");
             }
 
             int CR = ConBD.GrabacionBD("INSERT INTO Listad_EmisionValesDesc (Motivo) VALUES('CabListVenTemporada#" + ObjetEmpGral.Replace("@", "&") + "#" + espacio + "#" + FInicio.ToShortDateString() + "#" + FFin.ToShortDateString() + "#')");
@@ -44,8 +44,8 @@ namespace Listados_Caja_Ventas_Tpv
 
             string SQL_HCD = "SELECT ImporteEntr,GastGestion,ValorTotalEntr,FechaEmision,Codigo,Motivo,"
                              + "Nombre,Apelidos,NumTarjeta,importeRecup,IdTarjReg"
-                             + " from TARJETA_REGALO where FechaEmision >= " + "#" + Conversions.ToString(FInicio) + "# AND"
-                             + " FechaEmision <= " + "#" + Conversions.ToString(FFin) + "# GROUP BY importeRecup,ImporteEntr,GastGestion,ValorTotalEntr,FechaEmision,Codigo,Motivo,"
+                             + " from TARJETA_REGALO where FechaEmision >= " + "#" + Strings.Format(FInicio, FormatFecha) + "# AND"
+                             + " FechaEmision <= " + "#" + Strings.Format(FFin, FormatFecha) + "# GROUP BY importeRecup,ImporteEntr,GastGestion,ValorTotalEntr,FechaEmision,Codigo,Motivo,"
                              + "Nombre,Apelidos,NumTarjeta,IdTarjReg ORDER BY FechaEmision,Codigo";
             DataTableReader DR_Ventas = ConBDEmp.ConsultaBD_DataTableReader(SQL_HCD);
             while (DR_Ventas.Read())
@@ -56,8 +56,8 @@ namespace Listados_Caja_Ventas_Tpv
                 int CR = ConBD.GrabacionBD(Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject((object)("INSERT INTO Listad_EmisionValesDesc ( Motivo,OrigenDestino ) VALUES('" + Conversions.ToString(IdTRegalo) + "**" + Conversions.ToString(importeRecup) + "','"), (object)TextoSQL(DR_Ventas["Motivo"])), (object)"')")));
             }
             SQL_HCD = "SELECT DISTINCT IdTarjReg,ImporteEntr,GastGestion,ValorTotalEntr,FechaEmision,Codigo,Motivo,"
-                      + "Nombre,Apelidos,NumTarjeta,Estado from TARJETA_REGALO where FechaEmision >= " + "#" + Conversions.ToString(FInicio) + "# AND"
-                      + " FechaEmision <= " + "#" + Conversions.ToString(FFin) + "# ORDER BY FechaEmision,Codigo";
+                      + "Nombre,Apelidos,NumTarjeta,Estado,importeRecup from TARJETA_REGALO where FechaEmision >= " + "#" + Strings.Format(FInicio, FormatFecha) + "# AND"
+                      + " FechaEmision <= " + "#" + Strings.Format(FFin, FormatFecha) + "# ORDER BY FechaEmision,Codigo";
             DataTableReader DR_Regalo = ConBDEmp.ConsultaBD_DataTableReader(SQL_HCD);
             while (DR_Regalo.Read())
             {
@@ -68,7 +68,7 @@ namespace Listados_Caja_Ventas_Tpv
                 string Nombre = Conversions.ToString(DR_Regalo["Nombre"]);
                 string Apellidos = Conversions.ToString(DR_Regalo["Apelidos"]);
                 string Estado = Conversions.ToString(DR_Regalo["Estado"]);
-                ConBD.GrabacionBD("INSERT INTO Listad_EmisionValesDesc ( IdFicTemporada,ValEmi,ValCanj,FecCac,NumTarj,NomApeTrab,Motivo,OrigenDestino) values (" + Conversions.ToString(IdRegalo) + "**" + Conversions.ToString(Codigo) + "','" + Conversions.ToString(importeRecup) + "','" + Conversions.ToString(ImporteEntr) + "','" + TextoSQL(Nombre) + "','" + TextoSQL(Apellidos) + "','" + TextoSQL(Estado) + "')");
+                ConBD.GrabacionBD("INSERT INTO Listad_EmisionValesDesc ( IdFicTemporada,ValEmi,ValCanj,FecCac,NumTarj,NomApeTrab,Motivo,OrigenDestino) values ('" + Conversions.ToString(IdRegalo) + "**" + Conversions.ToString(Codigo) + "','" + Conversions.ToString(importeRecup) + "','" + Conversions.ToString(ImporteEntr) + "','" + TextoSQL(DR_Regalo["FechaEmision"]) + "','" + TextoSQL(DR_Regalo["NumTarjeta"]) + "','" + TextoSQL(Nombre + " " + Apellidos) + "','" + TextoSQL(DR_Regalo["Motivo"]) + "','" + TextoSQL(Estado) + "')");
             }
             ConBD.GrabacionBD("INSERT INTO Listad_EmisionValesDesc (Motivo) VALUES('CabListVenTemporada#" + ObjetEmpGral.Replace("@", "&") + "#" + espacio + "#" + FInicio.ToShortDateString() + "#" + FFin.ToShortDateString() + "#')");
 
@@ -92,19 +92,19 @@ namespace Listados_Caja_Ventas_Tpv
 
             SQL_HCD = "SELECT ARTICULOS.DESCRIPCIO,LIN_FACTURA_CLI.UNIDADES,LIN_FACTURA_CLI.IMPORTE,LIN_FACTURA_CLI.IVA,"
                       + "LIN_FACTURA_CLI.CODARTICULO,LIN_FACTURA_CLI.NUMSERIE,LIN_FACTURA_CLI.OBSERVACIONES,"
-                      + "LIN_FACTURA_CLI.IDTIKET_2,LIN_FACTURA_CLI.REFERENCIA_PARTICULAR  FROM LIN_FACTURA_CLI INNER JOIN ARTICULOS"
+                      + "LIN_FACTURA_CLI.IDTIKET_2,LIN_FACTURA_CLI.REFERENCIA_PARTICULAR,LIN_FACTURA_CLI.Abonado  FROM LIN_FACTURA_CLI INNER JOIN ARTICULOS"
                       + " ON LIN_FACTURA_CLI.CODARTICULO=ARTICULOS.CODARTICULO WHERE LIN_FACTURA_CLI.FECACTUALIZACION >=#"
                       + Strings.Format(FInicio, FormatFecha) + "# AND LIN_FACTURA_CLI.FECACTUALIZACION <= #" + Strings.Format(FFin, FormatFecha)
                       + "# and Abonado ='T'";
             if (vsnVis)
-                SQL_HCD = SQL_HCD.Replace("LIN_FACTURA_CLI.", "LIN_FACTURA_CLI_VIS.");
+                SQL_HCD = SQL_HCD.Replace("LIN_FACTURA_CLI", "LIN_FACTURA_CLI_VIS");
             SQL_HCD += " ORDER BY DESCRIPCIO";
 
             DataTableReader DR_Ventas = ConBDEmp.ConsultaBD_DataTableReader(SQL_HCD);
 
             while (DR_Ventas.Read())
             {
-                SQL_HCD = Conversions.ToString(Operators.ConcatenateObject("SELECT  NUMFACTURA,TIPOIVA,NOMFPAGO,NUMABONO  from CABECERA_FACTURA_CLI WHERE NUMFACTURA = ", DR_Ventas["IDTIKET_2"]));
+                SQL_HCD = Conversions.ToString(Operators.ConcatenateObject("SELECT  NUMFACTURA,TIPOIVA,NOMFPAGO,NUMABONO,IMPORTE,OBSERVACIONES,TIPOFACTURA  from CABECERA_FACTURA_CLI WHERE NUMFACTURA = ", DR_Ventas["IDTIKET_2"]));
                 DataTableReader DR_Cabecera = ConBDEmp.ConsultaBD_DataTableReader(SQL_HCD);
                 while (DR_Cabecera.Read())
                 {
@@ -124,7 +124,7 @@ namespace Listados_Caja_Ventas_Tpv
                                                                          DR_Cabecera["IMPORTE"]);
                     Rw["CajaLinea"] = (object)iva;
                     Rw["ImporteEnt"] = (object)ImporteNeto;
-                    Rw["TArticulo"] = (object)DR_Ventas["NumAbono"];
+                    Rw["TArticulo"] = (object)DR_Cabecera["NumAbono"];
                     TABLA.Rows.Add(Rw);
                     object TipoFactura = DR_Cabecera["TIPOFACTURA"];
                     bool DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, (object)"B", false);
