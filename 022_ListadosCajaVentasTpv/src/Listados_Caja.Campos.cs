@@ -11,7 +11,7 @@ namespace Listados_Caja_Ventas_Tpv
     /// four files of this class come from different versions and name the same data differently:
     /// the connection that the listing tables are written to (Informes) is ConBD, conexionListados,
     /// CajaPermanente or ObjetBDConMas/conexionOleDb/conexionppal; the one the sales are read from
-    /// is ConBDEmp, conexionConsulta, BDConsultas or c2d6e5da…. The constructor sets each name.
+    /// is ConBDEmp, conexionConsulta, BDConsultas or conexionDatos. The constructor sets each name.
     /// </summary>
     public partial class Listados_Caja
     {
@@ -62,17 +62,17 @@ namespace Listados_Caja_Ventas_Tpv
         // Listados_Caja.4.cs: start and end dates, date format, store (-1 all), document (-1 all),
         // company filter, connection, currency of the lines, refunds total, collections total and
         // the balance of each document.
-        private DateTime c6adbb3bd3dd44093c167f05a818ddbaa;
-        private DateTime cfe3742387d4d158cc383b00a5d2ce8db;
-        private string cdbf850e1aeafe8536fbc760d99945b4d = "yyyy-MM-dd";
-        private int cbc4b14f7b4acceee9855c173596df533 = -1;
-        private int cb21fd3a952639b29dbc63dae2c1cd709 = -1;
-        private string c8d1ede3f7ae256bcf4f48d643fbae84f = "";
-        private ConexionBD c2d6e5dabdf7328c5b29a691c69f75f72;
-        private string c41c60928262f1950709ab02df6106031 = "";
-        private double cf13e914241d0257c2c28592686941c47;
-        private double c078889b4075bdb91c6df7e9f8aa1628e;
-        private Dictionary<string, double> ca9aedda5e47ba9f18428e2ffd3cf002b = new Dictionary<string, double>();
+        private DateTime fechaDesde;
+        private DateTime fechaHasta;
+        private string formatoFechaConsulta = "yyyy-MM-dd";
+        private int codTienda = -1;
+        private int codDocumento = -1;
+        private string filtroEmpresa = "";
+        private ConexionBD conexionDatos;
+        private string moneda = "";
+        private double totalDevoluciones;
+        private double totalCobros;
+        private Dictionary<string, double> saldoDocumentos = new Dictionary<string, double>();
 
         // Shared by the versions.
         private bool impuestoincluido;
@@ -89,7 +89,7 @@ namespace Listados_Caja_Ventas_Tpv
             ConexionBD informes = new ConexionBD(conexionInformes);
             ConBD = conexionListados = CajaPermanente = informes;
             ObjetBDConMas = conexionOleDb = conexionppal = conexionInformes;
-            ConBDEmp = conexionConsulta = BDConsultas = c2d6e5dabdf7328c5b29a691c69f75f72 = datos;
+            ConBDEmp = conexionConsulta = BDConsultas = conexionDatos = datos;
             Idioma = idioma;
         }
 

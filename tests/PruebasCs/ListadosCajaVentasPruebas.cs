@@ -73,14 +73,14 @@ namespace PruebasCs
             Datos.Grabar(bd, "INSERT INTO cobros (total, nombre, fecha, local, cinterno, tr) VALUES (30, 'Venta 9', ?, 1, 9, 0)", Hoy);
             Datos.Grabar(bd, "INSERT INTO cobros (total, nombre, fecha, local, cinterno, tr) VALUES (20, 'Tarjeta 3', ?, 1, 10, 1)", Hoy);
             Listados_Caja caja = Caja(bd, Datos.Informes());
-            Datos.Poner(caja, "c6adbb3bd3dd44093c167f05a818ddbaa", Hoy, "cfe3742387d4d158cc383b00a5d2ce8db", Hoy.AddDays(1), "impuestoincluido", true);
+            Datos.Poner(caja, "fechaDesde", Hoy, "fechaHasta", Hoy.AddDays(1), "impuestoincluido", true);
 
             Assert.Equal("Devoluciones Ticket 9: -30.00<br>Devoluciones Ticket 9b: -12.00<br>", caja.ObtenerDevoluciones());
-            Assert.Equal(42.0, Datos.Leer(caja, "cf13e914241d0257c2c28592686941c47"));
-            Assert.Equal(new Dictionary<string, double> { { "Venta 9", -30 } }, Datos.Leer(caja, "ca9aedda5e47ba9f18428e2ffd3cf002b"));
+            Assert.Equal(42.0, Datos.Leer(caja, "totalDevoluciones"));
+            Assert.Equal(new Dictionary<string, double> { { "Venta 9", -30 } }, Datos.Leer(caja, "saldoDocumentos"));
             Assert.Equal(0.0, caja.ObtenerEmisionDeVales());
             Assert.Equal(20.0, caja.ObtenerCobrosTRegalo());
-            Assert.Equal(20.0, Datos.Leer(caja, "c078889b4075bdb91c6df7e9f8aa1628e"));
+            Assert.Equal(20.0, Datos.Leer(caja, "totalCobros"));
         }
 
         [Fact]
