@@ -40,9 +40,9 @@ namespace Listados_Caja_Ventas_Tpv
             oleDbDataAdapter.InsertCommand = oleDbCommandBuilder.GetInsertCommand(true);
             oleDbDataAdapter.Fill(dataTable);
             consulta = ClaseEncriptarString.Desencriptar(207694)
-                + Strings.Format(Desde, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Desde, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(1021)
-                + Strings.Format(Hasta, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Hasta, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(7637);
             // An empty store selection leaves the store filter off, so the query covers every
             // store. The same check guards every query below.
@@ -50,7 +50,7 @@ namespace Listados_Caja_Ventas_Tpv
             {
                 consulta = consulta + ClaseEncriptarString.Desencriptar(7640) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(1098);
             }
-            dataTableReader = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(consulta);
+            dataTableReader = conexionDatos.ConsultaBD_DataTableReader(consulta);
             while (dataTableReader.Read())
             {
                 DataRow dataRow = dataTable.NewRow();
@@ -66,15 +66,15 @@ namespace Listados_Caja_Ventas_Tpv
                 dataTable.Rows.Add(dataRow);
             }
             consulta = ClaseEncriptarString.Desencriptar(207958)
-                + Strings.Format(Desde, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Desde, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(1021)
-                + Strings.Format(Hasta, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Hasta, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(7637);
             if (Operators.CompareString(tiendaSel, "", false) != 0)
             {
                 consulta = consulta + ClaseEncriptarString.Desencriptar(7640) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(1098);
             }
-            dataTableReader = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(consulta);
+            dataTableReader = conexionDatos.ConsultaBD_DataTableReader(consulta);
             while (dataTableReader.Read())
             {
                 DataRow dataRow = dataTable.NewRow();
@@ -93,9 +93,9 @@ namespace Listados_Caja_Ventas_Tpv
             if (List_Completo)
             {
                 consulta = ClaseEncriptarString.Desencriptar(208226)
-                    + Strings.Format(Desde, cdbf850e1aeafe8536fbc760d99945b4d)
+                    + Strings.Format(Desde, formatoFechaConsulta)
                     + ClaseEncriptarString.Desencriptar(1021)
-                    + Strings.Format(Hasta, cdbf850e1aeafe8536fbc760d99945b4d)
+                    + Strings.Format(Hasta, formatoFechaConsulta)
                     + ClaseEncriptarString.Desencriptar(208558)
                     + TextoSql(tiendaSel)
                     + ClaseEncriptarString.Desencriptar(1098);
@@ -103,7 +103,7 @@ namespace Listados_Caja_Ventas_Tpv
                 {
                     consulta = consulta + ClaseEncriptarString.Desencriptar(7640) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(1098);
                 }
-                dataTableReader = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(consulta);
+                dataTableReader = conexionDatos.ConsultaBD_DataTableReader(consulta);
                 while (dataTableReader.Read())
                 {
                     DataRow dataRow = dataTable.NewRow();
@@ -123,9 +123,9 @@ namespace Listados_Caja_Ventas_Tpv
             // rows saved.
             oleDbDataAdapter.Update(dataTable);
             consulta = ClaseEncriptarString.Desencriptar(61315)
-                + Strings.Format(Desde, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Desde, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(1021)
-                + Strings.Format(Hasta, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Hasta, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(61709);
             if (Operators.CompareString(tiendaSel, "", false) != 0)
             {
@@ -133,7 +133,7 @@ namespace Listados_Caja_Ventas_Tpv
                 // twice.
                 consulta = consulta + ClaseEncriptarString.Desencriptar(40327) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(16924) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(1098);
             }
-            dataTableReader = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(consulta);
+            dataTableReader = conexionDatos.ConsultaBD_DataTableReader(consulta);
             // Each total takes only the first row returned. No row, or a DBNull value, leaves it
             // at 0.
             if (dataTableReader.Read())
@@ -141,29 +141,29 @@ namespace Listados_Caja_Ventas_Tpv
                 salidas1 = Conversions.ToDouble(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(dataTableReader[ClaseEncriptarString.Desencriptar(61776)])), 0, RuntimeHelpers.GetObjectValue(dataTableReader[ClaseEncriptarString.Desencriptar(61776)])));
             }
             consulta = ClaseEncriptarString.Desencriptar(72104)
-                + Strings.Format(Desde, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Desde, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(1021)
-                + Strings.Format(Hasta, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Hasta, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(7637);
             if (Operators.CompareString(tiendaSel, "", false) != 0)
             {
                 consulta = consulta + ClaseEncriptarString.Desencriptar(72229) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(1098);
             }
-            dataTableReader = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(consulta);
+            dataTableReader = conexionDatos.ConsultaBD_DataTableReader(consulta);
             if (dataTableReader.Read())
             {
                 salidas2 = Conversions.ToDouble(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(dataTableReader[ClaseEncriptarString.Desencriptar(62499)])), 0, RuntimeHelpers.GetObjectValue(dataTableReader[ClaseEncriptarString.Desencriptar(62499)])));
             }
             consulta = ClaseEncriptarString.Desencriptar(94675)
-                + Strings.Format(Desde, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Desde, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(1021)
-                + Strings.Format(Hasta, cdbf850e1aeafe8536fbc760d99945b4d)
+                + Strings.Format(Hasta, formatoFechaConsulta)
                 + ClaseEncriptarString.Desencriptar(1036);
             if (Operators.CompareString(tiendaSel, "", false) != 0)
             {
                 consulta = consulta + ClaseEncriptarString.Desencriptar(94815) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(1098);
             }
-            dataTableReader = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(consulta);
+            dataTableReader = conexionDatos.ConsultaBD_DataTableReader(consulta);
             if (dataTableReader.Read())
             {
                 entradas1 = Conversions.ToDouble(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(dataTableReader[ClaseEncriptarString.Desencriptar(62499)])), 0, RuntimeHelpers.GetObjectValue(dataTableReader[ClaseEncriptarString.Desencriptar(62499)])));
@@ -173,25 +173,25 @@ namespace Listados_Caja_Ventas_Tpv
             if (DateTime.Compare(Desde, Hasta) == 0)
             {
                 consulta = ClaseEncriptarString.Desencriptar(62699)
-                    + Strings.Format(Desde, cdbf850e1aeafe8536fbc760d99945b4d)
+                    + Strings.Format(Desde, formatoFechaConsulta)
                     + ClaseEncriptarString.Desencriptar(7637);
                 if (Operators.CompareString(tiendaSel, "", false) != 0)
                 {
                     consulta = consulta + ClaseEncriptarString.Desencriptar(62826) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(1098);
                 }
-                dataTableReader = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(consulta);
+                dataTableReader = conexionDatos.ConsultaBD_DataTableReader(consulta);
                 if (dataTableReader.Read())
                 {
                     salidas3 = Conversions.ToDouble(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(dataTableReader[ClaseEncriptarString.Desencriptar(62499)])), 0, RuntimeHelpers.GetObjectValue(dataTableReader[ClaseEncriptarString.Desencriptar(62499)])));
                 }
                 consulta = ClaseEncriptarString.Desencriptar(198035)
-                    + Strings.Format(Desde, cdbf850e1aeafe8536fbc760d99945b4d)
+                    + Strings.Format(Desde, formatoFechaConsulta)
                     + ClaseEncriptarString.Desencriptar(7637);
                 if (Operators.CompareString(tiendaSel, "", false) != 0)
                 {
                     consulta = consulta + ClaseEncriptarString.Desencriptar(5648) + TextoSql(tiendaSel) + ClaseEncriptarString.Desencriptar(1098);
                 }
-                dataTableReader = c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader(consulta);
+                dataTableReader = conexionDatos.ConsultaBD_DataTableReader(consulta);
                 if (dataTableReader.Read())
                 {
                     entradas2 = Conversions.ToDouble(dataTableReader[ClaseEncriptarString.Desencriptar(5958)]);
@@ -200,7 +200,7 @@ namespace Listados_Caja_Ventas_Tpv
             double propinas = 0.0;
             // Tips for the same range and store are taken off the balance. The -1 argument is
             // passed as the string "-1".
-            propinas = ClaseFunciones.PropinasPeriodo(c2d6e5dabdf7328c5b29a691c69f75f72, Desde, Hasta, Conversions.ToString(-1), tiendaSel);
+            propinas = ClaseFunciones.PropinasPeriodo(conexionDatos, Desde, Hasta, Conversions.ToString(-1), tiendaSel);
             // Runs before any summary line is inserted, so those lines go into a fresh state.
             bdInformes.GrabacionBD(ClaseEncriptarString.Desencriptar(198120));
             // The cash balance counts only the movements read above. For example, outgoings of 20
@@ -271,31 +271,31 @@ namespace Listados_Caja_Ventas_Tpv
             if (Operators.CompareString(idiomaTrad, ClaseEncriptarString.Desencriptar(31787), false) != 0)
             {
                 bdInformes.GrabacionBD(ClaseEncriptarString.Desencriptar(31808)
-                    + ClaseFunciones.Traducir(c2d6e5dabdf7328c5b29a691c69f75f72, ClaseEncriptarString.Desencriptar(31867))
+                    + ClaseFunciones.Traducir(conexionDatos, ClaseEncriptarString.Desencriptar(31867))
                     + ClaseEncriptarString.Desencriptar(1098));
                 bdInformes.GrabacionBD(ClaseEncriptarString.Desencriptar(31878)
-                    + ClaseFunciones.Traducir(c2d6e5dabdf7328c5b29a691c69f75f72, ClaseEncriptarString.Desencriptar(208634))
+                    + ClaseFunciones.Traducir(conexionDatos, ClaseEncriptarString.Desencriptar(208634))
                     + ClaseEncriptarString.Desencriptar(1098));
                 bdInformes.GrabacionBD(ClaseEncriptarString.Desencriptar(32220)
-                    + ClaseFunciones.Traducir(c2d6e5dabdf7328c5b29a691c69f75f72, ClaseEncriptarString.Desencriptar(32279))
+                    + ClaseFunciones.Traducir(conexionDatos, ClaseEncriptarString.Desencriptar(32279))
                     + ClaseEncriptarString.Desencriptar(1098));
                 bdInformes.GrabacionBD(ClaseEncriptarString.Desencriptar(32370)
-                    + ClaseFunciones.Traducir(c2d6e5dabdf7328c5b29a691c69f75f72, ClaseEncriptarString.Desencriptar(32429))
+                    + ClaseFunciones.Traducir(conexionDatos, ClaseEncriptarString.Desencriptar(32429))
                     + ClaseEncriptarString.Desencriptar(1098));
                 // The translated label and the date are joined with a fixed separator before being
                 // stored.
                 bdInformes.GrabacionBD(ClaseEncriptarString.Desencriptar(126380)
-                    + ClaseFunciones.Traducir(c2d6e5dabdf7328c5b29a691c69f75f72, ClaseEncriptarString.Desencriptar(24761))
+                    + ClaseFunciones.Traducir(conexionDatos, ClaseEncriptarString.Desencriptar(24761))
                     + ClaseEncriptarString.Desencriptar(4295)
                     + Desde.ToShortDateString()
                     + ClaseEncriptarString.Desencriptar(1098));
                 bdInformes.GrabacionBD(ClaseEncriptarString.Desencriptar(126439)
-                    + ClaseFunciones.Traducir(c2d6e5dabdf7328c5b29a691c69f75f72, ClaseEncriptarString.Desencriptar(33530))
+                    + ClaseFunciones.Traducir(conexionDatos, ClaseEncriptarString.Desencriptar(33530))
                     + ClaseEncriptarString.Desencriptar(4295)
                     + Hasta.ToShortDateString()
                     + ClaseEncriptarString.Desencriptar(1098));
                 bdInformes.GrabacionBD(ClaseEncriptarString.Desencriptar(32702)
-                    + ClaseFunciones.Traducir(c2d6e5dabdf7328c5b29a691c69f75f72, ClaseEncriptarString.Desencriptar(208655))
+                    + ClaseFunciones.Traducir(conexionDatos, ClaseEncriptarString.Desencriptar(208655))
                     + ClaseEncriptarString.Desencriptar(1098));
             }
         }

@@ -5,19 +5,19 @@ namespace Listados_Caja_Ventas_Tpv
 {
     /// <summary>
     /// The state of the sales listings: the reports' data file (bdInformes, conexionInformes),
-    /// the sales data (bdVentas, c2d6e5da…), the period, the store and the header texts.
+    /// the sales data (bdVentas, conexionDatos), the period, the store and the header texts.
     /// </summary>
     public partial class Listados_Ventas
     {
         private ConexionBD bdInformes;
         private OleDbConnection conexionInformes;
         private ConexionBD bdVentas;
-        private ConexionBD c2d6e5dabdf7328c5b29a691c69f75f72;
+        private ConexionBD conexionDatos;
         private DateTime Desde;
         private DateTime Hasta;
         // Access date literals (#…#) take the month first.
         private string formatoFecha = "MM/dd/yyyy";
-        private string cdbf850e1aeafe8536fbc760d99945b4d = "MM/dd/yyyy";
+        private string formatoFechaConsulta = "MM/dd/yyyy";
         private string tiendaSel = "";
         private bool List_Completo;
         private bool migracion;

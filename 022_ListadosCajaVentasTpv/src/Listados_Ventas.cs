@@ -32,7 +32,7 @@ namespace Listados_Caja_Ventas_Tpv
             // shared-sales pass that also receives -1.
             if (this.codEmpleado == -1)
             {
-                System.Data.DataTableReader tabla = this.c2d6e5dabdf7328c5b29a691c69f75f72.ConsultaBD_DataTableReader("Select Emp_Id, Emp_Nombre from Empleados");
+                System.Data.DataTableReader tabla = this.conexionDatos.ConsultaBD_DataTableReader("Select Emp_Id, Emp_Nombre from Empleados");
                 while (tabla.Read()) { if (this.totalizado) { this.CrearListadoVentasxEmpleadoIndividualTotalizado(this.Desde, this.Hasta, this.List_Completo, this.tiendaSel, Convert.ToInt64(tabla["emp_Id"]), Convert.ToString(tabla["Emp_Nombre"])); } else { this.CrearListadoVentasxEmpleadoIndividualDetallado(this.Desde, this.Hasta, this.List_Completo, this.tiendaSel, Convert.ToInt64(tabla["emp_Id"]), Convert.ToString(tabla["Emp_Nombre"])); } };
 
                 // Runs once after the loop, not once per employee, so shared sales are produced a
@@ -60,22 +60,22 @@ namespace Listados_Caja_Ventas_Tpv
             // _NONE means no language is set; then no caption parameters are written.
             if (this.idiomaTrad != "_NONE")
             {
-                int filasTituloElementos = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloElementos', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_Empleados_Por_Fechas")) + "')");
+                int filasTituloElementos = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloElementos', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_Empleados_Por_Fechas")) + "')");
                 // The period captions append the translated label, a colon and the date, so each
                 // row holds a complete heading such as "Period: 01/03/2024".
-                int filasTituloPeriodo = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloPeriodo', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_Periodo")) + ": " + this.Desde.ToShortDateString() + "')");
-                int filasTituloPeriodoHasta = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloPeriodoHasta', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_A311518764")) + ": " + this.Hasta.ToShortDateString() + "')");
-                int filasTituloEmp = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloEmp', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_BB91FABB8587")) + "')");
-                bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloCodCli', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_EmpleadosCaja2067751320")) + "')");
-                int filasTituloNomCli = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloNomCli', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_D841E4E92267")) + "')");
-                int filasTituloCaja = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloCaja', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_A_Caja1333867870")) + "')");
-                int filasTituloTienda = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloTienda', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_E515A8529510")) + "')");
-                bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoGnt', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_AAD6123941622")) + "')");
-                int filasCampoPvp = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoPvp', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_3163A015404")) + "')");
-                int filasCampoTotal = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoTotal', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_Total559325309")) + "')");
-                bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoUdsVentas', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_UdsVenta276612742")) + "')");
-                int filasCampoPvpTotalVenta = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoPvpTotalVenta', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_E48FF8326847")) + "')");
-                bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoPvpTotalDevolucion', '" + EscaparComillas(Traducir.LeerTraduccion(this.c2d6e5dabdf7328c5b29a691c69f75f72, "Traducciones_Bdd_Cajas_TPV_C964BA026670")) + "')");
+                int filasTituloPeriodo = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloPeriodo', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_Periodo")) + ": " + this.Desde.ToShortDateString() + "')");
+                int filasTituloPeriodoHasta = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloPeriodoHasta', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_A311518764")) + ": " + this.Hasta.ToShortDateString() + "')");
+                int filasTituloEmp = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloEmp', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_BB91FABB8587")) + "')");
+                bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloCodCli', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_EmpleadosCaja2067751320")) + "')");
+                int filasTituloNomCli = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloNomCli', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_D841E4E92267")) + "')");
+                int filasTituloCaja = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloCaja', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_A_Caja1333867870")) + "')");
+                int filasTituloTienda = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('tituloTienda', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_E515A8529510")) + "')");
+                bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoGnt', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_AAD6123941622")) + "')");
+                int filasCampoPvp = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoPvp', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_3163A015404")) + "')");
+                int filasCampoTotal = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoTotal', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_Total559325309")) + "')");
+                bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoUdsVentas', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_UdsVenta276612742")) + "')");
+                int filasCampoPvpTotalVenta = bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoPvpTotalVenta', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_E48FF8326847")) + "')");
+                bdInformes.GrabacionBD("insert into Listados_Comunes_Parametros(nombre, valor)  Values('campoPvpTotalDevolucion', '" + EscaparComillas(Traducir.LeerTraduccion(this.conexionDatos, "Traducciones_Bdd_Cajas_TPV_C964BA026670")) + "')");
 
             }
         }
