@@ -72,7 +72,7 @@ namespace Listados_Caja_Ventas_Tpv {
             DataTableReader f;
             double otrosD = 0;
             sSql = "SELECT SUM(total) AS total FROM cobros WHERE left(nombre,4)='VALE' AND fecha>='" + Strings.Format(fechaDesde, formatoFechaConsulta) + "' AND fecha<='" + Strings.Format(fechaHasta, formatoFechaConsulta) + "'";
-            sSql = Convert.ToString(sSql + Interaction.IIf(codTienda > -1, " AND local=" + Convert.ToString(codTienda) + "", ""));
+            sSql = sSql + Interaction.IIf(codTienda > -1, " AND local=" + Convert.ToString(codTienda) + "", "");
             if (codDocumento > -1) {
                 sSql = sSql + " and cinterno=" + Convert.ToString(codDocumento) + " and local=" + Convert.ToString(codTienda) + "";
             }
@@ -90,7 +90,7 @@ namespace Listados_Caja_Ventas_Tpv {
             string sSql = "";
             DataTableReader f;
             string s = "";
-            sSql = Convert.ToString("SELECT SUM(total) AS total FROM cobros_sin_vale WHERE fecha>='" + Strings.Format(fechaDesde, formatoFechaConsulta) + "' AND fecha<='" + Strings.Format(fechaHasta, formatoFechaConsulta) + "'" + Interaction.IIf(codTienda > -1, " AND local=" + Convert.ToString(codTienda) + "", ""));
+            sSql = "SELECT SUM(total) AS total FROM cobros_sin_vale WHERE fecha>='" + Strings.Format(fechaDesde, formatoFechaConsulta) + "' AND fecha<='" + Strings.Format(fechaHasta, formatoFechaConsulta) + "'" + Interaction.IIf(codTienda > -1, " AND local=" + Convert.ToString(codTienda) + "", "");
 
             if (filtroEmpresa != "")
                 sSql = sSql + " and db2tmyiva.ei12bpemp='" + filtroEmpresa.Replace("'", "''") + "'";
@@ -137,7 +137,7 @@ namespace Listados_Caja_Ventas_Tpv {
             DataTableReader f;
             string s = "";
             double cobrosTR = 0;
-            sSql = Convert.ToString("SELECT SUM(total) AS total FROM cobros WHERE tr=1 AND fecha>='" + Strings.Format(fechaDesde, formatoFechaConsulta) + "' AND fecha<='" + Strings.Format(fechaHasta, formatoFechaConsulta) + "'" + Interaction.IIf(codTienda > -1, " AND local=" + Convert.ToString(codTienda) + "", ""));
+            sSql = "SELECT SUM(total) AS total FROM cobros WHERE tr=1 AND fecha>='" + Strings.Format(fechaDesde, formatoFechaConsulta) + "' AND fecha<='" + Strings.Format(fechaHasta, formatoFechaConsulta) + "'" + Interaction.IIf(codTienda > -1, " AND local=" + Convert.ToString(codTienda) + "", "");
 
             if (filtroEmpresa != "")
                 sSql = sSql + " and db2tmyiva.ei12bpemp='" + filtroEmpresa.Replace("'", "''") + "'";
@@ -159,7 +159,7 @@ namespace Listados_Caja_Ventas_Tpv {
             string sSql = "";
             DataTableReader rs;
             string s = "";
-            sSql = Convert.ToString("SELECT cobros_deudas.* FROM cobros_deudas INNER JOIN cobros on cobros_deudas.numventa=cobros.cinterno WHERE cobros_deudas.fecha>='" + Strings.Format(fechaDesde, formatoFechaConsulta) + "' AND cobros_deudas.fecha<='" + Strings.Format(fechaHasta, formatoFechaConsulta) + "'" + Interaction.IIf(codTienda > -1, " AND cobros_deudas.local=" + Convert.ToString(codTienda) + "", ""));
+            sSql = "SELECT cobros_deudas.* FROM cobros_deudas INNER JOIN cobros on cobros_deudas.numventa=cobros.cinterno WHERE cobros_deudas.fecha>='" + Strings.Format(fechaDesde, formatoFechaConsulta) + "' AND cobros_deudas.fecha<='" + Strings.Format(fechaHasta, formatoFechaConsulta) + "'" + Interaction.IIf(codTienda > -1, " AND cobros_deudas.local=" + Convert.ToString(codTienda) + "", "");
             if (codDocumento > -1)
                 sSql = sSql + " and cobros_deudas.cinterno=" + Convert.ToString(codDocumento) + " and cobros_deudas.local=" + Convert.ToString(codTienda) + "";
             if (filtroEmpresa != "")

@@ -28,7 +28,7 @@ namespace Listados_Caja_Ventas_Tpv
                 string Mot = "";
                 if (!Information.IsDBNull(DR_Ventas["Motivo"]))
                     Mot = Conversions.ToString(Operators.ConcatenateObject("Se Entrega Vale por Expediente ", DR_Ventas["Motivo"]));
-                string NomTrabIniline = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(DR_Ventas["NomTrab"], (object)" "), DR_Ventas["ApeTrab"]));
+                string NomTrabIniline = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(DR_Ventas["NomTrab"], " "), DR_Ventas["ApeTrab"]));
                 if (Strings.Trim(NomTrabIniline) == "")
                     NomTrabIniline = "---";
                 ConBD.GrabacionBD("INSERT INTO Listad_EmisionValesDesc ( IdFicTemporada, FecCac, NomApeTrab, NumTarj, CantVale, ValeCobrado, VendRea, VendPar, ValEmi, ValCanj, ValRest, ValImpDet, ValEnvDevol, ValFalDevol, Motivo ) values ('" + TextoSQL(DR_Ventas["IdtiketTemporada"]) + "','" + TextoSQL(DR_Ventas["FecCac"]) + "','" + TextoSQL(NomTrabIniline) + "','" + TextoSQL(DR_Ventas["NumTarj"]) + "','" + TextoSQL(DR_Ventas["CantVale"]) + "','" + TextoSQL(DR_Ventas["ValeCobrado"]) + "','" + TextoSQL(DR_Ventas["VendRea"]) + "','" + TextoSQL(DR_Ventas["VendPar"]) + "','" + TextoSQL(DR_Ventas["ValEmi"]) + "','" + TextoSQL(DR_Ventas["ValCanj"]) + "','" + TextoSQL(DR_Ventas["ValRest"]) + "','" + TextoSQL(DR_Ventas["ValImpDet"]) + "','" + TextoSQL(DR_Ventas["ValEnvDevol"]) + "','" + TextoSQL(DR_Ventas["ValFalDevol"]) + "','" + TextoSQL(Mot) + "')");
@@ -53,7 +53,7 @@ namespace Listados_Caja_Ventas_Tpv
                 int IdTRegalo = Conversions.ToInteger(DR_Ventas["IdTarjReg"]);
                 double importeRecup = Conversions.ToDouble(DR_Ventas["importeRecup"]);
 
-                int CR = ConBD.GrabacionBD(Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject((object)("INSERT INTO Listad_EmisionValesDesc ( Motivo,OrigenDestino ) VALUES('" + Conversions.ToString(IdTRegalo) + "**" + Conversions.ToString(importeRecup) + "','"), (object)TextoSQL(DR_Ventas["Motivo"])), (object)"')")));
+                int CR = ConBD.GrabacionBD(Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject("INSERT INTO Listad_EmisionValesDesc ( Motivo,OrigenDestino ) VALUES('" + Conversions.ToString(IdTRegalo) + "**" + Conversions.ToString(importeRecup) + "','", TextoSQL(DR_Ventas["Motivo"])), "')")));
             }
             SQL_HCD = "SELECT DISTINCT IdTarjReg,ImporteEntr,GastGestion,ValorTotalEntr,FechaEmision,Codigo,Motivo,"
                       + "Nombre,Apelidos,NumTarjeta,Estado,importeRecup from TARJETA_REGALO where FechaEmision >= " + "#" + Strings.Format(FInicio, FormatFecha) + "# AND"
@@ -112,32 +112,32 @@ namespace Listados_Caja_Ventas_Tpv
 
                     bool abo = Conversions.ToBoolean(DR_Ventas["Abonado"]);
                     double iva = Math.Abs(Conversions.ToDouble(DR_Cabecera["TipoIva"]));
-                    double ImporteNeto = Conversions.ToDouble(Interaction.IIf(abo, (object)DR_Cabecera["IMPORTE"],
+                    double ImporteNeto = Conversions.ToDouble(Interaction.IIf(abo, DR_Cabecera["IMPORTE"],
                                                                                      Operators.AddObject(DR_Cabecera["IMPORTE"], iva)));
-                    Rw["NUMSERIE"] = (object)DR_Ventas["NumSerie"];
-                    Rw["NUMFACTURA"] = (object)DR_Ventas["IDTIKET_2"];
-                    Rw["NOMFPAGO"] = (object)DR_Ventas["Abonado"];
-                    Rw["IMPORTE"] = (object)DR_Ventas["DESCRIPCIO"];
-                    Rw["CODARTICULO"] = (object)Manipular.FormatoMoneda(ConBDEmp, Conversions.ToLong(DR_Ventas["CODARTICULO"]));
-                    Rw["IMPORTELIQUIDO"] = (object)Strings.Mid(Conversions.ToString(DR_Cabecera["OBSERVACIONES"]), 1, 120);
-                    Rw["IMPORTERECAMBIO"] = (object)Interaction.IIf(abo, Operators.SubtractObject(DR_Cabecera["IMPORTE"], (object)iva),
+                    Rw["NUMSERIE"] = DR_Ventas["NumSerie"];
+                    Rw["NUMFACTURA"] = DR_Ventas["IDTIKET_2"];
+                    Rw["NOMFPAGO"] = DR_Ventas["Abonado"];
+                    Rw["IMPORTE"] = DR_Ventas["DESCRIPCIO"];
+                    Rw["CODARTICULO"] = Manipular.FormatoMoneda(ConBDEmp, Conversions.ToLong(DR_Ventas["CODARTICULO"]));
+                    Rw["IMPORTELIQUIDO"] = Strings.Mid(Conversions.ToString(DR_Cabecera["OBSERVACIONES"]), 1, 120);
+                    Rw["IMPORTERECAMBIO"] = Interaction.IIf(abo, Operators.SubtractObject(DR_Cabecera["IMPORTE"], iva),
                                                                          DR_Cabecera["IMPORTE"]);
-                    Rw["CajaLinea"] = (object)iva;
-                    Rw["ImporteEnt"] = (object)ImporteNeto;
-                    Rw["TArticulo"] = (object)DR_Cabecera["NumAbono"];
+                    Rw["CajaLinea"] = iva;
+                    Rw["ImporteEnt"] = ImporteNeto;
+                    Rw["TArticulo"] = DR_Cabecera["NumAbono"];
                     TABLA.Rows.Add(Rw);
                     object TipoFactura = DR_Cabecera["TIPOFACTURA"];
-                    bool DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, (object)"B", false);
+                    bool DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, "B", false);
                     if (DisableOption)
                         TForfeitSinCargo += ImporteNeto;
                     else
                     {
-                        DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, (object)"A", false);
+                        DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, "A", false);
                         if (DisableOption)
                             TForfeitConCargo += ImporteNeto;
                         else
                         {
-                            DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, (object)"E", false);
+                            DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, "E", false);
                             if (DisableOption)
                                 TEliminados += ImporteNeto;
                         }
@@ -159,7 +159,7 @@ namespace Listados_Caja_Ventas_Tpv
 
             DR_Ventas = ConBDEmp.ConsultaBD_DataTableReader(SQL_HCD);
             if (DR_Ventas.Read())
-                NDevoluciones = Conversions.ToLong(Interaction.IIf(Information.IsDBNull(DR_Ventas["TotalDev"]), (object)0,
+                NDevoluciones = Conversions.ToLong(Interaction.IIf(Information.IsDBNull(DR_Ventas["TotalDev"]), 0,
                                                                     DR_Ventas["TotalDev"]));
 
             SQL_HCD = "INSERT INTO Listad_EmisionValesDesc (Motivo,OrigenDestino,ValEmi,ValCanj,FecCac,NumTarj,CantVale,"
@@ -179,12 +179,12 @@ namespace Listados_Caja_Ventas_Tpv
         {
             string DesFpago = "";
 
-            if (Conversions.ToBoolean(Operators.ConditionalCompareObjectGreater(numAbono, (object)-1, false)))
+            if (Conversions.ToBoolean(Operators.ConditionalCompareObjectGreater(numAbono, -1, false)))
             {
-                string SQL_HCD = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject("SELECT * FROM FPAGO WHERE N_ABONO=", numAbono), (object)" AND FPAGO.FPAGO Is Not Null"), (object)" ORDER BY FECHA DESC"));
+                string SQL_HCD = Conversions.ToString(Operators.ConcatenateObject(Operators.ConcatenateObject(Operators.ConcatenateObject("SELECT * FROM FPAGO WHERE N_ABONO=", numAbono), " AND FPAGO.FPAGO Is Not Null"), " ORDER BY FECHA DESC"));
                 DataTableReader DR_FPago = ConBDEmp.ConsultaBD_DataTableReader(SQL_HCD);
                 if (DR_FPago.Read())
-                    DesFpago = Conversions.ToString(Interaction.IIf(Information.IsDBNull(DR_FPago["FPago"]), (object)"", Operators.ConcatenateObject((object)",", DR_FPago["FPago"])));
+                    DesFpago = Conversions.ToString(Interaction.IIf(Information.IsDBNull(DR_FPago["FPago"]), "", Operators.ConcatenateObject(",", DR_FPago["FPago"])));
             }
 
             return DesFpago;
