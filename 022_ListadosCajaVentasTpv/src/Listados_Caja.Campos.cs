@@ -28,7 +28,7 @@ namespace Listados_Caja_Ventas_Tpv
         private string ObjetEmpGral = "";
         private bool vsnVis;
 
-        // Listados_Caja.2.cs
+        // Listados_Caja.CajaPorEmpleados.cs
         private ConexionBD conexionListados;
         private ConexionBD conexionConsulta;
         private OleDbConnection conexionOleDb;
@@ -43,7 +43,7 @@ namespace Listados_Caja_Ventas_Tpv
         private string nombreCliente = "";
         private string tipoCierre = "";
 
-        // Listados_Caja.3.cs
+        // Listados_Caja.FormatoTicket.cs
         private ConexionBD CajaPermanente;
         private ConexionBD BDConsultas;
         private OleDbConnection conexionppal;
@@ -59,7 +59,7 @@ namespace Listados_Caja_Ventas_Tpv
         private bool ChkVarios;
         private string Idioma = "";
 
-        // Listados_Caja.4.cs: start and end dates, date format, store (-1 all), document (-1 all),
+        // Listados_Caja.Arqueo.cs: start and end dates, date format, store (-1 all), document (-1 all),
         // company filter, connection, currency of the lines, refunds total, collections total and
         // the balance of each document.
         private DateTime fechaDesde;
