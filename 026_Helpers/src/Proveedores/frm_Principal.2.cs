@@ -15,47 +15,36 @@ namespace Proveedores
 	{
 		private void LoadNextCode()
 		{
-			string text = "SELECT MIN(Codigo) as CiN FROM Clientes";
-			string commandText = text;
+			string commandText = "SELECT MIN(Codigo) as CiN FROM Clientes";
 			DataTableReader dataTableReader = database.ConsultaBD_DataTableReader(commandText);
-			DataTableReader dataTableReader2 = dataTableReader;
-			if (dataTableReader2.Read())
+			if (dataTableReader.Read())
 			{
-				frm_Principal frm_Principal2 = this;
-				DataTableReader dataTableReader3 = dataTableReader2;
 				checked
 				{
-					frm_Principal2.nextNumber = long.Parse(RuntimeHelpers.GetObjectValue(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(dataTableReader3["CiN"])), 1, RuntimeHelpers.GetObjectValue(dataTableReader2["CiN"]))).ToString()) + 1L;
+					nextNumber = long.Parse(RuntimeHelpers.GetObjectValue(Interaction.IIf(Information.IsDBNull(RuntimeHelpers.GetObjectValue(dataTableReader["CiN"])), 1, RuntimeHelpers.GetObjectValue(dataTableReader["CiN"]))).ToString()) + 1L;
 				}
 			}
 			else
 			{
 				nextNumber = 1L;
 			}
-			string commandText2 = "SELECT MAX(Codigo) as CiN FROM Clientes";
-			commandText = commandText2;
+			commandText = "SELECT MAX(Codigo) as CiN FROM Clientes";
 			if (Strings.LCase(connection.ConnectionString).Contains("mdb") || Strings.LCase(connection.ConnectionString).Contains("accdb"))
 			{
 				commandText = "SELECT IIF(MAX(Codigo) IS NULL, 0, MAX(Codigo)) as CiN FROM clientes";
 			}
-			DataTableReader dataTableReader4 = database.ConsultaBD_DataTableReader(commandText);
-			dataTableReader2 = dataTableReader4;
-			bool num = dataTableReader2.Read();
-			if (num)
+			dataTableReader = database.ConsultaBD_DataTableReader(commandText);
+			if (dataTableReader.Read())
 			{
-				DataTableReader dataTableReader5 = dataTableReader2;
-				if (!Versioned.IsNumeric(RuntimeHelpers.GetObjectValue(dataTableReader5["CiN"])))
+				if (!Versioned.IsNumeric(RuntimeHelpers.GetObjectValue(dataTableReader["CiN"])))
 				{
 					txtcodigo.Text = "";
 				}
 				else
 				{
-					TextBox reference = txtcodigo;
-					DataTableReader dataTableReader6 = dataTableReader2;
-					object obj = RuntimeHelpers.GetObjectValue(dataTableReader6["CiN"]);
 					checked
 					{
-						reference.Text = Conversions.ToString(Operators.AddObject(RuntimeHelpers.GetObjectValue(obj), 1));
+						txtcodigo.Text = Conversions.ToString(Operators.AddObject(RuntimeHelpers.GetObjectValue(dataTableReader["CiN"]), 1));
 					}
 				}
 			}
@@ -63,31 +52,26 @@ namespace Proveedores
 			{
 				txtcodigo.Text = "No existe";
 			}
-			TextBox textBox = txtcodigo;
-			if (textBox.Text == "")
+			if (txtcodigo.Text == "")
 			{
 				txtcodigo.Text = "No existe";
 			}
-			TextBox textBox2 = txtcodigo;
-			long num2 = QueryCodeValue(textBox2.Text);
-			long num3 = num2;
-			if (num3 <= 0L)
+			long codeValue = QueryCodeValue(txtcodigo.Text);
+			if (codeValue <= 0L)
 			{
 				return;
 			}
-			txtcodigo.Text = Conversions.ToString(num2);
-			TextBox textBox3 = txtcodigo;
-			int num4 = ((QueryCodeValue(textBox3.Text) > 40) ? 1 : 0);
+			txtcodigo.Text = Conversions.ToString(codeValue);
 			checked
 			{
-				if (num4 != 0)
+				if (QueryCodeValue(txtcodigo.Text) > 40)
 				{
-					long num5 = num2 + 1;
-					txtcodigo.Text = Conversions.ToString(num5);
+					long nextCode = codeValue + 1;
+					txtcodigo.Text = Conversions.ToString(nextCode);
 					while (QueryCodeValue(txtcodigo.Text) > 40)
 					{
-						num5++;
-						txtcodigo.Text = Conversions.ToString(num5);
+						nextCode++;
+						txtcodigo.Text = Conversions.ToString(nextCode);
 					}
 				}
 			}
@@ -101,17 +85,16 @@ namespace Proveedores
 			array[0] = "SELECT Count(*) as Contar FROM clientes WHERE ";
 			array[1] = codeValue;
 			array[2] = " >= ";
-			long num = nextNumber;
-			array[3] = Conversions.ToString(num);
+			array[3] = Conversions.ToString(nextNumber);
 			array[4] = " AND ";
 			DataTableReader dataTableReader = database.ConsultaBD_DataTableReader(string.Concat(array));
-			long num2 = 0L;
+			long count = 0L;
 			if (dataTableReader.Read())
 			{
-				num2 = Conversions.ToLong(dataTableReader["Contar"]);
+				count = Conversions.ToLong(dataTableReader["Contar"]);
 			}
 			dataTableReader.Close();
-			return num2;
+			return count;
 		}
 
 		private void ClearFields()
@@ -225,11 +208,10 @@ namespace Proveedores
 
 		private void OnSaveClicked(object sender, EventArgs e)
 		{
-			long num = QueryCodeValue(txtcodigo.Text);
-			string text = currentMode;
-			if (Operators.CompareString(text, "0", TextCompare: false) == 0)
+			long codeValue = QueryCodeValue(txtcodigo.Text);
+			if (Operators.CompareString(currentMode, "0", TextCompare: false) == 0)
 			{
-				if (num == 0L)
+				if (codeValue == 0L)
 				{
 					if (guardar_datos())
 					{
@@ -239,13 +221,13 @@ namespace Proveedores
 				}
 				else
 				{
-					Interaction.MsgBox(string.Concat("El código es el nº ", FormatCode(Conversion.Str(num))), MsgBoxStyle.Critical, "BuscaClientes");
+					Interaction.MsgBox(string.Concat("El código es el nº ", FormatCode(Conversion.Str(codeValue))), MsgBoxStyle.Critical, "BuscaClientes");
 				}
 				return;
 			}
-			if (Operators.CompareString(text, "Nuevo", TextCompare: false) == 0)
+			if (Operators.CompareString(currentMode, "Nuevo", TextCompare: false) == 0)
 			{
-				if (num == 0L)
+				if (codeValue == 0L)
 				{
 					if (guardar_datos())
 					{
@@ -254,11 +236,11 @@ namespace Proveedores
 				}
 				else
 				{
-					Interaction.MsgBox(string.Concat("El código es el nº ", FormatCode(Conversion.Str(num))), MsgBoxStyle.Critical, "BuscaClientes");
+					Interaction.MsgBox(string.Concat("El código es el nº ", FormatCode(Conversion.Str(codeValue))), MsgBoxStyle.Critical, "BuscaClientes");
 				}
 				return;
 			}
-			if (Operators.CompareString(text, "Modificar", TextCompare: false) == 0)
+			if (Operators.CompareString(currentMode, "Modificar", TextCompare: false) == 0)
 			{
 				ApplyChanges();
 				ResetViewState();
