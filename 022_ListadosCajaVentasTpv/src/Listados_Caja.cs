@@ -127,18 +127,15 @@ namespace Listados_Caja_Ventas_Tpv
                     Rw["TArticulo"] = DR_Cabecera["NumAbono"];
                     TABLA.Rows.Add(Rw);
                     object TipoFactura = DR_Cabecera["TIPOFACTURA"];
-                    bool DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, "B", false);
-                    if (DisableOption)
+                    if (Operators.ConditionalCompareObjectEqual(TipoFactura, "B", false))
                         TForfeitSinCargo += ImporteNeto;
                     else
                     {
-                        DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, "A", false);
-                        if (DisableOption)
+                        if (Operators.ConditionalCompareObjectEqual(TipoFactura, "A", false))
                             TForfeitConCargo += ImporteNeto;
                         else
                         {
-                            DisableOption = Operators.ConditionalCompareObjectEqual(TipoFactura, "E", false);
-                            if (DisableOption)
+                            if (Operators.ConditionalCompareObjectEqual(TipoFactura, "E", false))
                                 TEliminados += ImporteNeto;
                         }
                     }
