@@ -11,7 +11,7 @@ namespace Listados_Caja_Ventas_Tpv {
             string sSql = "";
             DataTableReader f;
             string s = "";
-            double fporcentaje = 0, fcuota = 0;
+            double ftotal = 0, fcuota = 0;
             // Both date bounds are inclusive and formatted with the same pattern, so the pattern
             // must match how fecha is stored for the string comparison to order correctly.
             sSql = "SELECT * FROM devoluciones WHERE fecha>='" + Strings.Format(fechaDesde, formatoFechaConsulta) + "' AND fecha<='" + Strings.Format(fechaHasta, formatoFechaConsulta) + "'";
@@ -37,11 +37,11 @@ namespace Listados_Caja_Ventas_Tpv {
                     s = s + TextoDetalle(Convert.ToString(f["nombre"]), "Devoluciones", -Convert.ToDouble(f["total"]), moneda, false) + "<br>";
                     totalDevoluciones += Convert.ToDouble(f["total"]);
                 } else {
-                    fporcentaje = Convert.ToDouble(f["total"]);
+                    ftotal = Convert.ToDouble(f["total"]);
                     // Without included tax the line shows iva minus total; for total 100 and iva
                     // 21 that is -79, and the same -79 goes into the running total and, on a
                     // repeated key, into the per-document balance.
-                    fcuota = -fporcentaje + Convert.ToDouble(f["iva"]);
+                    fcuota = -ftotal + Convert.ToDouble(f["iva"]);
                     s = s + TextoDetalle(Convert.ToString(f["nombre"]), "Devoluciones", fcuota, moneda, false) + "<br>";
                     totalDevoluciones += fcuota;
                 }
