@@ -159,11 +159,11 @@ Public Module Inicio
 
     ''' <summary>018's price-list window reads the program's state from its class A, which the start sets first; a new tariff has code 0.</summary>
     Private Function AbrirAltaTarifa(cn As OleDbConnection, disco As String, proc As String, tamaño As Redimensionar, idioma As String) As Form
-        ListasPrecios.A.ce8c856690701f64832462bbc5287cfcc.c16ddb025bab8dd7bed06e7bc6ff5b905 = cn
-        ListasPrecios.A.ce8c856690701f64832462bbc5287cfcc.c15b4880dfa85a9a37665ac210beea30f = disco
-        ListasPrecios.A.ce8c856690701f64832462bbc5287cfcc.c11f2a664e08cfb0fc71385b86c2bdddf = proc
-        ListasPrecios.A.ce8c856690701f64832462bbc5287cfcc.c010df4054a3440f976116b4e82a67aac = tamaño
-        ListasPrecios.A.ce8c856690701f64832462bbc5287cfcc.c1f0f05b2cad43004687908cb6a642499 = idioma
+        ListasPrecios.A.Estado.conexion = cn
+        ListasPrecios.A.Estado.disco = disco
+        ListasPrecios.A.Estado.proc = proc
+        ListasPrecios.A.Estado.tamaño = tamaño
+        ListasPrecios.A.Estado.idiomaTrad = idioma
         Return New ListasPrecios.frmAltaTarifa(0)
     End Function
 

@@ -6,15 +6,15 @@ namespace ListasPrecios
 {
     public static class A
     {
-        public static class ce8c856690701f64832462bbc5287cfcc
+        public static class Estado
         {
-            public static global::System.Data.OleDb.OleDbConnection c16ddb025bab8dd7bed06e7bc6ff5b905;
-            public static string c15b4880dfa85a9a37665ac210beea30f;
-            public static string c11f2a664e08cfb0fc71385b86c2bdddf;
-            public static global::Utilidades.Redimensionar c010df4054a3440f976116b4e82a67aac;
-            public static string c1f0f05b2cad43004687908cb6a642499;
-            public static global::Utilidades.Colorear cd2965f9587991264464a2c52eaa7cb7d;
-            public static global::Utilidades.Idiomas c6c18eb4ed9f9fd842a667463ed4d3d1a;
+            public static global::System.Data.OleDb.OleDbConnection conexion;
+            public static string disco;
+            public static string proc;
+            public static global::Utilidades.Redimensionar tamaño;
+            public static string idiomaTrad;
+            public static global::Utilidades.Colorear colorear;
+            public static global::Utilidades.Idiomas idiomas;
         }
 
         /// <summary>Hidden strings: none can be read here.</summary>

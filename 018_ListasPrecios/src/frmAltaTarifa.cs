@@ -6,14 +6,14 @@ namespace ListasPrecios
     /// </summary>
     public partial class frmAltaTarifa
     {
-        private global::System.Windows.Forms.BindingSource ce90ad0f70b12ffa56399db3a0f94afa1;
-        private long c7e4c7750496193cf52a805a2a6af2228;
-        private double c33a8c433d046ab22a25aa443f4f16d31;
-        private double c50e2dff3001f4176618c83ff9f5cab25;
+        private global::System.Windows.Forms.BindingSource bindingSource;
+        private long codTarifa;
+        private double anchoForm;
+        private double altoForm;
         internal global::System.Windows.Forms.Panel frHijo;
         internal global::System.Windows.Forms.Panel frProductos;
 
-        private void c98ace8eb0e838e49a68d3f51af55b426()
+        private void InitializeComponent()
         {
             this.frHijo = new global::System.Windows.Forms.Panel();
             this.frProductos = new global::System.Windows.Forms.Panel();
@@ -31,11 +31,11 @@ namespace ListasPrecios
             this.ResumeLayout(false);
         }
 
-        private void c3794c7ed0ffbb96a6be1cfd3e68cbc75(object sender, global::System.EventArgs e)
+        private void frmAltaTarifa_Load(object sender, global::System.EventArgs e)
         {
         }
 
-        private void ce9b4c8617f2c6ba3dead9f9f1285d6bc(object sender, global::System.EventArgs e)
+        private void frmAltaTarifa_Shown(object sender, global::System.EventArgs e)
         {
         }
     }
