@@ -20,7 +20,7 @@ namespace Productos
     /// </summary>
     public partial class frm_ProductoLibro
     {
-        private static frm_ProductoLibro c4c920c32a0a4236fcca610ec869a74c3;
+        private static frm_ProductoLibro instancia;
 
         private Button c1bf34aff310d5bc4bfe89de1172ec1a1, c61902c3be6a6779c658129e7c31962be, caf447fbd58a3ae3c31c303610d616f55, cc80e0b35e1fbfb2ab46080797d02f086, c59c0b39f4adcb2d737a40182ee9d5a7e, c1480852b110aa8ae644f85b42325ff06;
         private Label c33a475ca627226d564f598739c2e3437, c54a05cf72b493e9ef43ad62a47f0b9b0, c83d57569544e0c7bfcafbaa678ad0f67, cacc39e474ed1a3d03f214a09828c9e68, cb72e2b61341128367edf48bc83a9f0d9,
@@ -29,12 +29,12 @@ namespace Productos
         private TextBox c433f1ceefbe8799e038025437d3a3ffc, c040f3c3a7c3a93edf7bf4718f2c81835, c221bc7cfb17ea3db041c92f3172b0e9c, caa3e71dbb581aa8e6bda7d2526c0d1a7, c64fb0d041ae3e3e0ee439928de9818bd;
         private PanelTactil.ObjetoPanel c3221c82dffbbc09b6fdc13daccc7c10e, cb25e15a42f9118c719ea59d2ee2f9543, cc2cacdbfd423e84b59e5de1f040b2f52, cea2caef6084ed923215331ff750c0c45, cb9cad29592e6738eca300b2b99ced444, c7b9f2b5f39cd844a632ec21a33636a0c;
 
-        private OleDbConnection c16ddb025bab8dd7bed06e7bc6ff5b905;
-        private string c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, c43eaf6be8e833062c6cc0ac74d442551, c1f0f05b2cad43004687908cb6a642499;
-        private Redimensionar c010df4054a3440f976116b4e82a67aac;
+        private OleDbConnection conexion;
+        private string disco, proc, nombreBD, idiomaTrad;
+        private Redimensionar tamaño;
         private ConexionBD c8c325b12392febcfa2a4701dd2b933cf;
         private Utilidades1 cc8c8fe2b5c35619ebf858c34c22de56b;
-        private Colorear cd2965f9587991264464a2c52eaa7cb7d;
+        private Colorear colorear;
         private Button cmdSalir;
         private long codLibro;
         private string modo = "";
@@ -43,12 +43,12 @@ namespace Productos
         public frm_ProductoLibro(OleDbConnection conexion, string disco, string proc, Redimensionar tamaño, string idiomaTrad)
         {
             Load += c984aae03832ab59487dfb71272bdc0f6;
-            c16ddb025bab8dd7bed06e7bc6ff5b905 = conexion;
-            c15b4880dfa85a9a37665ac210beea30f = disco;
-            c11f2a664e08cfb0fc71385b86c2bdddf = proc;
-            c010df4054a3440f976116b4e82a67aac = tamaño;
-            c1f0f05b2cad43004687908cb6a642499 = idiomaTrad;
-            c43eaf6be8e833062c6cc0ac74d442551 = new Principal().obtenerNombreBD(conexion);
+            this.conexion = conexion;
+            this.disco = disco;
+            this.proc = proc;
+            this.tamaño = tamaño;
+            this.idiomaTrad = idiomaTrad;
+            nombreBD = new Principal().obtenerNombreBD(conexion);
             lanzarPrincipal();
         }
 
@@ -56,14 +56,14 @@ namespace Productos
         private void lanzarPrincipal()
         {
             InitializeComponent();
-            cd2965f9587991264464a2c52eaa7cb7d = new Colorear(c16ddb025bab8dd7bed06e7bc6ff5b905, c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name + "." + GetType().ToString());
+            colorear = new Colorear(conexion, disco, proc, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name + "." + GetType().ToString());
             Form formulario = this;
-            cd2965f9587991264464a2c52eaa7cb7d.ColorearFormulario(ref formulario);
+            colorear.ColorearFormulario(ref formulario);
             double ancho = 0, alto = 0;
-            c010df4054a3440f976116b4e82a67aac.ObtenerDimensiones(ref ancho, ref alto);
-            c010df4054a3440f976116b4e82a67aac.CambiarTamaño(this, Width, Height, ancho, alto, true);
-            if (c1f0f05b2cad43004687908cb6a642499 != Idiomas.CASTELLANO)
-                new Idiomas().TraducirFormulario(c16ddb025bab8dd7bed06e7bc6ff5b905, ref formulario);
+            tamaño.ObtenerDimensiones(ref ancho, ref alto);
+            tamaño.CambiarTamaño(this, Width, Height, ancho, alto, true);
+            if (idiomaTrad != Idiomas.CASTELLANO)
+                new Idiomas().TraducirFormulario(conexion, ref formulario);
         }
 
         private void InitializeComponent()
@@ -125,7 +125,7 @@ namespace Productos
         /// <summary>Shows the book with that number (none: empty fields) and leaves any pending change.</summary>
         private void Mostrar(long libro)
         {
-            var comando = new OleDbCommand("SELECT * FROM Libros WHERE CodLibro = ?", c16ddb025bab8dd7bed06e7bc6ff5b905);
+            var comando = new OleDbCommand("SELECT * FROM Libros WHERE CodLibro = ?", conexion);
             comando.Parameters.Add(new OleDbParameter("", libro));
             var tabla = new DataTable();
             using (OleDbDataReader lector = comando.ExecuteReader())
@@ -142,12 +142,12 @@ namespace Productos
 
         private void c63198f0c388e594fe5e97ca16a9f60cb(object sender, EventArgs e)
         {
-            ((Control)sender).BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenerColor_Foco();
+            ((Control)sender).BackColor = colorear.ObtenerColor_Foco();
         }
 
         private void caa732573d403ff054f559431cd0813a5(object sender, EventArgs e)
         {
-            ((Control)sender).BackColor = cd2965f9587991264464a2c52eaa7cb7d.ObtenercolorTextBox();
+            ((Control)sender).BackColor = colorear.ObtenercolorTextBox();
         }
 
         /// <summary>A change to a field: the book shown is being changed, or a new one written.</summary>
@@ -178,14 +178,14 @@ namespace Productos
         /// <summary>Nuevo código: a book with no ISBN of its own gets the next internal number as its code.</summary>
         private void c707866694f1f78550dafd1ea9d2ab0ed(object sender, EventArgs e)
         {
-            object mayor = new OleDbCommand("SELECT MAX(CodLibro) FROM Libros", c16ddb025bab8dd7bed06e7bc6ff5b905).ExecuteScalar();
+            object mayor = new OleDbCommand("SELECT MAX(CodLibro) FROM Libros", conexion).ExecuteScalar();
             txtIsbn.Text = Conversions.ToString((mayor is DBNull || mayor == null ? 0 : Conversions.ToLong(mayor)) + 1);
         }
 
         /// <summary>Buscar: shows the book with the ISBN written.</summary>
         private void c57583c60e14f939520ad06edd3940582(object sender, EventArgs e)
         {
-            var comando = new OleDbCommand("SELECT CodLibro FROM Libros WHERE Isbn = ?", c16ddb025bab8dd7bed06e7bc6ff5b905);
+            var comando = new OleDbCommand("SELECT CodLibro FROM Libros WHERE Isbn = ?", conexion);
             comando.Parameters.Add(new OleDbParameter("", txtIsbn.Text));
             object libro = comando.ExecuteScalar();
             Mostrar(libro == null ? 0 : Conversions.ToLong(libro));
@@ -217,14 +217,14 @@ namespace Productos
                 sql = "DELETE FROM Libros WHERE CodLibro = ?";
             else
                 return;
-            var comando = new OleDbCommand(sql, c16ddb025bab8dd7bed06e7bc6ff5b905);
+            var comando = new OleDbCommand(sql, conexion);
             if (modo != "Eliminar")
                 foreach (var (campo, _) in Campos)
                     comando.Parameters.Add(new OleDbParameter("", campo.Text == "" ? (object)DBNull.Value : campo.Text));
             if (modo != "Nuevo")
                 comando.Parameters.Add(new OleDbParameter("", codLibro));
             comando.ExecuteNonQuery();
-            long libro = modo == "Nuevo" ? Conversions.ToLong(new OleDbCommand("SELECT MAX(CodLibro) FROM Libros", c16ddb025bab8dd7bed06e7bc6ff5b905).ExecuteScalar()) : modo == "Eliminar" ? 0 : codLibro;
+            long libro = modo == "Nuevo" ? Conversions.ToLong(new OleDbCommand("SELECT MAX(CodLibro) FROM Libros", conexion).ExecuteScalar()) : modo == "Eliminar" ? 0 : codLibro;
             PantallaInicial();
             Mostrar(libro);
         }

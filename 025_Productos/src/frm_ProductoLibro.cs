@@ -634,14 +634,14 @@ namespace Productos
 
 	        private void c9c48a47e7deeadddad616c743f2371c4(object sender, System.EventArgs e)
 	        {
-		        c4c920c32a0a4236fcca610ec869a74c3 = Support.ProductoLibroHolder.LibroForm;
+		        instancia = Support.ProductoLibroHolder.LibroForm;
 		        Close();
 	        }
 
 	        private void c984aae03832ab59487dfb71272bdc0f6(object sender, System.EventArgs e)
 	        {
-		        c8c325b12392febcfa2a4701dd2b933cf = new Utilidades.ConexionBD(c16ddb025bab8dd7bed06e7bc6ff5b905);
-		        cc8c8fe2b5c35619ebf858c34c22de56b = new Utilidades.Utilidades1(c8c325b12392febcfa2a4701dd2b933cf, c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, c43eaf6be8e833062c6cc0ac74d442551, Application.StartupPath);
+		        c8c325b12392febcfa2a4701dd2b933cf = new Utilidades.ConexionBD(conexion);
+		        cc8c8fe2b5c35619ebf858c34c22de56b = new Utilidades.Utilidades1(c8c325b12392febcfa2a4701dd2b933cf, disco, proc, nombreBD, Application.StartupPath);
 		        PantallaInicial();
 	        }
 	    }

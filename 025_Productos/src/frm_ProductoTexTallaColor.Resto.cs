@@ -40,22 +40,21 @@ namespace Productos
     /// </summary>
     public partial class frm_ProductoTexTallaColor
     {
-        private static frm_ProductoTexTallaColor c4c920c32a0a4236fcca610ec869a74c3;
+        private static frm_ProductoTexTallaColor instancia;
 
-        private Principal c99c45498711932bb5c7c17dc8ff863ae = new Principal();
-        private OleDbConnection c16ddb025bab8dd7bed06e7bc6ff5b905;
-        private string c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, c1f0f05b2cad43004687908cb6a642499, cfd2c65622062bdc3fe60a316b92fd346, c7c674758be26e93c39151a671e758909, c43eaf6be8e833062c6cc0ac74d442551;
-        private Redimensionar c010df4054a3440f976116b4e82a67aac;
-        private Colorear cd2965f9587991264464a2c52eaa7cb7d;
-        private Idiomas c6c18eb4ed9f9fd842a667463ed4d3d1a;
+        private Principal principal = new Principal();
+        private OleDbConnection conexion;
+        private string disco, proc, idiomaTrad, discoProc, conexionInformes, nombreBD;
+        private Redimensionar tamaño;
+        private Colorear colorear;
+        private Idiomas idiomas;
         private bool c5f22581ed1d2284c4df9683d766fce69;
-        private double c33a8c433d046ab22a25aa443f4f16d31, c50e2dff3001f4176618c83ff9f5cab25;
+        private double anchoForm, altoForm;
 
-        private Principal principal => c99c45498711932bb5c7c17dc8ff863ae;
-        private OleDbConnection connection => c16ddb025bab8dd7bed06e7bc6ff5b905;
-        private Colorear colorizer => cd2965f9587991264464a2c52eaa7cb7d;
-        private string businessType => c43eaf6be8e833062c6cc0ac74d442551;
-        private string initialSettings => cfd2c65622062bdc3fe60a316b92fd346;
+        private OleDbConnection connection => conexion;
+        private Colorear colorizer => colorear;
+        private string businessType => nombreBD;
+        private string initialSettings => discoProc;
 
         private ConexionBD database;
         private Utilidades1 utilities;
@@ -147,7 +146,7 @@ namespace Productos
         private void frm_ProductoTexTallaColor_Load(object sender, EventArgs e)
         {
             database = new ConexionBD(connection);
-            utilities = new Utilidades1(database, c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, businessType, Application.StartupPath);
+            utilities = new Utilidades1(database, disco, proc, businessType, Application.StartupPath);
             PantallaInicial();
         }
 
@@ -155,7 +154,7 @@ namespace Productos
         private void frm_ProductoTexTallaColor_Shown(object sender, EventArgs e)
         {
             if (Conversions.ToString(utilities.ObtenerTipoLic()) == "Individual")
-                new frmModCaducado(connection, c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, c010df4054a3440f976116b4e82a67aac, c1f0f05b2cad43004687908cb6a642499).ShowDialog();
+                new frmModCaducado(connection, disco, proc, tamaño, idiomaTrad).ShowDialog();
         }
 
         private static readonly Color[] Paleta = { Color.SteelBlue, Color.SeaGreen, Color.IndianRed, Color.Goldenrod, Color.MediumPurple, Color.Teal, Color.Chocolate, Color.SlateGray };
