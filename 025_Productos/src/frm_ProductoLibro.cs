@@ -13,17 +13,17 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c1bf34aff310d5bc4bfe89de1172ec1a1;
+				    return _cmdCancelar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c9416ff912804782e6e8db7b611ed555f);
-				    Button c = c1bf34aff310d5bc4bfe89de1172ec1a1;
+				    EventHandler b = new EventHandler(cmdCancelar_Click);
+				    Button c = _cmdCancelar;
 				    if (c != null) c.Click -= b;
-				    c1bf34aff310d5bc4bfe89de1172ec1a1 = value;
-				    c = c1bf34aff310d5bc4bfe89de1172ec1a1;
+				    _cmdCancelar = value;
+				    c = _cmdCancelar;
 				    if (c != null) c.Click += b;
 			    }
 		    }
@@ -32,17 +32,17 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c61902c3be6a6779c658129e7c31962be;
+				    return _cmdAceptar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(ca9bd28803fd33613fa676373020a4a81);
-				    Button c = c61902c3be6a6779c658129e7c31962be;
+				    EventHandler b = new EventHandler(cmdAceptar_Click);
+				    Button c = _cmdAceptar;
 				    if (c != null) c.Click -= b;
-				    c61902c3be6a6779c658129e7c31962be = value;
-				    c = c61902c3be6a6779c658129e7c31962be;
+				    _cmdAceptar = value;
+				    c = _cmdAceptar;
 				    if (c != null) c.Click += b;
 			    }
 		    }
@@ -51,13 +51,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c33a475ca627226d564f598739c2e3437;
+				    return _lblMensajeEliminar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c33a475ca627226d564f598739c2e3437 = value;
+				    _lblMensajeEliminar = value;
 			    }
 		    }
 
@@ -65,17 +65,17 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return caf447fbd58a3ae3c31c303610d616f55;
+				    return _cmdNuevoCodigo;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c707866694f1f78550dafd1ea9d2ab0ed);
-				    Button c = caf447fbd58a3ae3c31c303610d616f55;
+				    EventHandler b = new EventHandler(cmdNuevoCodigo_Click);
+				    Button c = _cmdNuevoCodigo;
 				    if (c != null) c.Click -= b;
-				    caf447fbd58a3ae3c31c303610d616f55 = value;
-				    c = caf447fbd58a3ae3c31c303610d616f55;
+				    _cmdNuevoCodigo = value;
+				    c = _cmdNuevoCodigo;
 				    if (c != null) c.Click += b;
 			    }
 		    }
@@ -84,17 +84,17 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cc80e0b35e1fbfb2ab46080797d02f086;
+				    return _cmdEliminar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c6f3c26789f79ca61ab9b35d174b6c264);
-				    Button c = cc80e0b35e1fbfb2ab46080797d02f086;
+				    EventHandler b = new EventHandler(cmdEliminar_Click);
+				    Button c = _cmdEliminar;
 				    if (c != null) c.Click -= b;
-				    cc80e0b35e1fbfb2ab46080797d02f086 = value;
-				    c = cc80e0b35e1fbfb2ab46080797d02f086;
+				    _cmdEliminar = value;
+				    c = _cmdEliminar;
 				    if (c != null) c.Click += b;
 			    }
 		    }
@@ -103,22 +103,22 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c59c0b39f4adcb2d737a40182ee9d5a7e;
+				    return _cmdBuscar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c57583c60e14f939520ad06edd3940582);
-				    ControlEventHandler c = new ControlEventHandler(c71cf0eac017b5706118b6103f77af6a1);
-				    Button d = c59c0b39f4adcb2d737a40182ee9d5a7e;
+				    EventHandler b = new EventHandler(cmdBuscar_Click);
+				    ControlEventHandler c = new ControlEventHandler(cmdBuscar_ControlRemoved);
+				    Button d = _cmdBuscar;
 				    if (d != null)
 				    {
 					    d.Click -= b;
 					    d.ControlRemoved -= c;
 				    }
-				    c59c0b39f4adcb2d737a40182ee9d5a7e = value;
-				    d = c59c0b39f4adcb2d737a40182ee9d5a7e;
+				    _cmdBuscar = value;
+				    d = _cmdBuscar;
 				    if (d != null)
 				    {
 					    d.Click += b;
@@ -131,17 +131,17 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c1480852b110aa8ae644f85b42325ff06;
+				    return _cmdNuevo;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c620a0ab2828b426d6355c6b6e2975034);
-				    Button c = c1480852b110aa8ae644f85b42325ff06;
+				    EventHandler b = new EventHandler(cmdNuevo_Click);
+				    Button c = _cmdNuevo;
 				    if (c != null) c.Click -= b;
-				    c1480852b110aa8ae644f85b42325ff06 = value;
-				    c = c1480852b110aa8ae644f85b42325ff06;
+				    _cmdNuevo = value;
+				    c = _cmdNuevo;
 				    if (c != null) c.Click += b;
 			    }
 		    }
@@ -150,24 +150,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c916c46cc6bb0f322130f3484f1ab7465;
+				    return _cbEditorial;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(cd8fbe8e57329276b1e6814ee36347ec8);
-				    ComboBox e = c916c46cc6bb0f322130f3484f1ab7465;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Combo_SelectedIndexChanged);
+				    ComboBox e = _cbEditorial;
 				    if (e != null)
 				    {
 					    e.GotFocus -= b;
 					    e.LostFocus -= c;
 					    e.SelectedIndexChanged -= d;
 				    }
-				    c916c46cc6bb0f322130f3484f1ab7465 = value;
-				    e = c916c46cc6bb0f322130f3484f1ab7465;
+				    _cbEditorial = value;
+				    e = _cbEditorial;
 				    if (e != null)
 				    {
 					    e.GotFocus += b;
@@ -181,13 +181,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c54a05cf72b493e9ef43ad62a47f0b9b0;
+				    return _Label15;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c54a05cf72b493e9ef43ad62a47f0b9b0 = value;
+				    _Label15 = value;
 			    }
 		    }
 
@@ -195,24 +195,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c4cffea7e96f106eab3d65e2a9595e252;
+				    return _cbGenero;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(cd8fbe8e57329276b1e6814ee36347ec8);
-				    ComboBox e = c4cffea7e96f106eab3d65e2a9595e252;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Combo_SelectedIndexChanged);
+				    ComboBox e = _cbGenero;
 				    if (e != null)
 				    {
 					    e.GotFocus -= b;
 					    e.LostFocus -= c;
 					    e.SelectedIndexChanged -= d;
 				    }
-				    c4cffea7e96f106eab3d65e2a9595e252 = value;
-				    e = c4cffea7e96f106eab3d65e2a9595e252;
+				    _cbGenero = value;
+				    e = _cbGenero;
 				    if (e != null)
 				    {
 					    e.GotFocus += b;
@@ -226,13 +226,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c83d57569544e0c7bfcafbaa678ad0f67;
+				    return _Label14;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c83d57569544e0c7bfcafbaa678ad0f67 = value;
+				    _Label14 = value;
 			    }
 		    }
 
@@ -240,24 +240,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cf43646ab173ee07b1f212a32fd126e49;
+				    return _cbAutor;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(cd8fbe8e57329276b1e6814ee36347ec8);
-				    ComboBox e = cf43646ab173ee07b1f212a32fd126e49;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Combo_SelectedIndexChanged);
+				    ComboBox e = _cbAutor;
 				    if (e != null)
 				    {
 					    e.GotFocus -= b;
 					    e.LostFocus -= c;
 					    e.SelectedIndexChanged -= d;
 				    }
-				    cf43646ab173ee07b1f212a32fd126e49 = value;
-				    e = cf43646ab173ee07b1f212a32fd126e49;
+				    _cbAutor = value;
+				    e = _cbAutor;
 				    if (e != null)
 				    {
 					    e.GotFocus += b;
@@ -271,13 +271,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cacc39e474ed1a3d03f214a09828c9e68;
+				    return _Label13;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cacc39e474ed1a3d03f214a09828c9e68 = value;
+				    _Label13 = value;
 			    }
 		    }
 
@@ -285,24 +285,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c433f1ceefbe8799e038025437d3a3ffc;
+				    return _txtEncuadernacion;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    TextBox e = c433f1ceefbe8799e038025437d3a3ffc;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Texto_TextChanged);
+				    TextBox e = _txtEncuadernacion;
 				    if (e != null)
 				    {
 					    e.GotFocus -= b;
 					    e.LostFocus -= c;
 					    e.TextChanged -= d;
 				    }
-				    c433f1ceefbe8799e038025437d3a3ffc = value;
-				    e = c433f1ceefbe8799e038025437d3a3ffc;
+				    _txtEncuadernacion = value;
+				    e = _txtEncuadernacion;
 				    if (e != null)
 				    {
 					    e.GotFocus += b;
@@ -316,13 +316,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cb72e2b61341128367edf48bc83a9f0d9;
+				    return _Label12;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cb72e2b61341128367edf48bc83a9f0d9 = value;
+				    _Label12 = value;
 			    }
 		    }
 
@@ -330,17 +330,17 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c040f3c3a7c3a93edf7bf4718f2c81835;
+				    return _txtNroPag;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    KeyPressEventHandler e = new KeyPressEventHandler(c0744e77888b5c7ea89ea62480b675d05);
-				    TextBox f = c040f3c3a7c3a93edf7bf4718f2c81835;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Texto_TextChanged);
+				    KeyPressEventHandler e = new KeyPressEventHandler(txtNroPag_KeyPress);
+				    TextBox f = _txtNroPag;
 				    if (f != null)
 				    {
 					    f.GotFocus -= b;
@@ -348,8 +348,8 @@ namespace Productos
 					    f.TextChanged -= d;
 					    f.KeyPress -= e;
 				    }
-				    c040f3c3a7c3a93edf7bf4718f2c81835 = value;
-				    f = c040f3c3a7c3a93edf7bf4718f2c81835;
+				    _txtNroPag = value;
+				    f = _txtNroPag;
 				    if (f != null)
 				    {
 					    f.GotFocus += b;
@@ -364,13 +364,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cf2bee091013573ebd5e2201055694357;
+				    return _Label11;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cf2bee091013573ebd5e2201055694357 = value;
+				    _Label11 = value;
 			    }
 		    }
 
@@ -378,24 +378,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c221bc7cfb17ea3db041c92f3172b0e9c;
+				    return _txtUbicacion;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    TextBox e = c221bc7cfb17ea3db041c92f3172b0e9c;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Texto_TextChanged);
+				    TextBox e = _txtUbicacion;
 				    if (e != null)
 				    {
 					    e.GotFocus -= b;
 					    e.LostFocus -= c;
 					    e.TextChanged -= d;
 				    }
-				    c221bc7cfb17ea3db041c92f3172b0e9c = value;
-				    e = c221bc7cfb17ea3db041c92f3172b0e9c;
+				    _txtUbicacion = value;
+				    e = _txtUbicacion;
 				    if (e != null)
 				    {
 					    e.GotFocus += b;
@@ -409,13 +409,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cbc1aa20907f27454df7f94901932e1ad;
+				    return _Label8;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cbc1aa20907f27454df7f94901932e1ad = value;
+				    _Label8 = value;
 			    }
 		    }
 
@@ -423,24 +423,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return caa3e71dbb581aa8e6bda7d2526c0d1a7;
+				    return _txtIsbn;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    TextBox e = caa3e71dbb581aa8e6bda7d2526c0d1a7;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Texto_TextChanged);
+				    TextBox e = _txtIsbn;
 				    if (e != null)
 				    {
 					    e.GotFocus -= b;
 					    e.LostFocus -= c;
 					    e.TextChanged -= d;
 				    }
-				    caa3e71dbb581aa8e6bda7d2526c0d1a7 = value;
-				    e = caa3e71dbb581aa8e6bda7d2526c0d1a7;
+				    _txtIsbn = value;
+				    e = _txtIsbn;
 				    if (e != null)
 				    {
 					    e.GotFocus += b;
@@ -454,13 +454,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c4689f60a3a9202cf20fd394b96a009cc;
+				    return _Label7;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c4689f60a3a9202cf20fd394b96a009cc = value;
+				    _Label7 = value;
 			    }
 		    }
 
@@ -468,24 +468,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cbb1c5d23e959d5cf7cceb87d0f9bbf28;
+				    return _cbLengua;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(cd8fbe8e57329276b1e6814ee36347ec8);
-				    ComboBox e = cbb1c5d23e959d5cf7cceb87d0f9bbf28;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Combo_SelectedIndexChanged);
+				    ComboBox e = _cbLengua;
 				    if (e != null)
 				    {
 					    e.GotFocus -= b;
 					    e.LostFocus -= c;
 					    e.SelectedIndexChanged -= d;
 				    }
-				    cbb1c5d23e959d5cf7cceb87d0f9bbf28 = value;
-				    e = cbb1c5d23e959d5cf7cceb87d0f9bbf28;
+				    _cbLengua = value;
+				    e = _cbLengua;
 				    if (e != null)
 				    {
 					    e.GotFocus += b;
@@ -499,13 +499,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return ceb2b61ce16d44e7001c00319ce2a49ad;
+				    return _Label17;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    ceb2b61ce16d44e7001c00319ce2a49ad = value;
+				    _Label17 = value;
 			    }
 		    }
 
@@ -513,13 +513,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c0a13872e7c75d2cbf78c14a19f8ffb92;
+				    return _Label18;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c0a13872e7c75d2cbf78c14a19f8ffb92 = value;
+				    _Label18 = value;
 			    }
 		    }
 
@@ -527,24 +527,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c64fb0d041ae3e3e0ee439928de9818bd;
+				    return _txtSinopsis;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    TextBox e = c64fb0d041ae3e3e0ee439928de9818bd;
+				    EventHandler b = new EventHandler(Campo_GotFocus);
+				    EventHandler c = new EventHandler(Campo_LostFocus);
+				    EventHandler d = new EventHandler(Texto_TextChanged);
+				    TextBox e = _txtSinopsis;
 				    if (e != null)
 				    {
 					    e.GotFocus -= b;
 					    e.LostFocus -= c;
 					    e.TextChanged -= d;
 				    }
-				    c64fb0d041ae3e3e0ee439928de9818bd = value;
-				    e = c64fb0d041ae3e3e0ee439928de9818bd;
+				    _txtSinopsis = value;
+				    e = _txtSinopsis;
 				    if (e != null)
 				    {
 					    e.GotFocus += b;
@@ -558,12 +558,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c3221c82dffbbc09b6fdc13daccc7c10e;
+				    return _objpanel_Prov;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c3221c82dffbbc09b6fdc13daccc7c10e = value;
+				    _objpanel_Prov = value;
 			    }
 		    }
 
@@ -571,12 +571,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cb25e15a42f9118c719ea59d2ee2f9543;
+				    return _objpanel_Secc;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cb25e15a42f9118c719ea59d2ee2f9543 = value;
+				    _objpanel_Secc = value;
 			    }
 		    }
 
@@ -584,12 +584,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cc2cacdbfd423e84b59e5de1f040b2f52;
+				    return _objpanel_ColorAsignado;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cc2cacdbfd423e84b59e5de1f040b2f52 = value;
+				    _objpanel_ColorAsignado = value;
 			    }
 		    }
 
@@ -597,12 +597,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cea2caef6084ed923215331ff750c0c45;
+				    return _objpanel_Color;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cea2caef6084ed923215331ff750c0c45 = value;
+				    _objpanel_Color = value;
 			    }
 		    }
 
@@ -610,12 +610,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cb9cad29592e6738eca300b2b99ced444;
+				    return _objpanel_TallaAsignada;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cb9cad29592e6738eca300b2b99ced444 = value;
+				    _objpanel_TallaAsignada = value;
 			    }
 		    }
 
@@ -623,25 +623,25 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c7b9f2b5f39cd844a632ec21a33636a0c;
+				    return _objpanel_Talla;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c7b9f2b5f39cd844a632ec21a33636a0c = value;
+				    _objpanel_Talla = value;
 			    }
 		    }
 
-	        private void c9c48a47e7deeadddad616c743f2371c4(object sender, System.EventArgs e)
+	        private void cmdSalir_Click(object sender, System.EventArgs e)
 	        {
 		        instancia = Support.ProductoLibroHolder.LibroForm;
 		        Close();
 	        }
 
-	        private void c984aae03832ab59487dfb71272bdc0f6(object sender, System.EventArgs e)
+	        private void frm_ProductoLibro_Load(object sender, System.EventArgs e)
 	        {
-		        c8c325b12392febcfa2a4701dd2b933cf = new Utilidades.ConexionBD(conexion);
-		        cc8c8fe2b5c35619ebf858c34c22de56b = new Utilidades.Utilidades1(c8c325b12392febcfa2a4701dd2b933cf, disco, proc, nombreBD, Application.StartupPath);
+		        conexionBD = new Utilidades.ConexionBD(conexion);
+		        cc8c8fe2b5c35619ebf858c34c22de56b = new Utilidades.Utilidades1(conexionBD, disco, proc, nombreBD, Application.StartupPath);
 		        PantallaInicial();
 	        }
 	    }

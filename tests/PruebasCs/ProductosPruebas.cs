@@ -157,8 +157,8 @@ namespace PruebasCs
             {
                 var letra = new KeyPressEventArgs('a');
                 var cifra = new KeyPressEventArgs('7');
-                Base.Lanzar(f, "c0744e77888b5c7ea89ea62480b675d05", Base.Control<TextBox>(f, "txtNroPag"), letra);
-                Base.Lanzar(f, "c0744e77888b5c7ea89ea62480b675d05", Base.Control<TextBox>(f, "txtNroPag"), cifra);
+                Base.Lanzar(f, "txtNroPag_KeyPress", Base.Control<TextBox>(f, "txtNroPag"), letra);
+                Base.Lanzar(f, "txtNroPag_KeyPress", Base.Control<TextBox>(f, "txtNroPag"), cifra);
                 Assert.Equal('\0', letra.KeyChar);
                 Assert.Equal('7', cifra.KeyChar);
             }
