@@ -31,9 +31,9 @@ namespace Productos
 
     /// <summary>
     /// The rest of the textile product window that its files call and that is missing. Its two
-    /// versions name the same state differently (frm_ProductoTexTallaColor.cs with the scrambled
-    /// names, .2/.3 with readable ones); the readable names that stand for the same thing read the
-    /// scrambled fields. Here: its fields, its layout, its Load and Shown handlers, showing and
+    /// versions name the same state differently (frm_ProductoTexTallaColor.cs with Spanish names,
+    /// the .PantallaInicial and .Acciones files with English ones); the English names that stand
+    /// for the same thing read the Spanish fields. Here: its fields, its layout, its Load and Shown handlers, showing and
     /// saving a product (Productos), the size tiles, the tiles' click handlers (filter the list,
     /// choose the supplier and section, assign and unassign colours and sizes), and the size and
     /// colour list whose prices are saved with the product.
