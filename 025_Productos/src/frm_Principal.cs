@@ -137,10 +137,7 @@ namespace Productos
 			this.CargarComboImpuestos();
 			this.principalLogic.CargarComboSecciones(this.dbConnection, this.cbSeccion, ref this.sectionsLoaded);
 			this.principalLogic.CargarComboProveedores(this.dbConnection, this.cbProveedor, ref this.sectionsLoaded);
-			DataGridView dataGridView1 = this.grid_Productos;
-			bool flag7 = Operators.CompareString(this.databaseName, "Hosteleria", false) == 0 | Operators.CompareString(this.databaseName, "Docta", false) == 0;
-			this.principalLogic.cargarGridProductos(this.dbConnection, ref dataGridView1, ref this.productBindingSource, false, false, flag7, false, false);
-			this.grid_Productos = dataGridView1;
+			this.principalLogic.cargarGridProductos(this.dbConnection, ref this.grid_Productos, ref this.productBindingSource, false, false, Operators.CompareString(this.databaseName, "Hosteleria", false) == 0 | Operators.CompareString(this.databaseName, "Docta", false) == 0, false, false);
 			this.CambiosPrograma();
 			this.MostrarProducto();
 			if (this.b_EsTipoRestaurante)
@@ -224,8 +221,7 @@ namespace Productos
 
 		private void OnRegionalClick(object sender, EventArgs e)
 		{
-			ConfRegional.frm_Principal frm_Principal = new ConfRegional.frm_Principal(this.dbConnection, this.diskSerial, this.processorId, this.resizer, this.translationLanguage);
-			frm_Principal.Show();
+			new ConfRegional.frm_Principal(this.dbConnection, this.diskSerial, this.processorId, this.resizer, this.translationLanguage).Show();
 		}
 
 		private void SelectNextRow(object sender, EventArgs e)
@@ -233,7 +229,7 @@ namespace Productos
 			if (this.grid_Productos.RowCount > 1)
 			{
 				int num;
-				if ((object)this.grid_Productos.CurrentRow == (object)null)
+				if (this.grid_Productos.CurrentRow == null)
 				{
 					num = 0;
 				}
@@ -241,7 +237,7 @@ namespace Productos
 				{
 					num = checked(this.grid_Productos.CurrentRow.Index + 1);
 				}
-				if ((long)num >= (long)this.grid_Productos.Rows.Count)
+				if (num >= this.grid_Productos.Rows.Count)
 				{
 					num = checked(this.grid_Productos.Rows.Count - 2);
 				}

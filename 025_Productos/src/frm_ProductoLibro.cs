@@ -19,12 +19,9 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(cmdCancelar_Click);
-				    Button c = _cmdCancelar;
-				    if (c != null) c.Click -= b;
+				    if (_cmdCancelar != null) _cmdCancelar.Click -= cmdCancelar_Click;
 				    _cmdCancelar = value;
-				    c = _cmdCancelar;
-				    if (c != null) c.Click += b;
+				    if (_cmdCancelar != null) _cmdCancelar.Click += cmdCancelar_Click;
 			    }
 		    }
 
@@ -38,12 +35,9 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(cmdAceptar_Click);
-				    Button c = _cmdAceptar;
-				    if (c != null) c.Click -= b;
+				    if (_cmdAceptar != null) _cmdAceptar.Click -= cmdAceptar_Click;
 				    _cmdAceptar = value;
-				    c = _cmdAceptar;
-				    if (c != null) c.Click += b;
+				    if (_cmdAceptar != null) _cmdAceptar.Click += cmdAceptar_Click;
 			    }
 		    }
 
@@ -71,12 +65,9 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(cmdNuevoCodigo_Click);
-				    Button c = _cmdNuevoCodigo;
-				    if (c != null) c.Click -= b;
+				    if (_cmdNuevoCodigo != null) _cmdNuevoCodigo.Click -= cmdNuevoCodigo_Click;
 				    _cmdNuevoCodigo = value;
-				    c = _cmdNuevoCodigo;
-				    if (c != null) c.Click += b;
+				    if (_cmdNuevoCodigo != null) _cmdNuevoCodigo.Click += cmdNuevoCodigo_Click;
 			    }
 		    }
 
@@ -90,12 +81,9 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(cmdEliminar_Click);
-				    Button c = _cmdEliminar;
-				    if (c != null) c.Click -= b;
+				    if (_cmdEliminar != null) _cmdEliminar.Click -= cmdEliminar_Click;
 				    _cmdEliminar = value;
-				    c = _cmdEliminar;
-				    if (c != null) c.Click += b;
+				    if (_cmdEliminar != null) _cmdEliminar.Click += cmdEliminar_Click;
 			    }
 		    }
 
@@ -109,20 +97,16 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(cmdBuscar_Click);
-				    ControlEventHandler c = new ControlEventHandler(cmdBuscar_ControlRemoved);
-				    Button d = _cmdBuscar;
-				    if (d != null)
+				    if (_cmdBuscar != null)
 				    {
-					    d.Click -= b;
-					    d.ControlRemoved -= c;
+					    _cmdBuscar.Click -= cmdBuscar_Click;
+					    _cmdBuscar.ControlRemoved -= cmdBuscar_ControlRemoved;
 				    }
 				    _cmdBuscar = value;
-				    d = _cmdBuscar;
-				    if (d != null)
+				    if (_cmdBuscar != null)
 				    {
-					    d.Click += b;
-					    d.ControlRemoved += c;
+					    _cmdBuscar.Click += cmdBuscar_Click;
+					    _cmdBuscar.ControlRemoved += cmdBuscar_ControlRemoved;
 				    }
 			    }
 		    }
@@ -137,12 +121,9 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(cmdNuevo_Click);
-				    Button c = _cmdNuevo;
-				    if (c != null) c.Click -= b;
+				    if (_cmdNuevo != null) _cmdNuevo.Click -= cmdNuevo_Click;
 				    _cmdNuevo = value;
-				    c = _cmdNuevo;
-				    if (c != null) c.Click += b;
+				    if (_cmdNuevo != null) _cmdNuevo.Click += cmdNuevo_Click;
 			    }
 		    }
 
@@ -156,23 +137,18 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Combo_SelectedIndexChanged);
-				    ComboBox e = _cbEditorial;
-				    if (e != null)
+				    if (_cbEditorial != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.SelectedIndexChanged -= d;
+					    _cbEditorial.GotFocus -= Campo_GotFocus;
+					    _cbEditorial.LostFocus -= Campo_LostFocus;
+					    _cbEditorial.SelectedIndexChanged -= Combo_SelectedIndexChanged;
 				    }
 				    _cbEditorial = value;
-				    e = _cbEditorial;
-				    if (e != null)
+				    if (_cbEditorial != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.SelectedIndexChanged += d;
+					    _cbEditorial.GotFocus += Campo_GotFocus;
+					    _cbEditorial.LostFocus += Campo_LostFocus;
+					    _cbEditorial.SelectedIndexChanged += Combo_SelectedIndexChanged;
 				    }
 			    }
 		    }
@@ -201,23 +177,18 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Combo_SelectedIndexChanged);
-				    ComboBox e = _cbGenero;
-				    if (e != null)
+				    if (_cbGenero != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.SelectedIndexChanged -= d;
+					    _cbGenero.GotFocus -= Campo_GotFocus;
+					    _cbGenero.LostFocus -= Campo_LostFocus;
+					    _cbGenero.SelectedIndexChanged -= Combo_SelectedIndexChanged;
 				    }
 				    _cbGenero = value;
-				    e = _cbGenero;
-				    if (e != null)
+				    if (_cbGenero != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.SelectedIndexChanged += d;
+					    _cbGenero.GotFocus += Campo_GotFocus;
+					    _cbGenero.LostFocus += Campo_LostFocus;
+					    _cbGenero.SelectedIndexChanged += Combo_SelectedIndexChanged;
 				    }
 			    }
 		    }
@@ -246,23 +217,18 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Combo_SelectedIndexChanged);
-				    ComboBox e = _cbAutor;
-				    if (e != null)
+				    if (_cbAutor != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.SelectedIndexChanged -= d;
+					    _cbAutor.GotFocus -= Campo_GotFocus;
+					    _cbAutor.LostFocus -= Campo_LostFocus;
+					    _cbAutor.SelectedIndexChanged -= Combo_SelectedIndexChanged;
 				    }
 				    _cbAutor = value;
-				    e = _cbAutor;
-				    if (e != null)
+				    if (_cbAutor != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.SelectedIndexChanged += d;
+					    _cbAutor.GotFocus += Campo_GotFocus;
+					    _cbAutor.LostFocus += Campo_LostFocus;
+					    _cbAutor.SelectedIndexChanged += Combo_SelectedIndexChanged;
 				    }
 			    }
 		    }
@@ -291,23 +257,18 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Texto_TextChanged);
-				    TextBox e = _txtEncuadernacion;
-				    if (e != null)
+				    if (_txtEncuadernacion != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.TextChanged -= d;
+					    _txtEncuadernacion.GotFocus -= Campo_GotFocus;
+					    _txtEncuadernacion.LostFocus -= Campo_LostFocus;
+					    _txtEncuadernacion.TextChanged -= Texto_TextChanged;
 				    }
 				    _txtEncuadernacion = value;
-				    e = _txtEncuadernacion;
-				    if (e != null)
+				    if (_txtEncuadernacion != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.TextChanged += d;
+					    _txtEncuadernacion.GotFocus += Campo_GotFocus;
+					    _txtEncuadernacion.LostFocus += Campo_LostFocus;
+					    _txtEncuadernacion.TextChanged += Texto_TextChanged;
 				    }
 			    }
 		    }
@@ -336,26 +297,20 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Texto_TextChanged);
-				    KeyPressEventHandler e = new KeyPressEventHandler(txtNroPag_KeyPress);
-				    TextBox f = _txtNroPag;
-				    if (f != null)
+				    if (_txtNroPag != null)
 				    {
-					    f.GotFocus -= b;
-					    f.LostFocus -= c;
-					    f.TextChanged -= d;
-					    f.KeyPress -= e;
+					    _txtNroPag.GotFocus -= Campo_GotFocus;
+					    _txtNroPag.LostFocus -= Campo_LostFocus;
+					    _txtNroPag.TextChanged -= Texto_TextChanged;
+					    _txtNroPag.KeyPress -= txtNroPag_KeyPress;
 				    }
 				    _txtNroPag = value;
-				    f = _txtNroPag;
-				    if (f != null)
+				    if (_txtNroPag != null)
 				    {
-					    f.GotFocus += b;
-					    f.LostFocus += c;
-					    f.TextChanged += d;
-					    f.KeyPress += e;
+					    _txtNroPag.GotFocus += Campo_GotFocus;
+					    _txtNroPag.LostFocus += Campo_LostFocus;
+					    _txtNroPag.TextChanged += Texto_TextChanged;
+					    _txtNroPag.KeyPress += txtNroPag_KeyPress;
 				    }
 			    }
 		    }
@@ -384,23 +339,18 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Texto_TextChanged);
-				    TextBox e = _txtUbicacion;
-				    if (e != null)
+				    if (_txtUbicacion != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.TextChanged -= d;
+					    _txtUbicacion.GotFocus -= Campo_GotFocus;
+					    _txtUbicacion.LostFocus -= Campo_LostFocus;
+					    _txtUbicacion.TextChanged -= Texto_TextChanged;
 				    }
 				    _txtUbicacion = value;
-				    e = _txtUbicacion;
-				    if (e != null)
+				    if (_txtUbicacion != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.TextChanged += d;
+					    _txtUbicacion.GotFocus += Campo_GotFocus;
+					    _txtUbicacion.LostFocus += Campo_LostFocus;
+					    _txtUbicacion.TextChanged += Texto_TextChanged;
 				    }
 			    }
 		    }
@@ -429,23 +379,18 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Texto_TextChanged);
-				    TextBox e = _txtIsbn;
-				    if (e != null)
+				    if (_txtIsbn != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.TextChanged -= d;
+					    _txtIsbn.GotFocus -= Campo_GotFocus;
+					    _txtIsbn.LostFocus -= Campo_LostFocus;
+					    _txtIsbn.TextChanged -= Texto_TextChanged;
 				    }
 				    _txtIsbn = value;
-				    e = _txtIsbn;
-				    if (e != null)
+				    if (_txtIsbn != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.TextChanged += d;
+					    _txtIsbn.GotFocus += Campo_GotFocus;
+					    _txtIsbn.LostFocus += Campo_LostFocus;
+					    _txtIsbn.TextChanged += Texto_TextChanged;
 				    }
 			    }
 		    }
@@ -474,23 +419,18 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Combo_SelectedIndexChanged);
-				    ComboBox e = _cbLengua;
-				    if (e != null)
+				    if (_cbLengua != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.SelectedIndexChanged -= d;
+					    _cbLengua.GotFocus -= Campo_GotFocus;
+					    _cbLengua.LostFocus -= Campo_LostFocus;
+					    _cbLengua.SelectedIndexChanged -= Combo_SelectedIndexChanged;
 				    }
 				    _cbLengua = value;
-				    e = _cbLengua;
-				    if (e != null)
+				    if (_cbLengua != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.SelectedIndexChanged += d;
+					    _cbLengua.GotFocus += Campo_GotFocus;
+					    _cbLengua.LostFocus += Campo_LostFocus;
+					    _cbLengua.SelectedIndexChanged += Combo_SelectedIndexChanged;
 				    }
 			    }
 		    }
@@ -533,23 +473,18 @@ namespace Productos
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(Campo_GotFocus);
-				    EventHandler c = new EventHandler(Campo_LostFocus);
-				    EventHandler d = new EventHandler(Texto_TextChanged);
-				    TextBox e = _txtSinopsis;
-				    if (e != null)
+				    if (_txtSinopsis != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.TextChanged -= d;
+					    _txtSinopsis.GotFocus -= Campo_GotFocus;
+					    _txtSinopsis.LostFocus -= Campo_LostFocus;
+					    _txtSinopsis.TextChanged -= Texto_TextChanged;
 				    }
 				    _txtSinopsis = value;
-				    e = _txtSinopsis;
-				    if (e != null)
+				    if (_txtSinopsis != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.TextChanged += d;
+					    _txtSinopsis.GotFocus += Campo_GotFocus;
+					    _txtSinopsis.LostFocus += Campo_LostFocus;
+					    _txtSinopsis.TextChanged += Texto_TextChanged;
 				    }
 			    }
 		    }

@@ -13,8 +13,7 @@ namespace Productos
         private void SaveClick(object sender, EventArgs e)
         {
             long existingId = principal.ExisteCodigo(database, txtcodigo.Text, productId);
-            string mode = currentMode;
-            if (Operators.CompareString(mode, ResourceStrings.Get(1976), ConfigFlagReader.Read(31596) != 0) == 0)
+            if (Operators.CompareString(currentMode, ResourceStrings.Get(1976), ConfigFlagReader.Read(31596) != 0) == 0)
             {
                 if (existingId == ConfigFlagReader.Read(31608))
                 {
@@ -29,7 +28,7 @@ namespace Productos
                     Interaction.MsgBox(ResourceStrings.Get(2086) + principal.obtenernomProdXCodigo(database, Conversion.Str(existingId)), (MsgBoxStyle)ConfigFlagReader.Read(31612), ResourceStrings.Get(2199));
                 }
             }
-            else if (Operators.CompareString(mode, ResourceStrings.Get(2050), ConfigFlagReader.Read(31600) != 0) == 0)
+            else if (Operators.CompareString(currentMode, ResourceStrings.Get(2050), ConfigFlagReader.Read(31600) != 0) == 0)
             {
                 if (existingId == ConfigFlagReader.Read(31616))
                 {
@@ -43,7 +42,7 @@ namespace Productos
                     Interaction.MsgBox(ResourceStrings.Get(2086) + principal.obtenernomProdXCodigo(database, Conversion.Str(existingId)), (MsgBoxStyle)ConfigFlagReader.Read(31620), ResourceStrings.Get(2199));
                 }
             }
-            else if (Operators.CompareString(mode, ResourceStrings.Get(2069), ConfigFlagReader.Read(31604) != 0) == 0)
+            else if (Operators.CompareString(currentMode, ResourceStrings.Get(2069), ConfigFlagReader.Read(31604) != 0) == 0)
             {
                 UpdateAndReloadGrid();
                 EndEditMode();
@@ -74,9 +73,7 @@ namespace Productos
         {
             string values = ResourceStrings.Get(3129) + Conversions.ToString(ConfigFlagReader.Read(31896)) + ResourceStrings.Get(2250);
             database.Update_BD_Local(ResourceStrings.Get(2724), values, productCode, isNewRecord, ResourceStrings.Get(2762) + Conversions.ToString(productId), ConfigFlagReader.Read(31900) != 0, ResourceStrings.Get(3144), "", "", statusCode);
-            DataGridView grid = grid_Productos;
-            principal.cargarGridProductos(connection, ref grid, ref productBindingSource, ConfigFlagReader.Read(31904) != 0, ConfigFlagReader.Read(31908) != 0, ConfigFlagReader.Read(31912) != 0, ConfigFlagReader.Read(31916) != 0, ConfigFlagReader.Read(31920) != 0);
-            grid_Productos = grid;
+            principal.cargarGridProductos(connection, ref grid_Productos, ref productBindingSource, ConfigFlagReader.Read(31904) != 0, ConfigFlagReader.Read(31908) != 0, ConfigFlagReader.Read(31912) != 0, ConfigFlagReader.Read(31916) != 0, ConfigFlagReader.Read(31920) != 0);
             MostrarProducto();
         }
 
@@ -167,14 +164,12 @@ namespace Productos
 
         private void OnNumericKeyPress(object sender, KeyPressEventArgs e)
         {
-            Comprobaciones checker = new Comprobaciones();
-            e.KeyChar = checker.textoNumerico(e.KeyChar, sender, maxLength);
+            e.KeyChar = new Comprobaciones().textoNumerico(e.KeyChar, sender, maxLength);
         }
 
         private void OnDigitsKeyPress(object sender, KeyPressEventArgs e)
         {
-            Comprobaciones checker = new Comprobaciones();
-            e.KeyChar = checker.textoSoloNumeros(e.KeyChar);
+            e.KeyChar = new Comprobaciones().textoSoloNumeros(e.KeyChar);
         }
 
         private void OnFieldChanged(object sender, EventArgs e)

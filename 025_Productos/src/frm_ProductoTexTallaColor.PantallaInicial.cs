@@ -36,20 +36,15 @@ namespace Productos
 				principal.CargarComboTemporadas(connection, cbTemporada, ref isEditing);
 			}
 			principal.CargarComboMarcas(connection, cbMarca, ref isEditing);
-			DataGridView grid;
 			if (businessType.ToUpper().Contains(ResourceStrings.Get(9095)))
 			{
-				grid = this.grid_Productos;
-				principal.cargarGridProductos(connection, ref grid, ref productBindingSource, ConfigFlagReader.ReadInt(30628) != 0, ConfigFlagReader.ReadInt(30632) != 0, ConfigFlagReader.ReadInt(30636) != 0, ConfigFlagReader.ReadInt(30640) != 0, ConfigFlagReader.ReadInt(30644) != 0);
-				this.grid_Productos = grid;
+				principal.cargarGridProductos(connection, ref this.grid_Productos, ref productBindingSource, ConfigFlagReader.ReadInt(30628) != 0, ConfigFlagReader.ReadInt(30632) != 0, ConfigFlagReader.ReadInt(30636) != 0, ConfigFlagReader.ReadInt(30640) != 0, ConfigFlagReader.ReadInt(30644) != 0);
 				lblTitulo.Text = ResourceStrings.Get(18954);
 				btTallas.Text = ResourceStrings.Get(19011);
 			}
 			else
 			{
-				grid = this.grid_Productos;
-				principal.cargarGridProductos(connection, ref grid, ref productBindingSource, ConfigFlagReader.ReadInt(30648) != 0, ConfigFlagReader.ReadInt(30652) != 0, ConfigFlagReader.ReadInt(30656) != 0, ConfigFlagReader.ReadInt(30660) != 0, ConfigFlagReader.ReadInt(30664) != 0);
-				this.grid_Productos = grid;
+				principal.cargarGridProductos(connection, ref this.grid_Productos, ref productBindingSource, ConfigFlagReader.ReadInt(30648) != 0, ConfigFlagReader.ReadInt(30652) != 0, ConfigFlagReader.ReadInt(30656) != 0, ConfigFlagReader.ReadInt(30660) != 0, ConfigFlagReader.ReadInt(30664) != 0);
 			}
 			this.MostrarProducto();
 			this.CargarColores();
@@ -70,7 +65,7 @@ namespace Productos
 			OleDbDataReader oleDbDataReader = database.ConsultaBD(ResourceStrings.Get(3147));
 			Color color;
 			ObjetoPanel panel = this.objpanel_ProvF;
-			this.CrearPanelConColor(ref panel, this.ObtenerColorPaleta((object)ConfigFlagReader.ReadInt(30960)), ResourceStrings.Get(3359), "", ObjectHolder.StoredValue);
+			this.CrearPanelConColor(ref panel, this.ObtenerColorPaleta(ConfigFlagReader.ReadInt(30960)), ResourceStrings.Get(3359), "", ObjectHolder.StoredValue);
 			this.objpanel_ProvF = panel;
 			this.objpanel_ProvF.ClickBoton += this.ProveedorFiltro_ClickBoton;
 			list.Add(this.objpanel_ProvF);
@@ -82,7 +77,7 @@ namespace Productos
 				}
 				else
 				{
-					color = this.ObtenerColorPaleta((object)(num % ConfigFlagReader.ReadInt(30972)));
+					color = this.ObtenerColorPaleta(num % ConfigFlagReader.ReadInt(30972));
 				}
                 Principal.Proveedor proveedores = new Principal.Proveedor(oleDbDataReader[ResourceStrings.Get(1052)].ToString(), oleDbDataReader[ResourceStrings.Get(931)].ToString(), oleDbDataReader[ResourceStrings.Get(1370)].ToString(), oleDbDataReader[ResourceStrings.Get(1434)].ToString(), oleDbDataReader[ResourceStrings.Get(1065)].ToString());
 				panel = this.objpanel_ProvF;
@@ -109,7 +104,7 @@ namespace Productos
             OleDbDataReader oleDbDataReader = database.ConsultaBD(ResourceStrings.Get(3370));
             Color color;
             ObjetoPanel panel = this.objpanel_SeccF;
-            this.CrearPanelConColor(ref panel, this.ObtenerColorPaleta((object)ConfigFlagReader.ReadInt(30984)), ResourceStrings.Get(3574), "", ObjectHolder.StoredValue);
+            this.CrearPanelConColor(ref panel, this.ObtenerColorPaleta(ConfigFlagReader.ReadInt(30984)), ResourceStrings.Get(3574), "", ObjectHolder.StoredValue);
             this.objpanel_SeccF = panel;
             this.objpanel_SeccF.ClickBoton += this.SeccionFiltro_ClickBoton;
             list.Add(this.objpanel_SeccF);
@@ -121,7 +116,7 @@ namespace Productos
                 }
                 else
                 {
-                    color = this.ObtenerColorPaleta((object)(num % ConfigFlagReader.ReadInt(30996)));
+                    color = this.ObtenerColorPaleta(num % ConfigFlagReader.ReadInt(30996));
                 }
                 Principal.Seccion secciones = new Principal.Seccion(oleDbDataReader[ResourceStrings.Get(1052)].ToString(), oleDbDataReader[ResourceStrings.Get(931)].ToString(), oleDbDataReader[ResourceStrings.Get(1370)].ToString(), oleDbDataReader[ResourceStrings.Get(1434)].ToString(), oleDbDataReader[ResourceStrings.Get(1065)].ToString());
                 panel = this.objpanel_SeccF;

@@ -231,8 +231,7 @@ namespace Productos
                 productId = Conversions.ToLong(new OleDbCommand("SELECT MAX(CodProducto) FROM Productos", connection).ExecuteScalar());
             MuestraGridListaTallasColores(false);
             guardar_TallaColores();
-            DataGridView grid = grid_Productos;
-            principal.cargarGridProductos(connection, ref grid, ref productBindingSource, false, false, false, false, false);
+            principal.cargarGridProductos(connection, ref grid_Productos, ref productBindingSource, false, false, false, false, false);
             return true;
         }
 
