@@ -22,9 +22,9 @@ namespace Productos
         private static frm_Principal instancia;
 
         private bool featureFlagA, featureFlagB, featureFlagC, migrationPending, restrictModify, sectionsLoaded, inCostaRica, b_EsTipoRestaurante, b_HayBDTemp;
-        private int settingValueA, rawSettingC;
+        private int decimales, rawSettingC;
         private string migrationFile, migrationNote, lastCode, rawSettingA, rawSettingB;
-        private string diskSerial, processorId, connectionString, reportConnectionString, databaseName, translationLanguage;
+        private string diskSerial, processorId, discoProc, reportConnectionString, databaseName, translationLanguage;
         private DataSet cachedData;
         private BindingSource productBindingSource;
         private Principal principalLogic;

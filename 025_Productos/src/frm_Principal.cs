@@ -24,7 +24,7 @@ namespace Productos
 			this.featureFlagA = false;
 			this.featureFlagB = false;
 			this.featureFlagC = false;
-			this.settingValueA = 0;
+			this.decimales = 0;
 			this.cachedData = new DataSet();
 			this.migrationPending = false;
 			this.migrationFile = "";
@@ -40,7 +40,7 @@ namespace Productos
 			this.principalLogic = new Principal();
 			this.initialVars = new VariablesIniciales();
 			this.principalLogic.ObtenerDisco_Procesador(ref this.diskSerial, ref this.processorId);
-			this.connectionString = this.diskSerial + this.processorId;
+			this.discoProc = this.diskSerial + this.processorId;
 			this.reportConnectionString = this.principalLogic.AbroConexionInformes();
 			this.dbConnection = this.principalLogic.ObtenerConexionManual();
 			this.databaseName = this.principalLogic.obtenerNombreBD(this.dbConnection);
@@ -60,7 +60,7 @@ namespace Productos
 			this.featureFlagA = false;
 			this.featureFlagB = false;
 			this.featureFlagC = false;
-			this.settingValueA = 0;
+			this.decimales = 0;
 			this.cachedData = new DataSet();
 			this.migrationPending = false;
 			this.migrationFile = "";
@@ -80,7 +80,7 @@ namespace Productos
 			this.processorId = proc;
 			this.resizer = tamaño;
 			this.translationLanguage = idiomaTrad;
-			this.connectionString = this.diskSerial + this.processorId;
+			this.discoProc = this.diskSerial + this.processorId;
 			this.reportConnectionString = this.principalLogic.AbroConexionInformes();
 			this.databaseName = this.principalLogic.obtenerNombreBD(this.dbConnection);
 			this.lanzarPrincipal();
@@ -132,7 +132,7 @@ namespace Productos
 			string migrationFlag = Conversions.ToString(this.migrationPending);
 			this.principalLogic.CargarDatosMigracion(this.dbHelper, ref this.migrationFile, ref migrationFlag);
 			this.migrationPending = Conversions.ToBoolean(migrationFlag);
-			this.principalLogic.CargarDatosIniciales(this.dbHelper, this.connectionString, ref this.settingValueA, ref this.b_EsTipoRestaurante, ref this.b_HayBDTemp, ref this.rawSettingC);
+			this.principalLogic.CargarDatosIniciales(this.dbHelper, this.discoProc, ref this.decimales, ref this.b_EsTipoRestaurante, ref this.b_HayBDTemp, ref this.rawSettingC);
 			this.CargarComboFamilias();
 			this.CargarComboImpuestos();
 			this.principalLogic.CargarComboSecciones(this.dbConnection, this.cbSeccion, ref this.sectionsLoaded);
@@ -211,12 +211,12 @@ namespace Productos
 
 		private void OnHelpClick(object sender, EventArgs e)
 		{
-			string empty = "";
+			string archivo = "";
 			if (Operators.CompareString(this.databaseName, "Normerio", false) == 0)
 			{
-				empty = "Normerio";
+				archivo = "Normerio";
 			}
-			this.resizer.AbrirAyuda(empty, Application.StartupPath + "{HelpFolder}" + Strings.LCase(Strings.Replace(this.lblTitulo.Text, "Manten. ", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary)) + "{HelpExtension}");
+			this.resizer.AbrirAyuda(archivo, Application.StartupPath + "{HelpFolder}" + Strings.LCase(Strings.Replace(this.lblTitulo.Text, "Manten. ", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary)) + "{HelpExtension}");
 		}
 
 		private void OnRegionalClick(object sender, EventArgs e)

@@ -20,7 +20,7 @@ namespace Productos
                     if (guardar_datos())
                     {
                         EndEditMode();
-                        canModify = colorizer.ObtenerRestriccionModificar(this.Name);
+                        canModify = colorear.ObtenerRestriccionModificar(this.Name);
                     }
                 }
                 else
@@ -73,7 +73,7 @@ namespace Productos
         {
             string values = ResourceStrings.Get(3129) + Conversions.ToString(ConfigFlagReader.Read(31896)) + ResourceStrings.Get(2250);
             database.Update_BD_Local(ResourceStrings.Get(2724), values, productCode, isNewRecord, ResourceStrings.Get(2762) + Conversions.ToString(productId), ConfigFlagReader.Read(31900) != 0, ResourceStrings.Get(3144), "", "", statusCode);
-            principal.cargarGridProductos(connection, ref grid_Productos, ref productBindingSource, ConfigFlagReader.Read(31904) != 0, ConfigFlagReader.Read(31908) != 0, ConfigFlagReader.Read(31912) != 0, ConfigFlagReader.Read(31916) != 0, ConfigFlagReader.Read(31920) != 0);
+            principal.cargarGridProductos(conexion, ref grid_Productos, ref productBindingSource, ConfigFlagReader.Read(31904) != 0, ConfigFlagReader.Read(31908) != 0, ConfigFlagReader.Read(31912) != 0, ConfigFlagReader.Read(31916) != 0, ConfigFlagReader.Read(31920) != 0);
             MostrarProducto();
         }
 
@@ -164,7 +164,7 @@ namespace Productos
 
         private void OnNumericKeyPress(object sender, KeyPressEventArgs e)
         {
-            e.KeyChar = new Comprobaciones().textoNumerico(e.KeyChar, sender, maxLength);
+            e.KeyChar = new Comprobaciones().textoNumerico(e.KeyChar, sender, decimales);
         }
 
         private void OnDigitsKeyPress(object sender, KeyPressEventArgs e)

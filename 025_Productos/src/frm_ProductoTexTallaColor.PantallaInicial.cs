@@ -19,32 +19,32 @@ namespace Productos
 	{
 		public void PantallaInicial()
 		{
-			this.defaultButtonColor = colorizer.ObtenerColor_MarcoBoton();
+			this.defaultButtonColor = colorear.ObtenerColor_MarcoBoton();
 			grid_Productos.BorderStyle = (BorderStyle)ConfigFlagReader.ReadInt(30616);
 			lblInfoEliminacion.Location = lblInfoNuevo.Location;
 			lblInfoModificacion.Location = lblInfoNuevo.Location;
 			string nuevoRegistro = Conversions.ToString(isNewRecord);
 			principal.CargarDatosMigracion(database, ref productCode, ref nuevoRegistro);
 			isNewRecord = Conversions.ToBoolean(nuevoRegistro);
-            principal.CargarDatosIniciales(database, initialSettings, ref maxLength, ref setupValueA, ref setupValueB, ref statusCode);
+            principal.CargarDatosIniciales(database, discoProc, ref decimales, ref b_EsTipoRestaurante, ref b_HayBDTemp, ref statusCode);
             this.CargarProveedores();
             this.CargarSecciones();
-            if (businessType.ToUpper().Contains(ResourceStrings.Get(16556)) || businessType.ToUpper().Contains(ResourceStrings.Get(16577)) || businessType.ToUpper().Contains(ResourceStrings.Get(16592)) || businessType.ToUpper().Contains(ResourceStrings.Get(9095)))
+            if (nombreBD.ToUpper().Contains(ResourceStrings.Get(16556)) || nombreBD.ToUpper().Contains(ResourceStrings.Get(16577)) || nombreBD.ToUpper().Contains(ResourceStrings.Get(16592)) || nombreBD.ToUpper().Contains(ResourceStrings.Get(9095)))
 			{
 				lblTemporada.Visible = (ConfigFlagReader.ReadInt(30620) != 0);
 				cbTemporada.Visible = (ConfigFlagReader.ReadInt(30624) != 0);
-				principal.CargarComboTemporadas(connection, cbTemporada, ref isEditing);
+				principal.CargarComboTemporadas(conexion, cbTemporada, ref isEditing);
 			}
-			principal.CargarComboMarcas(connection, cbMarca, ref isEditing);
-			if (businessType.ToUpper().Contains(ResourceStrings.Get(9095)))
+			principal.CargarComboMarcas(conexion, cbMarca, ref isEditing);
+			if (nombreBD.ToUpper().Contains(ResourceStrings.Get(9095)))
 			{
-				principal.cargarGridProductos(connection, ref this.grid_Productos, ref productBindingSource, ConfigFlagReader.ReadInt(30628) != 0, ConfigFlagReader.ReadInt(30632) != 0, ConfigFlagReader.ReadInt(30636) != 0, ConfigFlagReader.ReadInt(30640) != 0, ConfigFlagReader.ReadInt(30644) != 0);
+				principal.cargarGridProductos(conexion, ref this.grid_Productos, ref productBindingSource, ConfigFlagReader.ReadInt(30628) != 0, ConfigFlagReader.ReadInt(30632) != 0, ConfigFlagReader.ReadInt(30636) != 0, ConfigFlagReader.ReadInt(30640) != 0, ConfigFlagReader.ReadInt(30644) != 0);
 				lblTitulo.Text = ResourceStrings.Get(18954);
 				btTallas.Text = ResourceStrings.Get(19011);
 			}
 			else
 			{
-				principal.cargarGridProductos(connection, ref this.grid_Productos, ref productBindingSource, ConfigFlagReader.ReadInt(30648) != 0, ConfigFlagReader.ReadInt(30652) != 0, ConfigFlagReader.ReadInt(30656) != 0, ConfigFlagReader.ReadInt(30660) != 0, ConfigFlagReader.ReadInt(30664) != 0);
+				principal.cargarGridProductos(conexion, ref this.grid_Productos, ref productBindingSource, ConfigFlagReader.ReadInt(30648) != 0, ConfigFlagReader.ReadInt(30652) != 0, ConfigFlagReader.ReadInt(30656) != 0, ConfigFlagReader.ReadInt(30660) != 0, ConfigFlagReader.ReadInt(30664) != 0);
 			}
 			this.MostrarProducto();
 			this.CargarColores();
@@ -52,9 +52,9 @@ namespace Productos
 			btcolores.Visible = (ConfigFlagReader.ReadInt(30668) != 0);
 			btPrecios.Visible = (ConfigFlagReader.ReadInt(30672) != 0);
 			btTallas.Visible = (ConfigFlagReader.ReadInt(30676) != 0);
-			this.Text = (businessType.ToUpper().Contains(ResourceStrings.Get(9095)) ? ResourceStrings.Get(18954) : ResourceStrings.Get(15148));
-			this.canModify = colorizer.ObtenerRestriccionModificar(this.Name);
-			principal.QuitarBotonesConfiguracion(businessType, Frame4);
+			this.Text = (nombreBD.ToUpper().Contains(ResourceStrings.Get(9095)) ? ResourceStrings.Get(18954) : ResourceStrings.Get(15148));
+			this.canModify = colorear.ObtenerRestriccionModificar(this.Name);
+			principal.QuitarBotonesConfiguracion(nombreBD, Frame4);
 		}
 
 		public void CargarProveedores()
@@ -174,7 +174,7 @@ namespace Productos
 			panel.ModoTamañoImagenPictureBox = (PictureBoxSizeMode)ConfigFlagReader.ReadInt(31056);
 			panel.FuenteTextoBoton = new Font(ResourceStrings.Get(212), ConfigFlagReader.ReadSingle(31060), (FontStyle)ConfigFlagReader.ReadInt(31064));
 			panel.TextoBoton = texto;
-			panel.ColorMarcoBoton = colorizer.ObtenerColor_MarcoBoton();
+			panel.ColorMarcoBoton = colorear.ObtenerColor_MarcoBoton();
 			panel.Anchor = (AnchorStyles)ConfigFlagReader.ReadInt(31068);
 			panel.Valor = RuntimeHelpers.GetObjectValue(valor);
 		}

@@ -30,10 +30,8 @@ namespace Productos
     }
 
     /// <summary>
-    /// The rest of the textile product window that its files call and that is missing. Its two
-    /// versions name the same state differently (frm_ProductoTexTallaColor.cs with Spanish names,
-    /// the .PantallaInicial and .Acciones files with English ones); the English names that stand
-    /// for the same thing read the Spanish fields. Here: its fields, its layout, its Load and Shown handlers, showing and
+    /// The rest of the textile product window that its files call and that is missing. Here:
+    /// its fields, its layout, its Load and Shown handlers, showing and
     /// saving a product (Productos), the size tiles, the tiles' click handlers (filter the list,
     /// choose the supplier and section, assign and unassign colours and sizes), and the size and
     /// colour list whose prices are saved with the product.
@@ -51,17 +49,12 @@ namespace Productos
         private bool c5f22581ed1d2284c4df9683d766fce69;
         private double anchoForm, altoForm;
 
-        private OleDbConnection connection => conexion;
-        private Colorear colorizer => colorear;
-        private string businessType => nombreBD;
-        private string initialSettings => discoProc;
-
         private ConexionBD database;
         private Utilidades1 utilities;
-        private bool canModify, isEditing, isNewRecord, setupValueA, setupValueB;
+        private bool canModify, isEditing, isNewRecord, b_EsTipoRestaurante, b_HayBDTemp;
         private string productCode = "", currentMode = "";
         private long productId;
-        private int maxLength, statusCode;
+        private int decimales, statusCode;
         private Color defaultButtonColor;
         private BindingSource productBindingSource = new BindingSource();
         private readonly List<object> coloresAsignados = new List<object>(), tallasAsignadas = new List<object>();
@@ -145,8 +138,8 @@ namespace Productos
 
         private void frm_ProductoTexTallaColor_Load(object sender, EventArgs e)
         {
-            database = new ConexionBD(connection);
-            utilities = new Utilidades1(database, disco, proc, businessType, Application.StartupPath);
+            database = new ConexionBD(conexion);
+            utilities = new Utilidades1(database, disco, proc, nombreBD, Application.StartupPath);
             PantallaInicial();
         }
 
@@ -154,7 +147,7 @@ namespace Productos
         private void frm_ProductoTexTallaColor_Shown(object sender, EventArgs e)
         {
             if (Conversions.ToString(utilities.ObtenerTipoLic()) == "Individual")
-                new frmModCaducado(connection, disco, proc, tamaño, idiomaTrad).ShowDialog();
+                new frmModCaducado(conexion, disco, proc, tamaño, idiomaTrad).ShowDialog();
         }
 
         private static readonly Color[] Paleta = { Color.SteelBlue, Color.SeaGreen, Color.IndianRed, Color.Goldenrod, Color.MediumPurple, Color.Teal, Color.Chocolate, Color.SlateGray };
@@ -195,7 +188,7 @@ namespace Productos
 
         private string Nombre(string sql, object codigo)
         {
-            var comando = new OleDbCommand(sql, connection);
+            var comando = new OleDbCommand(sql, conexion);
             comando.Parameters.Add(new OleDbParameter("", codigo));
             return Conversions.ToString(comando.ExecuteScalar() ?? "");
         }
@@ -221,17 +214,17 @@ namespace Productos
             object[] valores = { txtcodigo.Text, txtnombre.Text, lblNomProveedor.Tag, lblNomSeccion.Tag, cbTemporada.SelectedValue, cbMarca.SelectedValue, picColor.Tag, picImagen.Tag };
             var comando = new OleDbCommand(productId == 0
                 ? "INSERT INTO Productos (Codigo, Nombre, Proveedor, Seccion, Temporada, Marca, Color, Imagen, Baja) VALUES (?, ?, ?, ?, ?, ?, ?, ?, False)"
-                : "UPDATE Productos SET Codigo = ?, Nombre = ?, Proveedor = ?, Seccion = ?, Temporada = ?, Marca = ?, Color = ?, Imagen = ? WHERE CodProducto = ?", connection);
+                : "UPDATE Productos SET Codigo = ?, Nombre = ?, Proveedor = ?, Seccion = ?, Temporada = ?, Marca = ?, Color = ?, Imagen = ? WHERE CodProducto = ?", conexion);
             foreach (object valor in valores)
                 comando.Parameters.Add(new OleDbParameter("", valor ?? DBNull.Value));
             if (productId != 0)
                 comando.Parameters.Add(new OleDbParameter("", productId));
             comando.ExecuteNonQuery();
             if (productId == 0)
-                productId = Conversions.ToLong(new OleDbCommand("SELECT MAX(CodProducto) FROM Productos", connection).ExecuteScalar());
+                productId = Conversions.ToLong(new OleDbCommand("SELECT MAX(CodProducto) FROM Productos", conexion).ExecuteScalar());
             MuestraGridListaTallasColores(false);
             guardar_TallaColores();
-            principal.cargarGridProductos(connection, ref grid_Productos, ref productBindingSource, false, false, false, false, false);
+            principal.cargarGridProductos(conexion, ref grid_Productos, ref productBindingSource, false, false, false, false, false);
             return true;
         }
 
@@ -261,7 +254,7 @@ namespace Productos
         {
             Button[] botones = { btcolores, btTallas, btPrecios };
             for (int i = 0; i < botones.Length; i++)
-                botones[i].BackColor = i == indice ? colorizer.ObtenerColor_Resalto() : colorizer.ObtenercolorFondoBoton();
+                botones[i].BackColor = i == indice ? colorear.ObtenerColor_Resalto() : colorear.ObtenercolorFondoBoton();
         }
 
         /// <summary>
