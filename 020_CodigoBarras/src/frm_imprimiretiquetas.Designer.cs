@@ -43,8 +43,8 @@ namespace CodigoBarras
         {
             Form formulario = this;
             this.colorear.ColorearFormulario(ref formulario);
-            this.tamaño.ObtenerDimensiones(ref this.valorDecimal1, ref this.valorDecimal2);
-            this.tamaño.CambiarTamaño(this, this.Width, this.Height, this.valorDecimal1, this.valorDecimal2, false);
+            this.tamaño.ObtenerDimensiones(ref this.anchoForm, ref this.altoForm);
+            this.tamaño.CambiarTamaño(this, this.Width, this.Height, this.anchoForm, this.altoForm, false);
             if (this.idiomaTrad != Idiomas.CASTELLANO)
             {
                 this.idiomas.TraducirFormulario(this.conexionOle, ref formulario);

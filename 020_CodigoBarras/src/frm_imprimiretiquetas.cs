@@ -47,7 +47,7 @@ namespace CodigoBarras
 			this.proc = proc;
 			this.tamaño = tamaño;
 			this.idiomaTrad = idiomaTrad;
-			this.rutaCompleta = this.disco + this.proc;
+			this.discoProc = this.disco + this.proc;
 			this.AbroConexionInformes();
 			this.nombreBD = this.obtenerNombreBD();
 			this.lanzarPrincipal();
@@ -69,10 +69,10 @@ namespace CodigoBarras
 		private Colorear colorear;
 		private string disco;
 		private string proc;
-		private double valorDecimal1;
-		private double valorDecimal2;
+		private double anchoForm;
+		private double altoForm;
 		private string idiomaTrad;
-		private string rutaCompleta;
+		private string discoProc;
 		private string nombreBD;
 		private Idiomas idiomas;
 		private long idActual;
