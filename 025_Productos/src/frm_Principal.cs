@@ -24,7 +24,7 @@ namespace Productos
 			this.featureFlagA = false;
 			this.featureFlagB = false;
 			this.featureFlagC = false;
-			this.settingValueA = 0;
+			this.decimales = 0;
 			this.cachedData = new DataSet();
 			this.migrationPending = false;
 			this.migrationFile = "";
@@ -40,7 +40,7 @@ namespace Productos
 			this.principalLogic = new Principal();
 			this.initialVars = new VariablesIniciales();
 			this.principalLogic.ObtenerDisco_Procesador(ref this.diskSerial, ref this.processorId);
-			this.connectionString = this.diskSerial + this.processorId;
+			this.discoProc = this.diskSerial + this.processorId;
 			this.reportConnectionString = this.principalLogic.AbroConexionInformes();
 			this.dbConnection = this.principalLogic.ObtenerConexionManual();
 			this.databaseName = this.principalLogic.obtenerNombreBD(this.dbConnection);
@@ -60,7 +60,7 @@ namespace Productos
 			this.featureFlagA = false;
 			this.featureFlagB = false;
 			this.featureFlagC = false;
-			this.settingValueA = 0;
+			this.decimales = 0;
 			this.cachedData = new DataSet();
 			this.migrationPending = false;
 			this.migrationFile = "";
@@ -80,7 +80,7 @@ namespace Productos
 			this.processorId = proc;
 			this.resizer = tamaño;
 			this.translationLanguage = idiomaTrad;
-			this.connectionString = this.diskSerial + this.processorId;
+			this.discoProc = this.diskSerial + this.processorId;
 			this.reportConnectionString = this.principalLogic.AbroConexionInformes();
 			this.databaseName = this.principalLogic.obtenerNombreBD(this.dbConnection);
 			this.lanzarPrincipal();
@@ -132,15 +132,12 @@ namespace Productos
 			string migrationFlag = Conversions.ToString(this.migrationPending);
 			this.principalLogic.CargarDatosMigracion(this.dbHelper, ref this.migrationFile, ref migrationFlag);
 			this.migrationPending = Conversions.ToBoolean(migrationFlag);
-			this.principalLogic.CargarDatosIniciales(this.dbHelper, this.connectionString, ref this.settingValueA, ref this.b_EsTipoRestaurante, ref this.b_HayBDTemp, ref this.rawSettingC);
+			this.principalLogic.CargarDatosIniciales(this.dbHelper, this.discoProc, ref this.decimales, ref this.b_EsTipoRestaurante, ref this.b_HayBDTemp, ref this.rawSettingC);
 			this.CargarComboFamilias();
 			this.CargarComboImpuestos();
 			this.principalLogic.CargarComboSecciones(this.dbConnection, this.cbSeccion, ref this.sectionsLoaded);
 			this.principalLogic.CargarComboProveedores(this.dbConnection, this.cbProveedor, ref this.sectionsLoaded);
-			DataGridView dataGridView1 = this.grid_Productos;
-			bool flag7 = Operators.CompareString(this.databaseName, "Hosteleria", false) == 0 | Operators.CompareString(this.databaseName, "Docta", false) == 0;
-			this.principalLogic.cargarGridProductos(this.dbConnection, ref dataGridView1, ref this.productBindingSource, false, false, flag7, false, false);
-			this.grid_Productos = dataGridView1;
+			this.principalLogic.cargarGridProductos(this.dbConnection, ref this.grid_Productos, ref this.productBindingSource, false, false, Operators.CompareString(this.databaseName, "Hosteleria", false) == 0 | Operators.CompareString(this.databaseName, "Docta", false) == 0, false, false);
 			this.CambiosPrograma();
 			this.MostrarProducto();
 			if (this.b_EsTipoRestaurante)
@@ -214,18 +211,17 @@ namespace Productos
 
 		private void OnHelpClick(object sender, EventArgs e)
 		{
-			string empty = "";
+			string archivo = "";
 			if (Operators.CompareString(this.databaseName, "Normerio", false) == 0)
 			{
-				empty = "Normerio";
+				archivo = "Normerio";
 			}
-			this.resizer.AbrirAyuda(empty, Application.StartupPath + "{HelpFolder}" + Strings.LCase(Strings.Replace(this.lblTitulo.Text, "Manten. ", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary)) + "{HelpExtension}");
+			this.resizer.AbrirAyuda(archivo, Application.StartupPath + "{HelpFolder}" + Strings.LCase(Strings.Replace(this.lblTitulo.Text, "Manten. ", "", 1, -1, Microsoft.VisualBasic.CompareMethod.Binary)) + "{HelpExtension}");
 		}
 
 		private void OnRegionalClick(object sender, EventArgs e)
 		{
-			ConfRegional.frm_Principal frm_Principal = new ConfRegional.frm_Principal(this.dbConnection, this.diskSerial, this.processorId, this.resizer, this.translationLanguage);
-			frm_Principal.Show();
+			new ConfRegional.frm_Principal(this.dbConnection, this.diskSerial, this.processorId, this.resizer, this.translationLanguage).Show();
 		}
 
 		private void SelectNextRow(object sender, EventArgs e)
@@ -233,7 +229,7 @@ namespace Productos
 			if (this.grid_Productos.RowCount > 1)
 			{
 				int num;
-				if ((object)this.grid_Productos.CurrentRow == (object)null)
+				if (this.grid_Productos.CurrentRow == null)
 				{
 					num = 0;
 				}
@@ -241,7 +237,7 @@ namespace Productos
 				{
 					num = checked(this.grid_Productos.CurrentRow.Index + 1);
 				}
-				if ((long)num >= (long)this.grid_Productos.Rows.Count)
+				if (num >= this.grid_Productos.Rows.Count)
 				{
 					num = checked(this.grid_Productos.Rows.Count - 2);
 				}

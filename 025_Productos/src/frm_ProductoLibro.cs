@@ -13,18 +13,15 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c1bf34aff310d5bc4bfe89de1172ec1a1;
+				    return _cmdCancelar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c9416ff912804782e6e8db7b611ed555f);
-				    Button c = c1bf34aff310d5bc4bfe89de1172ec1a1;
-				    if (c != null) c.Click -= b;
-				    c1bf34aff310d5bc4bfe89de1172ec1a1 = value;
-				    c = c1bf34aff310d5bc4bfe89de1172ec1a1;
-				    if (c != null) c.Click += b;
+				    if (_cmdCancelar != null) _cmdCancelar.Click -= cmdCancelar_Click;
+				    _cmdCancelar = value;
+				    if (_cmdCancelar != null) _cmdCancelar.Click += cmdCancelar_Click;
 			    }
 		    }
 
@@ -32,18 +29,15 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c61902c3be6a6779c658129e7c31962be;
+				    return _cmdAceptar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(ca9bd28803fd33613fa676373020a4a81);
-				    Button c = c61902c3be6a6779c658129e7c31962be;
-				    if (c != null) c.Click -= b;
-				    c61902c3be6a6779c658129e7c31962be = value;
-				    c = c61902c3be6a6779c658129e7c31962be;
-				    if (c != null) c.Click += b;
+				    if (_cmdAceptar != null) _cmdAceptar.Click -= cmdAceptar_Click;
+				    _cmdAceptar = value;
+				    if (_cmdAceptar != null) _cmdAceptar.Click += cmdAceptar_Click;
 			    }
 		    }
 
@@ -51,13 +45,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c33a475ca627226d564f598739c2e3437;
+				    return _lblMensajeEliminar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c33a475ca627226d564f598739c2e3437 = value;
+				    _lblMensajeEliminar = value;
 			    }
 		    }
 
@@ -65,18 +59,15 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return caf447fbd58a3ae3c31c303610d616f55;
+				    return _cmdNuevoCodigo;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c707866694f1f78550dafd1ea9d2ab0ed);
-				    Button c = caf447fbd58a3ae3c31c303610d616f55;
-				    if (c != null) c.Click -= b;
-				    caf447fbd58a3ae3c31c303610d616f55 = value;
-				    c = caf447fbd58a3ae3c31c303610d616f55;
-				    if (c != null) c.Click += b;
+				    if (_cmdNuevoCodigo != null) _cmdNuevoCodigo.Click -= cmdNuevoCodigo_Click;
+				    _cmdNuevoCodigo = value;
+				    if (_cmdNuevoCodigo != null) _cmdNuevoCodigo.Click += cmdNuevoCodigo_Click;
 			    }
 		    }
 
@@ -84,18 +75,15 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cc80e0b35e1fbfb2ab46080797d02f086;
+				    return _cmdEliminar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c6f3c26789f79ca61ab9b35d174b6c264);
-				    Button c = cc80e0b35e1fbfb2ab46080797d02f086;
-				    if (c != null) c.Click -= b;
-				    cc80e0b35e1fbfb2ab46080797d02f086 = value;
-				    c = cc80e0b35e1fbfb2ab46080797d02f086;
-				    if (c != null) c.Click += b;
+				    if (_cmdEliminar != null) _cmdEliminar.Click -= cmdEliminar_Click;
+				    _cmdEliminar = value;
+				    if (_cmdEliminar != null) _cmdEliminar.Click += cmdEliminar_Click;
 			    }
 		    }
 
@@ -103,26 +91,22 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c59c0b39f4adcb2d737a40182ee9d5a7e;
+				    return _cmdBuscar;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c57583c60e14f939520ad06edd3940582);
-				    ControlEventHandler c = new ControlEventHandler(c71cf0eac017b5706118b6103f77af6a1);
-				    Button d = c59c0b39f4adcb2d737a40182ee9d5a7e;
-				    if (d != null)
+				    if (_cmdBuscar != null)
 				    {
-					    d.Click -= b;
-					    d.ControlRemoved -= c;
+					    _cmdBuscar.Click -= cmdBuscar_Click;
+					    _cmdBuscar.ControlRemoved -= cmdBuscar_ControlRemoved;
 				    }
-				    c59c0b39f4adcb2d737a40182ee9d5a7e = value;
-				    d = c59c0b39f4adcb2d737a40182ee9d5a7e;
-				    if (d != null)
+				    _cmdBuscar = value;
+				    if (_cmdBuscar != null)
 				    {
-					    d.Click += b;
-					    d.ControlRemoved += c;
+					    _cmdBuscar.Click += cmdBuscar_Click;
+					    _cmdBuscar.ControlRemoved += cmdBuscar_ControlRemoved;
 				    }
 			    }
 		    }
@@ -131,18 +115,15 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c1480852b110aa8ae644f85b42325ff06;
+				    return _cmdNuevo;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c620a0ab2828b426d6355c6b6e2975034);
-				    Button c = c1480852b110aa8ae644f85b42325ff06;
-				    if (c != null) c.Click -= b;
-				    c1480852b110aa8ae644f85b42325ff06 = value;
-				    c = c1480852b110aa8ae644f85b42325ff06;
-				    if (c != null) c.Click += b;
+				    if (_cmdNuevo != null) _cmdNuevo.Click -= cmdNuevo_Click;
+				    _cmdNuevo = value;
+				    if (_cmdNuevo != null) _cmdNuevo.Click += cmdNuevo_Click;
 			    }
 		    }
 
@@ -150,29 +131,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c916c46cc6bb0f322130f3484f1ab7465;
+				    return _cbEditorial;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(cd8fbe8e57329276b1e6814ee36347ec8);
-				    ComboBox e = c916c46cc6bb0f322130f3484f1ab7465;
-				    if (e != null)
+				    if (_cbEditorial != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.SelectedIndexChanged -= d;
+					    _cbEditorial.GotFocus -= Campo_GotFocus;
+					    _cbEditorial.LostFocus -= Campo_LostFocus;
+					    _cbEditorial.SelectedIndexChanged -= Combo_SelectedIndexChanged;
 				    }
-				    c916c46cc6bb0f322130f3484f1ab7465 = value;
-				    e = c916c46cc6bb0f322130f3484f1ab7465;
-				    if (e != null)
+				    _cbEditorial = value;
+				    if (_cbEditorial != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.SelectedIndexChanged += d;
+					    _cbEditorial.GotFocus += Campo_GotFocus;
+					    _cbEditorial.LostFocus += Campo_LostFocus;
+					    _cbEditorial.SelectedIndexChanged += Combo_SelectedIndexChanged;
 				    }
 			    }
 		    }
@@ -181,13 +157,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c54a05cf72b493e9ef43ad62a47f0b9b0;
+				    return _Label15;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c54a05cf72b493e9ef43ad62a47f0b9b0 = value;
+				    _Label15 = value;
 			    }
 		    }
 
@@ -195,29 +171,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c4cffea7e96f106eab3d65e2a9595e252;
+				    return _cbGenero;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(cd8fbe8e57329276b1e6814ee36347ec8);
-				    ComboBox e = c4cffea7e96f106eab3d65e2a9595e252;
-				    if (e != null)
+				    if (_cbGenero != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.SelectedIndexChanged -= d;
+					    _cbGenero.GotFocus -= Campo_GotFocus;
+					    _cbGenero.LostFocus -= Campo_LostFocus;
+					    _cbGenero.SelectedIndexChanged -= Combo_SelectedIndexChanged;
 				    }
-				    c4cffea7e96f106eab3d65e2a9595e252 = value;
-				    e = c4cffea7e96f106eab3d65e2a9595e252;
-				    if (e != null)
+				    _cbGenero = value;
+				    if (_cbGenero != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.SelectedIndexChanged += d;
+					    _cbGenero.GotFocus += Campo_GotFocus;
+					    _cbGenero.LostFocus += Campo_LostFocus;
+					    _cbGenero.SelectedIndexChanged += Combo_SelectedIndexChanged;
 				    }
 			    }
 		    }
@@ -226,13 +197,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c83d57569544e0c7bfcafbaa678ad0f67;
+				    return _Label14;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c83d57569544e0c7bfcafbaa678ad0f67 = value;
+				    _Label14 = value;
 			    }
 		    }
 
@@ -240,29 +211,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cf43646ab173ee07b1f212a32fd126e49;
+				    return _cbAutor;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(cd8fbe8e57329276b1e6814ee36347ec8);
-				    ComboBox e = cf43646ab173ee07b1f212a32fd126e49;
-				    if (e != null)
+				    if (_cbAutor != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.SelectedIndexChanged -= d;
+					    _cbAutor.GotFocus -= Campo_GotFocus;
+					    _cbAutor.LostFocus -= Campo_LostFocus;
+					    _cbAutor.SelectedIndexChanged -= Combo_SelectedIndexChanged;
 				    }
-				    cf43646ab173ee07b1f212a32fd126e49 = value;
-				    e = cf43646ab173ee07b1f212a32fd126e49;
-				    if (e != null)
+				    _cbAutor = value;
+				    if (_cbAutor != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.SelectedIndexChanged += d;
+					    _cbAutor.GotFocus += Campo_GotFocus;
+					    _cbAutor.LostFocus += Campo_LostFocus;
+					    _cbAutor.SelectedIndexChanged += Combo_SelectedIndexChanged;
 				    }
 			    }
 		    }
@@ -271,13 +237,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cacc39e474ed1a3d03f214a09828c9e68;
+				    return _Label13;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cacc39e474ed1a3d03f214a09828c9e68 = value;
+				    _Label13 = value;
 			    }
 		    }
 
@@ -285,29 +251,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c433f1ceefbe8799e038025437d3a3ffc;
+				    return _txtEncuadernacion;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    TextBox e = c433f1ceefbe8799e038025437d3a3ffc;
-				    if (e != null)
+				    if (_txtEncuadernacion != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.TextChanged -= d;
+					    _txtEncuadernacion.GotFocus -= Campo_GotFocus;
+					    _txtEncuadernacion.LostFocus -= Campo_LostFocus;
+					    _txtEncuadernacion.TextChanged -= Texto_TextChanged;
 				    }
-				    c433f1ceefbe8799e038025437d3a3ffc = value;
-				    e = c433f1ceefbe8799e038025437d3a3ffc;
-				    if (e != null)
+				    _txtEncuadernacion = value;
+				    if (_txtEncuadernacion != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.TextChanged += d;
+					    _txtEncuadernacion.GotFocus += Campo_GotFocus;
+					    _txtEncuadernacion.LostFocus += Campo_LostFocus;
+					    _txtEncuadernacion.TextChanged += Texto_TextChanged;
 				    }
 			    }
 		    }
@@ -316,13 +277,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cb72e2b61341128367edf48bc83a9f0d9;
+				    return _Label12;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cb72e2b61341128367edf48bc83a9f0d9 = value;
+				    _Label12 = value;
 			    }
 		    }
 
@@ -330,32 +291,26 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c040f3c3a7c3a93edf7bf4718f2c81835;
+				    return _txtNroPag;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    KeyPressEventHandler e = new KeyPressEventHandler(c0744e77888b5c7ea89ea62480b675d05);
-				    TextBox f = c040f3c3a7c3a93edf7bf4718f2c81835;
-				    if (f != null)
+				    if (_txtNroPag != null)
 				    {
-					    f.GotFocus -= b;
-					    f.LostFocus -= c;
-					    f.TextChanged -= d;
-					    f.KeyPress -= e;
+					    _txtNroPag.GotFocus -= Campo_GotFocus;
+					    _txtNroPag.LostFocus -= Campo_LostFocus;
+					    _txtNroPag.TextChanged -= Texto_TextChanged;
+					    _txtNroPag.KeyPress -= txtNroPag_KeyPress;
 				    }
-				    c040f3c3a7c3a93edf7bf4718f2c81835 = value;
-				    f = c040f3c3a7c3a93edf7bf4718f2c81835;
-				    if (f != null)
+				    _txtNroPag = value;
+				    if (_txtNroPag != null)
 				    {
-					    f.GotFocus += b;
-					    f.LostFocus += c;
-					    f.TextChanged += d;
-					    f.KeyPress += e;
+					    _txtNroPag.GotFocus += Campo_GotFocus;
+					    _txtNroPag.LostFocus += Campo_LostFocus;
+					    _txtNroPag.TextChanged += Texto_TextChanged;
+					    _txtNroPag.KeyPress += txtNroPag_KeyPress;
 				    }
 			    }
 		    }
@@ -364,13 +319,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cf2bee091013573ebd5e2201055694357;
+				    return _Label11;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cf2bee091013573ebd5e2201055694357 = value;
+				    _Label11 = value;
 			    }
 		    }
 
@@ -378,29 +333,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c221bc7cfb17ea3db041c92f3172b0e9c;
+				    return _txtUbicacion;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    TextBox e = c221bc7cfb17ea3db041c92f3172b0e9c;
-				    if (e != null)
+				    if (_txtUbicacion != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.TextChanged -= d;
+					    _txtUbicacion.GotFocus -= Campo_GotFocus;
+					    _txtUbicacion.LostFocus -= Campo_LostFocus;
+					    _txtUbicacion.TextChanged -= Texto_TextChanged;
 				    }
-				    c221bc7cfb17ea3db041c92f3172b0e9c = value;
-				    e = c221bc7cfb17ea3db041c92f3172b0e9c;
-				    if (e != null)
+				    _txtUbicacion = value;
+				    if (_txtUbicacion != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.TextChanged += d;
+					    _txtUbicacion.GotFocus += Campo_GotFocus;
+					    _txtUbicacion.LostFocus += Campo_LostFocus;
+					    _txtUbicacion.TextChanged += Texto_TextChanged;
 				    }
 			    }
 		    }
@@ -409,13 +359,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cbc1aa20907f27454df7f94901932e1ad;
+				    return _Label8;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cbc1aa20907f27454df7f94901932e1ad = value;
+				    _Label8 = value;
 			    }
 		    }
 
@@ -423,29 +373,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return caa3e71dbb581aa8e6bda7d2526c0d1a7;
+				    return _txtIsbn;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    TextBox e = caa3e71dbb581aa8e6bda7d2526c0d1a7;
-				    if (e != null)
+				    if (_txtIsbn != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.TextChanged -= d;
+					    _txtIsbn.GotFocus -= Campo_GotFocus;
+					    _txtIsbn.LostFocus -= Campo_LostFocus;
+					    _txtIsbn.TextChanged -= Texto_TextChanged;
 				    }
-				    caa3e71dbb581aa8e6bda7d2526c0d1a7 = value;
-				    e = caa3e71dbb581aa8e6bda7d2526c0d1a7;
-				    if (e != null)
+				    _txtIsbn = value;
+				    if (_txtIsbn != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.TextChanged += d;
+					    _txtIsbn.GotFocus += Campo_GotFocus;
+					    _txtIsbn.LostFocus += Campo_LostFocus;
+					    _txtIsbn.TextChanged += Texto_TextChanged;
 				    }
 			    }
 		    }
@@ -454,13 +399,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c4689f60a3a9202cf20fd394b96a009cc;
+				    return _Label7;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c4689f60a3a9202cf20fd394b96a009cc = value;
+				    _Label7 = value;
 			    }
 		    }
 
@@ -468,29 +413,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cbb1c5d23e959d5cf7cceb87d0f9bbf28;
+				    return _cbLengua;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(cd8fbe8e57329276b1e6814ee36347ec8);
-				    ComboBox e = cbb1c5d23e959d5cf7cceb87d0f9bbf28;
-				    if (e != null)
+				    if (_cbLengua != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.SelectedIndexChanged -= d;
+					    _cbLengua.GotFocus -= Campo_GotFocus;
+					    _cbLengua.LostFocus -= Campo_LostFocus;
+					    _cbLengua.SelectedIndexChanged -= Combo_SelectedIndexChanged;
 				    }
-				    cbb1c5d23e959d5cf7cceb87d0f9bbf28 = value;
-				    e = cbb1c5d23e959d5cf7cceb87d0f9bbf28;
-				    if (e != null)
+				    _cbLengua = value;
+				    if (_cbLengua != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.SelectedIndexChanged += d;
+					    _cbLengua.GotFocus += Campo_GotFocus;
+					    _cbLengua.LostFocus += Campo_LostFocus;
+					    _cbLengua.SelectedIndexChanged += Combo_SelectedIndexChanged;
 				    }
 			    }
 		    }
@@ -499,13 +439,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return ceb2b61ce16d44e7001c00319ce2a49ad;
+				    return _Label17;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    ceb2b61ce16d44e7001c00319ce2a49ad = value;
+				    _Label17 = value;
 			    }
 		    }
 
@@ -513,13 +453,13 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c0a13872e7c75d2cbf78c14a19f8ffb92;
+				    return _Label18;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c0a13872e7c75d2cbf78c14a19f8ffb92 = value;
+				    _Label18 = value;
 			    }
 		    }
 
@@ -527,29 +467,24 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c64fb0d041ae3e3e0ee439928de9818bd;
+				    return _txtSinopsis;
 			    }
 
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    EventHandler b = new EventHandler(c63198f0c388e594fe5e97ca16a9f60cb);
-				    EventHandler c = new EventHandler(caa732573d403ff054f559431cd0813a5);
-				    EventHandler d = new EventHandler(c3732ed33d57093bc1ca66cdb010cb185);
-				    TextBox e = c64fb0d041ae3e3e0ee439928de9818bd;
-				    if (e != null)
+				    if (_txtSinopsis != null)
 				    {
-					    e.GotFocus -= b;
-					    e.LostFocus -= c;
-					    e.TextChanged -= d;
+					    _txtSinopsis.GotFocus -= Campo_GotFocus;
+					    _txtSinopsis.LostFocus -= Campo_LostFocus;
+					    _txtSinopsis.TextChanged -= Texto_TextChanged;
 				    }
-				    c64fb0d041ae3e3e0ee439928de9818bd = value;
-				    e = c64fb0d041ae3e3e0ee439928de9818bd;
-				    if (e != null)
+				    _txtSinopsis = value;
+				    if (_txtSinopsis != null)
 				    {
-					    e.GotFocus += b;
-					    e.LostFocus += c;
-					    e.TextChanged += d;
+					    _txtSinopsis.GotFocus += Campo_GotFocus;
+					    _txtSinopsis.LostFocus += Campo_LostFocus;
+					    _txtSinopsis.TextChanged += Texto_TextChanged;
 				    }
 			    }
 		    }
@@ -558,12 +493,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c3221c82dffbbc09b6fdc13daccc7c10e;
+				    return _objpanel_Prov;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c3221c82dffbbc09b6fdc13daccc7c10e = value;
+				    _objpanel_Prov = value;
 			    }
 		    }
 
@@ -571,12 +506,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cb25e15a42f9118c719ea59d2ee2f9543;
+				    return _objpanel_Secc;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cb25e15a42f9118c719ea59d2ee2f9543 = value;
+				    _objpanel_Secc = value;
 			    }
 		    }
 
@@ -584,12 +519,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cc2cacdbfd423e84b59e5de1f040b2f52;
+				    return _objpanel_ColorAsignado;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cc2cacdbfd423e84b59e5de1f040b2f52 = value;
+				    _objpanel_ColorAsignado = value;
 			    }
 		    }
 
@@ -597,12 +532,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cea2caef6084ed923215331ff750c0c45;
+				    return _objpanel_Color;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cea2caef6084ed923215331ff750c0c45 = value;
+				    _objpanel_Color = value;
 			    }
 		    }
 
@@ -610,12 +545,12 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return cb9cad29592e6738eca300b2b99ced444;
+				    return _objpanel_TallaAsignada;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    cb9cad29592e6738eca300b2b99ced444 = value;
+				    _objpanel_TallaAsignada = value;
 			    }
 		    }
 
@@ -623,25 +558,25 @@ namespace Productos
 		    {
 			    get
 			    {
-				    return c7b9f2b5f39cd844a632ec21a33636a0c;
+				    return _objpanel_Talla;
 			    }
 			    [MethodImpl(MethodImplOptions.Synchronized)]
 			    set
 			    {
-				    c7b9f2b5f39cd844a632ec21a33636a0c = value;
+				    _objpanel_Talla = value;
 			    }
 		    }
 
-	        private void c9c48a47e7deeadddad616c743f2371c4(object sender, System.EventArgs e)
+	        private void cmdSalir_Click(object sender, System.EventArgs e)
 	        {
-		        c4c920c32a0a4236fcca610ec869a74c3 = Support.ProductoLibroHolder.LibroForm;
+		        instancia = Support.ProductoLibroHolder.LibroForm;
 		        Close();
 	        }
 
-	        private void c984aae03832ab59487dfb71272bdc0f6(object sender, System.EventArgs e)
+	        private void frm_ProductoLibro_Load(object sender, System.EventArgs e)
 	        {
-		        c8c325b12392febcfa2a4701dd2b933cf = new Utilidades.ConexionBD(c16ddb025bab8dd7bed06e7bc6ff5b905);
-		        cc8c8fe2b5c35619ebf858c34c22de56b = new Utilidades.Utilidades1(c8c325b12392febcfa2a4701dd2b933cf, c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, c43eaf6be8e833062c6cc0ac74d442551, Application.StartupPath);
+		        conexionBD = new Utilidades.ConexionBD(conexion);
+		        cc8c8fe2b5c35619ebf858c34c22de56b = new Utilidades.Utilidades1(conexionBD, disco, proc, nombreBD, Application.StartupPath);
 		        PantallaInicial();
 	        }
 	    }

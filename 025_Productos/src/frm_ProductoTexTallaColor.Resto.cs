@@ -30,39 +30,31 @@ namespace Productos
     }
 
     /// <summary>
-    /// The rest of the textile product window that its files call and that is missing. Its two
-    /// versions name the same state differently (frm_ProductoTexTallaColor.cs with the scrambled
-    /// names, .2/.3 with readable ones); the readable names that stand for the same thing read the
-    /// scrambled fields. Here: its fields, its layout, its Load and Shown handlers, showing and
+    /// The rest of the textile product window that its files call and that is missing. Here:
+    /// its fields, its layout, its Load and Shown handlers, showing and
     /// saving a product (Productos), the size tiles, the tiles' click handlers (filter the list,
     /// choose the supplier and section, assign and unassign colours and sizes), and the size and
     /// colour list whose prices are saved with the product.
     /// </summary>
     public partial class frm_ProductoTexTallaColor
     {
-        private static frm_ProductoTexTallaColor c4c920c32a0a4236fcca610ec869a74c3;
+        private static frm_ProductoTexTallaColor instancia;
 
-        private Principal c99c45498711932bb5c7c17dc8ff863ae = new Principal();
-        private OleDbConnection c16ddb025bab8dd7bed06e7bc6ff5b905;
-        private string c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, c1f0f05b2cad43004687908cb6a642499, cfd2c65622062bdc3fe60a316b92fd346, c7c674758be26e93c39151a671e758909, c43eaf6be8e833062c6cc0ac74d442551;
-        private Redimensionar c010df4054a3440f976116b4e82a67aac;
-        private Colorear cd2965f9587991264464a2c52eaa7cb7d;
-        private Idiomas c6c18eb4ed9f9fd842a667463ed4d3d1a;
+        private Principal principal = new Principal();
+        private OleDbConnection conexion;
+        private string disco, proc, idiomaTrad, discoProc, conexionInformes, nombreBD;
+        private Redimensionar tamaño;
+        private Colorear colorear;
+        private Idiomas idiomas;
         private bool c5f22581ed1d2284c4df9683d766fce69;
-        private double c33a8c433d046ab22a25aa443f4f16d31, c50e2dff3001f4176618c83ff9f5cab25;
-
-        private Principal principal => c99c45498711932bb5c7c17dc8ff863ae;
-        private OleDbConnection connection => c16ddb025bab8dd7bed06e7bc6ff5b905;
-        private Colorear colorizer => cd2965f9587991264464a2c52eaa7cb7d;
-        private string businessType => c43eaf6be8e833062c6cc0ac74d442551;
-        private string initialSettings => cfd2c65622062bdc3fe60a316b92fd346;
+        private double anchoForm, altoForm;
 
         private ConexionBD database;
         private Utilidades1 utilities;
-        private bool canModify, isEditing, isNewRecord, setupValueA, setupValueB;
+        private bool canModify, isEditing, isNewRecord, b_EsTipoRestaurante, b_HayBDTemp;
         private string productCode = "", currentMode = "";
         private long productId;
-        private int maxLength, statusCode;
+        private int decimales, statusCode;
         private Color defaultButtonColor;
         private BindingSource productBindingSource = new BindingSource();
         private readonly List<object> coloresAsignados = new List<object>(), tallasAsignadas = new List<object>();
@@ -146,8 +138,8 @@ namespace Productos
 
         private void frm_ProductoTexTallaColor_Load(object sender, EventArgs e)
         {
-            database = new ConexionBD(connection);
-            utilities = new Utilidades1(database, c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, businessType, Application.StartupPath);
+            database = new ConexionBD(conexion);
+            utilities = new Utilidades1(database, disco, proc, nombreBD, Application.StartupPath);
             PantallaInicial();
         }
 
@@ -155,7 +147,7 @@ namespace Productos
         private void frm_ProductoTexTallaColor_Shown(object sender, EventArgs e)
         {
             if (Conversions.ToString(utilities.ObtenerTipoLic()) == "Individual")
-                new frmModCaducado(connection, c15b4880dfa85a9a37665ac210beea30f, c11f2a664e08cfb0fc71385b86c2bdddf, c010df4054a3440f976116b4e82a67aac, c1f0f05b2cad43004687908cb6a642499).ShowDialog();
+                new frmModCaducado(conexion, disco, proc, tamaño, idiomaTrad).ShowDialog();
         }
 
         private static readonly Color[] Paleta = { Color.SteelBlue, Color.SeaGreen, Color.IndianRed, Color.Goldenrod, Color.MediumPurple, Color.Teal, Color.Chocolate, Color.SlateGray };
@@ -196,7 +188,7 @@ namespace Productos
 
         private string Nombre(string sql, object codigo)
         {
-            var comando = new OleDbCommand(sql, connection);
+            var comando = new OleDbCommand(sql, conexion);
             comando.Parameters.Add(new OleDbParameter("", codigo));
             return Conversions.ToString(comando.ExecuteScalar() ?? "");
         }
@@ -222,18 +214,17 @@ namespace Productos
             object[] valores = { txtcodigo.Text, txtnombre.Text, lblNomProveedor.Tag, lblNomSeccion.Tag, cbTemporada.SelectedValue, cbMarca.SelectedValue, picColor.Tag, picImagen.Tag };
             var comando = new OleDbCommand(productId == 0
                 ? "INSERT INTO Productos (Codigo, Nombre, Proveedor, Seccion, Temporada, Marca, Color, Imagen, Baja) VALUES (?, ?, ?, ?, ?, ?, ?, ?, False)"
-                : "UPDATE Productos SET Codigo = ?, Nombre = ?, Proveedor = ?, Seccion = ?, Temporada = ?, Marca = ?, Color = ?, Imagen = ? WHERE CodProducto = ?", connection);
+                : "UPDATE Productos SET Codigo = ?, Nombre = ?, Proveedor = ?, Seccion = ?, Temporada = ?, Marca = ?, Color = ?, Imagen = ? WHERE CodProducto = ?", conexion);
             foreach (object valor in valores)
                 comando.Parameters.Add(new OleDbParameter("", valor ?? DBNull.Value));
             if (productId != 0)
                 comando.Parameters.Add(new OleDbParameter("", productId));
             comando.ExecuteNonQuery();
             if (productId == 0)
-                productId = Conversions.ToLong(new OleDbCommand("SELECT MAX(CodProducto) FROM Productos", connection).ExecuteScalar());
+                productId = Conversions.ToLong(new OleDbCommand("SELECT MAX(CodProducto) FROM Productos", conexion).ExecuteScalar());
             MuestraGridListaTallasColores(false);
             guardar_TallaColores();
-            DataGridView grid = grid_Productos;
-            principal.cargarGridProductos(connection, ref grid, ref productBindingSource, false, false, false, false, false);
+            principal.cargarGridProductos(conexion, ref grid_Productos, ref productBindingSource, false, false, false, false, false);
             return true;
         }
 
@@ -263,7 +254,7 @@ namespace Productos
         {
             Button[] botones = { btcolores, btTallas, btPrecios };
             for (int i = 0; i < botones.Length; i++)
-                botones[i].BackColor = i == indice ? colorizer.ObtenerColor_Resalto() : colorizer.ObtenercolorFondoBoton();
+                botones[i].BackColor = i == indice ? colorear.ObtenerColor_Resalto() : colorear.ObtenercolorFondoBoton();
         }
 
         /// <summary>

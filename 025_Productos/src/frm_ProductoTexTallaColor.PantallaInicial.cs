@@ -19,37 +19,32 @@ namespace Productos
 	{
 		public void PantallaInicial()
 		{
-			this.defaultButtonColor = colorizer.ObtenerColor_MarcoBoton();
+			this.defaultButtonColor = colorear.ObtenerColor_MarcoBoton();
 			grid_Productos.BorderStyle = (BorderStyle)ConfigFlagReader.ReadInt(30616);
 			lblInfoEliminacion.Location = lblInfoNuevo.Location;
 			lblInfoModificacion.Location = lblInfoNuevo.Location;
 			string nuevoRegistro = Conversions.ToString(isNewRecord);
 			principal.CargarDatosMigracion(database, ref productCode, ref nuevoRegistro);
 			isNewRecord = Conversions.ToBoolean(nuevoRegistro);
-            principal.CargarDatosIniciales(database, initialSettings, ref maxLength, ref setupValueA, ref setupValueB, ref statusCode);
+            principal.CargarDatosIniciales(database, discoProc, ref decimales, ref b_EsTipoRestaurante, ref b_HayBDTemp, ref statusCode);
             this.CargarProveedores();
             this.CargarSecciones();
-            if (businessType.ToUpper().Contains(ResourceStrings.Get(16556)) || businessType.ToUpper().Contains(ResourceStrings.Get(16577)) || businessType.ToUpper().Contains(ResourceStrings.Get(16592)) || businessType.ToUpper().Contains(ResourceStrings.Get(9095)))
+            if (nombreBD.ToUpper().Contains(ResourceStrings.Get(16556)) || nombreBD.ToUpper().Contains(ResourceStrings.Get(16577)) || nombreBD.ToUpper().Contains(ResourceStrings.Get(16592)) || nombreBD.ToUpper().Contains(ResourceStrings.Get(9095)))
 			{
 				lblTemporada.Visible = (ConfigFlagReader.ReadInt(30620) != 0);
 				cbTemporada.Visible = (ConfigFlagReader.ReadInt(30624) != 0);
-				principal.CargarComboTemporadas(connection, cbTemporada, ref isEditing);
+				principal.CargarComboTemporadas(conexion, cbTemporada, ref isEditing);
 			}
-			principal.CargarComboMarcas(connection, cbMarca, ref isEditing);
-			DataGridView grid;
-			if (businessType.ToUpper().Contains(ResourceStrings.Get(9095)))
+			principal.CargarComboMarcas(conexion, cbMarca, ref isEditing);
+			if (nombreBD.ToUpper().Contains(ResourceStrings.Get(9095)))
 			{
-				grid = this.grid_Productos;
-				principal.cargarGridProductos(connection, ref grid, ref productBindingSource, ConfigFlagReader.ReadInt(30628) != 0, ConfigFlagReader.ReadInt(30632) != 0, ConfigFlagReader.ReadInt(30636) != 0, ConfigFlagReader.ReadInt(30640) != 0, ConfigFlagReader.ReadInt(30644) != 0);
-				this.grid_Productos = grid;
+				principal.cargarGridProductos(conexion, ref this.grid_Productos, ref productBindingSource, ConfigFlagReader.ReadInt(30628) != 0, ConfigFlagReader.ReadInt(30632) != 0, ConfigFlagReader.ReadInt(30636) != 0, ConfigFlagReader.ReadInt(30640) != 0, ConfigFlagReader.ReadInt(30644) != 0);
 				lblTitulo.Text = ResourceStrings.Get(18954);
 				btTallas.Text = ResourceStrings.Get(19011);
 			}
 			else
 			{
-				grid = this.grid_Productos;
-				principal.cargarGridProductos(connection, ref grid, ref productBindingSource, ConfigFlagReader.ReadInt(30648) != 0, ConfigFlagReader.ReadInt(30652) != 0, ConfigFlagReader.ReadInt(30656) != 0, ConfigFlagReader.ReadInt(30660) != 0, ConfigFlagReader.ReadInt(30664) != 0);
-				this.grid_Productos = grid;
+				principal.cargarGridProductos(conexion, ref this.grid_Productos, ref productBindingSource, ConfigFlagReader.ReadInt(30648) != 0, ConfigFlagReader.ReadInt(30652) != 0, ConfigFlagReader.ReadInt(30656) != 0, ConfigFlagReader.ReadInt(30660) != 0, ConfigFlagReader.ReadInt(30664) != 0);
 			}
 			this.MostrarProducto();
 			this.CargarColores();
@@ -57,9 +52,9 @@ namespace Productos
 			btcolores.Visible = (ConfigFlagReader.ReadInt(30668) != 0);
 			btPrecios.Visible = (ConfigFlagReader.ReadInt(30672) != 0);
 			btTallas.Visible = (ConfigFlagReader.ReadInt(30676) != 0);
-			this.Text = (businessType.ToUpper().Contains(ResourceStrings.Get(9095)) ? ResourceStrings.Get(18954) : ResourceStrings.Get(15148));
-			this.canModify = colorizer.ObtenerRestriccionModificar(this.Name);
-			principal.QuitarBotonesConfiguracion(businessType, Frame4);
+			this.Text = (nombreBD.ToUpper().Contains(ResourceStrings.Get(9095)) ? ResourceStrings.Get(18954) : ResourceStrings.Get(15148));
+			this.canModify = colorear.ObtenerRestriccionModificar(this.Name);
+			principal.QuitarBotonesConfiguracion(nombreBD, Frame4);
 		}
 
 		public void CargarProveedores()
@@ -70,7 +65,7 @@ namespace Productos
 			OleDbDataReader oleDbDataReader = database.ConsultaBD(ResourceStrings.Get(3147));
 			Color color;
 			ObjetoPanel panel = this.objpanel_ProvF;
-			this.CrearPanelConColor(ref panel, this.ObtenerColorPaleta((object)ConfigFlagReader.ReadInt(30960)), ResourceStrings.Get(3359), "", ObjectHolder.StoredValue);
+			this.CrearPanelConColor(ref panel, this.ObtenerColorPaleta(ConfigFlagReader.ReadInt(30960)), ResourceStrings.Get(3359), "", ObjectHolder.StoredValue);
 			this.objpanel_ProvF = panel;
 			this.objpanel_ProvF.ClickBoton += this.ProveedorFiltro_ClickBoton;
 			list.Add(this.objpanel_ProvF);
@@ -82,7 +77,7 @@ namespace Productos
 				}
 				else
 				{
-					color = this.ObtenerColorPaleta((object)(num % ConfigFlagReader.ReadInt(30972)));
+					color = this.ObtenerColorPaleta(num % ConfigFlagReader.ReadInt(30972));
 				}
                 Principal.Proveedor proveedores = new Principal.Proveedor(oleDbDataReader[ResourceStrings.Get(1052)].ToString(), oleDbDataReader[ResourceStrings.Get(931)].ToString(), oleDbDataReader[ResourceStrings.Get(1370)].ToString(), oleDbDataReader[ResourceStrings.Get(1434)].ToString(), oleDbDataReader[ResourceStrings.Get(1065)].ToString());
 				panel = this.objpanel_ProvF;
@@ -109,7 +104,7 @@ namespace Productos
             OleDbDataReader oleDbDataReader = database.ConsultaBD(ResourceStrings.Get(3370));
             Color color;
             ObjetoPanel panel = this.objpanel_SeccF;
-            this.CrearPanelConColor(ref panel, this.ObtenerColorPaleta((object)ConfigFlagReader.ReadInt(30984)), ResourceStrings.Get(3574), "", ObjectHolder.StoredValue);
+            this.CrearPanelConColor(ref panel, this.ObtenerColorPaleta(ConfigFlagReader.ReadInt(30984)), ResourceStrings.Get(3574), "", ObjectHolder.StoredValue);
             this.objpanel_SeccF = panel;
             this.objpanel_SeccF.ClickBoton += this.SeccionFiltro_ClickBoton;
             list.Add(this.objpanel_SeccF);
@@ -121,7 +116,7 @@ namespace Productos
                 }
                 else
                 {
-                    color = this.ObtenerColorPaleta((object)(num % ConfigFlagReader.ReadInt(30996)));
+                    color = this.ObtenerColorPaleta(num % ConfigFlagReader.ReadInt(30996));
                 }
                 Principal.Seccion secciones = new Principal.Seccion(oleDbDataReader[ResourceStrings.Get(1052)].ToString(), oleDbDataReader[ResourceStrings.Get(931)].ToString(), oleDbDataReader[ResourceStrings.Get(1370)].ToString(), oleDbDataReader[ResourceStrings.Get(1434)].ToString(), oleDbDataReader[ResourceStrings.Get(1065)].ToString());
                 panel = this.objpanel_SeccF;
@@ -179,7 +174,7 @@ namespace Productos
 			panel.ModoTamañoImagenPictureBox = (PictureBoxSizeMode)ConfigFlagReader.ReadInt(31056);
 			panel.FuenteTextoBoton = new Font(ResourceStrings.Get(212), ConfigFlagReader.ReadSingle(31060), (FontStyle)ConfigFlagReader.ReadInt(31064));
 			panel.TextoBoton = texto;
-			panel.ColorMarcoBoton = colorizer.ObtenerColor_MarcoBoton();
+			panel.ColorMarcoBoton = colorear.ObtenerColor_MarcoBoton();
 			panel.Anchor = (AnchorStyles)ConfigFlagReader.ReadInt(31068);
 			panel.Valor = RuntimeHelpers.GetObjectValue(valor);
 		}
