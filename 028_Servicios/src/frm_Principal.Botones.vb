@@ -3,7 +3,7 @@ Partial Public Class frm_Principal
 
 #Region "Botones de desplazamiento"
 
-    Private Sub OnGridRowsChanged(sender As Object, e As EventArgs) Handles cmdPrimero.Click
+    Private Sub OnFirstRowClicked(sender As Object, e As EventArgs) Handles cmdPrimero.Click
         ' An empty grid has no first row. Otherwise the second cell of the first row is selected.
         If grid_Servicios.RowCount > 0 Then
             grid_Servicios.ClearSelection()
@@ -37,7 +37,7 @@ Partial Public Class frm_Principal
 
 #Region "Botones del Fomulario"
 
-    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles cmdNuevo.Click
+    Private Sub OnNewClicked(sender As Object, e As EventArgs) Handles cmdNuevo.Click
         _canModify = True
         lblMensajeEliminar.Visible = False
 
@@ -64,10 +64,10 @@ Partial Public Class frm_Principal
         If _dtbMax.Read = True Then
 
             ' An empty table gives a null maximum, so the first code is 1. If the highest code is
-            ' 41, _lastCode becomes 42.
-            _lastCode = Long.Parse(IIf(IsDBNull(_dtbMax("")) = True, 0, _dtbMax(""))) + 1
+            ' 41, _idServicio becomes 42.
+            _idServicio = Long.Parse(IIf(IsDBNull(_dtbMax("")) = True, 0, _dtbMax(""))) + 1
         Else
-            _lastCode = 1
+            _idServicio = 1
         End If
 
         Dim SqlRegistro As String
@@ -125,9 +125,9 @@ Partial Public Class frm_Principal
         If Not Long.TryParse(codigo, numero) Then numero = 0
 
         ' Non-numeric text such as "sin rango" is queried as code 0. The row whose id_servicio
-        ' equals _lastCode is excluded. The return value is the matching code itself, not a count,
+        ' equals _idServicio is excluded. The return value is the matching code itself, not a count,
         ' and is 0 when no other service holds the code.
-        objdtb = _database.ConsultaBD_DataTableReader("select codigo_servicio from servicios WHERE codigo_servicio =" & CStr(numero) & " and id_servicio<>" & _lastCode)
+        objdtb = _database.ConsultaBD_DataTableReader("select codigo_servicio from servicios WHERE codigo_servicio =" & CStr(numero) & " and id_servicio<>" & _idServicio)
 
         If objdtb.Read = True Then
             sw = objdtb("codigo_servicio")
@@ -195,12 +195,12 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub OnLoadPermissions(sender As Object, e As EventArgs) Handles cmdCancelar.Click
-        ApplyPermissionVisibility()
+    Private Sub OnCancelClicked(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        ExitEditMode()
         _canModify = _colorizer.ObtenerRestriccionModificar(Me.Name)
     End Sub
 
-    Private Sub ApplyPermissionVisibility()
+    Private Sub ExitEditMode()
 
         fm_boton.Visible = False
 
@@ -251,7 +251,7 @@ Partial Public Class frm_Principal
                 ' Zero means no other service uses this code.
                 If codigo = 0 Then '0 por que no existe nungun servicio con ese codigo
                     If guardar_datos() Then
-                        ApplyPermissionVisibility()
+                        ExitEditMode()
                         ' Leaving new-entry mode, which forced _canModify to True, restores the
                         ' user's own modify permission.
                         _canModify = _colorizer.ObtenerRestriccionModificar(Me.Name)
@@ -267,7 +267,7 @@ Partial Public Class frm_Principal
             Case "imagenes/calUS.PNG"
                 If codigo = 0 Then  'efectivamente es el mismo servicio y puedo actualizar los datos
                     If guardar_datos() Then
-                        ApplyPermissionVisibility()
+                        ExitEditMode()
 
 
                     End If
@@ -275,13 +275,13 @@ Partial Public Class frm_Principal
                     MsgBox("CODIGO DE SERVICIO ASIGNADO A OTRO PRODUCTO " & obtenernomServXCodigo(Str(codigo)), MsgBoxStyle.Critical, "Error de Guardado")
                 End If
             Case "eliminar"
-                SaveServiceChanges()
-                ApplyPermissionVisibility()
+                DeleteService()
+                ExitEditMode()
         End Select
 
     End Sub
 
-    Private Sub OnCancelClicked(sender As Object, e As EventArgs) Handles cmdEliminar.Click
+    Private Sub OnDeleteClicked(sender As Object, e As EventArgs) Handles cmdEliminar.Click
         ModoCambios()
         _currentAction = "eliminar"
         lblMensajeEliminar.Visible = True

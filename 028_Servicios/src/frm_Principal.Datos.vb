@@ -12,7 +12,7 @@ Partial Public Class frm_Principal
 
     ''' <summary>
     ''' Shows the grid's current service in the boxes: code, name, price, taxes, margin, duration,
-    ''' section, colour, till image, till flag and position. Its id goes to _lastCode, which the
+    ''' section, colour, till image, till flag and position. Its id goes to _idServicio, which the
     ''' code check and saving use; no action is pending afterwards.
     ''' </summary>
     Sub MostrarServicio()
@@ -20,7 +20,7 @@ Partial Public Class frm_Principal
         Dim servicio As DataRowView = grid_Servicios.CurrentRow.DataBoundItem
         Dim cambios = _changeModeEnabled
         _changeModeEnabled = False
-        _lastCode = servicio("id_servicio")
+        _idServicio = servicio("id_servicio")
         txtcodigo.Text = servicio(NombreCampoCodigo).ToString
         txtnombre.Text = servicio("Nombre").ToString
         txtPrecio.Text = servicio("Precio").ToString
@@ -42,7 +42,7 @@ Partial Public Class frm_Principal
 
     ''' <summary>
     ''' Writes the service in the boxes to the table servicios: a new service when one is being
-    ''' added (no action pending), else the one shown (_lastCode). The grid is reloaded and the
+    ''' added (no action pending), else the one shown (_idServicio). The grid is reloaded and the
     ''' saved service made current. On a failed write the user is told and False returned.
     ''' </summary>
     Function guardar_datos() As Boolean
@@ -56,7 +56,7 @@ Partial Public Class frm_Principal
             CLng(Numero(txtcodigo.Text)), txtnombre.Text, Numero(txtPrecio.Text), Numero(txtImpuesto.Text), Numero(txtSegundoImpuesto.Text),
             Numero(txtMargen.Text), CLng(Numero(txtDuracion.Text)), If(IsNumeric(lblSeccionSeleccionada.Tag), CLng(lblSeccionSeleccionada.Tag), DBNull.Value),
             CStr(picImagen.Tag), CStr(picImagenTPV.Tag), chMostrarEnCaja.Checked, CLng(Numero(lblPos.Text))}
-        If _currentAction <> "" Then valores.Add(_lastCode)
+        If _currentAction <> "" Then valores.Add(_idServicio)
         Try
             Using cmd As New OleDbCommand(sql, _accessConnection)
                 For Each v In valores

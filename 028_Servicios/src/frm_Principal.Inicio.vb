@@ -18,7 +18,7 @@ Partial Public Class frm_Principal
         _resizer = tamaño
         _durationText = idiomaTrad
         'Tenemos que abrir una conexion a la base de datos de esta forma 
-        _secondTaxText = _disk + _codeFilter
+        _discoYProcesador = _disk + _codeFilter
         AbroConexionInformes()
         _taxText = obtenerNombreBD()
         'Ya tenemos el disco y el procesador picados
@@ -30,7 +30,7 @@ Partial Public Class frm_Principal
         PonerTextosCaptions()
         'Hay que obtener de nuevo el disco y el procesador
         ObtenerDisco_Procesador(_disk, _codeFilter)
-        _secondTaxText = _disk + _codeFilter
+        _discoYProcesador = _disk + _codeFilter
         AbroConexionInformes()
         ' Redimensionar below is given _accessConnection as it stands after this call.
         OpenDatabaseFile()
@@ -42,28 +42,28 @@ Partial Public Class frm_Principal
     End Sub
 
     Sub CargarDatosMigracion()
-        _localDatabasePath = ""
+        _nombreImpuestoAdicional = ""
         ' These defaults stand when the migration table has no row, and also when the tax type is
         ' some other non-empty value than ADICIONAL or OTROS.
-        _isFilterActive = TRUE_G
+        _impuestoAdicional = TRUE_G
         'Cargo los tipos de impuestos adicionales del servicio
         Dim drm As DataTableReader = _database.ConsultaBD_DataTableReader(T_MIGRACION)
         If drm.Read Then
             If IsDBNull(drm(C_MIGRACION_TIPO_IMP_OAD)) Then
-                _isFilterActive = FALSE_G
-                _localDatabasePath = ""
+                _impuestoAdicional = FALSE_G
+                _nombreImpuestoAdicional = ""
             Else
                 If drm(C_MIGRACION_TIPO_IMP_OAD) = "" Then
-                    _isFilterActive = FALSE_G
-                    _localDatabasePath = ""
+                    _impuestoAdicional = FALSE_G
+                    _nombreImpuestoAdicional = ""
                 End If
                 If drm(C_MIGRACION_TIPO_IMP_OAD) = "ADICIONAL" Then
-                    _isFilterActive = TRUE_G
-                    _localDatabasePath = drm(C_MIGRACION_NOMBRE_OAD)
+                    _impuestoAdicional = TRUE_G
+                    _nombreImpuestoAdicional = drm(C_MIGRACION_NOMBRE_OAD)
                 End If
                 If drm(C_MIGRACION_TIPO_IMP_OAD) = "OTROS" Then
-                    _isFilterActive = TRUE_G
-                    _localDatabasePath = drm(C_MIGRACION_NOMBRE_OAD)
+                    _impuestoAdicional = TRUE_G
+                    _nombreImpuestoAdicional = drm(C_MIGRACION_NOMBRE_OAD)
                 End If
 
             End If
@@ -80,7 +80,7 @@ Partial Public Class frm_Principal
     ''' _database exists only from here on, so PantallaInicial and everything it loads must run
     ''' after it, never from the constructor.
     ''' </summary>
-    Private Sub OnFormLoad2(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub OnFormLoaded(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         _database = New Utilidades.ConexionBD(_accessConnection)
         _licenseManager = New Utilidades.Utilidades1(_database, _disk, _codeFilter, _taxText, System.Windows.Forms.Application.StartupPath)
         PantallaInicial()
@@ -101,7 +101,7 @@ Partial Public Class frm_Principal
 
         MostrarServicio()
 
-        If _isDirty Then
+        If _variosImpuestos Then
             Label8.Visible = FALSE_G
             txtSegundoImpuesto.Visible = FALSE_G
             Label7.Visible = FALSE_G
@@ -121,25 +121,25 @@ Partial Public Class frm_Principal
 
         Dim drx As DataTableReader = _database.ConsultaBD_DataTableReader(T_SERVICIO)
         If drx.Read Then
-            _isSearching = IIf(drx(C_SERVICIO_BIVA) = True_G, True_G, False_G)
-            _isNew = IIf(drx(C_SERVICIO_BIMPORTEIMPUESTOSEGURO) = True_G, True_G, False_G)
+            _ivaIncluido = IIf(drx(C_SERVICIO_BIVA) = True_G, True_G, False_G)
+            _importeImpuestoSeguro = IIf(drx(C_SERVICIO_BIMPORTEIMPUESTOSEGURO) = True_G, True_G, False_G)
             ' IIf evaluates both branches, so the column is read even when null; a null value
             ' falls back to IVA_POR_DEFECTO.
-            _currentIndex = IIf(IsDBNull(drx(C_SERVICIO_TIPOIVA)), IVA_POR_DEFECTO, drx(C_SERVICIO_TIPOIVA))
+            _tipoIva = IIf(IsDBNull(drx(C_SERVICIO_TIPOIVA)), IVA_POR_DEFECTO, drx(C_SERVICIO_TIPOIVA))
         End If
 
         drx = _database.ConsultaBD_DataTableReader(T_migracion_facturar)
         If drx.Read Then
-            _isDirty = drx(C_MIGRACION_FACTURAR_VARIOS_IMPUESTOS)
+            _variosImpuestos = drx(C_MIGRACION_FACTURAR_VARIOS_IMPUESTOS)
             ' A null tax name falls back to "IGIC".
-            _lastMessage = IIf(IsDBNull(drx(C_MIGRACION_FACTURAR_NOMBRE_IMPUESTO_PRO)), "IGIC", drx(C_MIGRACION_FACTURAR_NOMBRE_IMPUESTO_PRO))
+            _nombreImpuesto = IIf(IsDBNull(drx(C_MIGRACION_FACTURAR_NOMBRE_IMPUESTO_PRO)), "IGIC", drx(C_MIGRACION_FACTURAR_NOMBRE_IMPUESTO_PRO))
         End If
 
         ' The table name is the first seven characters of the database name plus "_SER", e.g.
         ' "ABCDEFGHIJ" gives "ABCDEFG_SER". Shorter names are used whole.
         drx = _database.ConsultaBD_DataTableReader(SELECT_MIN + C_SERVICIO_CODIGOCLIENTE + FROM + Mid(_taxText, 1, 7) + "_SER")
         If drx.Read Then
-            _recordId = drx(C_SERVICIO_CODIGOCLIENTE)
+            _primerCodigoCliente = drx(C_SERVICIO_CODIGOCLIENTE)
         End If
     End Sub
 

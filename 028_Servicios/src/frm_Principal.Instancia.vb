@@ -157,7 +157,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub OnFormFieldLeft(sender As Object, e As EventArgs) Handles chMostrarEnCaja.CheckedChanged
+    Private Sub OnShowInTillChanged(sender As Object, e As EventArgs) Handles chMostrarEnCaja.CheckedChanged
         If _canModify AndAlso _changeModeEnabled Then
             ModoCambios()
         End If
@@ -179,7 +179,7 @@ Partial Public Class frm_Principal
         Dim c As Utilidades.Comprobaciones = New Utilidades.Comprobaciones
         ' The current index is passed to the check so price, tax and margin fields can be
         ' validated per field.
-        e.KeyChar = c.textoNumerico(e.KeyChar, sender, _currentIndex)
+        e.KeyChar = c.textoNumerico(e.KeyChar, sender, _tipoIva)
     End Sub
 
     Private Sub FilterDigitsKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDuracion.KeyPress
@@ -198,7 +198,7 @@ Partial Public Class frm_Principal
     ''' This runs on lblPos text changes, so paging also enters change mode when modifying is
     ''' allowed.
     ''' </summary>
-    Private Sub OnPriceChanged(sender As Object, e As EventArgs) Handles lblPos.TextChanged
+    Private Sub OnPositionChanged(sender As Object, e As EventArgs) Handles lblPos.TextChanged
         If _canModify AndAlso _changeModeEnabled Then
             ModoCambios()
         End If
@@ -360,7 +360,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub OnFormLoadShowAssemblyName(sender As Object, e As EventArgs) Handles ImagenTitulo.Click
+    Private Sub ShowAssemblyName(sender As Object, e As EventArgs) Handles ImagenTitulo.Click
         ' Clicking the title image shows the executing assembly name.
         lblDll.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name
         lblDll.Visible = True

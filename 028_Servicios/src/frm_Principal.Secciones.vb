@@ -82,11 +82,11 @@ Partial Public Class frm_Principal
 
 #Region "Grid"
 
-    Private Sub SaveServiceChanges()
+    Private Sub DeleteService()
         Dim strProc As String
 
         strProc = "EXEC Actualizar_Servicios '" & Chr(34) & 0 & "¬"
-        _database.Update_BD_Local("Servicio", strProc, _localDatabasePath, _isFilterActive, Str_Campos_Modificados_Servicios & _lastCode, True, 0, "", "", _recordId)
+        _database.Update_BD_Local("Servicio", strProc, _nombreImpuestoAdicional, _impuestoAdicional, Str_Campos_Modificados_Servicios & _idServicio, True, 0, "", "", _primerCodigoCliente)
         ' The grid is reloaded before MostrarServicio so the service shown reflects the saved row.
         cargarGridServicios()
         MostrarServicio()

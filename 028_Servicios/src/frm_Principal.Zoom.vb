@@ -45,7 +45,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub ReduceResolutionOnLoad(sender As Object, e As EventArgs) Handles fr_Zoom1.Click
+    Private Sub ReduceResolution(sender As Object, e As EventArgs) Handles fr_Zoom1.Click
         _resizer.ReducirResolucion(Me)
     End Sub
 
@@ -78,7 +78,7 @@ Partial Public Class frm_Principal
         LblInfo_Zoom4.Visible = False
     End Sub
 
-    Private Sub OnPlaceholderLoad(sender As Object, e As EventArgs) Handles fr_Zoom4.Click
+    Private Sub OnZoom4Click(sender As Object, e As EventArgs) Handles fr_Zoom4.Click
 
     End Sub
 
@@ -96,7 +96,7 @@ Partial Public Class frm_Principal
         _colorizer.ColorearFormulario(Me)
     End Sub
 
-    Private Sub OnPlaceholderClick(sender As Object, e As EventArgs) Handles fr_Zoom3.Click
+    Private Sub OnZoom3Click(sender As Object, e As EventArgs) Handles fr_Zoom3.Click
 
     End Sub
 

@@ -4,34 +4,34 @@ Partial Public Class frm_Principal
 
     Private _licenseManager As Utilidades.Utilidades1
     ''' <summary>
-    ''' The state flags start as False, so a new form is neither editing, adding, searching nor
-    ''' holding unsaved changes until code sets them.
+    ''' The flags start as False until code sets them; the service settings are read by
+    ''' CargarDatosIniciales.
     ''' </summary>
     Private _isEditing As Boolean
-    Private _isNew As Boolean
-    Private _isSearching As Boolean
-    Private _isDirty As Boolean
+    Private _importeImpuestoSeguro As Boolean
+    Private _ivaIncluido As Boolean
+    Private _variosImpuestos As Boolean
     ''' <summary>
     ''' String fields start as Nothing, not as an empty string, until assigned. Code that reads them
     ''' earlier must allow for Nothing.
     ''' </summary>
-    Private _lastMessage As String
+    Private _nombreImpuesto As String
     ''' <summary>
-    ''' Starts at zero before any record is positioned.
+    ''' Starts at zero until the service settings are read.
     ''' </summary>
-    Private _currentIndex As Integer
+    Private _tipoIva As Integer
     Private _database As Utilidades.ConexionBD
     Private _dataSet As New DataSet
-    Private _isFilterActive As Boolean
-    Private _localDatabasePath As String
+    Private _impuestoAdicional As Boolean
+    Private _nombreImpuestoAdicional As String
     ''' <summary>
-    ''' Long, like _lastCode, so record ids and codes past the Integer range still fit.
+    ''' Long, like _idServicio, so record ids and codes past the Integer range still fit.
     ''' </summary>
-    Private _recordId As Long
+    Private _primerCodigoCliente As Long
     Private _sectionName As String
     Private _canModify As Boolean
     Private _changeModeEnabled As Boolean
-    Private _lastCode As Long
+    Private _idServicio As Long
     Private _currentAction As String
     Private _titleText As String
     Private _selectedSection As String
@@ -63,7 +63,7 @@ Partial Public Class frm_Principal
     Private _formWidth As Double
     Private _formHeight As Double
     Private _durationText As String
-    Private _secondTaxText As String
+    Private _discoYProcesador As String
     Private _taxText As String
     Private _languages As Utilidades.Idiomas
 

@@ -70,7 +70,7 @@ Public Class ServiciosPruebas
     <Fact>
     Public Sub NuevoSeDetieneEnLaColumnaOcultaDelCodigoMaximo()
         Dim f = Abrir()
-        Dim e = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(f, "OnFormLoad", f, EventArgs.Empty))
+        Dim e = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(f, "OnNewClicked", f, EventArgs.Empty))
         Assert.Contains("LoadCodes", e.InnerException.StackTrace)
         Assert.Equal("", Control(Of TextBox)(f, "txtnombre").Text)
         Assert.Equal("sin rango", Control(Of TextBox)(f, "txtPrecio").Text)
