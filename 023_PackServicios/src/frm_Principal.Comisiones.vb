@@ -37,10 +37,7 @@ Partial Public Class frm_Principal
             Me.MostrarPack_O_Servicios()
             Dim codigoPack As String = Split(cod, ",")(0)
             Dim nombrePack As String = Split(cod, ",")(1)
-            Dim cadena As String = codigoPack
-            Dim valor As String = nombrePack
-            Dim columna As String = "IdServicio"
-            Me.BuscarEnGrid(cadena, valor, columna, "NombreServicio", Me.grid_PackServicios)
+            Me.BuscarEnGrid(codigoPack, nombrePack, "IdServicio", "NombreServicio", Me.grid_PackServicios)
             Me.MostrarPackServicios()
         End If
     End Sub
@@ -115,31 +112,26 @@ Partial Public Class frm_Principal
                         If Me.lblSeccionSeleccionada.Tag <> "%" Then
                             Return True
                         Else
-                            Dim resm As MsgBoxResult
-                            resm = MsgBox("Debe indicar una seccion", MsgBoxStyle.Critical, "Error")
+                            MsgBox("Debe indicar una seccion", MsgBoxStyle.Critical, "Error")
                             Return False
                         End If
                     Else
-                        Dim resm As MsgBoxResult
-                        resm = MsgBox("Debe indicar un impuesto", MsgBoxStyle.Critical, "Error")
+                        MsgBox("Debe indicar un impuesto", MsgBoxStyle.Critical, "Error")
                         txtImpuesto.Focus()
                         Return False
                     End If
                 Else
-                    Dim resm As MsgBoxResult
-                    resm = MsgBox("Debe indicar un precio", MsgBoxStyle.Critical, "Error")
+                    MsgBox("Debe indicar un precio", MsgBoxStyle.Critical, "Error")
                     txtPrecio.Focus()
                     Return False
                 End If
             Else
-                Dim resm As MsgBoxResult
-                resm = MsgBox("Debe indicar un nombre", MsgBoxStyle.Critical, "Error")
+                MsgBox("Debe indicar un nombre", MsgBoxStyle.Critical, "Error")
                 txtnombre.Focus()
                 Return False
             End If
         Else
-            Dim resm As MsgBoxResult
-            resm = MsgBox("Debe indicar un código", MsgBoxStyle.Critical, "Error")
+            MsgBox("Debe indicar un código", MsgBoxStyle.Critical, "Error")
             txtcodigo.Focus()
             Return False
         End If
@@ -172,9 +164,7 @@ Partial Public Class frm_Principal
         DialogoFoto.Filter = "Archivos de Imagenes (jpg,bmp,gif) |*.jpg;*.bmp;*.gif"
         DialogoFoto.FilterIndex = 1
         DialogoFoto.RestoreDirectory = True
-        Dim resul As DialogResult
-        resul = DialogoFoto.ShowDialog()
-        If resul = DialogResult.OK = True Then
+        If DialogoFoto.ShowDialog() = DialogResult.OK Then
             Ruta = DialogoFoto.FileName
             If Ruta.Length > 0 Then
                 ' Tag keeps the path of the chosen file. The PictureBox keeps only the loaded
@@ -242,7 +232,7 @@ Partial Public Class frm_Principal
             Me.frPorcentaje.Top = Me.cmdCancelarReparto.Top
             Me.frPorcentaje.Left = -100
             Me.txtPCent.Text = ""
-            Dim ok As Boolean = Me.txtPCent.Focus
+            Me.txtPCent.Focus()
         End If
     End Sub
 

@@ -63,15 +63,15 @@ Partial Public Class frm_Principal
                 ElseIf (codigo = cImpuestos) Then
                     ' Str puts a leading space before a non-negative number, e.g. Str(5) gives "
                     ' 5".
-                    Dim resp As MsgBoxResult = MsgBox("Está intentando guardar un servicio usando el código reservado para el control de impuestos, elija otro código" & obtenernomPackXCodigo(Str(codigo)), MsgBoxStyle.OkOnly, "Error al crear el servicio")
+                    MsgBox("Está intentando guardar un servicio usando el código reservado para el control de impuestos, elija otro código" & obtenernomPackXCodigo(Str(codigo)), MsgBoxStyle.OkOnly, "Error al crear el servicio")
                 End If
             Case Modo_Edicion
                 If (codigo = lCodigoPackServicio) Then
-                    Dim resp As MsgBoxResult = MsgBox("Está intentando guardar un servicio usando el código reservado para el control de impuestos, elija otro código" & obtenernomPackXCodigo(Str(codigo)), MsgBoxStyle.OkOnly, "Error al modificar el servicio")
+                    MsgBox("Está intentando guardar un servicio usando el código reservado para el control de impuestos, elija otro código" & obtenernomPackXCodigo(Str(codigo)), MsgBoxStyle.OkOnly, "Error al modificar el servicio")
                 ElseIf (codigo = cImpuestos) Then
                     mostrarRepartoComisiones()
                 Else
-                    Dim resp As MsgBoxResult = MsgBox("Está intentando guardar un servicio usando el código reservado para el control de impuestos, elija otro código" & obtenernomPackXCodigo(Str(codigo)), MsgBoxStyle.OkOnly, "Error al modificar el servicio")
+                    MsgBox("Está intentando guardar un servicio usando el código reservado para el control de impuestos, elija otro código" & obtenernomPackXCodigo(Str(codigo)), MsgBoxStyle.OkOnly, "Error al modificar el servicio")
                 End If
 
             Case Modo_Borrar
@@ -141,9 +141,7 @@ Partial Public Class frm_Principal
 
     Private Sub elegirColor()
         Dim ColorDiag As New ColorDialog
-        Dim Idd As DialogResult = ColorDiag.ShowDialog()
-
-        If Idd = DialogResult.OK Then
+        If ColorDiag.ShowDialog() = DialogResult.OK Then
 
 
             ' The ARGB value is kept as decimal text in the Tag, the same form CrearObjetoPanel
@@ -185,12 +183,12 @@ Partial Public Class frm_Principal
         ' An empty result leaves the grid and its selection as they were.
         If a_BuscarFrm <> String.Empty Then
 
-            Dim nombre_1 As String = Split(a_BuscarFrm, ";")(0)
+            Dim codigoPack As String = Split(a_BuscarFrm, ";")(0)
             ' The result must hold a ';', otherwise index 1 throws IndexOutOfRangeException.
-            Dim nombre_2 As String = Split(a_BuscarFrm, ";")(1)
+            Dim nombrePack As String = Split(a_BuscarFrm, ";")(1)
 
 
-            BuscarEnGrid(nombre_1, nombre_2, "IdServicio", "NombreServicio", grid_PackServicios)
+            BuscarEnGrid(codigoPack, nombrePack, "IdServicio", "NombreServicio", grid_PackServicios)
             MostrarPackServicios()
         End If
 
@@ -208,10 +206,10 @@ Partial Public Class frm_Principal
         Dim drd As DataTableReader = ConexionBD_Principal.ConsultaBD_DataTableReader("SELECT IdSeccionPack,NombreSeccionPack,ColorSeccionPack,ColorMarcoSeccionPack,TamañoImagenSeccionPack FROM SeccionesPack")
         While drd.Read
 
-            Dim a1 As New DatosServicio(drd("NombreSeccionPack").ToString, drd("ColorSeccionPack").ToString, drd("ColorMarcoSeccionPack").ToString, drd("TamañoImagenSeccionPack").ToString, drd("IdSeccionPack").ToString)
+            Dim seccion As New DatosServicio(drd("NombreSeccionPack").ToString, drd("ColorSeccionPack").ToString, drd("ColorMarcoSeccionPack").ToString, drd("TamañoImagenSeccionPack").ToString, drd("IdSeccionPack").ToString)
             objpanel_Secc_Mto = New PanelTactil.ObjetoPanel
 
-            objpanel_Secc_Mto = CrearObjetoPanel(a1, Cont, tamLetra)
+            objpanel_Secc_Mto = CrearObjetoPanel(seccion, Cont, tamLetra)
 
             AddHandler objpanel_Secc_Mto.ClickBoton, AddressOf panelSecciones_Seleccion
 
@@ -230,32 +228,31 @@ Partial Public Class frm_Principal
     Public Function CrearObjetoPanel(valor As Object, i As Integer, ByVal tamLetra As Integer) As PanelTactil.ObjetoPanel
 
         Dim objetopanel_Secc_Mto_aux As New PanelTactil.ObjetoPanel
-        Dim a1_aux As DatosServicio
-        a1_aux = valor
+        Dim datos As DatosServicio
+        datos = valor
 
         objetopanel_Secc_Mto_aux = New PanelTactil.ObjetoPanel
         objetopanel_Secc_Mto_aux.VisibleLabel = True
 
-        If (a1_aux.Dato2.Length > 6) Then
+        If (datos.Dato2.Length > 6) Then
             ' The stored text is converted to Integer, and the alpha is then forced to 1 whatever
             ' alpha was stored.
-            objetopanel_Secc_Mto_aux.ColorBoton = System.Drawing.Color.FromArgb(1, System.Drawing.Color.FromArgb(a1_aux.Dato2))
+            objetopanel_Secc_Mto_aux.ColorBoton = System.Drawing.Color.FromArgb(1, System.Drawing.Color.FromArgb(datos.Dato2))
 
         Else
             ' Sections without a colour cycle through five defaults by reading order, e.g. the
             ' eighth section (i = 7) gets 7 Mod 5 = 2, which is fr_Zoom2.
-            Dim a As Integer = i Mod 5
-            objetopanel_Secc_Mto_aux.ColorBoton = obtnerColorSeccionDefecto(a)
+            objetopanel_Secc_Mto_aux.ColorBoton = obtnerColorSeccionDefecto(i Mod 5)
         End If
 
         objetopanel_Secc_Mto_aux.AlineacionTextoLabel = ContentAlignment.MiddleCenter
         objetopanel_Secc_Mto_aux.ColorLetraLabel = lblTitulo.ForeColor
         objetopanel_Secc_Mto_aux.ModoTamañoImagenPictureBox = PictureBoxSizeMode.StretchImage
         objetopanel_Secc_Mto_aux.FuenteTextoBoton = New Font("SketchBlock", tamLetra, FontStyle.Regular)
-        objetopanel_Secc_Mto_aux.TextoBoton = a1_aux.Dato1
+        objetopanel_Secc_Mto_aux.TextoBoton = datos.Dato1
         objetopanel_Secc_Mto_aux.ColorMarcoBoton = ColorMarcoBoton
         objetopanel_Secc_Mto_aux.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-        objetopanel_Secc_Mto_aux.Valor = a1_aux
+        objetopanel_Secc_Mto_aux.Valor = datos
 
         Return objetopanel_Secc_Mto_aux
     End Function

@@ -44,7 +44,7 @@ Partial Public Class frm_Principal
     Private d10 As String
     Private d11 As String
     Private d1p As String
-    Private T1p As String
+    Private discoYProcesador As String
     Private DatosBD As String
 
     Private Shared Instancia As frm_Principal
@@ -59,8 +59,8 @@ Partial Public Class frm_Principal
         d11 = proc
         Me.Redimen = tamaño
         Me.d1p = idiomaTrad
-        ' T1p is reused in CargarDatosIniciales as the semaforofactura link key.
-        T1p = d10 + d11
+        ' discoYProcesador is reused in CargarDatosIniciales as the semaforofactura link key.
+        discoYProcesador = d10 + d11
 
         'Inicialización de variables
 
@@ -79,7 +79,7 @@ Partial Public Class frm_Principal
 
         'Variables para el manejo de ficheros
         ObtenerDisco_Procesador(d10, d11)
-        T1p = d10 + d11
+        discoYProcesador = d10 + d11
 
         AbroConexionInformes()
 
@@ -199,9 +199,9 @@ Partial Public Class frm_Principal
             NombreAlmacenPedido = IIf(IsDBNull(Rs("Nom_AlmacenPedido")), "", Rs("Nom_AlmacenPedido"))
         End If
 
-        ' The link key is T1p (disk plus processor, built in the constructor) followed by a
-        ' translated suffix, quoted as the text it is.
-        Rs = ConexionBD_Principal.ConsultaBD_DataTableReader("Select * from semaforofactura where campoenlace='" + T1p + MiTraduccion("817") + "'")
+        ' The link key is discoYProcesador (disk plus processor, built in the constructor) followed
+        ' by a translated suffix, quoted as the text it is.
+        Rs = ConexionBD_Principal.ConsultaBD_DataTableReader("Select * from semaforofactura where campoenlace='" + discoYProcesador + MiTraduccion("817") + "'")
         If Rs.Read Then
             NumArticulos = Rs("NumArticulos")
         End If
@@ -218,7 +218,7 @@ Partial Public Class frm_Principal
         ' appending to them.
         ds_SerPre.Reset()
 
-        Dim count As Integer = adapter.Fill(ds_SerPre, "PackServicios")
+        adapter.Fill(ds_SerPre, "PackServicios")
         ColumnasDeLosGrids(ds_SerPre.Tables("PackServicios"))
 
         grid_PackServicios.DataSource = ds_SerPre.Tables("PackServicios")
