@@ -22,13 +22,13 @@ Partial Public Class frm_Principal
     ''' Dim at class level is Private, the same access as the fields declared with Private around
     ''' it.
     ''' </summary>
-    Dim _pendingText As String
+    Dim _pendingAction As String
     Private _activeColor As Color
     Private _inactiveColor As Color
     ''' <summary>
     ''' Long fields start at 0 until something assigns them.
     ''' </summary>
-    Private _savedId As Long
+    Private _nextId As Long
     Private _currentId As Long
     ''' <summary>
     ''' String fields start as Nothing, which differs from an empty string in reference comparisons
@@ -42,7 +42,7 @@ Partial Public Class frm_Principal
     ''' Boolean flags start as False.
     ''' </summary>
     Dim _formReady As Boolean
-    Dim _isNew As Boolean
+    Dim _canModify As Boolean
     'Objetos clase             
     Dim _utilities As Utilidades1
     ''' <summary>
@@ -58,7 +58,7 @@ Partial Public Class frm_Principal
     Private _lastMessage As String
     Private _formWidth As Double
     Dim _formHeight As Double
-    Dim _selectedSpecies As String
+    Dim _language As String
     Dim _selectedRace As String
     Private _selectedSex As String
     Dim _languages As Idiomas

@@ -77,13 +77,13 @@ Partial Public Class frm_Principal
         _formHeight = Me.Height
 
         'Saber si el usuario puede o no modificar los datos
-        Me._isNew = Me._colorizer.ObtenerRestriccionModificar(Me.Name)
+        Me._canModify = Me._colorizer.ObtenerRestriccionModificar(Me.Name)
     End Sub
 
     Private Sub ApplyTranslation()
 
         'Traducir el texto
-        If _selectedSpecies <> DatabaseHelpers.ResourceStrings.ReadString(2675) Then
+        If _language <> DatabaseHelpers.ResourceStrings.ReadString(2675) Then
 
             'Traducir los items del formulario
             _formReady = False

@@ -5,7 +5,7 @@ Partial Class frm_Principal
     ''' <summary>The customer whose pets the window shows.</summary>
     Private _codCliente As Long
 
-    ' _pendingText holds what cmdAceptar completes: "" saves the pet shown, NUEVO saves a new pet,
+    ' _pendingAction holds what cmdAceptar completes: "" saves the pet shown, NUEVO saves a new pet,
     ' ELIMINAR deletes the pet shown. _currentId is the code of the pet shown (0: none).
     Private Const NUEVO As String = "nuevo"
     Private Const ELIMINAR As String = "eliminar"
@@ -18,7 +18,7 @@ Partial Class frm_Principal
         _diskName = disco
         _lastMessage = proc
         _resizer = tamaño
-        _selectedSpecies = idiomaTrad
+        _language = idiomaTrad
         _codCliente = codCliente
         lanzarPrincipal()
         ApplyTranslation()
@@ -42,27 +42,27 @@ Partial Class frm_Principal
     End Sub
 
     Private Sub cmdNuevo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNuevo.Click
-        _pendingText = NUEVO
+        _pendingAction = NUEVO
         lblMensajeEliminar.Visible = False
         MostrarCampos(Nothing)
-        DatabaseHelpers.LoadNextCodes(_connectionHelper, _savedId, txtcodigo)
+        DatabaseHelpers.LoadNextCodes(_connectionHelper, _nextId, txtcodigo)
     End Sub
 
     Private Sub cmdEliminar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdEliminar.Click
-        _pendingText = ELIMINAR
+        _pendingAction = ELIMINAR
         lblMensajeEliminar.Visible = True
     End Sub
 
     Private Sub cmdAceptar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAceptar.Click
         ' A user whom the permissions keep from changing this window's data saves nothing.
-        If Not _isNew Then Exit Sub
-        If _pendingText = ELIMINAR Then
+        If Not _canModify Then Exit Sub
+        If _pendingAction = ELIMINAR Then
             Comando("DELETE FROM Mascotas WHERE Codigo = ?", _currentId).ExecuteNonQuery()
             _currentId = 0
         Else
-            If _pendingText = NUEVO Then
+            If _pendingAction = NUEVO Then
                 ' A code that another record holds: its owner is named and nothing is saved.
-                Dim ocupado As Long = DatabaseHelpers.FindRecordId(_connectionHelper, txtcodigo.Text, _savedId)
+                Dim ocupado As Long = DatabaseHelpers.FindRecordId(_connectionHelper, txtcodigo.Text, _nextId)
                 If ocupado > -1 Then
                     MsgBox(DatabaseHelpers.GetNameById(_connectionHelper, ocupado))
                     Exit Sub
@@ -75,7 +75,7 @@ Partial Class frm_Principal
     End Sub
 
     Private Sub cmdCancelar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCancelar.Click
-        _pendingText = ""
+        _pendingAction = ""
         lblMensajeEliminar.Visible = False
         MostrarMascota(_currentId)
     End Sub
@@ -148,7 +148,7 @@ Partial Class frm_Principal
         Next
         Dim codigo As Long = CLng(Val(txtcodigo.Text))
         Dim cambio = Comando("UPDATE Mascotas SET " & String.Join(", ", campos.Keys.Select(Function(k) k & " = ?")) & " WHERE Codigo = ? AND CodCliente = ?", valores.Concat(New Object() {codigo, _codCliente}).ToArray())
-        If _pendingText = NUEVO OrElse cambio.ExecuteNonQuery() = 0 Then
+        If _pendingAction = NUEVO OrElse cambio.ExecuteNonQuery() = 0 Then
             Comando("INSERT INTO Mascotas (Codigo, CodCliente, " & String.Join(", ", campos.Keys) & ") VALUES (?, ?" & String.Concat(Enumerable.Repeat(", ?", campos.Count)) & ")",
                     New Object() {codigo, _codCliente}.Concat(valores).ToArray()).ExecuteNonQuery()
         End If
