@@ -151,7 +151,7 @@ Partial Public Class Imprimir
         DibujarPagina(_texto, e)
     End Sub
 
-    Private Sub imprimir_prueba5(sender As Object, e As PrintPageEventArgs)
+    Private Sub pd_PrintPageTicket(sender As Object, e As PrintPageEventArgs)
         DibujarPagina(_texto, e)
     End Sub
 

@@ -43,7 +43,7 @@ Partial Public Class Imprimir
             ImprimeTicket(Ticket, impresora, secuenciaCorte, modoImpresionGrafica, numTarjetaRegalo, Nothing)
         Else
             Dim Muestra As New frmTicketPantalla(Ticket)
-            Dim Res As DialogResult = Muestra.ShowDialog()
+            Muestra.ShowDialog()
         End If
 
     End Sub

@@ -29,7 +29,7 @@ Partial Public Class Imprimir
                 ' imprimir, y se lanza la impresión.
 
 
-                AddHandler doc.PrintPage, AddressOf imprimir_prueba5
+                AddHandler doc.PrintPage, AddressOf pd_PrintPageTicket
                 ' The PrintPage handler must be attached before this call, or the page gets no
                 ' content.
                 doc.Print()
