@@ -149,10 +149,10 @@ Partial Public Class frm_PrincipalTPV
     End Sub
 
     Private Sub btTallas_Click(sender As System.Object, e As System.EventArgs) Handles btTallas.Click
-        ' The open form's connection, credentials, resizer and server name are passed on. The
+        ' The open form's connection, disk, processor, resizer and language are passed on. The
         ' sizes window therefore works against the same database session as this menu.
-        Dim temp As Tallas.frm_Principal = Tallas.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _serverName)
+        Dim frm As Tallas.frm_Principal = Tallas.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _idioma)
         ' Show is modeless, so this menu stays usable while the sizes window is open.
-        temp.Show()
+        frm.Show()
     End Sub
 End Class

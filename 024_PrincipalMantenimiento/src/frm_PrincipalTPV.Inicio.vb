@@ -70,8 +70,8 @@ Partial Public Class frm_PrincipalTPV
     End Function
 
     Private Sub TranslateForm()
-        ' Translation runs only when _serverName equals one of these two exact strings.
-        If (_serverName = "Español") Or (_serverName = "Español internacional") Then
+        ' Translation runs only when _idioma equals one of these two exact strings.
+        If (_idioma = "Español") Or (_idioma = "Español internacional") Then
             _languages = New Utilidades.Idiomas()
             _languages.TraducirFormulario(_dbConnection, Me)
         End If

@@ -16,15 +16,15 @@ Partial Public Class frm_PrincipalTPV
         ' product window. Accents must match too.
         If _databaseName = "Textil" Or _databaseName = "Jugueteria" Or _databaseName = "Viajes" Or _databaseName = "Zapatos" Or _databaseName = "Reprografia" Or _databaseName = "PapeleriaRegalos" Or _databaseName = "Floristeria" Or _databaseName = "Informatica" Then
 
-            Dim fr As Productos.frm_PrincipalTextil = Productos.frm_PrincipalTextil.Instance(_dbConnection, _userName, _password, _resizer, _serverName)
+            Dim fr As Productos.frm_PrincipalTextil = Productos.frm_PrincipalTextil.Instance(_dbConnection, _userName, _password, _resizer, _idioma)
             fr.Show()
         ElseIf _databaseName = "Panaderia" Or _databaseName = "Pastelería" Then
 
-            Dim fr As Productos.frm_PrincipalPanaderia = Productos.frm_PrincipalPanaderia.Instance(_dbConnection, _userName, _password, _resizer, _serverName)
+            Dim fr As Productos.frm_PrincipalPanaderia = Productos.frm_PrincipalPanaderia.Instance(_dbConnection, _userName, _password, _resizer, _idioma)
             fr.Show()
         Else
 
-            Dim fr As Productos.frm_Principal = Productos.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _serverName)
+            Dim fr As Productos.frm_Principal = Productos.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _idioma)
             fr.Show()
         End If
     End Sub
@@ -32,21 +32,21 @@ Partial Public Class frm_PrincipalTPV
 
 #Region "Proveedores"
     Private Sub OpenSuppliersForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btProveedores.Click
-        Dim fr As Proveedores.frm_Principal = Proveedores.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _serverName)
+        Dim fr As Proveedores.frm_Principal = Proveedores.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _idioma)
         fr.Show()
     End Sub
 #End Region
 
 #Region "Sección"
     Private Sub OpenSectionsForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSecciones.Click
-        Dim fr As Secciones.frm_Principal = Secciones.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _serverName)
+        Dim fr As Secciones.frm_Principal = Secciones.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _idioma)
         fr.Show()
     End Sub
 #End Region
 
 #Region "Forma de Pago"
     Private Sub OpenPaymentMethodsForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFormasPago.Click
-        Dim fr As FormasPago.frm_Principal = FormasPago.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _serverName)
+        Dim fr As FormasPago.frm_Principal = FormasPago.frm_Principal.Instance(_dbConnection, _userName, _password, _resizer, _idioma)
         fr.Show()
     End Sub
 #End Region

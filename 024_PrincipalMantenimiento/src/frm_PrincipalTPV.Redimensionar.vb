@@ -90,15 +90,15 @@ Partial Public Class frm_PrincipalTPV
 
     Private Sub OpenClientes(ByVal sender As Object, ByVal e As System.EventArgs) Handles btClientes.Click
         Dim frm As Clientes.frm_Principal
-        ' The new form gets this window's connection, credentials, resizer and server name, and
+        ' The new form gets this window's connection, disk, processor, resizer and language, and
         ' Show opens it without blocking this window.
-        frm = Clientes.frm_Principal.Instance(Me._dbConnection, Me._userName, Me._password, Me._resizer, Me._serverName)
+        frm = Clientes.frm_Principal.Instance(Me._dbConnection, Me._userName, Me._password, Me._resizer, Me._idioma)
         frm.Show()
     End Sub
 
     Private Sub OpenEmpleados(ByVal sender As Object, ByVal e As System.EventArgs) Handles btEmpleados.Click
         Dim frm As Empleados.frm_Principal
-        frm = Empleados.frm_Principal.Instance(Me._dbConnection, Me._userName, Me._password, Me._resizer, Me._serverName)
+        frm = Empleados.frm_Principal.Instance(Me._dbConnection, Me._userName, Me._password, Me._resizer, Me._idioma)
         frm.Show()
     End Sub
 

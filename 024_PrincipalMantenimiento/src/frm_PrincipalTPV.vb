@@ -13,10 +13,10 @@ Partial Public Class frm_PrincipalTPV
     Dim _userName As String
     Dim _password As String
     Dim _formWidth, _formHeight As Double
-    Dim _serverName As String
+    Dim _idioma As String
     Dim _databaseName As String = ""
     Dim _languages As Idiomas
-    Dim _connectionString As String
+    Dim _discoYProcesador As String
 
     ''' <summary>
     ''' Holds the form handed out by Instance, so every caller of that property shares one window
@@ -85,14 +85,14 @@ Partial Public Class frm_PrincipalTPV
 
         ' The caller's connection and resizer are kept as given rather than opened or built here.
         ' Note the field mapping: disco goes to _userName, proc to _password and idiomaTrad to
-        ' _serverName.
+        ' _idioma.
         _dbConnection = conexion
         _userName = disco
         _password = proc
         _resizer = tamaño
-        _serverName = idiomaTrad
+        _idioma = idiomaTrad
         ' Joined with no separator, so "C:" and "x86" give "C:x86".
-        _connectionString = _userName & _password
+        _discoYProcesador = _userName & _password
         _databaseName = obtenerNombreBD()
         ' Both constructors end with these two calls, after every field has been set.
         lanzarPrincipal()
@@ -110,7 +110,7 @@ Partial Public Class frm_PrincipalTPV
         ' Called before the two fields are read, because both the join below and the resizer use
         ' them.
         ObtenerDisco_Procesador(_userName, _password)
-        _connectionString = _userName & _password
+        _discoYProcesador = _userName & _password
         ' This constructor sets _dbConnection nowhere else, so the connection is opened before the
         ' resizer is given it.
         Me.OpenConnection()
