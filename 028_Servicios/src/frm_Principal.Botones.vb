@@ -258,11 +258,10 @@ Partial Public Class frm_Principal
                     End If
 
                 Else
-                    Dim resp As MsgBoxResult
 
                     ' Str adds a leading space before positive numbers, which separates the name
                     ' from the message.
-                    resp = MsgBox("CODIGO DE SERVICIO ASIGNADO A OTRO PRODUCTO " & obtenernomServXCodigo(Str(codigo)), MsgBoxStyle.Critical, "Error de Guardado")
+                    MsgBox("CODIGO DE SERVICIO ASIGNADO A OTRO PRODUCTO " & obtenernomServXCodigo(Str(codigo)), MsgBoxStyle.Critical, "Error de Guardado")
                 End If
             Case "imagenes/calUS.PNG"
                 If codigo = 0 Then  'efectivamente es el mismo servicio y puedo actualizar los datos

@@ -144,7 +144,7 @@ Partial Public Class frm_Principal
             DataGridView.DataSource = BindingSource.DataSource
             Return BindingSource.Count
         Catch ex As Exception
-            Dim rslt As MsgBoxResult = MsgBox(ex.Message.ToString, vbOKOnly + vbInformation)
+            MsgBox(ex.Message.ToString, vbOKOnly + vbInformation)
         End Try
 
         Return General.NumeroCero
@@ -240,7 +240,7 @@ Partial Public Class frm_Principal
                             If lblSeccionSeleccionada.Tag <> General.Cadena_Vacia Then
                                 Return True
                             Else
-                                Dim res As MsgBoxResult = MsgBox("Necesita elegr una sección", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
+                                MsgBox("Necesita elegr una sección", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
                                 Return True
                             End If
 
@@ -253,14 +253,14 @@ Partial Public Class frm_Principal
                         End If
 
                     Else
-                        Dim res As MsgBoxResult = MsgBox("Necesita establecer un Impuesto ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
+                        MsgBox("Necesita establecer un Impuesto ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
                         txtImpuesto.Focus()
                         Return True
 
                     End If
 
                 Else
-                    Dim res As MsgBoxResult = MsgBox("Necesita establecer el Precio del servicio ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
+                    MsgBox("Necesita establecer el Precio del servicio ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
                     txtPrecio.Focus()
                     Return True
                 End If
@@ -272,7 +272,7 @@ Partial Public Class frm_Principal
 
         Else
 
-            Dim res As MsgBoxResult = MsgBox("Necesita escribir un Codigo ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
+            MsgBox("Necesita escribir un Codigo ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
             txtcodigo.Focus()
             Return True
 

@@ -99,7 +99,7 @@ Partial Public Class frm_Principal
         If strBusq <> Constantes.vbBusquedaCancelada Then
             ' The section filter is reset with the same value OnSectionClick uses for "all", so a
             ' match in any section can be found.
-            Dim filasEncontradas = Filtrar_DataGridView(Constantes.vbBusquedaCancelada, _servicesBindingSource, Me.grid_Servicios)
+            Filtrar_DataGridView(Constantes.vbBusquedaCancelada, _servicesBindingSource, Me.grid_Servicios)
             ' Busq.Buscar returns the two search texts joined by "¬". The first is matched against
             ' NombreCampoCodigo and the second against the section code column.
             Dim strTextoABuscar As String = Split(strBusq, "¬")(0)
@@ -229,7 +229,7 @@ Partial Public Class frm_Principal
         ' For the "all" button the stored section is Constantes.vbBusquedaCancelada, the same
         ' value used to reset the filter.
         _selectedSection = codigo_Seccion
-        Dim filasEncontradas = Filtrar_DataGridView(_selectedSection, _servicesBindingSource, Me.grid_Servicios)
+        Filtrar_DataGridView(_selectedSection, _servicesBindingSource, Me.grid_Servicios)
 
     End Sub
     Private Sub OnSectionMaintenanceClick(ByVal sender As Object, ByVal e As Object)
