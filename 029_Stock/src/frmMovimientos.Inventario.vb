@@ -30,7 +30,7 @@ Partial Public Class frmMovimientos
 
         ' Fill loads the existing rows as Unchanged, and Update ignores those, so only the rows
         ' added in the loop are written.
-        Dim nInventario As Integer = Adaptador.Fill(TablaInventario)
+        Adaptador.Fill(TablaInventario)
 
 
 
@@ -68,7 +68,7 @@ Partial Public Class frmMovimientos
 #End Region
 
 #Region "Botones"
-    Private Sub OnConfirmClick(sender As System.Object, e As System.EventArgs) Handles cmdImprimirValStock.Click
+    Private Sub OnPrintValuationClick(sender As System.Object, e As System.EventArgs) Handles cmdImprimirValStock.Click
         ' Saving runs first, so if it throws, no report is shown.
         Call SaveInventoryRows()
 

@@ -162,12 +162,12 @@ Partial Public Class frmMovimientos
         Return Nombre
     End Function
 
-    Private Sub HideProductControls(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblNomProducto.MouseMove
+    Private Sub ShowProductControls(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblNomProducto.MouseMove
         lblNomProducto.Visible = True
         cmdBuscar.Visible = True
     End Sub
 
-    Private Sub ShowProductControls(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuscar.MouseLeave
+    Private Sub HideProductControls(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuscar.MouseLeave
         ' With no product chosen, the search button stays visible.
         If lblNomProducto.Tag <> "" Then
             cmdBuscar.Visible = False

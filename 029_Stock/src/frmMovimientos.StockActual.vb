@@ -25,7 +25,7 @@ Partial Public Class frmMovimientos
         adpMovimiento = New OleDb.OleDbDataAdapter(sQuery, AppState.MainConnection)
 
         dtsMovimiento.Reset()
-        Dim Answer As Integer = adpMovimiento.Fill(dtsMovimiento, "Mov")
+        adpMovimiento.Fill(dtsMovimiento, "Mov")
 
         gridStockActual.DataSource = dtsMovimiento.Tables("Mov")
 

@@ -9,7 +9,7 @@ Partial Public Class frmMovimientos
     ''' valuation panel, Button4 and cmdImprimirValStock on, so those three show whatever the stored
     ''' flags say.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdValInventarios.Click
+    Private Sub ShowInventoryValuation(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdValInventarios.Click
         ApplyPanelVisibility()
         Me.frValInventarios.Top = Me.cmdEntradas.Top
         Me.frValInventarios.Left = Me.cmd_Ayuda.Left
@@ -38,12 +38,12 @@ Partial Public Class frmMovimientos
             tabla_tra.Tables("entSalComercial")
         ambitoComercial = ResourceStrings.ReadString(13977) + Date.Now.ToShortDateString + ResourceStrings.ReadString(14044)
         da_tra = New OleDbDataAdapter(ambitoComercial, AppState.MainConnection)
-        Dim c As Integer = da_tra.Fill(tabla_tra, "entSalComercial")
+        da_tra.Fill(tabla_tra, "entSalComercial")
         dataGrid = Me.gridInv
         dataGrid.DataSource = _
             tabla_tra.Tables("entSalComercial")
         da_tra = New OleDbDataAdapter(ambitoComercial, AppState.MainConnection)
-        Dim des As Integer = da_tra.Fill(tabla_tra, "entSalComercial")
+        da_tra.Fill(tabla_tra, "entSalComercial")
         dataGrid = Me.gridInv
         dataGrid.DataSource = _
             tabla_tra.Tables("entSalComercial")

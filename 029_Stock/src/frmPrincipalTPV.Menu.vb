@@ -110,7 +110,7 @@ Partial Public Class frmPrincipalTPV
 
     End Sub
 
-    Private Sub ApplyButtonColors(sender As Object, e As PaintEventArgs) Handles Label4.Paint
+    Private Sub ApplyLabelColors(sender As Object, e As PaintEventArgs) Handles Label4.Paint
         sender.BackColor = Color.Transparent
         sender.ForeColor = Color.Black
     End Sub

@@ -51,7 +51,7 @@ Partial Public Class frmStockBase
             da.SelectCommand.Parameters.AddWithValue("?", parametro)
         Next
         dSt.Reset()
-        Dim cont As Integer = da.Fill(dSt, g_Stock.ARTICULOS)
+        da.Fill(dSt, g_Stock.ARTICULOS)
         grid_Stock.DataSource = dSt.Tables(g_Stock.ARTICULOS)
 
         grid_Stock.ClearSelection()
@@ -95,12 +95,12 @@ Partial Public Class frmStockBase
         End Select
     End Sub
 
-    Private Sub ShowSectionView(sender As Object, e As EventArgs) Handles cmdProveedor.Click
+    Private Sub ShowSupplierView(sender As Object, e As EventArgs) Handles cmdProveedor.Click
         panelSeccion.Visible = False
         panelProveedor.Visible = True
     End Sub
 
-    Private Sub ShowSupplierView(sender As Object, e As EventArgs) Handles cmdSecciones.Click
+    Private Sub ShowSectionView(sender As Object, e As EventArgs) Handles cmdSecciones.Click
         panelSeccion.Visible = True
         panelProveedor.Visible = False
     End Sub

@@ -13,17 +13,17 @@ Partial Public Class frmStockBase
 
         'anyadimos el panel de todos los productos
         objpanel_Secc = New ObjetoPanel
-        Dim color__ As Integer = i Mod &HE
+        Dim indiceColor As Integer = i Mod &HE
         With objpanel_Secc
-            .VisibleLabel = &H1
-            .ColorBoton = GetStateColor(color__)
+            .VisibleLabel = True
+            .ColorBoton = GetStateColor(indiceColor)
             .AlineacionTextoLabel = ContentAlignment.MiddleCenter
             .ColorLetraLabel = lblTitulo.ForeColor
-            .ModoTamañoImagenPictureBox = &H3
+            .ModoTamañoImagenPictureBox = PictureBoxSizeMode.CenterImage
             .FuenteTextoBoton = New Drawing.Font("Arial", &HD, Drawing.FontStyle.Bold)
             .TextoBoton = "Todas las secciones"
             .ColorMarcoBoton = _buttonBorderColor
-            .Anchor = CType((&HA), System.Windows.Forms.AnchorStyles)
+            .Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
 
             ' Valor = Nothing marks this as the all-sections button. The click handlers test for
             ' Nothing to choose the unfiltered id, so no section may use Nothing.
@@ -40,24 +40,24 @@ Partial Public Class frmStockBase
         Do While (dr_Secc.Read())
             objpanel_Secc = New ObjetoPanel
             With objpanel_Secc
-                .VisibleLabel = &H1
+                .VisibleLabel = True
                 ' A stored colour is used only when its text is longer than one character. It is
                 ' read as an Integer and given alpha 0.
                 If dr_Secc("UlGaleria").ToString.Length > &H1 Then
                     .ColorBoton = Drawing.Color.FromArgb(&H0, System.Drawing.Color.FromArgb(CType(dr_Secc("UlGaleria"), Integer)))
                 Else
-                    color__ = i Mod &HE
-                    .ColorBoton = GetStateColor(color__)
+                    indiceColor = i Mod &HE
+                    .ColorBoton = GetStateColor(indiceColor)
                 End If
 
                 .AlineacionTextoLabel = ContentAlignment.MiddleCenter
                 .ColorLetraLabel = lblTitulo.ForeColor
-                .ModoTamañoImagenPictureBox = &H3
+                .ModoTamañoImagenPictureBox = PictureBoxSizeMode.CenterImage
                 .FuenteTextoBoton = New Drawing.Font("Arial", &HF, Drawing.FontStyle.Bold)
 
                 .TextoBoton = dr_Secc("nombreSeccion")
                 .ColorMarcoBoton = _buttonBorderColor
-                .Anchor = CType((&HA), System.Windows.Forms.AnchorStyles)
+                .Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
 
 
                 ' ShowStockPanelDetail casts Valor back to BackupRow and reads Code, so section
@@ -195,7 +195,7 @@ Partial Public Class frmStockBase
     End Sub
 
     ''' <summary>
-    ''' The focus colour set here is undone by OnTextBoxEntered on LostFocus, so both handler lists
+    ''' The focus colour set here is undone by OnTextBoxLeft on LostFocus, so both handler lists
     ''' must name the same controls.
     ''' </summary>
     Private Sub OnFocusEntered(ByVal sender As Object, ByVal e As EventArgs) Handles txtnombre.GotFocus, txt_udCI.GotFocus, txtObs.GotFocus, text_Unidades.GotFocus, txtCoste.GotFocus, txtCodigo.GotFocus, txtPrecio.GotFocus
@@ -229,7 +229,7 @@ Partial Public Class frmStockBase
         End If
     End Sub
 
-    Private Sub OnTextBoxEntered(ByVal sender As Object, ByVal e As EventArgs) Handles txtnombre.LostFocus, txt_udCI.LostFocus, txtObs.LostFocus, text_Unidades.LostFocus, txtCoste.LostFocus, txtCodigo.LostFocus, txtPrecio.LostFocus
+    Private Sub OnTextBoxLeft(ByVal sender As Object, ByVal e As EventArgs) Handles txtnombre.LostFocus, txt_udCI.LostFocus, txtObs.LostFocus, text_Unidades.LostFocus, txtCoste.LostFocus, txtCodigo.LostFocus, txtPrecio.LostFocus
         CType(sender, Object).BackColor = AppState.ColorSettings.ObtenercolorTextBox
     End Sub
 

@@ -43,7 +43,7 @@ Partial Class frmStockBase
         LblInfo_Zoom4.Visible = False
     End Sub
 
-    Private Sub OnSectionIdle(ByVal sender As Object, ByVal e As System.EventArgs) Handles fr_Zoom4.Click
+    Private Sub OnZoom4Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fr_Zoom4.Click
     End Sub
 
     Private Sub ShowFlagInfo(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Bandera.MouseMove
@@ -61,7 +61,7 @@ Partial Class frmStockBase
         AppState.ColorSettings.ColorearFormulario(Me)
     End Sub
 
-    Private Sub OnProviderIdle(ByVal sender As Object, ByVal e As System.EventArgs) Handles fr_Zoom3.Click
+    Private Sub OnZoom3Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fr_Zoom3.Click
     End Sub
 
     ''' <summary>
