@@ -9,10 +9,10 @@ Friend Module Globales
     ''' <summary>The separator of the colour-scheme keys (assembly name, separator, form type).</summary>
     Public Const cPunto As String = "."
     ''' <summary>The language of the designer texts, which needs no translation.</summary>
-    Public Const g0 As String = Idiomas.CASTELLANO
+    Public Const gIdiomaDiseño As String = Idiomas.CASTELLANO
     ''' <summary>Whether scaling a form also scales its fonts (on open, and on a user's resize).</summary>
     Public gRedimFormularios As Boolean = True
-    Public was As Boolean = True
+    Public gEscalarFuentesAlRedimensionar As Boolean = True
 
     ''' <summary>The stock operations (frmStockBase's Tipo) that the touch menu opens by name.</summary>
     Public Const INVENTARIO As Integer = AccionMercancia.ComoHoy

@@ -332,8 +332,8 @@ Partial Public Class frmPrincipal
             Exit Sub
         End If
 
-        Dim varsfrms As Pedidos.frmPrincipal = Pedidos.frmPrincipal.Instance(AppState.MainConnection, AppState.CurrentCode, AppState.CurrentCategory, AppState.ResizeSettings, AppState.CurrentStep)
-        varsfrms.ShowDialog()
+        Dim frmPedidos As Pedidos.frmPrincipal = Pedidos.frmPrincipal.Instance(AppState.MainConnection, AppState.CurrentCode, AppState.CurrentCategory, AppState.ResizeSettings, AppState.CurrentStep)
+        frmPedidos.ShowDialog()
 
     End Sub
 

@@ -70,7 +70,7 @@ Partial Class frmStockBase
     ''' </summary>
     Private Sub SaveFormSize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
         _savedWidth = Me.Width
-        _heightScale = Me.Height
+        _savedHeight = Me.Height
     End Sub
 
     ''' <summary>
@@ -83,12 +83,12 @@ Partial Class frmStockBase
         ancho = Me.Width
         alto = Me.Height
         Me.Width = _savedWidth
-        Me.Height = _heightScale
-        AppState.ResizeSettings.CambiarTamaño(Me, _savedWidth, _heightScale, ancho, alto, was)
+        Me.Height = _savedHeight
+        AppState.ResizeSettings.CambiarTamaño(Me, _savedWidth, _savedHeight, ancho, alto, gEscalarFuentesAlRedimensionar)
         ' The size CambiarTamaño leaves becomes the baseline for the next resize. It must be read
         ' after the call, not taken from ancho and alto.
         _savedWidth = Me.Width
-        _heightScale = Me.Height
+        _savedHeight = Me.Height
     End Sub
 
     ''' <summary>
@@ -102,10 +102,10 @@ Partial Class frmStockBase
             ancho = Me.Width
             alto = Me.Height
             Me.Width = _savedWidth
-            Me.Height = _heightScale
-            AppState.ResizeSettings.CambiarTamaño(Me, _savedWidth, _heightScale, ancho, alto, was)
+            Me.Height = _savedHeight
+            AppState.ResizeSettings.CambiarTamaño(Me, _savedWidth, _savedHeight, ancho, alto, gEscalarFuentesAlRedimensionar)
             _savedWidth = Me.Width
-            _heightScale = Me.Height
+            _savedHeight = Me.Height
         End If
     End Sub
 

@@ -3,7 +3,7 @@ Partial Class frmStockBase
     Inherits System.Windows.Forms.Form
 
     Private _savedWidth As Double
-    Private _heightScale As Double
+    Private _savedHeight As Double
     Private OperationType As Integer
 
     'Required by the Windows Form Designer

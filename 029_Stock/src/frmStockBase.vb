@@ -147,11 +147,11 @@ Partial Public Class frmStockBase
         AppState.ColorSettings.ColorearFormulario(Me)
 
         ' The saved dimensions are applied to the form here and then replaced by the form's
-        ' resulting width and height, so after this _heightScale holds a height, not a scale.
-        AppState.ResizeSettings.ObtenerDimensiones(_savedWidth, _heightScale)
-        AppState.ResizeSettings.CambiarTamaño(Me, Me.Width, Me.Height, _savedWidth, _heightScale, gRedimFormularios)
+        ' resulting width and height.
+        AppState.ResizeSettings.ObtenerDimensiones(_savedWidth, _savedHeight)
+        AppState.ResizeSettings.CambiarTamaño(Me, Me.Width, Me.Height, _savedWidth, _savedHeight, gRedimFormularios)
         _savedWidth = Me.Width
-        _heightScale = Me.Height
+        _savedHeight = Me.Height
 
         'traducción
         ApplyTranslation()
@@ -165,9 +165,9 @@ Partial Public Class frmStockBase
 
 
     Private Sub ApplyTranslation()
-        ' Translation is skipped entirely when CurrentStep equals g0, and the form keeps its
-        ' designer texts.
-        If AppState.CurrentStep <> g0 Then
+        ' Translation is skipped entirely when CurrentStep equals gIdiomaDiseño, and the form keeps
+        ' its designer texts.
+        If AppState.CurrentStep <> gIdiomaDiseño Then
             AppState.CurrentLanguage = New Utilidades.Idiomas
             AppState.CurrentLanguage.TraducirFormulario(AppState.MainConnection, Me)
         End If
