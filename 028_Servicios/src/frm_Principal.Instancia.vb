@@ -144,7 +144,7 @@ Partial Public Class frm_Principal
             DataGridView.DataSource = BindingSource.DataSource
             Return BindingSource.Count
         Catch ex As Exception
-            Dim rslt As MsgBoxResult = MsgBox(ex.Message.ToString, vbOKOnly + vbInformation)
+            MsgBox(ex.Message.ToString, vbOKOnly + vbInformation)
         End Try
 
         Return General.NumeroCero
@@ -157,7 +157,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub OnFormFieldLeft(sender As Object, e As EventArgs) Handles chMostrarEnCaja.CheckedChanged
+    Private Sub OnShowInTillChanged(sender As Object, e As EventArgs) Handles chMostrarEnCaja.CheckedChanged
         If _canModify AndAlso _changeModeEnabled Then
             ModoCambios()
         End If
@@ -179,7 +179,7 @@ Partial Public Class frm_Principal
         Dim c As Utilidades.Comprobaciones = New Utilidades.Comprobaciones
         ' The current index is passed to the check so price, tax and margin fields can be
         ' validated per field.
-        e.KeyChar = c.textoNumerico(e.KeyChar, sender, _currentIndex)
+        e.KeyChar = c.textoNumerico(e.KeyChar, sender, _tipoIva)
     End Sub
 
     Private Sub FilterDigitsKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtDuracion.KeyPress
@@ -198,7 +198,7 @@ Partial Public Class frm_Principal
     ''' This runs on lblPos text changes, so paging also enters change mode when modifying is
     ''' allowed.
     ''' </summary>
-    Private Sub OnPriceChanged(sender As Object, e As EventArgs) Handles lblPos.TextChanged
+    Private Sub OnPositionChanged(sender As Object, e As EventArgs) Handles lblPos.TextChanged
         If _canModify AndAlso _changeModeEnabled Then
             ModoCambios()
         End If
@@ -240,7 +240,7 @@ Partial Public Class frm_Principal
                             If lblSeccionSeleccionada.Tag <> General.Cadena_Vacia Then
                                 Return True
                             Else
-                                Dim res As MsgBoxResult = MsgBox("Necesita elegr una sección", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
+                                MsgBox("Necesita elegr una sección", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
                                 Return True
                             End If
 
@@ -253,14 +253,14 @@ Partial Public Class frm_Principal
                         End If
 
                     Else
-                        Dim res As MsgBoxResult = MsgBox("Necesita establecer un Impuesto ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
+                        MsgBox("Necesita establecer un Impuesto ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
                         txtImpuesto.Focus()
                         Return True
 
                     End If
 
                 Else
-                    Dim res As MsgBoxResult = MsgBox("Necesita establecer el Precio del servicio ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
+                    MsgBox("Necesita establecer el Precio del servicio ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
                     txtPrecio.Focus()
                     Return True
                 End If
@@ -272,7 +272,7 @@ Partial Public Class frm_Principal
 
         Else
 
-            Dim res As MsgBoxResult = MsgBox("Necesita escribir un Codigo ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
+            MsgBox("Necesita escribir un Codigo ", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "FALTA INFORMACION ")
             txtcodigo.Focus()
             Return True
 
@@ -360,7 +360,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub OnFormLoadShowAssemblyName(sender As Object, e As EventArgs) Handles ImagenTitulo.Click
+    Private Sub ShowAssemblyName(sender As Object, e As EventArgs) Handles ImagenTitulo.Click
         ' Clicking the title image shows the executing assembly name.
         lblDll.Text = Reflection.Assembly.GetExecutingAssembly.GetName.Name
         lblDll.Visible = True

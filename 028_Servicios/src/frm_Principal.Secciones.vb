@@ -82,11 +82,11 @@ Partial Public Class frm_Principal
 
 #Region "Grid"
 
-    Private Sub SaveServiceChanges()
+    Private Sub DeleteService()
         Dim strProc As String
 
         strProc = "EXEC Actualizar_Servicios '" & Chr(34) & 0 & "¬"
-        _database.Update_BD_Local("Servicio", strProc, _localDatabasePath, _isFilterActive, Str_Campos_Modificados_Servicios & _lastCode, True, 0, "", "", _recordId)
+        _database.Update_BD_Local("Servicio", strProc, _nombreImpuestoAdicional, _impuestoAdicional, Str_Campos_Modificados_Servicios & _idServicio, True, 0, "", "", _primerCodigoCliente)
         ' The grid is reloaded before MostrarServicio so the service shown reflects the saved row.
         cargarGridServicios()
         MostrarServicio()
@@ -99,7 +99,7 @@ Partial Public Class frm_Principal
         If strBusq <> Constantes.vbBusquedaCancelada Then
             ' The section filter is reset with the same value OnSectionClick uses for "all", so a
             ' match in any section can be found.
-            Dim filasEncontradas = Filtrar_DataGridView(Constantes.vbBusquedaCancelada, _servicesBindingSource, Me.grid_Servicios)
+            Filtrar_DataGridView(Constantes.vbBusquedaCancelada, _servicesBindingSource, Me.grid_Servicios)
             ' Busq.Buscar returns the two search texts joined by "¬". The first is matched against
             ' NombreCampoCodigo and the second against the section code column.
             Dim strTextoABuscar As String = Split(strBusq, "¬")(0)
@@ -229,7 +229,7 @@ Partial Public Class frm_Principal
         ' For the "all" button the stored section is Constantes.vbBusquedaCancelada, the same
         ' value used to reset the filter.
         _selectedSection = codigo_Seccion
-        Dim filasEncontradas = Filtrar_DataGridView(_selectedSection, _servicesBindingSource, Me.grid_Servicios)
+        Filtrar_DataGridView(_selectedSection, _servicesBindingSource, Me.grid_Servicios)
 
     End Sub
     Private Sub OnSectionMaintenanceClick(ByVal sender As Object, ByVal e As Object)
