@@ -5,7 +5,7 @@ Imports CondicionesUso
 Public Class frm_Principal
     Public HaRegistrado As Boolean = False
     Private _Configuracion As Utilidades.ConexionBD
-    Private _conexion, _Conexion2 As OleDb.OleDbConnection
+    Private _conexion, _conexionInformes As OleDb.OleDbConnection
     Private _tamaño As Utilidades.Redimensionar
     Private _Colorear As Utilidades.Colorear
     Private VariablesIniciales As New Utilidades.VariablesIniciales
@@ -17,9 +17,9 @@ Public Class frm_Principal
     Private _nombreBD As String
     Private _letraAyuda As String
     Private _NombreBaseDatos As String
-    Private _ColorTitulo2 As Utilidades.Idiomas
-    Private _color2 As System.Drawing.Color
-    Private _ColorFuenteAguaMarina As Color
+    Private _traductor As Utilidades.Idiomas
+    Private _colorMarcoBoton As System.Drawing.Color
+    Private _colorLetra As Color
     Private Shared m_vb6FormDefInstance As frm_Principal
 
     Sub New(conexion As OleDbConnection, disco As String, proc As String, procAzure As String, tamaño As Redimensionar, idiomaTrad As String)
@@ -75,7 +75,7 @@ Public Class frm_Principal
 
     End Sub
 
-    Private Sub frm_Principal4_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frm_Principal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' _Configuracion is rebuilt on every load around the current _conexion.
         _Configuracion = New Utilidades.ConexionBD(_conexion)
         PantallaInicial()
@@ -165,7 +165,7 @@ Public Class frm_Principal
 
         Dim frm_Registro As New Inicio.frm_RegistroAZ(_conexion, _disco, _proc, _procAzure, _tamaño, _letraAyuda, HaRegistrado)
 
-        Dim frm_registro1 As System.Windows.Forms.DialogResult = frm_Registro.ShowDialog
+        frm_Registro.ShowDialog()
 
     End Sub
 
@@ -173,7 +173,7 @@ Public Class frm_Principal
     ''' Paints a vertical gradient from white at the top to frHijo's back colour at the bottom,
     ''' sized to the panel being painted.
     ''' </summary>
-    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles fr_Principal.Paint
+    Private Sub fr_Principal_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles fr_Principal.Paint
         Dim VerticalPoint As Integer = 0
         Dim HorizontalPoint As Integer = 0
         Dim gradientWidth As Integer = sender.Width
@@ -210,7 +210,7 @@ Public Class frm_Principal
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox2.Click
 
     End Sub
-    Private Sub lbl_MasInfoTPV_Click_1(sender As System.Object, e As System.EventArgs) Handles lblTipoReg.PaddingChanged
+    Private Sub lblTipoReg_PaddingChanged(sender As System.Object, e As System.EventArgs) Handles lblTipoReg.PaddingChanged
 
     End Sub
 
@@ -250,8 +250,8 @@ Public Class frm_Principal
         _anchoPantalla = Me.Width
         _altoPantalla = Me.Height
         traducirFormulario()
-        _ColorFuenteAguaMarina = _Colorear.Obtenercolorletra
-        _color2 = cmd_Salir.FlatAppearance.BorderColor
+        _colorLetra = _Colorear.Obtenercolorletra
+        _colorMarcoBoton = cmd_Salir.FlatAppearance.BorderColor
 
     End Sub
 #End Region
@@ -261,8 +261,8 @@ Public Class frm_Principal
     ''' </summary>
     Private Sub traducirFormulario()
         If _letraAyuda <> "" Then
-            Dim _ColorTitulo2 As New Utilidades.Idiomas
-            _ColorTitulo2.TraducirFormulario(_conexion, Me)
+            Dim traductor As New Utilidades.Idiomas
+            traductor.TraducirFormulario(_conexion, Me)
         End If
     End Sub
 
@@ -270,7 +270,7 @@ Public Class frm_Principal
 #Region "Base de datos principal y de informes"
     Public Sub AbroConexionInformes()
         Dim ConexionTOTAL1 As String = ""
-        _Conexion2 = New OleDbConnection(ConexionTOTAL1)
+        _conexionInformes = New OleDbConnection(ConexionTOTAL1)
     End Sub
 
     Private Sub AbrirConexionBD()
