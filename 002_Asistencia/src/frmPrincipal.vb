@@ -174,8 +174,8 @@ Public Class frmPrincipal
             ' FormKD splits accented letters into base letter plus combining mark, so the regex
             ' below can strip the marks: "Ñ" becomes "N".
             telefono = telefono.Normalize(System.Text.NormalizationForm.FormKD)
-            Dim plecaPlecayPlaca2 As New System.Text.RegularExpressions.Regex("\p{IsCombiningDiacriticalMarks}+")
-            telefono = plecaPlecayPlaca2.Replace(telefono, "")
+            Dim marcasDiacriticas As New System.Text.RegularExpressions.Regex("\p{IsCombiningDiacriticalMarks}+")
+            telefono = marcasDiacriticas.Replace(telefono, "")
 
             rdr = con.ConsultaBD_DataTableReader("select DLL_PROVINCIA_TEXTO from DirDLLsi " & disco & proc & ".dbo.DirProvinciasTexto where DLL_PROVINCIA=5")
 
@@ -401,7 +401,7 @@ Public Class frmPrincipal
         Dim tlf As String = prefijo & telefono
         tlf = System.Text.RegularExpressions.Regex.Replace(tlf, "[^+0-9]", String.Empty)
         mensaje = mensaje.Replace(" ", "%20")
-        Dim webAddress As Process = Diagnostics.Process.Start("https://web.whatsapp.com/send?phone=" & tlf & "&text=" & mensaje)
+        Diagnostics.Process.Start("https://web.whatsapp.com/send?phone=" & tlf & "&text=" & mensaje)
         Me.Close()
     End Sub
 
@@ -486,9 +486,7 @@ Public Class frmPrincipal
     Public Sub AbroConexionInformes()
 
         ' The report connection is created but not opened here.
-        Dim connS As String = GlobalVariables.conKeyInfo
-
-        cnInforme = New OleDbConnection(connS)
+        cnInforme = New OleDbConnection(GlobalVariables.conKeyInfo)
 
     End Sub
 

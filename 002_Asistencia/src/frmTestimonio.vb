@@ -18,7 +18,7 @@ Public Class frmTestimonio
     Private _rutaLogo As String
     Private _nombreBD As String
     Private _traductor As Utilidades.Idiomas
-    Private _ColorLetra2 As Color
+    Private _colorBorde As Color
     Private _colorletrafr As Color
     Private Shared _instance As frmTestimonio
     Private _conex As Utilidades.ConexionBD
@@ -102,7 +102,7 @@ Public Class frmTestimonio
         ' Color de la letra del formulario
         _colorletrafr = _colores.Obtenercolorletra
         ' Color del borde de cmdsalir
-        _ColorLetra2 = cmd_Salir.FlatAppearance.BorderColor
+        _colorBorde = cmd_Salir.FlatAppearance.BorderColor
 
     End Sub
 
@@ -118,9 +118,7 @@ Public Class frmTestimonio
 
     ' Métodos y eventos
     Sub AbroConexionInformes()
-        Dim strCarpeta As String
-        strCarpeta = My.Resources.CadenaConexion
-        _conexionInf = New OleDb.OleDbConnection(strCarpeta)
+        _conexionInf = New OleDb.OleDbConnection(My.Resources.CadenaConexion)
     End Sub
 
     Private Sub CadenaConexion()
@@ -149,7 +147,7 @@ Public Class frmTestimonio
                     End Try
                 End If
             Catch ex As Exception
-                Dim result = MessageBox.Show(My.Resources.strMsgBDErrorLocalizar & ex.Message)
+                MessageBox.Show(My.Resources.strMsgBDErrorLocalizar & ex.Message)
             End Try
         Else
 
@@ -251,9 +249,8 @@ Public Class frmTestimonio
     End Sub
 
     Private Sub frmTestimonio_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        Dim s As Boolean
         ' Focuses the text box on every activation so the user can type straight away.
-        s = txtConsulta.Focus()
+        txtConsulta.Focus()
 
     End Sub
 
@@ -386,7 +383,7 @@ Public Class frmTestimonio
             Panel4.Visible = False
             lblInfoNoDatos.Visible = False
         Else
-            Dim resp As MsgBoxResult = MsgBox(My.Resources.MsgConex, MsgBoxStyle.Information, My.Resources.MsgActualizador)
+            MsgBox(My.Resources.MsgConex, MsgBoxStyle.Information, My.Resources.MsgActualizador)
         End If
     End Sub
 
