@@ -62,7 +62,6 @@ Public Class frmAvisoBaseDatos
 
     End Function
     Private Sub Traducir(ByVal idioma As String)
-        Dim objQuerys As New ConexionBD(conn)
         ' Designer texts are Spanish, so translation runs only for a non-blank language other than
         ' "Español"; a Nothing language throws here.
         If Not idioma.Trim = "" And Not idioma.Trim = "Español" Then
