@@ -144,8 +144,7 @@ Public Class frmAltaClientesCaja
 
                 End If
             Catch ex As Exception
-                Dim respuesta As DialogResult
-                respuesta = MessageBox.Show(StringTable.GetString(578) + ex.Message)
+                MessageBox.Show(StringTable.GetString(578) + ex.Message)
             End Try
         Else
         End If
@@ -212,9 +211,7 @@ Public Class frmAltaClientesCaja
         Cargaridentificacionregional()
         '   Cargar el código del siguiente cliente
         RecordLoader.AssignNextCode(bm, IdCliente, txtcodigo)
-        Dim rdoLocal As Boolean
-
-        rdoLocal = Me.txtnombre.Focus
+        Me.txtnombre.Focus()
 
     End Sub
 
@@ -243,7 +240,7 @@ Public Class frmAltaClientesCaja
                 Me.Close()
             End If
         Else
-            Dim respuesta As MsgBoxResult = MsgBox(StringTable.GetString(2182) & RecordLoader.GetNameById(bm, resp), IntConstants.GetInt32(1468), StringTable.GetString(2291))
+            MsgBox(StringTable.GetString(2182) & RecordLoader.GetNameById(bm, resp), IntConstants.GetInt32(1468), StringTable.GetString(2291))
 
         End If
 
@@ -418,20 +415,20 @@ Public Class frmAltaClientesCaja
                         Return IntConstants.GetInt32(1652) <> 0
                     End If
                 Else
-                    Dim respuesta As MsgBoxResult = MsgBox(StringTable.GetString(3664), IntConstants.GetInt32(1656), StringTable.GetString(3639))
+                    MsgBox(StringTable.GetString(3664), IntConstants.GetInt32(1656), StringTable.GetString(3639))
                     txtapellidos.Focus()
                     Return IntConstants.GetInt32(1660) <> 0
                 End If
 
             Else
-                Dim respuesta As MsgBoxResult = MsgBox(StringTable.GetString(3733), IntConstants.GetInt32(1664), StringTable.GetString(3639))
-                Dim r As Boolean = txtnombre.Focus
+                MsgBox(StringTable.GetString(3733), IntConstants.GetInt32(1664), StringTable.GetString(3639))
+                txtnombre.Focus()
                 Return IntConstants.GetInt32(1668) <> 0
 
             End If
         Else
-            Dim respuesta As MsgBoxResult = MsgBox(StringTable.GetString(3794), IntConstants.GetInt32(1672), StringTable.GetString(3639))
-            Dim r As Boolean = txtcodigo.Focus
+            MsgBox(StringTable.GetString(3794), IntConstants.GetInt32(1672), StringTable.GetString(3639))
+            txtcodigo.Focus()
 
             Return IntConstants.GetInt32(1676) <> 0
 
