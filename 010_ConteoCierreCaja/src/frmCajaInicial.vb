@@ -21,8 +21,8 @@ Partial Public Class frmCajaInicial
     Private _ver As String
     Dim idi As String
     Dim traductor As Idiomas
-    Dim colbot As Color
-    Dim colAux As Color
+    Dim colorBorde As Color
+    Dim colorLetra As Color
     Dim numdecimales As Integer = 2
     ''' <summary>
     ''' Stays 0 unless Aceptar succeeds; callers should read it only when DialogResult is OK.
@@ -63,10 +63,10 @@ Partial Public Class frmCajaInicial
         Width_Inicial = Me.Width
         Height_Inicial = Me.Height
         comprobarIdiomaTrad()
-        colAux = MiColorear.Obtenercolorletra
+        colorLetra = MiColorear.Obtenercolorletra
         ' Read after ColorearFormulario, so it holds the border colour as coloured, not as
         ' designed.
-        colbot = cmd_Salir.FlatAppearance.BorderColor
+        colorBorde = cmd_Salir.FlatAppearance.BorderColor
     End Sub
 
     Private Sub comprobarIdiomaTrad()

@@ -142,33 +142,33 @@ Public Class frmPrincipal
             Me.Panel1.Controls.Remove(Me.Controls.Find("txtTipoPago" + i.ToString, True)(0))
             i = i + 1
         End While
-        Dim i2 As New Collections.Generic.List(Of String)
+        Dim tiposPago As New Collections.Generic.List(Of String)
         Dim dr As OleDbDataReader = Me.conBD.ConsultaBD("Select ctrend_formaPago from configuracion_tarjeta_efectivo")
         While dr.Read
-            i2.Add(dr.Item("ctrend_formaPago"))
+            tiposPago.Add(dr.Item("ctrend_formaPago"))
         End While
-        If i2.Count = 0 Then
+        If tiposPago.Count = 0 Then
             'Si no ha encontrado nada, meto todos los tipos de pago tradicionales:
-            i2.Add("01")
-            i2.Add("02")
-            i2.Add("03")
-            i2.Add("04")
-            i2.Add("05")
-            i2.Add("06")
-            i2.Add("07")
-            i2.Add("08")
-            i2.Add("09")
-            i2.Add("10")
-            i2.Add("11")
-            i2.Add("12")
-            i2.Add("13")
-            i2.Add("14")
-            i2.Add("15")
-            i2.Add("16")
+            tiposPago.Add("01")
+            tiposPago.Add("02")
+            tiposPago.Add("03")
+            tiposPago.Add("04")
+            tiposPago.Add("05")
+            tiposPago.Add("06")
+            tiposPago.Add("07")
+            tiposPago.Add("08")
+            tiposPago.Add("09")
+            tiposPago.Add("10")
+            tiposPago.Add("11")
+            tiposPago.Add("12")
+            tiposPago.Add("13")
+            tiposPago.Add("14")
+            tiposPago.Add("15")
+            tiposPago.Add("16")
         End If
         'Creamos las cajas de texto:
         i = 2
-        For Each tipoCobro As String In i2
+        For Each tipoCobro As String In tiposPago
             '# CrearLabel
             Dim nuevoLabel As New Label
             nuevoLabel.Name = "lblTipoPago" & i.ToString
@@ -297,10 +297,10 @@ Public Class frmPrincipal
 
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim contDatosV As Integer = Me.conBD.GrabacionBD(("Delete From CajaVentasTemp"))
+        Me.conBD.GrabacionBD("Delete From CajaVentasTemp")
         Dim i As Integer = 2
         Do While Me.Controls.Find("txtValor" + i.ToString, True).Count > 0
-            Dim contDatosV2 As Integer = Me.conBD.GrabacionBD(("Insert Into CajaVentasTemp (Valor,Subida_Bajada) Values (" & Trim(Str(Val(Me.Controls.Find("txtValor" + i.ToString, True)(0).Text))) & ", 2 )"))
+            Me.conBD.GrabacionBD("Insert Into CajaVentasTemp (Valor,Subida_Bajada) Values (" & Trim(Str(Val(Me.Controls.Find("txtValor" + i.ToString, True)(0).Text))) & ", 2 )")
             i = i + 1
         Loop
 
@@ -313,7 +313,7 @@ Public Class frmPrincipal
     End Sub
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim contDatosV As Integer = Me.conBD.GrabacionBD(("Delete From CajaVentasTemp"))
+        Me.conBD.GrabacionBD("Delete From CajaVentasTemp")
         Me.borrarCajasControles()
     End Sub
 
@@ -472,8 +472,7 @@ Public Class frmPrincipal
         Dim frmSelec As New frmSelEmpleado(Me.conexionPrincipal, Me.discoSel, Me.procesadorSel, Me.redimensionador, Me.idiomaSel)
         If frmSelec.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim codigoEmpSel As Long = frmSelec.codEmpleadoSel
-            Dim codigoApunte As Long = 0
-            codigoApunte = cerrarCaja(codigoEmpSel)
+            Dim codigoApunte As Long = cerrarCaja(codigoEmpSel)
             Me.imprimirCierre2(codigoApunte)
         End If
     End Sub
@@ -568,13 +567,13 @@ Public Class frmPrincipal
         Me.conBD.GrabacionBD("DELETE FROM MonedasCierreCaja WHERE codApunte = " & ind & " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
 
         'QUIEN:
-        Dim totalCajas As Integer = Me.conBD.GrabacionBD("DELETE FROM Quien_cierreCaja WHERE codApunte = " & ind & " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
+        Me.conBD.GrabacionBD("DELETE FROM Quien_cierreCaja WHERE codApunte = " & ind & " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
 
         'Ahora copiamos en la caja los datos de la CajaVentasTemp
         Me.conBD.GrabacionBD("INSERT INTO MonedasCierreCaja SELECT emp_cod, " & ind & " as codApunte, cjd_Valor2 as valor, cjd_Cantidad as cantidadTotal FROM CajaVentasTemp WHERE emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
 
         'QUIEN
-        Dim totalQuien As Integer = Me.conBD.GrabacionBD("INSERT INTO Quien_cierreCaja SELECT emp_cod, " & ind & " as codApunte, caja_Empleado, con_datos FROM configuracionCajaInicial WHERE emp_cod = " & Me.discoProcesador & " AND caja_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
+        Me.conBD.GrabacionBD("INSERT INTO Quien_cierreCaja SELECT emp_cod, " & ind & " as codApunte, caja_Empleado, con_datos FROM configuracionCajaInicial WHERE emp_cod = " & Me.discoProcesador & " AND caja_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
         'Insertamos la caja inicial:
         Me.conBD.GrabacionBD("INSERT INTO MonedasCierreCaja SELECT emp_cod, " & ind & " as codApunte, 2 as valor, caja_Precio as cantidadTotal FROM configuracionCajaInicial WHERE emp_cod = " & Me.discoProcesador & " AND caja_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N'")
         Return ind

@@ -7,12 +7,12 @@ Public Class frmSelEmpleado
     Private conn As OleDbConnection
     Private dtconex As ConexionBD
     Private Cn As OleDbConnection
-    Private discoDatos, rutaOrigenDatos, sRutaRptPers As String
+    Private discoDatos, rutaOrigenDatos, discoProcesador As String
     Private AltoForm As Double
     Private AnchoForm As Double
     Private IdiomaT As String
     Dim colorear As Colorear
-    Dim colornoFoco As Color
+    Dim colorLetra As Color
     Dim smoneda As String
     Dim RedimensionForm As Redimensionar
     Private varGen As New VariablesIniciales
@@ -29,7 +29,7 @@ Public Class frmSelEmpleado
         colorear = New Utilidades.Colorear(conn, discoDatos, rutaOrigenDatos, Reflection.Assembly.GetExecutingAssembly.GetName().Name & "." & Me.GetType.ToString)
         RedimensionForm = tamaño
         Me.IdiomaT = idiomaTrad
-        sRutaRptPers = discoDatos & rutaOrigenDatos
+        discoProcesador = discoDatos & rutaOrigenDatos
         lanzarPrincipal()
     End Sub
 
@@ -42,7 +42,7 @@ Public Class frmSelEmpleado
         Me.AnchoForm = Me.Width
         Me.AltoForm = Me.Height
         TraducirFormulario()
-        Me.colornoFoco = colorear.Obtenercolorletra
+        Me.colorLetra = colorear.Obtenercolorletra
         Me.ColorBorde = Me.cmd_Salir.FlatAppearance.BorderColor
     End Sub
 
@@ -118,8 +118,7 @@ Public Class frmSelEmpleado
                 objPanel_Empleado.ColorBoton = Color.FromArgb(255, Color.FromArgb(CInt(reg("ColorCruz"))))
             Else
                 'Como no hay color lo asigno con el model
-                Dim num As Integer = imgPer Mod 4
-                objPanel_Empleado.ColorBoton = AsignarColorModel(num)
+                objPanel_Empleado.ColorBoton = AsignarColorModel(imgPer Mod 4)
             End If
 
             objPanel_Empleado.AlineacionTextoLabel = ContentAlignment.MiddleRight
@@ -251,8 +250,7 @@ Public Class frmSelEmpleado
             Else
 
                 If Me.numIntentosLogin < 3 Then
-                    Dim respuesta As MsgBoxResult
-                    respuesta = MsgBox("Contraseña incorrecta.", vbOKOnly + vbCritical, "Advertencia")
+                    MsgBox("Contraseña incorrecta.", vbOKOnly + vbCritical, "Advertencia")
                     Me.numIntentosLogin = Me.numIntentosLogin + 1
                 Else
                     Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -266,8 +264,7 @@ Public Class frmSelEmpleado
 
     Private Sub BotonPanelTactil_Empleado(ByVal sender As Object, ByVal e As Object)
 
-        Dim botonAux As New PanelTactil.ObjetoPanel
-        botonAux = e
+        Dim botonAux As PanelTactil.ObjetoPanel = e
 
         ''SACAMOS CONTRASEÑA
         Dim Emp As cEmpleados = CType(botonAux.Valor, cEmpleados)
