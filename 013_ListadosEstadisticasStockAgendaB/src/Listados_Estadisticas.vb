@@ -120,13 +120,13 @@ Public Class Listados_Estadisticas
 
             frmMuestra.Show()
         Else
-            Dim frm3 As New frmNoHayDatos
+            Dim formNoHayDatos As New frmNoHayDatos
             ' Centres the notice on the wait area. With X = 100, width 800 and a form 300 wide,
             ' Left = 100 + 400 - 150 = 350.
-            frm3.Top = posicionEspera.Y + ((tamañoEspera.Height / 2) - (frm3.Height / 2))
-            frm3.Left = posicionEspera.X + ((tamañoEspera.Width / 2) - (frm3.Width / 2))
-            frm3.BackColor = colorEspera.ObtenercolorHijo
-            frm3.Show()
+            formNoHayDatos.Top = posicionEspera.Y + ((tamañoEspera.Height / 2) - (formNoHayDatos.Height / 2))
+            formNoHayDatos.Left = posicionEspera.X + ((tamañoEspera.Width / 2) - (formNoHayDatos.Width / 2))
+            formNoHayDatos.BackColor = colorEspera.ObtenercolorHijo
+            formNoHayDatos.Show()
         End If
 
     End Sub
