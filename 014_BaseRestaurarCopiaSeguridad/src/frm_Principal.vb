@@ -350,8 +350,7 @@ Public Class frm_Principal
             ' Employees without a colour cycle through four defaults. contador Mod 4 gives
             ' 0,1,2,3,0..., so the fifth employee gets the same colour as the first.
             If Not rs.Item("Color").ToString.Length > 0 Then
-                Dim modulo = contador Mod 4
-                Me.objPanel_Empleado.ColorBoton = Me.cargarColorDefecto(modulo)
+                Me.objPanel_Empleado.ColorBoton = Me.cargarColorDefecto(contador Mod 4)
             Else
                 ' The stored colour is an integer whose alpha is forced to 255. For example,
                 ' 16711680 (0x00FF0000) would have alpha 0 but becomes opaque red.
@@ -375,9 +374,7 @@ Public Class frm_Principal
     End Sub
 
     Private Sub objPanel_Empleado_ClickBoton(ByVal sender As System.Object, ByVal contenedor As PanelTactil.ObjetoPanel) Handles objPanel_Empleado.ClickBoton
-        Dim objPanel_Empleado As PanelTactil.ObjetoPanel = New PanelTactil.ObjetoPanel
-
-        objPanel_Empleado = contenedor
+        Dim objPanel_Empleado As PanelTactil.ObjetoPanel = contenedor
         Dim empleado As Empleado = CType(objPanel_Empleado.Valor, Empleado)
         Me.lblNomUsuario.Text = empleado.nombre & " " & empleado.apellidos
         Me.lblNomUsuario.Tag = empleado.codigo
@@ -438,8 +435,8 @@ Public Class frm_Principal
     Public Sub ObtenerDisco_Procesador(ByRef disco As String, ByRef procesador As String)
         disco = ""
         procesador = ""
-        Dim ruta_base_datos = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Informes.accdb"
-        Dim con1 As New System.Data.OleDb.OleDbConnection(ruta_base_datos)
+        Dim cadena_conexion = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Informes.accdb"
+        Dim con1 As New System.Data.OleDb.OleDbConnection(cadena_conexion)
         con1.Open()
         Dim bd1 As New Utilidades.ConexionBD(con1)
         Dim rs As OleDbDataReader
