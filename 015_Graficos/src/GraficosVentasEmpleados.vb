@@ -105,10 +105,9 @@ Public Class GraficosVentasEmpleados
         Loop While seguir = True
 
         ' This second wait form is modal. The report is built only after the user closes it, and
-        ' rdo1 is never examined, so any dialog result continues.
+        ' its dialog result is never examined, so any result continues.
         espera = New frmEspera(Me.conexiontrabajo, Me.posicionEspera, Me.tamañoEspera, Me.miconfiguracion, Me.Redimen, Me.idiomaTraduccion, False)
-        Dim rdo1 As DialogResult
-        rdo1 = espera.ShowDialog()
+        espera.ShowDialog()
 
         'Mostramos el report
         Dim frmd As New frmGrafico
@@ -158,8 +157,7 @@ Public Class GraficosVentasEmpleados
         Loop While seguir = True
 
         espera = New frmEspera(Me.conexiontrabajo, Me.posicionEspera, Me.tamañoEspera, Me.miconfiguracion, Me.Redimen, Me.idiomaTraduccion, False)
-        Dim rdo1 As DialogResult
-        rdo1 = espera.ShowDialog()
+        espera.ShowDialog()
 
         'Mostramos el report
         Dim frmd As New frmGrafico
@@ -196,7 +194,7 @@ Public Class GraficosVentasEmpleados
         da.InsertCommand = cb.GetInsertCommand(True)
         ' Fill runs on a table that was just emptied. Its job is to load the column schema that
         ' NewRow needs.
-        Dim rowsaffected As Integer = da.Fill(dt)
+        da.Fill(dt)
 
         sql = "select sum(Base) as Cantidad,Empleado from TiquetsT where Year(tiquetsT.Fecha)=" & anyo
 
@@ -320,7 +318,7 @@ Public Class GraficosVentasEmpleados
         Dim da As New OleDbDataAdapter("Select * from tmpTacVentas", DatosGlobales.contmp)
         Dim cb As New OleDbCommandBuilder(da)
         da.InsertCommand = cb.GetInsertCommand(True)
-        Dim rowsaffected As Integer = da.Fill(dt)
+        da.Fill(dt)
 
         ' Seeds a zero row for every day of the month, so days with no sales still appear as bars.
         ' A 30-day month adds 30 rows. New Date throws if mes is above 12.
