@@ -10,7 +10,7 @@ Public Class PanelTactil
     ''' Cells per page. This must equal rows times columns of the inner tables. The designer builds
     ''' them 2 by 2, hence 4.
     ''' </summary>
-    Private _MaxCeldas2 As Integer = 4
+    Private _MaxCeldas As Integer = 4
     Private _Velocidad As Double
     Private _ListObj As List(Of Object)
     Private ilIndiceMovimiento As Long
@@ -147,7 +147,7 @@ Public Class PanelTactil
             ActualizarTamFilasPanelInterno(Panel_3, tamCelda)
 
             'Actualizar maxCeda
-            _MaxCeldas2 = value * NumColumnasPanelInterno
+            _MaxCeldas = value * NumColumnasPanelInterno
         End Set
     End Property
     Private Sub ActualizarTamFilasPanelInterno(cPanel As TableLayoutPanel, nTamCelda As Single)
@@ -184,7 +184,7 @@ Public Class PanelTactil
             ActualizarTamColsPanelInterno(Panel_3, tamCelda)
 
             'Actualizar MaxCelda
-            _MaxCeldas2 = value * NumFilasPanelInterno
+            _MaxCeldas = value * NumFilasPanelInterno
         End Set
     End Property
 
@@ -246,7 +246,7 @@ Public Class PanelTactil
     End Sub
 
     Private Sub EstablecerBotonesPanel(cPanel As TableLayoutPanel, ByVal indice As Integer)
-        Dim jul As Integer = 0
+        Dim celdas As Integer = 0
         Dim ilIndice As Integer = indice
 
         'Eliminar los controles existentes si los hay
@@ -255,14 +255,14 @@ Public Class PanelTactil
         End While
 
 
-        ' Stops at _MaxCeldas2 so a page never holds more than the table's cells. The designer
+        ' Stops at _MaxCeldas so a page never holds more than the table's cells. The designer
         ' sets GrowStyle to FixedSize, so adding past RowCount times ColumnCount would throw
         ' instead of growing the table.
-        While jul < _MaxCeldas2 And ilIndice < _ListObj.Count
+        While celdas < _MaxCeldas And ilIndice < _ListObj.Count
             AgregarBotonPanel(cPanel, _ListObj(ilIndice))
 
             ilIndice += 1
-            jul += 1
+            celdas += 1
         End While
     End Sub
 
@@ -274,7 +274,7 @@ Public Class PanelTactil
         MoverPanelesTactil()
 
         'Calcular la velocidad de desplazamiento, dependiendo del numFilas
-        _Velocidad = CDbl(numFila / _MaxCeldas2)
+        _Velocidad = CDbl(numFila / _MaxCeldas)
 
         _ListObj = lista
         'Mostrar los elementos en el panel
@@ -282,16 +282,16 @@ Public Class PanelTactil
 
         If _Velocidad > 1 Then
             'Caclular donde debe empezar el siguiente y el tercer panel si es necesario
-            ilIndiceInicio = _MaxCeldas2
+            ilIndiceInicio = _MaxCeldas
             EstablecerBotonesPanel(Panel_3, ilIndiceInicio)
 
             If _Velocidad > 2 Then
                 'Calcular donde debe empezar el primer panel
-                Dim jul As Long = numFila Mod _MaxCeldas2
-                If jul > 0 Then
-                    ilIndiceInicio = numFila - jul
+                Dim resto As Long = numFila Mod _MaxCeldas
+                If resto > 0 Then
+                    ilIndiceInicio = numFila - resto
                 Else
-                    ilIndiceInicio = numFila - _MaxCeldas2
+                    ilIndiceInicio = numFila - _MaxCeldas
                 End If
 
                 EstablecerBotonesPanel(Panel_1, ilIndiceInicio)
@@ -340,7 +340,7 @@ Public Class PanelTactil
 
     Private Function ObtenerNumeroBotonesPanelSeleccionado() As Integer
         ' Counts the buttons in the panel now shown, since the last page may hold fewer than
-        ' _MaxCeldas2. Any selector outside 1 to 3 gives 0.
+        ' _MaxCeldas. Any selector outside 1 to 3 gives 0.
         Select Case ilIndiceSelectorPanelInterno
             Case 1
                 Return Panel_1.Controls.Count
@@ -371,16 +371,16 @@ Public Class PanelTactil
 
     Private Sub CargarPanelAnterior()
         'Obtener la fila inicial en función de la velocidad
-        Dim ilNumCambio As Integer = ilIndiceMovimiento - _MaxCeldas2
-        Dim jul As Integer
-        Dim jul2 As Long
+        Dim ilNumCambio As Integer = ilIndiceMovimiento - _MaxCeldas
+        Dim resto As Integer
+        Dim total As Long
         If ilNumCambio < 0 Then
-            jul2 = _ListObj.Count
-            jul = jul2 Mod _MaxCeldas2
-            If jul > 0 Then
-                ilNumCambio = jul2 - jul
+            total = _ListObj.Count
+            resto = total Mod _MaxCeldas
+            If resto > 0 Then
+                ilNumCambio = total - resto
             Else
-                ilNumCambio = jul2 - _MaxCeldas2
+                ilNumCambio = total - _MaxCeldas
             End If
         End If
 
