@@ -13,11 +13,11 @@ Public Class frmPrincipal
     Private _width As Double
     Private _Height As Double
     Private _parametros As String
-    Private _bd As String
-    Private _bd_x As String
+    Private _idioma As String
+    Private _nombreBD As String
     Private IdiomaDTS As Idiomas
-    Private _color As Color
-    Private _color_frcabecera As Color
+    Private _colorBorde As Color
+    Private _colorLetra As Color
 
     ''' <summary>
     ''' The caller supplies the connection, disk, processor, sizer and language, so UltimaConexion
@@ -32,10 +32,10 @@ Public Class frmPrincipal
         ' The key is the assembly name, an underscore and the full type name of this form.
         _Colorear = New Colorear(_conector, _nombreDisco, _nombreProcesador, System.Reflection.Assembly.GetExecutingAssembly.GetName().Name & "_" & Me.GetType.ToString)
         _Redimensionar = tamaño
-        _bd = idiomaTrad
+        _idioma = idiomaTrad
         _parametros = _nombreDisco & _nombreProcesador
         AbroConexionInformes()
-        _bd_x = obtenerNombreBD()
+        _nombreBD = obtenerNombreBD()
         lanzarPrincipal()
     End Sub
 
@@ -49,14 +49,14 @@ Public Class frmPrincipal
         _Colorear = New Colorear(_conector, _nombreDisco, _nombreProcesador, System.Reflection.Assembly.GetExecutingAssembly.GetName().Name & "_" & Me.GetType.ToString)
         _parametros = _nombreDisco & _nombreProcesador
         AbroConexionInformes()
-        _bd_x = obtenerNombreBD()
-        _bd = "es"
+        _nombreBD = obtenerNombreBD()
+        _idioma = "es"
         Dim id As OleDb.OleDbDataReader
         id = _conexion.ConsultaBD("SELECT Idioma FROM UltimaConexion")
         If id.Read Then
             ' Only the first row is used. Spanish stays the default when there is no row or Idioma
             ' is null.
-            _bd = IIf(IsDBNull(id("Idioma")), "es", id("Idioma"))
+            _idioma = IIf(IsDBNull(id("Idioma")), "es", id("Idioma"))
         End If
         lanzarPrincipal()
     End Sub
@@ -91,13 +91,13 @@ Public Class frmPrincipal
         'Establecimiento de colores de escritura
         TraducirFormulario()
         ' Read after ColorearFormulario so both colours reflect what Colorear applied.
-        _color_frcabecera = _Colorear.Obtenercolorletra
-        _color = cmd_Salir.FlatAppearance.BorderColor
+        _colorLetra = _Colorear.Obtenercolorletra
+        _colorBorde = cmd_Salir.FlatAppearance.BorderColor
     End Sub
 
     Private Sub TraducirFormulario()
         'Traduccion del formulario
-        If _bd <> "es" Then
+        If _idioma <> "es" Then
             IdiomaDTS = New Idiomas
             IdiomaDTS.TraducirFormulario(_conector, Me)
         End If
@@ -133,7 +133,7 @@ Public Class frmPrincipal
                     End Try
                 End If
             Catch Ex As Exception
-                Dim res As DialogResult = MessageBox.Show(ver(30) & Ex.Message)
+                MessageBox.Show(ver(30) & Ex.Message)
             End Try
         End If
     End Sub
