@@ -153,8 +153,7 @@ Public Class EnviarCorreo
 				Else
 					estado = True
 	                estadoEnvio = 0
-	                Dim Ms As MsgBoxResult
-					Ms = MsgBox("Ha alcanzado el máximo de correos a enviar.", MsgBoxStyle.SystemModal, "Error")
+					MsgBox("Ha alcanzado el máximo de correos a enviar.", MsgBoxStyle.SystemModal, "Error")
 				End If
 	            Dim canal As IClientChannel = CType(client, IClientChannel)
 	            canal.Close()
@@ -305,10 +304,9 @@ Public Class EnviarCorreo
                 Else
                     estado = True
                     estadoEnvio = 0
-                    Dim Ms As MsgBoxResult
                     ' A SystemModal box blocks here while the shared lock is held, so every other
                     ' send waits until it is dismissed.
-                    Ms = MsgBox("Ha alcanzado el máximo de correos a enviar.", MsgBoxStyle.SystemModal, "Error")
+                    MsgBox("Ha alcanzado el máximo de correos a enviar.", MsgBoxStyle.SystemModal, "Error")
                 End If
                 Dim canal As IClientChannel = CType(client, IClientChannel)
                 canal.Close()

@@ -121,7 +121,7 @@ Public Class FrmAltaPlantilla
     Private Sub btnNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNuevo.Click
         'Formmulario alta nueva
         Dim frm As New frmPlantillas(cn, Ancho_fuente, alto_fuente, disco_num, procesador)
-        Dim resultado As DialogResult = frm.ShowDialog()
+        frm.ShowDialog()
         'Recargar los datos
         cargaPlantillas()
         ' Reloads even when the dialog was cancelled.
@@ -141,7 +141,7 @@ Public Class FrmAltaPlantilla
             Dim fila As DataGridViewRow = sender.Rows(e.RowIndex)
             'Formmulario alta nueva
             Dim frm As New frmPlantillas(cn, Ancho_fuente, alto_fuente, disco_num, procesador, True, fila.Cells("Nombre").Value.ToString)
-            Dim resultado As DialogResult = frm.ShowDialog()
+            frm.ShowDialog()
             ' The list is not reloaded here: this window closes once the edit dialog returns,
             ' whatever its result.
             Me.Close()

@@ -125,7 +125,7 @@ Public Class FrmEnvioCorreo
                 End If
             End If
             If error_find = False Then
-                Dim Valor As Microsoft.VisualBasic.MsgBoxResult = MsgBox("Verifique los campos, el formato del correo no es el correcto.", MsgBoxStyle.OkOnly, "Error email")
+                MsgBox("Verifique los campos, el formato del correo no es el correcto.", MsgBoxStyle.OkOnly, "Error email")
             End If
         End If
         Return error_find

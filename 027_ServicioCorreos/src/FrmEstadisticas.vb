@@ -8,7 +8,7 @@ Public Class FrmEstadisticas
     Private ancho As Double
     Private alto As Double
     Private coloreo As Colorear
-    Private form_x As String
+    Private discoProcesador As String
     Private _disco As String
     Private _procesador As String
     Private redimensionar As Redimensionar
@@ -31,7 +31,7 @@ Public Class FrmEstadisticas
         Me._procesador = _procesador
         Me.conx = conexion
         Me.conexionBD = New ConexionBD(Me.conx)
-        form_x = _disco + _procesador
+        discoProcesador = _disco + _procesador
         redimensionar = New Utilidades.Redimensionar(Me.conx, _disco, _procesador)
         lanzarPrincipal()
 
@@ -44,7 +44,7 @@ Public Class FrmEstadisticas
         Me._procesador = _procesador
         Me.conx = conexion
         Me.conexionBD = New ConexionBD(Me.conx)
-        form_x = _disco + _procesador
+        discoProcesador = _disco + _procesador
         redimensionar = New Utilidades.Redimensionar(Me.conx, _disco, _procesador)
         FechaDesde = _fecha_desde
         FechaHasta = _fecha_hasta
@@ -112,10 +112,10 @@ Public Class FrmEstadisticas
     End Sub
 
     Public Sub CargarDatos()
-        Dim id_ As String
+        Dim sql As String
         Dim dr As OleDbDataReader
-        id_ = "select nombre, disponibles, max_correos from programa"
-        dr = conexionBD.ConsultaBD(id_)
+        sql = "select nombre, disponibles, max_correos from programa"
+        dr = conexionBD.ConsultaBD(sql)
         ' Only the first programa row is used. With no row, the header labels stay hidden.
         If dr.Read = True Then
             lblID.Text = (IIf(IsDBNull(dr.Item("nombre")), "", dr.Item("nombre")))
