@@ -8,7 +8,7 @@ Partial Public Class frm_AltaBono
     Dim _connectionFlagA As Boolean = NumericConstants.ValorParametro(1764) <> 0
     Dim _connectionFlagB As Boolean = NumericConstants.ValorParametro(1768) <> 0
     Dim _currentCode As String = ""
-    Dim _configuredLimit As Integer = NumericConstants.ValorParametro(1772)
+    Dim _codigoBono As Integer = NumericConstants.ValorParametro(1772)
     Dim _lastFilter As String = ""
     Dim _bindingSource As New BindingSource()
     Dim _database As New Utilidades.ConexionBD(AppSettings.cFrioExiste)
@@ -52,13 +52,13 @@ Partial Public Class frm_AltaBono
     Sub lanzarPrincipal()
         InitializeComponent()
         _colorHelper.ColorearFormulario(Me)
-        AppSettings.FormScaler.ObtenerDimensiones(_bonoPrice, _bonoTotal)
+        AppSettings.FormScaler.ObtenerDimensiones(_anchoFormulario, _altoFormulario)
 
-        AppSettings.FormScaler.CambiarTamaño(Me, Me.Width, Me.Height, _bonoPrice, _bonoTotal, NumericConstants.ValorParametro(228) <> 0)
+        AppSettings.FormScaler.CambiarTamaño(Me, Me.Width, Me.Height, _anchoFormulario, _altoFormulario, NumericConstants.ValorParametro(228) <> 0)
 
         'Tomamos estos nuevos valores como referencia para las redimensiones
-        _bonoPrice = Me.Width
-        _bonoTotal = Me.Height
+        _anchoFormulario = Me.Width
+        _altoFormulario = Me.Height
 
         AppSettings.Redimensionar_controles(Me)
     End Sub

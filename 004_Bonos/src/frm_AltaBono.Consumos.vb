@@ -7,47 +7,47 @@ Partial Public Class frm_AltaBono
 
     Private Class BonoInfo
 
-        Private _serverName As String
-        Private _userName As String
-        Private _password As String
-        Private _licenseKey As String
-        Private _appPath As String
+        Private _codigo As String
+        Private _nombre As String
+        Private _foto As String
+        Private _codigoColor As String
+        Private _requiereCita As String
 
-        Public Sub New(ByVal server As String, ByVal user As String, ByVal pass As String, ByVal license As String, ByVal appDirectory As String)
-            _serverName = server
-            _userName = user
-            _password = pass
-            _licenseKey = license
-            _appPath = appDirectory
+        Public Sub New(ByVal codigo As String, ByVal nombre As String, ByVal foto As String, ByVal codigoColor As String, ByVal requiereCita As String)
+            _codigo = codigo
+            _nombre = nombre
+            _foto = foto
+            _codigoColor = codigoColor
+            _requiereCita = requiereCita
         End Sub
 
-        Public ReadOnly Property ServerName() As String
+        Public ReadOnly Property Codigo() As String
             Get
-                Return _serverName
+                Return _codigo
             End Get
         End Property
 
-        Public ReadOnly Property UserName() As String
+        Public ReadOnly Property Nombre() As String
             Get
-                Return _userName
+                Return _nombre
             End Get
         End Property
 
-        Public ReadOnly Property Password() As String
+        Public ReadOnly Property Foto() As String
             Get
-                Return _password
+                Return _foto
             End Get
         End Property
 
-        Public ReadOnly Property LicenseKey() As String
+        Public ReadOnly Property CodigoColor() As String
             Get
-                Return _licenseKey
+                Return _codigoColor
             End Get
         End Property
 
-        Public ReadOnly Property AppPath() As String
+        Public ReadOnly Property RequiereCita() As String
             Get
-                Return _appPath
+                Return _requiereCita
             End Get
         End Property
 
@@ -83,7 +83,7 @@ Partial Public Class frm_AltaBono
 
     End Function
 
-    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles panelSecciones.Load
+    Private Sub OnPanelSeccionesLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles panelSecciones.Load
 
     End Sub
 
@@ -132,7 +132,7 @@ Partial Public Class frm_AltaBono
 
     End Function
 
-    Private Sub HandleShown(ByVal sender As Object, ByVal e As EventArgs) Handles ImagenTitulo.Click
+    Private Sub OnImagenTituloClick(ByVal sender As Object, ByVal e As EventArgs) Handles ImagenTitulo.Click
 
     End Sub
 

@@ -3,8 +3,8 @@ Partial Class frm_AltaBono
      Inherits System.Windows.Forms.Form
 
     Dim _accessMode As String
-    Dim _bonoPrice As Double
-    Dim _bonoTotal As Double
+    Dim _anchoFormulario As Double
+    Dim _altoFormulario As Double
 
     Private Shared _defaultInstance As frm_AltaBono
 

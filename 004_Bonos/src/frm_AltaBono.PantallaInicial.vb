@@ -70,9 +70,8 @@ Partial Public Class frm_AltaBono
 
     Private Sub ShowTouchPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTactil.Click
 
-        ' CBool(1) is True and CBool(0) is False.
-        frTactil.Visible = CBool(1)
-        frLista.Visible = CBool(0)
+        frTactil.Visible = True
+        frLista.Visible = False
         btnTactil.BackColor = _colorHelper.ObtenerColor_Resalto
         btnLista.BackColor = cmd_Salir.BackColor
 
@@ -80,8 +79,8 @@ Partial Public Class frm_AltaBono
 
     Private Sub ShowListPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLista.Click
 
-        frTactil.Visible = CBool(0)
-        frLista.Visible = CBool(1)
+        frTactil.Visible = False
+        frLista.Visible = True
         btnTactil.BackColor = cmd_Salir.BackColor
         btnLista.BackColor = _colorHelper.ObtenerColor_Resalto
 
@@ -108,14 +107,14 @@ Partial Public Class frm_AltaBono
 
     Private Sub SearchService(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscarServicios.Click
         Dim strinfo As String
-        Dim objBonos As New Buscar.Servicios
-        strinfo = objBonos.Buscar(gConeccionBd)
+        Dim objServicios As New Buscar.Servicios
+        strinfo = objServicios.Buscar(gConeccionBd)
 
         If strinfo <> "" Then
-            Dim codigoBono As String = Split(strinfo, "¬")(0)
-            Dim DescripcionBono As String = Split(strinfo, "¬")(1)
+            Dim codigoServicio As String = Split(strinfo, "¬")(0)
+            Dim DescripcionServicio As String = Split(strinfo, "¬")(1)
 
-            Dim frm As New frm_VenderBono(_accessMode, codigoBono, txtnombre.Tag, txtnombre.Text)
+            Dim frm As New frm_VenderBono(_accessMode, codigoServicio, txtnombre.Tag, txtnombre.Text)
             Dim resultado As DialogResult
 
             resultado = frm.ShowDialog
@@ -138,13 +137,13 @@ Partial Public Class frm_AltaBono
         Me.frTactil.Location = frLista.Location
 
         If _displayMode = 0 Then
-            Me.frTactil.Visible = CBool(1)
-            Me.frLista.Visible = CBool(0)
+            Me.frTactil.Visible = True
+            Me.frLista.Visible = False
             Me.btnTactil.BackColor = _colorHelper.ObtenerColor_Resalto
             Me.btnLista.BackColor = Me.cmd_Salir.BackColor
         Else
-            Me.frTactil.Visible = CBool(0)
-            Me.frLista.Visible = CBool(1)
+            Me.frTactil.Visible = False
+            Me.frLista.Visible = True
             Me.btnTactil.BackColor = Me.cmd_Salir.BackColor
             Me.btnLista.BackColor = _colorHelper.ObtenerColor_Resalto
         End If

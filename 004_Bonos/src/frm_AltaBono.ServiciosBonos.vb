@@ -35,7 +35,7 @@ Partial Public Class frm_AltaBono
         Dim sql As String = "Select Código, NombreServicio, Foto, Color, [El tipo requiere cita] from TiposServicios WHERE Mostrar='" + seccion + "'"
 
         'Caso de que hayamos seleccionado una sección de la izquierda
-        If Not frServicios.Tag = CStr(0) Then
+        If Not frServicios.Tag = "0" Then
             ' A Tag of "0" is what SelectServicio sets for the all-services button, so the section
             ' filter is added only for a real section.
             sql += " AND Sección=" + CStr(frServicios.Tag)
@@ -65,7 +65,7 @@ Partial Public Class frm_AltaBono
 
         ' These filters must stay the same as the grid query above, or the grid and the touch
         ' panel will list different services.
-        If Not frServicios.Tag = CStr(0) Then
+        If Not frServicios.Tag = "0" Then
             sql += " AND Sección=" + CStr(frServicios.Tag)
         End If
 
@@ -104,14 +104,14 @@ Partial Public Class frm_AltaBono
             objpanel_Serv.TextoBoton = dataReader(ResourceStrings.ReadString(1825))
             objpanel_Serv.Anchor = (System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left)
 
-            ' The first argument is column 0 (Código). OnBonoClicked reads it back through
-            ' ServerName as the service code, so this order must not change.
+            ' The first argument is column 0 (Código). OnServicioClicked reads it back through
+            ' Codigo as the service code, so this order must not change.
             Dim objeto As New BonoInfo(dataReader(0).ToString, dataReader(ResourceStrings.ReadString(1825)).ToString, dataReader("Foto").ToString, dataReader("Color").ToString, dataReader("El tipo requiere cita").ToString)
 
             objpanel_Serv.Valor = objeto
             ' The Handles clause only follows whatever objpanel_Serv currently points to, so
             ' AddHandler keeps each earlier button wired after the field moves on to the next one.
-            AddHandler objpanel_Serv.ClickBoton, AddressOf Me.OnBonoClicked
+            AddHandler objpanel_Serv.ClickBoton, AddressOf Me.OnServicioClicked
             objetos.Add(objpanel_Serv)
 
             pos += 120
@@ -140,35 +140,31 @@ Partial Public Class frm_AltaBono
 
     'Carga la lista de servicios que corresponden a la sección
     Private Sub SelectServicio(ByVal sender As Object, ByVal e As ObjetoPanel) Handles objpanel_Secc.ClickBoton
-        Dim objeto As New ObjetoPanel
-        objeto = e
         Dim seccion As String
 
         ' The all-services button carries no Valor.
-        If objeto.Valor Is Nothing Then
-            seccion = CStr(0)
+        If e.Valor Is Nothing Then
+            seccion = "0"
             lblNomSeccion.Text = "Todos los servicios"
         Else
-            Dim p As BonoInfo = objeto.Valor
-            seccion = p.ServerName
-            lblNomSeccion.Text = "Servicios de la Sección " + p.UserName + ""
+            Dim p As BonoInfo = e.Valor
+            seccion = p.Codigo
+            lblNomSeccion.Text = "Servicios de la Sección " + p.Nombre + ""
         End If
         ' Set Tag before calling LoadServices, because it reads Tag to build both queries.
         frServicios.Tag = seccion
         LoadServices()
     End Sub
 
-    Private Sub OnBonoClicked(ByVal sender As Object, ByVal e As ObjetoPanel) Handles objpanel_Serv.ClickBoton
-        Dim objeto As New ObjetoPanel
-        objeto = e
+    Private Sub OnServicioClicked(ByVal sender As Object, ByVal e As ObjetoPanel) Handles objpanel_Serv.ClickBoton
 
         ' A button with no Valor does nothing.
-        If objeto.Valor Is Nothing Then
+        If e.Valor Is Nothing Then
         Else
-            Dim obj As BonoInfo = objeto.Valor
-            ' ServerName is converted implicitly, so a non-numeric value throws
+            Dim obj As BonoInfo = e.Valor
+            ' Codigo is converted implicitly, so a non-numeric value throws
             ' InvalidCastException.
-            Dim secuencia As Long = obj.ServerName
+            Dim secuencia As Long = obj.Codigo
 
             Dim frm As New frm_VenderBono(_accessMode, secuencia, txtnombre.Tag, txtnombre.Text)
             Dim result As Windows.Forms.DialogResult = frm.ShowDialog()
@@ -184,7 +180,7 @@ Partial Public Class frm_AltaBono
 #End Region
 
     'Vender un bono, ofreciendo listado de bonos con esas características
-    Private Sub OnGridServiciosCellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridServicios.CellClick
+    Private Sub OnGridServiciosCellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridServicios.CellClick
         ' This runs on a single cell click, and it sells for the service code in the current row.
         Dim secuencia As Long = CLng(gridServicios.CurrentRow.Cells(ResourceStrings.ReadString(1812)).Value)
         Dim frm As New frm_VenderBono(_accessMode, secuencia, txtnombre.Tag, txtnombre.Text)
@@ -236,7 +232,7 @@ Partial Public Class frm_AltaBono
         FillBonosGrid(sql)
     End Sub
 
-    Private Sub LoadBonosList()
+    Private Sub LoadHistoricoBonos()
         Dim sql As String = ""
         If _accessMode = "ventas" Then
             sql = ResourceStrings.ReadString(8470)
@@ -247,7 +243,7 @@ Partial Public Class frm_AltaBono
         FillBonosGrid(sql)
     End Sub
 
-    Private Sub LoadBonosReport()
+    Private Sub LoadBonosCaducados()
         Dim sql As String = ""
         If _accessMode = "ventas" Then
             'Bonos caducados
@@ -321,14 +317,14 @@ Partial Public Class frm_AltaBono
                 cmdDevolucion.Visible = True
                 LoadConsumos()
                 ' CInt throws if Uso is not numeric.
-                _configuredLimit = CInt(Me.gridBonos.Rows(e.RowIndex).Cells("Uso").Value.ToString)
+                _codigoBono = CInt(Me.gridBonos.Rows(e.RowIndex).Cells("Uso").Value.ToString)
             End If
         End If
     End Sub
 
     Private Sub OnModificarBonoClick(sender As System.Object, e As System.EventArgs) Handles cmdModificarBono.Click
         ' The voucher code is read again from the current cell's row instead of from
-        ' _configuredLimit.
+        ' _codigoBono.
         Dim frm As New frm_VenderBono(_accessMode, gridBonos.Rows(gridBonos.CurrentCell.RowIndex).Cells("Uso").Value)
         Dim result As Windows.Forms.DialogResult = frm.ShowDialog()
 
@@ -337,12 +333,12 @@ Partial Public Class frm_AltaBono
         End If
     End Sub
 
-    Private Sub OnListarClick(sender As System.Object, e As System.EventArgs) Handles cmdHistorico.Click
-        LoadBonosList()
+    Private Sub OnHistoricoClick(sender As System.Object, e As System.EventArgs) Handles cmdHistorico.Click
+        LoadHistoricoBonos()
     End Sub
 
-    Private Sub OnReportClick(sender As System.Object, e As System.EventArgs) Handles cmdCaducados.Click
-        LoadBonosReport()
+    Private Sub OnCaducadosClick(sender As System.Object, e As System.EventArgs) Handles cmdCaducados.Click
+        LoadBonosCaducados()
     End Sub
 
     Private Sub OnDevolucionClick(sender As Object, e As EventArgs) Handles cmdDevolucion.Click

@@ -16,26 +16,26 @@ Partial Public Class frm_AltaBono
     ''' Keep the size at the start of a drag. ResizeEnd needs it as the starting point for scaling.
     ''' </summary>
     Private Sub SaveFormSize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
-        _bonoPrice = Me.Width
-        _bonoTotal = Me.Height
+        _anchoFormulario = Me.Width
+        _altoFormulario = Me.Height
     End Sub
 
     ''' <summary>
     ''' Read the new size before restoring the old one; CambiarTamaño scales from the stored size
-    ''' (_bonoPrice, _bonoTotal) to the dragged size (ANCHO, ALTO). Swapping these steps would scale
+    ''' (_anchoFormulario, _altoFormulario) to the dragged size (ANCHO, ALTO). Swapping these steps would scale
     ''' from the new size to itself.
     ''' </summary>
     Private Sub RestoreScaledSize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         'Cambiar el tamaño del formulario a donde estaba...
         Dim ANCHO As Double = CDbl(Me.Width)
         Dim ALTO As Double = CDbl(Me.Height)
-        Me.Width = CInt(_bonoPrice)
-        Me.Height = CInt(_bonoTotal)
-        AppSettings.FormScaler.CambiarTamaño(Me, _bonoPrice, _bonoTotal, ANCHO, ALTO, NumericConstants.Value(1188) <> 0)
+        Me.Width = CInt(_anchoFormulario)
+        Me.Height = CInt(_altoFormulario)
+        AppSettings.FormScaler.CambiarTamaño(Me, _anchoFormulario, _altoFormulario, ANCHO, ALTO, NumericConstants.Value(1188) <> 0)
         ' Store the scaled result so the next resize or window state change starts from it and not
         ' from the size before the drag.
-        _bonoPrice = Me.Width
-        _bonoTotal = Me.Height
+        _anchoFormulario = Me.Width
+        _altoFormulario = Me.Height
     End Sub
 
     Private Sub ScaleOnWindowStateChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -47,11 +47,11 @@ Partial Public Class frm_AltaBono
             Dim ALTO As Double = CDbl(Me.Height)
             ' Restore the stored size first so CambiarTamaño scales from it to the current ANCHO
             ' and ALTO.
-            Me.Width = CInt(_bonoPrice)
-            Me.Height = CInt(_bonoTotal)
-            AppSettings.FormScaler.CambiarTamaño(Me, _bonoPrice, _bonoTotal, ANCHO, ALTO, NumericConstants.Value(1196) <> 0)
-            _bonoPrice = Me.Width
-            _bonoTotal = Me.Height
+            Me.Width = CInt(_anchoFormulario)
+            Me.Height = CInt(_altoFormulario)
+            AppSettings.FormScaler.CambiarTamaño(Me, _anchoFormulario, _altoFormulario, ANCHO, ALTO, NumericConstants.Value(1196) <> 0)
+            _anchoFormulario = Me.Width
+            _altoFormulario = Me.Height
         End If
     End Sub
 

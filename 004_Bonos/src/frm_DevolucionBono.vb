@@ -481,10 +481,7 @@ Public Class frm_DevolucionBono
     ''' Guardar_Aceptar runs, because EliminarBono records it with the update.
     ''' </summary>
     Private Sub ClickBotonHandler(ByVal sender As System.Object, ByVal e As PanelTactil.ObjetoPanel)
-        Dim objEmpleado As New PanelTactil.ObjetoPanel
-        objEmpleado = e
-
-        Dim _empleado As EmpleadoData = objEmpleado.Valor
+        Dim _empleado As EmpleadoData = e.Valor
 
         objPanel_Empleado_idEMPLEADO = _empleado.Codigo
         ' Apellido holds the NIF (see how EmpleadoData is built), so this gives "Nombre - NIF".

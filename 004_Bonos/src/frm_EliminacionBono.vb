@@ -9,10 +9,10 @@ Public Class frm_EliminacionBono
     Private miColor As Utilidades.Colorear
     Private Ticket_ntickBono As Long
     Private ntipoVenta As String
-    Private cm_BonoImporteIva As Double
-    Private cm_BonoImporteSinIva As Double
+    Private anchoFormulario As Double
+    Private altoFormulario As Double
 
-    Private LineasConexion As Integer = 0
+    Private empleadoCodigoInterno As Integer = 0
     ' Tipo de la deuda: No protegido, o con algun articulo protegido '
     Private tipoDeuda As Boolean = False
     ' Texto del cliente: No protegido, o con algun articulo protegido '
@@ -48,19 +48,18 @@ Public Class frm_EliminacionBono
         ' Llamada necesaria para el Diseñador de Windows Forms.
         InitializeComponent()
         Me.miColor.ColorearFormulario(Me)
-        ' The two cm_BonoImporte fields hold the form's last recorded width and height, not
-        ' amounts. Here they first get the base size from FormScaler, the form is scaled from that
-        ' size to its current one, and then they take the resulting size.
-        FormScaler.ObtenerDimensiones(cm_BonoImporteIva, cm_BonoImporteSinIva)
-        FormScaler.CambiarTamaño(Me, Me.Width, Me.Height, cm_BonoImporteIva, cm_BonoImporteSinIva, True)
-        Me.cm_BonoImporteIva = Me.Width
-        Me.cm_BonoImporteSinIva = Me.Height
+        ' anchoFormulario and altoFormulario first get the base size from FormScaler, the form is
+        ' scaled from that size to its current one, and then they take the resulting size.
+        FormScaler.ObtenerDimensiones(anchoFormulario, altoFormulario)
+        FormScaler.CambiarTamaño(Me, Me.Width, Me.Height, anchoFormulario, altoFormulario, True)
+        Me.anchoFormulario = Me.Width
+        Me.altoFormulario = Me.Height
         ConfigurarVentana(Me)
     End Sub
 
     Private Sub frm_EliminacionBono_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ResizeBegin
-        cm_BonoImporteIva = Me.Width
-        cm_BonoImporteSinIva = Me.Height
+        anchoFormulario = Me.Width
+        altoFormulario = Me.Height
     End Sub
 
     ''' <summary>
@@ -71,11 +70,11 @@ Public Class frm_EliminacionBono
     Private Sub frm_EliminacionBono_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
         Dim anchoActual As Double = Me.Width
         Dim altoActual As Double = Me.Height
-        Me.Width = CInt(cm_BonoImporteIva)
-        Me.Height = CInt(cm_BonoImporteSinIva)
-        FormScaler.CambiarTamaño(Me, cm_BonoImporteIva, cm_BonoImporteSinIva, anchoActual, altoActual, True)
-        cm_BonoImporteIva = Me.Width
-        cm_BonoImporteSinIva = Me.Height
+        Me.Width = CInt(anchoFormulario)
+        Me.Height = CInt(altoFormulario)
+        FormScaler.CambiarTamaño(Me, anchoFormulario, altoFormulario, anchoActual, altoActual, True)
+        anchoFormulario = Me.Width
+        altoFormulario = Me.Height
     End Sub
 
     ''' <summary>
@@ -86,11 +85,11 @@ Public Class frm_EliminacionBono
         If Me.WindowState = FormWindowState.Maximized Then
             Dim anchoActual As Double = Me.Width
             Dim altoActual As Double = Me.Height
-            Me.Width = CInt(cm_BonoImporteIva)
-            Me.Height = CInt(cm_BonoImporteSinIva)
-            FormScaler.CambiarTamaño(Me, cm_BonoImporteIva, cm_BonoImporteSinIva, anchoActual, altoActual, True)
-            cm_BonoImporteIva = Me.Width
-            cm_BonoImporteSinIva = Me.Height
+            Me.Width = CInt(anchoFormulario)
+            Me.Height = CInt(altoFormulario)
+            FormScaler.CambiarTamaño(Me, anchoFormulario, altoFormulario, anchoActual, altoActual, True)
+            anchoFormulario = Me.Width
+            altoFormulario = Me.Height
         End If
     End Sub
 
@@ -212,7 +211,7 @@ Public Class frm_EliminacionBono
         Dim dr As OleDb.OleDbDataReader = cBBDD.ConsultaBD(ResourceStrings.ReadString(19027))
         If dr.Read Then
             ' A null employee code is stored as 0. Only the first row is read.
-            LineasConexion = IIf(IsDBNull(dr.Item("empleado_codigoInterno")), 0, dr.Item("empleado_codigoInterno"))
+            empleadoCodigoInterno = IIf(IsDBNull(dr.Item("empleado_codigoInterno")), 0, dr.Item("empleado_codigoInterno"))
         End If
 
         dr = cBBDD.ConsultaBD("select * from bonos with(nolock) where Ticket_texto = " + gcomi + ResourceStrings.ReadString(18594))
@@ -381,9 +380,7 @@ Public Class frm_EliminacionBono
     ''' InvalidCastException before anything is deleted.
     ''' </summary>
     Sub BotonEmpleadoTactil_ClickBoton(ByVal sender As Object, ByVal objPanel_Tactil As ObjetoPanel) Handles objPanel_Empleado.ClickBoton
-        Dim objeto_Empleado_Tactil As New ObjetoPanel
-        objeto_Empleado_Tactil = objPanel_Tactil
-        Dim objetoEmpleado_Tactil As EmployeeData = objeto_Empleado_Tactil.Valor
+        Dim objetoEmpleado_Tactil As EmployeeData = objPanel_Tactil.Valor
 
         codigoInterno = objetoEmpleado_Tactil.Id
         nombreEmpleado = objetoEmpleado_Tactil.Nombre & ResourceStrings.ReadString(2979) & objetoEmpleado_Tactil.Apellidos

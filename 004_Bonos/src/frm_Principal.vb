@@ -136,12 +136,12 @@ Public Class frm_Principal
     End Sub
 
     Private Sub frm_Principal_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
-        Dim alto_Actual As Double = Me.Width
-        Dim ancho_Actual As Double = Me.Height
+        Dim ancho_Actual As Double = Me.Width
+        Dim alto_Actual As Double = Me.Height
 
         Me.Width = ancho
         Me.Height = alto
-        tamaño.CambiarTamaño(Me, Me.ancho, Me.alto, alto_Actual, ancho_Actual, Tamaño_original)
+        tamaño.CambiarTamaño(Me, Me.ancho, Me.alto, ancho_Actual, alto_Actual, Tamaño_original)
         ancho = Me.Width
         alto = Me.Height
 
@@ -235,11 +235,11 @@ Public Class frm_Principal
     End Sub
 
     Private Sub lbIdiomas_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbIdiomas.SelectedIndexChanged
-        Dim lApedemandeDeIdioma As String = "¿Desea Establecer " & lbIdiomas.SelectedItem & _
+        Dim preguntaIdioma As String = "¿Desea Establecer " & lbIdiomas.SelectedItem & _
                                             " como idioma habitual?" & vbCrLf & _
                                             " Ahora se cerrará la aplicación y al volver a lanzarla conservará su configuración"
 
-        Dim sino As MsgBoxResult = MsgBox(lApedemandeDeIdioma, MsgBoxStyle.YesNo, "Aviso")
+        Dim sino As MsgBoxResult = MsgBox(preguntaIdioma, MsgBoxStyle.YesNo, "Aviso")
         If sino = MsgBoxResult.Yes Then
 
             ' Single quotes are doubled so that an item containing an apostrophe does not break

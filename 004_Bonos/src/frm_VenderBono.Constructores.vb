@@ -142,8 +142,7 @@ Partial Public Class frm_VenderBono
     ''' every time.
     ''' </summary>
     Private Sub EnfocarSesiones(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        Dim bV As Boolean
-        bV = Me.txtNumSesiones.Focus()
+        Me.txtNumSesiones.Focus()
     End Sub
 
     Private Sub OnCargaFormulario(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

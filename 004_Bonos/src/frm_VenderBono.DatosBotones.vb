@@ -7,8 +7,8 @@ Partial Public Class frm_VenderBono
     ''' </summary>
     Private Class BonoOption
 
-        Private _name As String
-        Private _code As String
+        Private _codigo As String
+        Private _nombre As String
         ''' <summary>
         ''' Amount is kept as text, so nothing here parses, rounds or formats it. Callers that add
         ''' or compare amounts must convert them first.
@@ -22,24 +22,24 @@ Partial Public Class frm_VenderBono
         ''' No argument is checked. Nothing and empty strings are stored as given and returned
         ''' unchanged by the properties.
         ''' </summary>
-        Public Sub New(ByVal nameValue As String, ByVal codeValue As String, ByVal amountValue As String, ByVal referenceValue As String, ByVal statusValue As String, ByVal isActiveValue As Boolean)
-            _name = nameValue
-            _code = codeValue
+        Public Sub New(ByVal codigoValue As String, ByVal nombreValue As String, ByVal amountValue As String, ByVal referenceValue As String, ByVal statusValue As String, ByVal isActiveValue As Boolean)
+            _codigo = codigoValue
+            _nombre = nombreValue
             _amount = amountValue
             _reference = referenceValue
             _status = statusValue
             _isActive = isActiveValue
         End Sub
 
-        Public ReadOnly Property Name As String
+        Public ReadOnly Property Codigo As String
             Get
-                Return _name
+                Return _codigo
             End Get
         End Property
 
-        Public ReadOnly Property Code As String
+        Public ReadOnly Property Nombre As String
             Get
-                Return _code
+                Return _nombre
             End Get
         End Property
 
@@ -75,8 +75,8 @@ Partial Public Class frm_VenderBono
     ''' </summary>
     Private Class DebtRecordDetailed
 
-        Private _name As String
-        Private _code As String
+        Private _codigo As String
+        Private _nombre As String
         Private _detail As String
         ''' <summary>
         ''' Amount is text here as well, so the same conversion rule applies.
@@ -86,9 +86,9 @@ Partial Public Class frm_VenderBono
         Private _status As String
         Private _note As String
 
-        Public Sub New(ByVal nameValue As String, ByVal codeValue As String, ByVal detailValue As String, ByVal amountValue As String, ByVal referenceValue As String, ByVal statusValue As String, ByVal noteValue As String)
-            _name = nameValue
-            _code = codeValue
+        Public Sub New(ByVal codigoValue As String, ByVal nombreValue As String, ByVal detailValue As String, ByVal amountValue As String, ByVal referenceValue As String, ByVal statusValue As String, ByVal noteValue As String)
+            _codigo = codigoValue
+            _nombre = nombreValue
             _detail = detailValue
             _amount = amountValue
             _reference = referenceValue
@@ -96,15 +96,15 @@ Partial Public Class frm_VenderBono
             _note = noteValue
         End Sub
 
-        Public ReadOnly Property Name As String
+        Public ReadOnly Property Codigo As String
             Get
-                Return _name
+                Return _codigo
             End Get
         End Property
 
-        Public ReadOnly Property Code As String
+        Public ReadOnly Property Nombre As String
             Get
-                Return _code
+                Return _nombre
             End Get
         End Property
 

@@ -141,7 +141,7 @@ Partial Public Class frm_VenderBono
             dImporteMes = CalculateBalanceDue()
             ' A debt is only created for a positive amount due.
             If dImporteMes > 0 Then
-                _sale.GenerarDeuda(_dbConnection, lFac, dImporteMes, CBool(0))
+                _sale.GenerarDeuda(_dbConnection, lFac, dImporteMes, False)
                 ' Si el precio total del bono es igual al importe mensual pactado,
                 ' entonces ponemos al cliente de primeras "En Reserva", de lo contrario,
                 ' el pago del bono se entregaria como credito al cliente y se podria 

@@ -156,12 +156,11 @@ Partial Public Class frm_VenderBono
         _colorizer.ColorearFormulario(Me)
 
         ' Cambiar de Tamaño el formulario
-        AppSettings.FormScaler.ObtenerDimensiones(_discountAmount, _changeDue)
-        AppSettings.FormScaler.CambiarTamaño(Me, Me.Width, Me.Height, _discountAmount, _changeDue, True)
-        ' These two fields serve here as width and height. After resizing they hold the form's
-        ' current size.
-        Me._discountAmount = Me.Width
-        Me._changeDue = Me.Height
+        AppSettings.FormScaler.ObtenerDimensiones(_anchoFormulario, _altoFormulario)
+        AppSettings.FormScaler.CambiarTamaño(Me, Me.Width, Me.Height, _anchoFormulario, _altoFormulario, True)
+        ' After resizing these two fields hold the form's current size.
+        Me._anchoFormulario = Me.Width
+        Me._altoFormulario = Me.Height
         ' Centrar en la pantalla
         AppSettings.CenterForm(Me)
     End Sub

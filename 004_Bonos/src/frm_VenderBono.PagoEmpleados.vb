@@ -8,17 +8,15 @@ Partial Public Class frm_VenderBono
     Private Sub OnPaymentMethodSelected(ByVal sender As Object, ByVal objPanel As PanelTactil.ObjetoPanel)
         cmdDeuda.Visible = False
         frPagoMixto.Visible = False
-        Dim OPago As New PanelTactil.ObjetoPanel
-        OPago = objPanel
         Dim fPago As String
         ' An option with no value falls back to code "1" with a blank label.
-        If OPago.Valor Is Nothing Then
+        If objPanel.Valor Is Nothing Then
             fPago = "1"
             lblNomFPago.Text = ""
         Else
-            Dim opcion As BonoOption = DirectCast(OPago.Valor, BonoOption)
-            fPago = opcion.Name
-            lblNomFPago.Text = opcion.Code
+            Dim opcion As BonoOption = DirectCast(objPanel.Valor, BonoOption)
+            fPago = opcion.Codigo
+            lblNomFPago.Text = opcion.Nombre
         End If
         ' The chosen code is kept on the label's Tag so it can be read back later.
         lblNomFPago.Tag = fPago
@@ -236,11 +234,9 @@ Partial Public Class frm_VenderBono
 
     Private Sub OnEmployeeSelected(ByVal sender As Object, ByVal objPanel As PanelTactil.ObjetoPanel)
 
-        Dim OEmp As New PanelTactil.ObjetoPanel
-        OEmp = objPanel
-        Dim nombre As DebtRecordDetailed = DirectCast(OEmp.Valor, DebtRecordDetailed)
-        VoucherId = CLng(nombre.Name)
-        Observation = nombre.Code & " " & nombre.Detail
+        Dim empleado As DebtRecordDetailed = DirectCast(objPanel.Valor, DebtRecordDetailed)
+        VoucherId = CLng(empleado.Codigo)
+        Observation = empleado.Nombre & " " & empleado.Detail
         ' In debt mode, picking an employee saves the sale at once. Otherwise it only shows the
         ' name on the form.
         If _isDebtMode = True Then

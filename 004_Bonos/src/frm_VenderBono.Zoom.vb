@@ -3,11 +3,11 @@ Partial Class frm_VenderBono
 
     ''' <summary>
     ''' Records the size before a drag so ResizeEnd can hand CambiarTamaño both the old and the new
-    ''' size; _discountAmount holds the width and _changeDue the height here.
+    ''' size.
     ''' </summary>
     Private Sub frm_VenderBono_ResizeBegin(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
-        _discountAmount = Me.Width
-        _changeDue = Me.Height
+        _anchoFormulario = Me.Width
+        _altoFormulario = Me.Height
     End Sub
 
     ''' <summary>
@@ -18,13 +18,13 @@ Partial Class frm_VenderBono
         Dim altoActual As Double = Me.Height
         ' Puts the form back to the recorded size first, so CambiarTamaño works from the old size
         ' with the new size passed in separately.
-        Me.Width = CInt(_discountAmount)
-        Me.Height = CInt(_changeDue)
-        BonoReferences.AppSettings.FormScaler.CambiarTamaño(Me, _discountAmount, _changeDue, anchoActual, altoActual, BonoReferences.NumericConstants.Value(6960) <> 0)
+        Me.Width = CInt(_anchoFormulario)
+        Me.Height = CInt(_altoFormulario)
+        BonoReferences.AppSettings.FormScaler.CambiarTamaño(Me, _anchoFormulario, _altoFormulario, anchoActual, altoActual, BonoReferences.NumericConstants.Value(6960) <> 0)
         ' Stores whatever size CambiarTamaño left, so the next resize is measured from it rather
         ' than from the size before this drag.
-        _discountAmount = Me.Width
-        _changeDue = Me.Height
+        _anchoFormulario = Me.Width
+        _altoFormulario = Me.Height
     End Sub
 
     Private Sub frm_VenderBono_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -36,11 +36,11 @@ Partial Class frm_VenderBono
             Dim altoActual As Double = Me.Height
             ' Same order as in ResizeEnd: restore the last recorded size, scale to the captured
             ' one, then record the result.
-            Me.Width = CInt(_discountAmount)
-            Me.Height = CInt(_changeDue)
-            BonoReferences.AppSettings.FormScaler.CambiarTamaño(Me, _discountAmount, _changeDue, anchoActual, altoActual, BonoReferences.NumericConstants.Value(6968) <> 0)
-            _discountAmount = Me.Width
-            _changeDue = Me.Height
+            Me.Width = CInt(_anchoFormulario)
+            Me.Height = CInt(_altoFormulario)
+            BonoReferences.AppSettings.FormScaler.CambiarTamaño(Me, _anchoFormulario, _altoFormulario, anchoActual, altoActual, BonoReferences.NumericConstants.Value(6968) <> 0)
+            _anchoFormulario = Me.Width
+            _altoFormulario = Me.Height
         End If
     End Sub
 

@@ -20,8 +20,8 @@ Partial Public Class frm_VenderBono
     Dim _taxIncluded As Boolean
     Dim _colorizer As Utilidades.Colorear
     Dim ServiceType As String
-    Dim _discountAmount As Double
-    Dim _changeDue As Double
+    Dim _anchoFormulario As Double
+    Dim _altoFormulario As Double
     ''' <summary>
     ''' Unlike the Friend WithEvents controls below, this is Private, so other classes in the
     ''' assembly cannot reach it.
