@@ -81,9 +81,9 @@ Partial Public Class frmClientesConDeuda
                 ' This local shadows the field, which stays 0 after the reset above while the
                 ' message form is open.
                 Dim CodigoCliente As Integer = grid_Deudas.Rows(e.RowIndex).Cells("id_deuda").Value
-                Dim mnesj As String = NomCliente + ", Usted, tiene una deuda con nosotros por: " + CStr(Deuda)
+                Dim mensaje As String = NomCliente + ", Usted, tiene una deuda con nosotros por: " + CStr(Deuda)
 
-                Dim frm As New frmMensaje(Telefono, Email, Nombre, Direccion, Celular, CodigoCliente, mnesj)
+                Dim frm As New frmMensaje(Telefono, Email, Nombre, Direccion, Celular, CodigoCliente, mensaje)
                 frm.ShowDialog()
             Else
                 'Di clic encima de la columna Saldo = a ver pagos
@@ -150,8 +150,8 @@ Partial Public Class frmClientesConDeuda
 
     Private Sub LlenarGridMotivos()
         Dim dc As String = ""
-        For Each Deudas As DataGridViewRow In grid_Deudas.Rows
-            dc = dc & Deudas.Cells(Codigo.Index).Value & ","
+        For Each fila As DataGridViewRow In grid_Deudas.Rows
+            dc = dc & fila.Cells(Codigo.Index).Value & ","
         Next
 
         ' Drops the trailing comma, e.g. "5,7," becomes "5,7". At least one row must be visible,
@@ -218,7 +218,7 @@ Partial Public Class frmClientesConDeuda
 
     Private Sub ct_buscar_n_TextChanged(sender As Object, e As EventArgs) Handles ct_buscar_n.TextChanged
         'Comportamiento Filtro
-        Dim result As Integer = Filtrar_DataGridView(ct_buscar_n.Text, Querys.Nombres, grid_Deudas)
+        Filtrar_DataGridView(ct_buscar_n.Text, Querys.Nombres, grid_Deudas)
     End Sub
 
     Private Sub cmdVerTodos_Click(sender As Object, e As EventArgs) Handles cmdVerTodos.Click

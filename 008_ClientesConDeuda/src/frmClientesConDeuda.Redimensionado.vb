@@ -50,18 +50,18 @@ Partial Public Class frmClientesConDeuda
     End Sub
 
     Private Sub frmClientesConDeuda_ResizeEnd(sender As Object, e As System.EventArgs) Handles Me.ResizeEnd
-        Dim anchoForm2 As Double
-        Dim altoForm2 As Double
+        Dim anchoNuevo As Double
+        Dim altoNuevo As Double
 
-        anchoForm2 = Me.Width
-        altoForm2 = Me.Height
+        anchoNuevo = Me.Width
+        altoNuevo = Me.Height
 
         ' The form is put back to its size from ResizeBegin, so CambiarTamaño starts from the old
         ' size and also gets the new one.
         Me.Width = anchoForm
         Me.Height = altoForm
         ' The last argument is True for every default language except "FRANCES".
-        MiFuncion.CambiarTamaño(Me, anchoForm, altoForm, anchoForm2, altoForm2, Idioma_Por_Defecto <> "FRANCES")
+        MiFuncion.CambiarTamaño(Me, anchoForm, altoForm, anchoNuevo, altoNuevo, Idioma_Por_Defecto <> "FRANCES")
 
         ' Whatever size results becomes the baseline for the next resize.
         anchoForm = Me.Width
@@ -75,15 +75,15 @@ Partial Public Class frmClientesConDeuda
     ''' </summary>
     Private Sub frmClientesConDeuda_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         If Me.WindowState = Windows.Forms.FormWindowState.Maximized Then
-            Dim anchoform2 As Double
-            Dim altoform2 As Double
+            Dim anchoNuevo As Double
+            Dim altoNuevo As Double
 
-            anchoform2 = Me.Width
-            altoform2 = Me.Height
+            anchoNuevo = Me.Width
+            altoNuevo = Me.Height
 
             Me.Width = anchoForm
             Me.Height = altoForm
-            MiFuncion.CambiarTamaño(Me, anchoForm, altoForm, anchoform2, altoform2, Idioma_Por_Defecto <> "FRANCES")
+            MiFuncion.CambiarTamaño(Me, anchoForm, altoForm, anchoNuevo, altoNuevo, Idioma_Por_Defecto <> "FRANCES")
 
             anchoForm = Me.Width
             altoForm = Me.Height
