@@ -8,12 +8,12 @@ Partial Public Class frmImportacion
         Dim comandoStr As String
         Dim NumVAlmacenMax As Long = 1
         Dim comando As OleDbCommand
-        Dim AvisoIncidencia As Long
+        Dim registrosDestino As Long
 
-        AvisoIncidencia = CountTargetRecords()
+        registrosDestino = CountTargetRecords()
 
-        If AvisoIncidencia > 0 Then
-            Dim frmAviso As New frmAvisoInfoDestino(_batchCode, AvisoIncidencia)
+        If registrosDestino > 0 Then
+            Dim frmAviso As New frmAvisoInfoDestino(_batchCode, registrosDestino)
             Dim res As DialogResult = frmAviso.ShowDialog
 
             If res = DialogResult.Yes Then

@@ -108,17 +108,17 @@ Partial Public Class frmImportacion
     ''' </summary>
     Private Function CountSourceRecords() As Long
         Dim micommand As OleDbCommand
-        Dim myReaderCliente As OleDbDataReader
+        Dim lector As OleDbDataReader
         Dim Res As Long = 0
         micommand = New OleDbCommand(SQL_CLIENTE_ID & _batchCode, _
             _connection)
-        myReaderCliente = micommand.ExecuteReader()
-        If myReaderCliente.Read Then
-            Res = myReaderCliente.Item(0)
+        lector = micommand.ExecuteReader()
+        If lector.Read Then
+            Res = lector.Item(0)
         End If
         ' The reader is closed before returning, so the shared connection can run the next
         ' command.
-        myReaderCliente.Close()
+        lector.Close()
         micommand.Dispose()
         Return Res
     End Function
@@ -128,15 +128,15 @@ Partial Public Class frmImportacion
     ''' </summary>
     Private Function CountTargetRecords() As Long
         Dim micommand As OleDbCommand
-        Dim myReaderCliente As OleDbDataReader
+        Dim lector As OleDbDataReader
         Dim Res As Long = 0
         micommand = New OleDbCommand(SQL_PRODUCTO_ID & _batchCode, _
             _connection)
-        myReaderCliente = micommand.ExecuteReader()
-        If myReaderCliente.Read Then
-            Res = myReaderCliente.Item(0)
+        lector = micommand.ExecuteReader()
+        If lector.Read Then
+            Res = lector.Item(0)
         End If
-        myReaderCliente.Close()
+        lector.Close()
         micommand.Dispose()
         Return Res
     End Function

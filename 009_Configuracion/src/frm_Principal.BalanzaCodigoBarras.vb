@@ -94,7 +94,7 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub SaveRecords(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkPedirEmpleado.CheckedChanged
+    Private Sub SaveEmployeePrompt(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkPedirEmpleado.CheckedChanged
         Dim ResultadoUPDATE As Integer
         Dim Resultado As Integer
 

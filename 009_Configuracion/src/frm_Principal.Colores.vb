@@ -12,7 +12,7 @@ Partial Public Class frm_Principal
     ''' Clicking either the colour box or its label stores this handler's fixed value. The five
     ''' handlers below differ only in that value.
     ''' </summary>
-    Private Sub SaveRecordOne(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color2.Click, Lb_color2.Click
+    Private Sub SaveColorScheme2(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color2.Click, Lb_color2.Click
         _configValue = 9628
         Dim conect As Utilidades.ConexionBD = _dbConnection
         ' The row is picked by joining _dataPath and _dataSource as the ID_USUARIO value.
@@ -21,35 +21,35 @@ Partial Public Class frm_Principal
         coloresfondo()
     End Sub
 
-    Private Sub SaveRecordTwo(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color4.Click, Lb_color4.Click
+    Private Sub SaveColorScheme4(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color4.Click, Lb_color4.Click
         _configValue = 9660
         Dim conect As Utilidades.ConexionBD = _dbConnection
         Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
-    Private Sub SaveRecordThree(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color5.Click, Lb_color5.Click
+    Private Sub SaveColorScheme5(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color5.Click, Lb_color5.Click
         _configValue = 9692
         Dim conect As Utilidades.ConexionBD = _dbConnection
         Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
-    Private Sub SaveRecordFour(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color6.Click, Lb_color6.Click
+    Private Sub SaveColorScheme6(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color6.Click, Lb_color6.Click
         _configValue = 9724
         Dim conect As Utilidades.ConexionBD = _dbConnection
         Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
-    Private Sub SaveRecordFive(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color7.Click, Lb_color7.Click
+    Private Sub SaveColorScheme7(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color7.Click, Lb_color7.Click
         _configValue = 9756
         Dim conect As Utilidades.ConexionBD = _dbConnection
         Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
         coloresfondo()
     End Sub
 
-    Private Sub SaveRecordSix(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color8.Click, Lb_color8.Click
+    Private Sub SaveColorScheme8(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color8.Click, Lb_color8.Click
         _configValue = 9788
         Dim conect As Utilidades.ConexionBD = _dbConnection
         Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
@@ -73,11 +73,11 @@ Partial Public Class frm_Principal
         _colorer.ColorearFormulario(Me)
         ' Set after colouring so this panel stays white whatever the form colour is.
         Panel4.BackColor = System.Drawing.Color.White
-        _resizer.ObtenerDimensiones(_balanceAmount, _previousHeight)
-        _resizer.CambiarTamaño(Me, Me.Width, Me.Height, _balanceAmount, _previousHeight, IIf(3 > 0, True, False))
+        _resizer.ObtenerDimensiones(_anchoFormulario, _altoFormulario)
+        _resizer.CambiarTamaño(Me, Me.Width, Me.Height, _anchoFormulario, _altoFormulario, IIf(3 > 0, True, False))
         ' Stores the size after rescaling, so the next rescale starts from it.
-        _balanceAmount = Me.Width
-        _previousHeight = Me.Height
+        _anchoFormulario = Me.Width
+        _altoFormulario = Me.Height
     End Sub
 
     Public Function obtenerNombreBD() As String

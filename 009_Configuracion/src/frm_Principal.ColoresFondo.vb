@@ -266,7 +266,7 @@ Partial Public Class frm_Principal
     ''' <summary>
     ''' Both the swatch and its label trigger this handler, so clicking either one selects scheme 1.
     ''' </summary>
-    Private Sub SaveSelectedColor(sender As Object, e As EventArgs) Handles txt_color1.Click, Lb_color1.Click
+    Private Sub SaveColorScheme1(sender As Object, e As EventArgs) Handles txt_color1.Click, Lb_color1.Click
         ' This is set before the update so the stored comando matches it. It is also set before
         ' coloresfondo runs so the red highlight moves to this scheme.
         _configValue = 1
@@ -280,12 +280,12 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' Same steps as SaveSelectedColor, but for scheme 3. Clicking the swatch or its label selects
+    ''' Same steps as SaveColorScheme1, but for scheme 3. Clicking the swatch or its label selects
     ''' it.
     ''' </summary>
-    Private Sub SaveSelectedColorAlternate(sender As Object, e As EventArgs) Handles txt_color3.Click, Lb_color3.Click
+    Private Sub SaveColorScheme3(sender As Object, e As EventArgs) Handles txt_color3.Click, Lb_color3.Click
         ' This must be assigned before building the update and before calling coloresfondo, for
-        ' the same ordering reasons as in SaveSelectedColor.
+        ' the same ordering reasons as in SaveColorScheme1.
         _configValue = 3
 
         Dim Resultado As Integer = _dbConnection.GrabacionBD("update colores set comando = '" & _configValue & "', valor_color = '" _

@@ -11,18 +11,18 @@ Partial Public Class frm_Principal
 
     Private Sub OnHelpClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Ayuda.Click, cmdAyudaHtml.Click
         Dim Archivo As String = ""
-        If _accessCode = Gestion_Tipo_Archivo.PDF Then Archivo = Gestion_Archivo_Ayuda_Pdf
+        If _nombreBD = Gestion_Tipo_Archivo.PDF Then Archivo = Gestion_Archivo_Ayuda_Pdf
         ' The help file name is the title text lowercased, with the Principal action text removed,
-        ' between the PDF directory and the PDF extension. Archivo stays empty unless the access
-        ' code equals the PDF file type.
+        ' between the PDF directory and the PDF extension. Archivo stays empty unless the database
+        ' name equals the PDF file type.
         _resizer.AbrirAyuda(Archivo, Application.StartupPath & Gestion_Directorio_Pdf & LCase(Replace(Me.lblTitulo.Text, Gestion_Acciones_Formularios.Principal, "")) & Gestion_Ext_Pdf)
     End Sub
 
     Private Sub OnOpenRegionalClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Bandera.Click
         ' The regional form comes from Instance rather than New, with the same arguments used by
         ' the menu button, and is shown modeless.
-        Dim MFichero As ConfRegional.frm_Principal = ConfRegional.frm_Principal.Instance(_connection, _dataPath, _dataSource, _resizer, _configPath)
-        MFichero.Show()
+        Dim frmRegional As ConfRegional.frm_Principal = ConfRegional.frm_Principal.Instance(_connection, _dataPath, _dataSource, _resizer, _configPath)
+        frmRegional.Show()
     End Sub
     Private Sub ApplyFocusColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtnombre.GotFocus, txtNumFacInicial.GotFocus, txtNumCopias.GotFocus, txtEmail.GotFocus, txtDireccion.GotFocus, txtCP.GotFocus, txtCIF.GotFocus, txtBoletaInicial.GotFocus, txtPoblacion.GotFocus, txtProvincia.GotFocus, txtTelefono.GotFocus
         ' sender is typed Object, so BackColor is resolved at run time. Every control listed in
@@ -113,7 +113,7 @@ Partial Public Class frm_Principal
     ''' <summary>
     ''' Wired to cmd_Otros, this shows the other-options panel and hides the general one.
     ''' </summary>
-    Private Sub ShowGeneralPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Otros.Click, Button1.Click
+    Private Sub ShowOtherPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Otros.Click, Button1.Click
         fr_Otros.Visible = True
         fr_Generales.Visible = False
     End Sub
@@ -121,7 +121,7 @@ Partial Public Class frm_Principal
     ''' <summary>
     ''' Wired to cmd_Generales, this shows the general panel and hides the other-options one.
     ''' </summary>
-    Private Sub ShowOtherPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Generales.Click, Button2.Click
+    Private Sub ShowGeneralPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Generales.Click, Button2.Click
         fr_Otros.Visible = False
         fr_Generales.Visible = True
     End Sub
@@ -167,10 +167,10 @@ Partial Public Class frm_Principal
     End Sub
 
     Private Sub OnNumericKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNumFacInicial.KeyPress, txtNumCopias.KeyPress
-        Dim fm_soloNumeros As New Utilidades.Comprobaciones
+        Dim comprobaciones As New Utilidades.Comprobaciones
         ' KeyChar is replaced with whatever textoSoloNumeros returns, so the text box receives
         ' that character instead of the typed one.
-        e.KeyChar = fm_soloNumeros.textoSoloNumeros(e.KeyChar)
+        e.KeyChar = comprobaciones.textoSoloNumeros(e.KeyChar)
     End Sub
 
     Private Sub OnBrowseLogoClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles piclogo.Click, cmdImgDefecto.Click
@@ -186,13 +186,13 @@ Partial Public Class frm_Principal
         OpenFD.RestoreDirectory = True
 
         If OpenFD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim nombree As String = OpenFD.FileName 'nombre imagen
+            Dim nombreImagen As String = OpenFD.FileName 'nombre imagen
             ' Only a path longer than Busqueda_Imagenes_defecto is taken. A shorter one leaves the
             ' logo and its Tag unchanged.
-            If nombree.Length > Busqueda_Imagenes_defecto Then
+            If nombreImagen.Length > Busqueda_Imagenes_defecto Then
                 ' Tag keeps the full chosen path alongside the loaded image.
-                Me.piclogo.Tag = nombree
-                Me.piclogo.Load(nombree)
+                Me.piclogo.Tag = nombreImagen
+                Me.piclogo.Load(nombreImagen)
                 ' Choosing a new logo counts as an edit, under the same two flags as the text
                 ' fields.
                 If _isEditing Then If _changesAllowed Then Me.ModoCambios()
@@ -233,16 +233,16 @@ Partial Public Class frm_Principal
 
 
     Private Sub OnOpenRegionalFromMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConfRegional.Click
-        Dim MFichero As ConfRegional.frm_Principal = ConfRegional.frm_Principal.Instance(_connection, _dataPath, _dataSource, _resizer, _configPath)
-        MFichero.Show()
+        Dim frmRegional As ConfRegional.frm_Principal = ConfRegional.frm_Principal.Instance(_connection, _dataPath, _dataSource, _resizer, _configPath)
+        frmRegional.Show()
     End Sub
 
     Private Sub OnOpenBackupClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopiaSeguridad.Click
         ' The backup form is modal. When it returns OK, this form also closes with OK, passing
         ' that result on to whoever showed it.
-        Dim ImagennForm As New CopiaSeguridad.frm_copiaSeguridad(_connection, _dataPath, _dataSource, _resizer, _configPath)
-        Dim x As DialogResult = ImagennForm.ShowDialog()
-        If x = DialogResult.OK Then
+        Dim frmCopia As New CopiaSeguridad.frm_copiaSeguridad(_connection, _dataPath, _dataSource, _resizer, _configPath)
+        Dim resultado As DialogResult = frmCopia.ShowDialog()
+        If resultado = DialogResult.OK Then
             Me.DialogResult = DialogResult.OK
             Me.Close()
         End If

@@ -21,7 +21,7 @@ Partial Class frm_Principal
         End If
     End Sub
 
-    Private Sub SaveSettings(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAceptarHorario.Click
+    Private Sub SaveOpeningHours(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAceptarHorario.Click
         Dim db As Utilidades.ConexionBD = _dbConnection
         ' The array must be large enough for every index set below; String.Concat joins the pieces
         ' in index order.
@@ -53,10 +53,10 @@ Partial Class frm_Principal
 
     Private Sub OpenViewerForm(ByVal sender As Object, ByVal e As EventArgs) Handles cmdConfigVisor.Click
         Dim form As Visor.frmPrincipal = Visor.frmPrincipal.Instance(_connection, _dataPath, _dataSource, _resizer, _configPath)
-        Dim result As DialogResult = form.ShowDialog()
+        form.ShowDialog()
     End Sub
 
-    Private Sub ApplyFullLayout(ByVal sender As Object, ByVal e As EventArgs) Handles cmdEliminarDatosPrueba.Click
+    Private Sub OpenDemoDataPanel(ByVal sender As Object, ByVal e As EventArgs) Handles cmdEliminarDatosPrueba.Click
         cmd_Generales.Visible = IntConstants.GetValue(8220) <> 0
         cmd_Otros.Visible = IntConstants.GetValue(8224) <> 0
         ' The panel is moved before it is shown, so it never appears at its old position.
@@ -68,7 +68,7 @@ Partial Class frm_Principal
         frEliminarDatosPrueba.Visible = IntConstants.GetValue(8248) <> 0
     End Sub
 
-    Private Sub ApplyCompactLayout(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCancelarEliminarDatosPrueba.Click
+    Private Sub CloseDemoDataPanel(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCancelarEliminarDatosPrueba.Click
         frEliminarDatosPrueba.Visible = IntConstants.GetValue(8252) <> 0
         fr_botones.Visible = IntConstants.GetValue(8256) <> 0
         cmd_Generales.Visible = IntConstants.GetValue(8260) <> 0
@@ -77,13 +77,13 @@ Partial Class frm_Principal
         Button2.Visible = IntConstants.GetValue(8272) <> 0
     End Sub
 
-    Private Sub ResetTestDataPanel(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAceptarEliminarDatosPrueba.Click
+    Private Sub ConfirmDeleteTestData(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAceptarEliminarDatosPrueba.Click
         ' The delete runs before the layout reset, so if it throws, the confirmation panel stays
         ' on screen.
         DeleteTestData()
         ' This reuses the cancel handler so that confirming and cancelling both leave the same
         ' button layout.
-        ApplyCompactLayout(cmdCancelarEliminarDatosPrueba, e)
+        CloseDemoDataPanel(cmdCancelarEliminarDatosPrueba, e)
     End Sub
 
     ''' <summary>
@@ -103,12 +103,12 @@ Partial Class frm_Principal
     ''' This runs on Shown rather than Load because Focus only takes effect once the form is
     ''' visible.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    Private Sub OnFormShown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         LoadDateRange()
         txtnombre.Focus()
     End Sub
 
-    Private Sub OnLogoLoad(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNoImagen.Click
+    Private Sub OnNoImageClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNoImagen.Click
         piclogo.Image = ImageHolder.Value
         piclogo.Tag = ""
         ' The change mode starts only when the form is editing and changes are allowed.
@@ -124,7 +124,7 @@ Partial Class frm_Principal
         _dbConnection.GrabacionBD(StringDecoder.GetString(38786) & IIf(chkActivarFiltroTerminal.Checked, StringDecoder.GetString(16414), StringDecoder.GetString(20038)) & StringDecoder.GetString(7441))
     End Sub
 
-    Private Sub ConfirmAndSaveChanges(ByVal sender As Object, ByVal e As EventArgs) Handles chkCajaDiaria.CheckedChanged
+    Private Sub OnDailyCashCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkCajaDiaria.CheckedChanged
         If _isEditing Then
             If _changesAllowed Then
                 Dim answer As MsgBoxResult = MsgBox(StringDecoder.GetString(38948), CType(IntConstants.GetValue(8724), MsgBoxStyle), StringDecoder.GetString(39262))

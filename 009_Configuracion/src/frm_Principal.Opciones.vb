@@ -39,8 +39,8 @@ Partial Public Class frm_Principal
     ''' </summary>
     Private Sub UpdateButtonVisibility()
         ' In VB this condition reads as (_accessLevel = 0) = True. It needs an exact match on the
-        ' access code, not Contains, plus access level 0.
-        If _accessCode = StringDecoder.GetString(10258) And _accessLevel = 0 = True Then
+        ' database name, not Contains, plus access level 0.
+        If _nombreBD = StringDecoder.GetString(10258) And _accessLevel = 0 = True Then
             cmdRetiradas.Visible = True
             cmdPrecios.Visible = True
             cmdContratro.Visible = True
@@ -54,36 +54,36 @@ Partial Public Class frm_Principal
 
         ' Or does not short-circuit in VB, so every Contains call runs even after an earlier one
         ' has matched.
-        If _accessCode.Contains(StringDecoder.GetString(10218)) Or _accessCode.Contains(StringDecoder.GetString(22414)) Or _accessCode.Contains(StringDecoder.GetString(10199)) Or _accessCode.Contains(StringDecoder.GetString(10243)) Or _accessCode.Contains(StringDecoder.GetString(15947)) Or _accessCode.Contains(StringDecoder.GetString(16002)) Or _accessCode.Contains(StringDecoder.GetString(15968)) Or _accessCode.Contains(StringDecoder.GetString(22435)) Or _accessCode.Contains(StringDecoder.GetString(22456)) Or _accessCode.Contains(StringDecoder.GetString(10296)) Or _accessCode.Contains(StringDecoder.GetString(15985)) Or _accessCode.Contains(StringDecoder.GetString(22475)) Or _accessCode.Contains(StringDecoder.GetString(22492)) Then
+        If _nombreBD.Contains(StringDecoder.GetString(10218)) Or _nombreBD.Contains(StringDecoder.GetString(22414)) Or _nombreBD.Contains(StringDecoder.GetString(10199)) Or _nombreBD.Contains(StringDecoder.GetString(10243)) Or _nombreBD.Contains(StringDecoder.GetString(15947)) Or _nombreBD.Contains(StringDecoder.GetString(16002)) Or _nombreBD.Contains(StringDecoder.GetString(15968)) Or _nombreBD.Contains(StringDecoder.GetString(22435)) Or _nombreBD.Contains(StringDecoder.GetString(22456)) Or _nombreBD.Contains(StringDecoder.GetString(10296)) Or _nombreBD.Contains(StringDecoder.GetString(15985)) Or _nombreBD.Contains(StringDecoder.GetString(22475)) Or _nombreBD.Contains(StringDecoder.GetString(22492)) Then
 
             ' The test-data removal button appears only while HaEliminadoDatosPrueba finds no row.
             If HaEliminadoDatosPrueba() = False Then
                 cmdEliminarDatosPrueba.Visible = True
             End If
         End If
-        If _accessCode.Contains(StringDecoder.GetString(22435)) Or _accessCode.Contains(StringDecoder.GetString(22456)) Or _accessCode.Contains(StringDecoder.GetString(10243)) Or _accessCode.Contains(StringDecoder.GetString(22492)) Then
+        If _nombreBD.Contains(StringDecoder.GetString(22435)) Or _nombreBD.Contains(StringDecoder.GetString(22456)) Or _nombreBD.Contains(StringDecoder.GetString(10243)) Or _nombreBD.Contains(StringDecoder.GetString(22492)) Then
             chkEspDinDep.Visible = True
         End If
-        If _accessCode.Contains(StringDecoder.GetString(22435)) = True And _accessCode.Contains(StringDecoder.GetString(22456)) = True And _accessCode.Contains(StringDecoder.GetString(10243)) = True Then
+        If _nombreBD.Contains(StringDecoder.GetString(22435)) = True And _nombreBD.Contains(StringDecoder.GetString(22456)) = True And _nombreBD.Contains(StringDecoder.GetString(10243)) = True Then
             cmdHorario.Visible = True
         End If
-        If _accessCode = StringDecoder.GetString(10258) Or _accessCode = StringDecoder.GetString(22511) Or _accessCode.Contains(StringDecoder.GetString(10218)) Or _accessCode.Contains(StringDecoder.GetString(22456)) Or _accessCode.Contains(StringDecoder.GetString(22435)) Or _accessCode.Contains(StringDecoder.GetString(10243)) Or _accessCode.Contains(StringDecoder.GetString(22492)) Or _accessCode.Contains(StringDecoder.GetString(10199)) Then
+        If _nombreBD = StringDecoder.GetString(10258) Or _nombreBD = StringDecoder.GetString(22511) Or _nombreBD.Contains(StringDecoder.GetString(10218)) Or _nombreBD.Contains(StringDecoder.GetString(22456)) Or _nombreBD.Contains(StringDecoder.GetString(22435)) Or _nombreBD.Contains(StringDecoder.GetString(10243)) Or _nombreBD.Contains(StringDecoder.GetString(22492)) Or _nombreBD.Contains(StringDecoder.GetString(10199)) Then
             chkConteoCierre.Visible = True
             ' If loading changes chkConteoCierre.Checked, SaveCashCountSetting runs and writes the
             ' value to the database during this layout pass.
             CargarCheckConteoCierreCaja()
         End If
 
-        If _accessCode.Contains(StringDecoder.GetString(10258)) Or _accessCode.Contains(StringDecoder.GetString(10218)) Or _accessCode = StringDecoder.GetString(22414) Or _accessCode.Contains(StringDecoder.GetString(22492)) Then
+        If _nombreBD.Contains(StringDecoder.GetString(10258)) Or _nombreBD.Contains(StringDecoder.GetString(10218)) Or _nombreBD = StringDecoder.GetString(22414) Or _nombreBD.Contains(StringDecoder.GetString(22492)) Then
             cmdFacturas.Visible = True
         End If
 
         ' This must stay after the earlier chkEspDinDep check, because access level 0 overrides
-        ' any access-code match.
+        ' any database-name match.
         If _accessLevel = 0 Then
             chkEspDinDep.Visible = False
         End If
-        If _accessCode.Contains(StringDecoder.GetString(22435)) Or _accessCode.Contains(StringDecoder.GetString(22456)) Or _accessCode.Contains(StringDecoder.GetString(10243)) Or _accessCode.Contains(StringDecoder.GetString(10218)) Or _accessCode.Contains(StringDecoder.GetString(22492)) Then
+        If _nombreBD.Contains(StringDecoder.GetString(22435)) Or _nombreBD.Contains(StringDecoder.GetString(22456)) Or _nombreBD.Contains(StringDecoder.GetString(10243)) Or _nombreBD.Contains(StringDecoder.GetString(10218)) Or _nombreBD.Contains(StringDecoder.GetString(22492)) Then
             chkBloqueoSinStock.Visible = True
         End If
 
@@ -256,7 +256,7 @@ Partial Public Class frm_Principal
     End Sub
 
 
-    Private Sub ApplyFullLayout2(sender As Object, e As EventArgs) Handles cmdHorario.Click
+    Private Sub OpenHoursPanel(sender As Object, e As EventArgs) Handles cmdHorario.Click
 
         cmd_Generales.Visible = False
         cmd_Otros.Visible = False
@@ -272,7 +272,7 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub ApplyCompactLayout2(sender As Object, e As EventArgs) Handles cmdCancelarHorario.Click
+    Private Sub CloseHoursPanel(sender As Object, e As EventArgs) Handles cmdCancelarHorario.Click
         ' Button1 and Button2 are shown here regardless of what UpdateButtonVisibility decided.
         ' cmd_Generales and cmd_Otros stay hidden after leaving the hours panel.
         frHorario.Visible = False

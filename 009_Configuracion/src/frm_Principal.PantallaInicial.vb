@@ -17,10 +17,9 @@ Partial Public Class frm_Principal
     Dim codigoean13 As Boolean = IntConstants.GetValue(11156) <> 0
     Dim codigocode128 As Boolean = IntConstants.GetValue(11160) <> 0
     ''' <summary>
-    ''' Despite its name, this field holds the fiscal identifier text that
-    ''' Cargaridentificacionregional writes into lblIdFiscal.
+    ''' The fiscal identifier text that Cargaridentificacionregional writes into lblIdFiscal.
     ''' </summary>
-    Private _scalePort As String = StringDecoder.GetString(46026)
+    Private _identificadorFiscal As String = StringDecoder.GetString(46026)
     Dim _initialVariables As New Utilidades.VariablesIniciales
 #End Region
 
@@ -32,12 +31,12 @@ Partial Public Class frm_Principal
         _connection = conexion
         _dataPath = disco
         _dataSource = proc
-        ' _backupPath is the plain concatenation of the two values, with no separator added.
-        _backupPath = _dataPath & _dataSource
+        ' _discoProcesador is the plain concatenation of the two values, with no separator added.
+        _discoProcesador = _dataPath & _dataSource
         _configPath = idiomaTrad
         _resizer = tamaño
         AbroConexionInformes()
-        _accessCode = obtenerNombreBD()
+        _nombreBD = obtenerNombreBD()
         lanzarPrincipal()
         ' Translation runs only after lanzarPrincipal, and is skipped when the passed value equals
         ' this one string.
@@ -48,17 +47,17 @@ Partial Public Class frm_Principal
     End Sub
 
     Public Sub New()
-        ' Must come before the next line, since _backupPath is joined from the two values passed
+        ' Must come before the next line, since _discoProcesador is joined from the two values passed
         ' here.
         CredentialsReader.ReadCredentials(_dataPath, _dataSource)
-        _backupPath = _dataPath & _dataSource
+        _discoProcesador = _dataPath & _dataSource
         AbroConexionInformes()
         ' This ConexionBD is replaced in the Load handler by a new one wrapping the same
         ' _connection.
         _dbConnection = Utilidades.ConexionBD.AbrirConexion()
         _connection = _dbConnection._conexion
         _resizer = New Utilidades.Redimensionar(_connection, _dataPath, _dataSource)
-        _accessCode = obtenerNombreBD()
+        _nombreBD = obtenerNombreBD()
         lanzarPrincipal()
         LoadLanguageFromDatabase()
     End Sub
@@ -69,11 +68,11 @@ Partial Public Class frm_Principal
         If Rsl.Read Then
             ' IIf evaluates both branches, so the column is read even when null; a null column and
             ' a missing row give the same default.
-            _scalePort = IIf(IsDBNull(Rsl.Item(StringDecoder.GetString(15878))), StringDecoder.GetString(15921), Rsl.Item(StringDecoder.GetString(15878)))
+            _identificadorFiscal = IIf(IsDBNull(Rsl.Item(StringDecoder.GetString(15878))), StringDecoder.GetString(15921), Rsl.Item(StringDecoder.GetString(15878)))
         Else
-            _scalePort = StringDecoder.GetString(15921)
+            _identificadorFiscal = StringDecoder.GetString(15921)
         End If
-        lblIdFiscal.Text = _scalePort
+        lblIdFiscal.Text = _identificadorFiscal
     End Sub
 
     Sub CargarDatosMigracion()
@@ -120,23 +119,23 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub OnFormLoad2(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Both constructors lead here, so _dbConnection is always rebuilt on the same _connection
         ' before PantallaInicial queries it.
         _dbConnection = New Utilidades.ConexionBD(_connection)
-        _utilidades = New Utilidades.Utilidades1(_dbConnection, _dataPath, _dataSource, _accessCode, Application.StartupPath)
+        _utilidades = New Utilidades.Utilidades1(_dbConnection, _dataPath, _dataSource, _nombreBD, Application.StartupPath)
 
         _accessLevel = _utilidades.ObtenerTipoLic
 
-        If _accessCode.Contains(StringDecoder.GetString(10258)) Then
+        If _nombreBD.Contains(StringDecoder.GetString(10258)) Then
             piclogo.Image = picTPV.Image
             piclogo.ErrorImage = picTPV.Image
         End If
 
-        ' Checked after the previous block, so an access code containing both strings ends with
+        ' Checked after the previous block, so a database name containing both strings ends with
         ' this logo.
-        If _accessCode.Contains(StringDecoder.GetString(15936)) Then
+        If _nombreBD.Contains(StringDecoder.GetString(15936)) Then
             piclogo.Image = PicGrati.Image
             piclogo.ErrorImage = PicGrati.Image
         End If
@@ -165,7 +164,7 @@ Partial Public Class frm_Principal
         Cargaridentificacionregional()
 
         ' These tests use Contains, while the scale test below needs an exact match.
-        If _accessCode.Contains(StringDecoder.GetString(10258)) Or _accessCode.Contains(StringDecoder.GetString(15936)) Then
+        If _nombreBD.Contains(StringDecoder.GetString(10258)) Or _nombreBD.Contains(StringDecoder.GetString(15936)) Then
             Frame4.Visible = IntConstants.GetValue(6952) <> 0
             lblTapaFacturas.Visible = IntConstants.GetValue(6956) <> 0
             cmdFacturas.Visible = IntConstants.GetValue(6960) <> 0
@@ -185,14 +184,14 @@ Partial Public Class frm_Principal
             End If
         End If
 
-        If _accessCode.Contains(StringDecoder.GetString(15947)) Or _accessCode.Contains(StringDecoder.GetString(15968)) Or _accessCode.Contains(StringDecoder.GetString(15985)) Or _accessCode.Contains(StringDecoder.GetString(16002)) Then
+        If _nombreBD.Contains(StringDecoder.GetString(15947)) Or _nombreBD.Contains(StringDecoder.GetString(15968)) Or _nombreBD.Contains(StringDecoder.GetString(15985)) Or _nombreBD.Contains(StringDecoder.GetString(16002)) Then
             ' When no string matches, optAlbaran keeps its designer visibility; cb_balanza below
             ' behaves the same.
             optAlbaran.Visible = IntConstants.GetValue(6996) <> 0
         End If
 
 
-        If _accessCode = StringDecoder.GetString(10218) Or _accessCode = StringDecoder.GetString(10199) Or _accessCode = StringDecoder.GetString(10379) Or _accessCode = StringDecoder.GetString(10350) Or _accessCode = StringDecoder.GetString(10089) Or _accessCode = StringDecoder.GetString(10114) Then
+        If _nombreBD = StringDecoder.GetString(10218) Or _nombreBD = StringDecoder.GetString(10199) Or _nombreBD = StringDecoder.GetString(10379) Or _nombreBD = StringDecoder.GetString(10350) Or _nombreBD = StringDecoder.GetString(10089) Or _nombreBD = StringDecoder.GetString(10114) Then
             cb_balanza.Visible = IntConstants.GetValue(7048) <> 0
         End If
 

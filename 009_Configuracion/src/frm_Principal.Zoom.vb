@@ -22,8 +22,8 @@ Partial Public Class frm_Principal
     ''' dimensions to the final ones.
     ''' </summary>
     Private Sub SaveFormSize(sender As Object, e As System.EventArgs) Handles Me.ResizeBegin
-        _balanceAmount = Me.Width
-        _previousHeight = Me.Height
+        _anchoFormulario = Me.Width
+        _altoFormulario = Me.Height
     End Sub
 
 
@@ -38,13 +38,13 @@ Partial Public Class frm_Principal
         Alto = Me.Height
         ' Puts the form back to its pre-drag size before the call, so the form matches the old
         ' dimensions passed with it; the new dimensions are passed separately.
-        Me.Width = _balanceAmount
-        Me.Height = _previousHeight
-        _resizer.CambiarTamaño(Me, _balanceAmount, _previousHeight, Ancho, Alto, True)
+        Me.Width = _anchoFormulario
+        Me.Height = _altoFormulario
+        _resizer.CambiarTamaño(Me, _anchoFormulario, _altoFormulario, Ancho, Alto, True)
         ' The resulting size becomes the base for the next resize, so every scaling step starts
         ' from the last applied size.
-        _balanceAmount = Me.Width
-        _previousHeight = Me.Height
+        _anchoFormulario = Me.Width
+        _altoFormulario = Me.Height
     End Sub
 
     ''' <summary>
@@ -57,11 +57,11 @@ Partial Public Class frm_Principal
             Dim Alto As Double
             Ancho = Me.Width
             Alto = Me.Height
-            Me.Width = _balanceAmount
-            Me.Height = _previousHeight
-            _resizer.CambiarTamaño(Me, _balanceAmount, _previousHeight, Ancho, Alto, True)
-            _balanceAmount = Me.Width
-            _previousHeight = Me.Height
+            Me.Width = _anchoFormulario
+            Me.Height = _altoFormulario
+            _resizer.CambiarTamaño(Me, _anchoFormulario, _altoFormulario, Ancho, Alto, True)
+            _anchoFormulario = Me.Width
+            _altoFormulario = Me.Height
         End If
 
     End Sub

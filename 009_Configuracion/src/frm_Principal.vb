@@ -31,11 +31,11 @@ Partial Public Class frm_Principal
 
     Private _dataPath As String
     Private _dataSource As String
-    Private _balanceAmount As Double
-    Private _previousHeight As Double
+    Private _anchoFormulario As Double
+    Private _altoFormulario As Double
     Private _configPath As String
-    Private _backupPath As String
-    Private _accessCode As String
+    Private _discoProcesador As String
+    Private _nombreBD As String
 
     Private _languages As Idiomas
 
