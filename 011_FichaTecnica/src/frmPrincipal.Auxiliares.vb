@@ -69,7 +69,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     ''' <summary>The name of a molding's zone as the moldings grid shows it: its button's Tag (1 cmdZonaMF, 2 cmdZonaL, 3 cmdZonaP); "" for none.</summary>
-    Private Function convertirSino(codigoZona As Integer) As String
+    Private Function nombreZona(codigoZona As Integer) As String
         Select Case codigoZona
             Case 1 : Return CStr(cmdZonaMF.Tag)
             Case 2 : Return CStr(cmdZonaL.Tag)
@@ -90,7 +90,7 @@ Partial Public Class frmPrincipal
     Private Sub gPasarPuntosGrid()
         zonaActual = 0
         For z = 1 To 3
-            If convertirSino(z) = gCodzona Then zonaActual = z
+            If nombreZona(z) = gCodzona Then zonaActual = z
         Next
         llprincipal = zonaActual - 1
     End Sub

@@ -18,7 +18,7 @@ Partial Public Class frmPrincipal
     Private IdCliente, IdInstalacion As Int64
     Private Shared gInstance As frmPrincipal
 
-    Private Sub cbAceptarCaracteristicas_Click(sender As Object, e As EventArgs) Handles cmdAceptarCaracteristicas.Click
+    Private Sub cmdAceptarCaracteristicas_Click(sender As Object, e As EventArgs) Handles cmdAceptarCaracteristicas.Click
         If (cbTextura.Text <> "" Or cbCaracteristicas.Text <> "" Or cbPatologia.Text <> "" Or cbColor.Text <> "") Then
 
             gridCaracteristicas.Rows.Add()
@@ -287,7 +287,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cargarNomCliente2(sender As Object, e As EventArgs) Handles lblNomCliente.TextChanged
+    Private Sub lblNomCliente_TextChanged(sender As Object, e As EventArgs) Handles lblNomCliente.TextChanged
         Label27.Text = lblNomCliente.Text
         Label32.Text = lblNomCliente.Text
         Label33.Text = lblNomCliente.Text

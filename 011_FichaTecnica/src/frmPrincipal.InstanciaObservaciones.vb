@@ -188,11 +188,11 @@ Partial Public Class frmPrincipal
     Private Sub cmdImprimir_Click(sender As Object, e As EventArgs) Handles bt_imprimir.Click
         ' With no sheet serial, the printer warning form is shown instead of printing.
         If serialFicha.Length > 0 Then
-            Dim i As New Ticket.Imprimir(_conexion, idiomaApp, True)
-            i.ImprimirFichaTecnica(serialFicha, numFicha, numClicks, nombreCliente, machineName)
+            Dim impresion As New Ticket.Imprimir(_conexion, idiomaApp, True)
+            impresion.ImprimirFichaTecnica(serialFicha, numFicha, numClicks, nombreCliente, machineName)
         Else
-            Dim i As Ticket.frmAvisoImpresora = Ticket.frmAvisoImpresora.Instance(Me.ConexBBDD, Me.disco, Me.proc, Me.r, Me.idioma_formulario)
-            i.Show()
+            Dim aviso As Ticket.frmAvisoImpresora = Ticket.frmAvisoImpresora.Instance(Me.ConexBBDD, Me.disco, Me.proc, Me.r, Me.idioma_formulario)
+            aviso.Show()
 
         End If
 

@@ -25,7 +25,7 @@ Partial Public Class frmPrincipal
             Dim indice As Integer = gridMoldeados.Rows.Add()
             With gridMoldeados.Rows(gridMoldeados.Rows.Count - 1)
                 .Cells(0).Value = Date.Now 'ponemos la fecha que corresponda
-                .Cells(1).Value = convertirSino(zonaActual)
+                .Cells(1).Value = nombreZona(zonaActual)
                 .Cells(2).Value = txtTipoMolde.Text
                 .Cells(3).Value = txtTiempoExposicion.Text
                 .Cells(4).Value = IIf(chkCalor.Checked, "Si", "No")
@@ -103,11 +103,11 @@ Partial Public Class frmPrincipal
         modoM = True
         Dim fila As DataGridViewRow = gridMoldeados.Rows(e.RowIndex)
         Select Case fila.Cells(1).Value
-            Case convertirSino(1)
+            Case nombreZona(1)
                 ponerColorFondoBoton(cmdZonaMF, True)
-            Case convertirSino(2)
+            Case nombreZona(2)
                 ponerColorFondoBoton(cmdZonaL, True)
-            Case convertirSino(3)
+            Case nombreZona(3)
                 ponerColorFondoBoton(cmdZonaP, True)
         End Select
 
@@ -138,7 +138,7 @@ Partial Public Class frmPrincipal
             Dim fila As DataGridViewRow = gridMoldeados.Rows(gridMoldeados.Rows.Count - 1)
             fila.Cells(8).Value = reader(0)
             fila.Cells(0).Value = reader(10)
-            fila.Cells(1).Value = convertirSino(CInt(reader(2)))
+            fila.Cells(1).Value = nombreZona(CInt(reader(2)))
             fila.Cells(2).Value = reader(3)
             fila.Cells(3).Value = reader(4)
             fila.Cells(4).Value = IIf(CBool(reader(5)), "Si", "No")

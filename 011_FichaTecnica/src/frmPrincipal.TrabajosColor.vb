@@ -15,7 +15,7 @@ Partial Public Class frmPrincipal
     Dim IdUsuario As Long
 
 
-    Private Sub butAceptarColor_Click(sender As Object, e As EventArgs) Handles cmdAceptarColor.Click
+    Private Sub cmdAceptarColor_Click(sender As Object, e As EventArgs) Handles cmdAceptarColor.Click
         If HayDatosColor() Then
             'grabamos en bd
             gridColor.Rows.Add()
@@ -116,7 +116,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub butEliminarColor_Click(sender As Object, e As EventArgs) Handles cmdEliminarColor.Click
+    Private Sub cmdEliminarColor_Click(sender As Object, e As EventArgs) Handles cmdEliminarColor.Click
         If cmdEliminarColor.Tag > -1 Then
             cn.Delete_BD_Local("Col", Usuario, sincronizado, "ID_RALLADORc=" & nId_Fila_Color)
             gridColor.Rows.RemoveAt(cmdEliminarColor.Tag)
@@ -136,15 +136,15 @@ Partial Public Class frmPrincipal
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim frm As New Buscar.Productos
 
-        Dim oClienteSelecionado As String
-        oClienteSelecionado = frm.Buscar(oConnection)
-        If oClienteSelecionado <> "" Then
-            Dim sCodCliente As String
-            Dim sDesCliente As String
-            sCodCliente = Split(oClienteSelecionado, ",")(0)
-            sDesCliente = Split(oClienteSelecionado, ",")(1)
+        Dim productoSeleccionado As String
+        productoSeleccionado = frm.Buscar(oConnection)
+        If productoSeleccionado <> "" Then
+            Dim sCodProducto As String
+            Dim sDesProducto As String
+            sCodProducto = Split(productoSeleccionado, ",")(0)
+            sDesProducto = Split(productoSeleccionado, ",")(1)
 
-            MuestraDatosProducto(sCodCliente)
+            MuestraDatosProducto(sCodProducto)
         End If
     End Sub
 
