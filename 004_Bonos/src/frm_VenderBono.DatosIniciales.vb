@@ -120,7 +120,7 @@ Partial Public Class frm_VenderBono
         End If
     End Sub
 
-    Private Sub OnDescriptionKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDesc.KeyPress
+    Private Sub OnDiscountKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDesc.KeyPress
         Dim comp As New Comprobaciones
         e.KeyChar = comp.textoNumericoDosDecimales(e.KeyChar, txtDesc)
     End Sub
@@ -130,7 +130,7 @@ Partial Public Class frm_VenderBono
     ''' the discount amount and Text holds the net price. Example: UnitPrice 20, "10" and 3 sessions
     ''' give Tag "6.00" and price "54.00".
     ''' </summary>
-    Private Sub OnDescriptionLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDesc.TextChanged
+    Private Sub OnDiscountChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDesc.TextChanged
         If _isInitialized = True Then
             If txtDesc.Text.Length > 0 Then
                 Dim vNumSes As Integer = Val(txtNumSesiones.Text())

@@ -37,8 +37,8 @@ Partial Public Class frm_VenderBono
     ''' <summary>
     ''' Visibilidad de paneles "Deuda" - aspecto
     ''' </summary>
-    Private Sub ResetPaymentState(sender As Object, e As EventArgs) Handles cmdAceptarDeuda.Click
-        ' The button frame and Panel1 stay disabled during the employee step. RestoreControlStates
+    Private Sub OnAceptarDeudaClick(sender As Object, e As EventArgs) Handles cmdAceptarDeuda.Click
+        ' The button frame and Panel1 stay disabled during the employee step. OnCancelarDeudaClick
         ' enables them again.
         Me.fr_botones.Enabled = False
         Me.Panel1.Enabled = False
@@ -58,7 +58,7 @@ Partial Public Class frm_VenderBono
     ''' <summary>
     ''' Visibilidad de paneles "Deuda" - aspecto
     ''' </summary>
-    Private Sub RestoreControlStates(sender As Object, e As EventArgs) Handles cmdCancelarDeuda.Click
+    Private Sub OnCancelarDeudaClick(sender As Object, e As EventArgs) Handles cmdCancelarDeuda.Click
         Me.fr_botones.Enabled = True
         Me.Panel1.Enabled = True
         Me.frInfoDeuda.Visible = False
@@ -176,7 +176,7 @@ Partial Public Class frm_VenderBono
     ''' <summary>
     ''' Controla las visibilidad del formulario para registrar empleados
     ''' </summary>
-    Private Sub ToggleEmployeesPanel(sender As Object, e As EventArgs) Handles Button13.Click
+    Private Sub ShowEmployeesPanel(sender As Object, e As EventArgs) Handles Button13.Click
         Me.frEmpleados.Visible = True
     End Sub
 

@@ -36,10 +36,10 @@ Partial Public Class frm_VenderBono
             ' voucher records.
             lFac = _
                 _sale.ObtenerNumFacReal(_dbConnection, True)
-            ' This call resets txtPrecio to UnitPrice × sessions. SaveSale and the price checks
+            ' This call resets txtPrecio to UnitPrice × sessions. SaveSaleRecord and the price checks
             ' below then read that undiscounted total, and the discount stays in txtDesc.Text.
             SaveServiceEntry(lFac)
-            SaveSale(lFac)
+            SaveSaleRecord(lFac)
             SaveVoucherInfo(lFac)
         End If
 

@@ -4,7 +4,7 @@ Imports BonoReferences
 Partial Public Class frm_VenderBono
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveSale(ByVal _idHistorico As Long)
+    Private Sub SaveSaleRecord(ByVal _idHistorico As Long)
 
         Dim Consulta As String = ""
         Dim Diaventa As Date = _sale.AsignarDiaVenta(_dbConnection, AppSettings.CurrentDay)
@@ -93,7 +93,7 @@ Partial Public Class frm_VenderBono
 
     End Sub
 
-    Private Sub UpdateDebtInfo(sender As System.Object, e As System.EventArgs) Handles cmdDeuda.Click
+    Private Sub ShowDebtInfo(sender As System.Object, e As System.EventArgs) Handles cmdDeuda.Click
         Dim deuda As Double = NumericConstants.ReadDouble(5824)
         If _sale.TieneDeuda(_dbConnection, txtCliente.Tag, deuda) Then
             lblDeudaCliente.Text = FormatNumber(deuda, _decimalDigits, NumericConstants.ReadInt(5832), NumericConstants.ReadInt(5836), NumericConstants.ReadInt(5840))
