@@ -96,7 +96,7 @@ Partial Public Class Venta
     End Function
 
     ''' <summary>
-    ''' The hidden table and column names of the packs, bookings and refunds (Venta.9). Their table
+    ''' The hidden table and column names of the packs, bookings and refunds (Venta.Packs.vb). Their table
     ''' is not part of this source, so every name is empty.
     ''' </summary>
     Private NotInheritable Class NombresOcultos
