@@ -239,7 +239,7 @@ Public Class CajaPruebas
         f.Close()
     End Sub
 
-    ' --- El cobro, las devoluciones, las opciones de la caja y sus diálogos (issue 8) ---
+    ' --- El cobro, las devoluciones, las opciones de la caja y sus diálogos ---
 
     ''' <summary>
     ''' Una venta abierta: su fila entre las activas y su cabecera provisional (la que la venta escribe
