@@ -4,23 +4,23 @@ Partial Public Class frmCobrar_Estetica
     Inherits System.Windows.Forms.Form
 
     Private _boletaSelected As Boolean = NumericConstants.GetInt32(15184) <> 0
-    Private _amountPaidCents As Long = NumericConstants.GetInt32(15188)
-    Private _changeCents As Long = NumericConstants.GetInt32(15192)
+    Private _appliedVoucher As Long = NumericConstants.GetInt32(15188)
+    Private _giftCard As Long = NumericConstants.GetInt32(15192)
     Private _importeVale As Double = NumericConstants.GetDouble(15196)
-    Private _cashAmount As Double = NumericConstants.GetDouble(15204)
+    Private _giftCardAmount As Double = NumericConstants.GetDouble(15204)
     Private _isCardPayment As Boolean = NumericConstants.GetInt32(15212) <> 0
-    Private _isMixedPayment As Boolean = NumericConstants.GetInt32(15216) <> 0
-    Private _allowCredit As Boolean = NumericConstants.GetInt32(15220) <> 0
-    Private _askConfirmation As Boolean = NumericConstants.GetInt32(15224) <> 0
-    Private _cashEntered As Boolean = NumericConstants.GetInt32(15228) <> 0
-    Private _amountPaid As Double = NumericConstants.GetDouble(15232)
-    Private _isDeliveryMode As Boolean = NumericConstants.GetInt32(15240) <> 0
-    Private _cardAmount As Double = NumericConstants.GetDouble(15244)
-    Private _cashReceived As Double = NumericConstants.GetDouble(15252)
-    Private _changeDue As Double = NumericConstants.GetDouble(15260)
+    Private _writingCashBox As Boolean = NumericConstants.GetInt32(15216) <> 0
+    Private _writingCardBox As Boolean = NumericConstants.GetInt32(15220) <> 0
+    Private _leaveAsDebt As Boolean = NumericConstants.GetInt32(15224) <> 0
+    Private _depositUsed As Boolean = NumericConstants.GetInt32(15228) <> 0
+    Private _depositAmount As Double = NumericConstants.GetDouble(15232)
+    Private _handOutVoucher As Boolean = NumericConstants.GetInt32(15240) <> 0
+    Private _voucherBalance As Double = NumericConstants.GetDouble(15244)
+    Private _giftCardBalance As Double = NumericConstants.GetDouble(15252)
+    Private _voucherOriginal As Double = NumericConstants.GetDouble(15260)
     Private _importeTarjetaOriginal As Double = NumericConstants.GetDouble(15268)
-    Private _cardNumber As String = ""
-    Private _employeeCode As String = ""
+    Private _emailRecipient As String = ""
+    Private _emailSender As String = ""
     Private _companyName As String = ""
 
     Public Sub New(posicion As Point, tamaño As Size, total As Double, cliente As Object, ingresoDinDep As Boolean, fechaVentaCaja As Date, _empleado As Object)
@@ -29,7 +29,7 @@ Partial Public Class frmCobrar_Estetica
         ' that call fails on a null reference.
         _colorizer = New Utilidades.Colorear(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, System.Reflection.Assembly.GetExecutingAssembly.GetName.Name + StringTable.GetString(6608) + Me.GetType.ToString)
 
-        _clientSearchCriteria = _empleado
+        _employee = _empleado
         ' InitializeComponent runs inside this call, so the controls used below (translation,
         ' buttons, text boxes) exist only after it.
         lanzarPrincipal(tamaño, posicion)
@@ -40,9 +40,9 @@ Partial Public Class frmCobrar_Estetica
         If cliente Is ObjectHolder.StoredObject Then
         Else
             ' cliente must convert to SalesGlobals.CommissionEntry; any other type fails here.
-            _currentSale = cliente
-            _customerCode = _currentSale.RecordId
-            _customerLabel = _currentSale.Code & ", " & _currentSale.Description
+            _customer = cliente
+            _customerCode = _customer.RecordId
+            _customerLabel = _customer.Code & ", " & _customer.Description
             _incomeInCashOrDeposit = ingresoDinDep
             If _customerCode > NumericConstants.GetInt32(15276) Then
                 ' The flag is compared as 0 or 1 against the constant.

@@ -56,12 +56,12 @@ Partial Class frmCobrar_Estetica
     Friend WithEvents objFPago As ObjetoPanel
     Public ReadOnly Property FormaPago As String
         Get
-            Return _customerName
+            Return _paymentMethod
         End Get
     End Property
     Public ReadOnly Property Entrega As Double
         Get
-            Return _subtotal
+            Return _amountHandedOver
         End Get
     End Property
 

@@ -103,11 +103,11 @@ Partial Class frmCobrar_Estetica
             entregado = CDbl(txtEntrega.Text)
         End If
         ' Closing with nothing handed over pays the whole total with the chosen payment.
-        If entregado = 0 And Not _askConfirmation Then entregado = total
+        If entregado = 0 And Not _leaveAsDebt Then entregado = total
         Dim formaPago As String = lblNomFPago.Text
         If tarjeta > 0 Then formaPago = FORMA_PAGO_MIXTA
         Dim cambio As Double = Math.Max(entregado - total, 0)
-        Dim deuda As Double = If(_askConfirmation, Math.Max(total - entregado, 0), 0)
+        Dim deuda As Double = If(_leaveAsDebt, Math.Max(total - entregado, 0), 0)
 
         Using cmd As New OleDbCommand("UPDATE Facturas_Cabecera_Temp SET CantidadEntregada = ?, CantidadDevuelta = ?, PagoTarjeta = ?, VentaEndeudada = ? WHERE Num_Factura = ?", SalesGlobals.DbConnection)
             For Each valor As Object In New Object() {entregado, cambio, tarjeta, If(deuda > 0, mdlGeneral.SI, mdlGeneral.NO), numVenta}
@@ -118,7 +118,7 @@ Partial Class frmCobrar_Estetica
         ' The invoice customer picked (frmSelClienteFactura) is the header's.
         If chkFactura.Checked Then
             Using cmd As New OleDbCommand("UPDATE Facturas_Cabecera_Temp SET IdCliente = ? WHERE Num_Factura = ?", SalesGlobals.DbConnection)
-                cmd.Parameters.Add(New OleDbParameter("", _currentSale.RecordId))
+                cmd.Parameters.Add(New OleDbParameter("", _customer.RecordId))
                 cmd.Parameters.Add(New OleDbParameter("", numVenta))
                 cmd.ExecuteNonQuery()
             End Using
@@ -137,25 +137,25 @@ Partial Class frmCobrar_Estetica
                 cmd.ExecuteNonQuery()
             End Using
         End If
-        venta.GrabarCabecera_Factura(bd, SalesGlobals.ClientTag, numFactura, numVenta, formaPago, tarjeta, yaCerrada, False, _saleDate, txtObsVenta.Text, _importeVale, _cashAmount, esBoleta)
+        venta.GrabarCabecera_Factura(bd, SalesGlobals.ClientTag, numFactura, numVenta, formaPago, tarjeta, yaCerrada, False, _saleDate, txtObsVenta.Text, _importeVale, _giftCardAmount, esBoleta)
         venta.GrabarDetalle_FacturaCompartida(bd, numFactura, numVenta, esBoleta)
 
-        If _amountPaidCents > 0 Then
-            GraboFacturaAplicadaEnValesDescuento(_amountPaidCents, numFactura)
-            GraboSaldoVale(_cardAmount, _changeDue, _amountPaidCents)
+        If _appliedVoucher > 0 Then
+            GraboFacturaAplicadaEnValesDescuento(_appliedVoucher, numFactura)
+            GraboSaldoVale(_voucherBalance, _voucherOriginal, _appliedVoucher)
         End If
-        If _changeCents > 0 Then
-            GraboFacturaAplicadaEnTarjetaRegalo(_changeCents, numFactura)
-            GraboSaldoTarjetaRegalo(_cashReceived, _importeTarjetaOriginal, _changeCents)
-            GraboinformacionVentaenTarjetaRegalo(_changeCents, numFactura, _cashAmount, _importeTarjetaOriginal, _saleDate)
+        If _giftCard > 0 Then
+            GraboFacturaAplicadaEnTarjetaRegalo(_giftCard, numFactura)
+            GraboSaldoTarjetaRegalo(_giftCardBalance, _importeTarjetaOriginal, _giftCard)
+            GraboinformacionVentaenTarjetaRegalo(_giftCard, numFactura, _giftCardAmount, _importeTarjetaOriginal, _saleDate)
         End If
-        If _cashEntered Then
-            venta.VentaConDinDeposito(bd, numFactura, _amountPaid)
-            venta.AumentarDinDeposito(bd, _customerCode, -_amountPaid)
+        If _depositUsed Then
+            venta.VentaConDinDeposito(bd, numFactura, _depositAmount)
+            venta.AumentarDinDeposito(bd, _customerCode, -_depositAmount)
         End If
         ' A sale paid with "vale" hands the customer a voucher for its amount, valid from today for
         ' as many days as the gift cards (unlimited when none are set).
-        If _isDeliveryMode Then
+        If _handOutVoucher Then
             venta.guardoVale(bd, numFactura, total, 0, Date.Today, If(SalesGlobals.SecondQuota > 0, Date.Today.AddDays(SalesGlobals.SecondQuota), Nothing), 0)
         End If
         If deuda > 0 Then venta.GenerarDeuda(bd, numFactura, deuda, esBoleta)
@@ -171,10 +171,10 @@ Partial Class frmCobrar_Estetica
         End If
         If chk_Cajetin.Checked Then venta.AbrirCajetin(bd, SalesGlobals.DbConnection)
 
-        _discountAmount = total
-        _subtotal = entregado
-        _taxAmount = cambio
-        _customerName = formaPago
+        _total = total
+        _amountHandedOver = entregado
+        _change = cambio
+        _paymentMethod = formaPago
     End Sub
 
     ''' <summary>

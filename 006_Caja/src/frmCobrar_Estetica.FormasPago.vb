@@ -8,13 +8,13 @@ Partial Public Class frmCobrar_Estetica
 
     Public ReadOnly Property Total() As Double
         Get
-            Return _discountAmount
+            Return _total
         End Get
     End Property
 
     Public ReadOnly Property Devolucion() As Double
         Get
-            Return _taxAmount
+            Return _change
         End Get
     End Property
 
@@ -72,17 +72,14 @@ Partial Public Class frmCobrar_Estetica
         txtMixtoTarjeta.Text = ""
         txtMixtoEfectivo.Text = ""
 
-        Dim oObjPanel As New ObjetoPanel
-        oObjPanel = obj
-
         Dim idpago As String
         ' A button with no value clears the selection. An empty code then matches neither the cash
         ' nor the folio branch.
-        If oObjPanel.Valor Is Nothing Then
+        If obj.Valor Is Nothing Then
             idpago = ""
             lblNomFPago.Text = ""
         Else
-            Dim objBoton As SalesGlobals.ScheduleItem = CType(oObjPanel.Valor, SalesGlobals.ScheduleItem)
+            Dim objBoton As SalesGlobals.ScheduleItem = CType(obj.Valor, SalesGlobals.ScheduleItem)
             idpago = objBoton.Code
             lblNomFPago.Text = objBoton.Name
         End If
@@ -111,7 +108,7 @@ Partial Public Class frmCobrar_Estetica
                 txtEntrega.Focus()
             End If
         End If
-        _customerName = lblNomFPago.Text
+        _paymentMethod = lblNomFPago.Text
     End Sub
 
     Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -126,14 +123,14 @@ Partial Public Class frmCobrar_Estetica
             frAbonoInfo.Visible = True
         Else
             If _incomeInCashOrDeposit = True Then
-                If _currentSale IsNot Nothing Then
+                If _customer IsNot Nothing Then
                     ' The deposit panel appears only when a balance exists and is above zero.
                     ' While it shows, the tendered amount cannot be typed.
-                    If _currentSale.Hay_Disponible_Para_Aplicar_A_DEP_De_La_FZA And _currentSale.ValorImporteFinalDEP > 0 Then
+                    If _customer.Hay_Disponible_Para_Aplicar_A_DEP_De_La_FZA And _customer.ValorImporteFinalDEP > 0 Then
                         frInfoDinDep.Top = (fr_SeparacionH1.Top + fr_SeparacionH1.Height)
                         frInfoDinDep.Left = (fr_SeparacionV.Left + fr_SeparacionV.Width)
-                        txtDinDep.Text = FormatNumber(_currentSale.ValorImporteFinalDEP, SalesGlobals.TaxPercent)
-                        lblNomclienteDindep.Text = _currentSale.ValorNombre & " " & _currentSale.ValorApePaterno
+                        txtDinDep.Text = FormatNumber(_customer.ValorImporteFinalDEP, SalesGlobals.TaxPercent)
+                        lblNomclienteDindep.Text = _customer.ValorNombre & " " & _customer.ValorApePaterno
                         frInfoDinDep.Visible = True
                         txtEntrega.ReadOnly = True
                     End If
@@ -152,7 +149,6 @@ Partial Public Class frmCobrar_Estetica
         tmrFormasPago.Enabled = True
         frBoletaFactura.Visible = SalesGlobals.HasAuditTrail
 
-        Dim f_mayorsinBoleta As Long = 0
         ' A sale already closed as a receipt locks the choice to receipt.
         If SalesGlobals.Sale.VentaYaCerradaEsBoleta(SalesGlobals.Database, SalesGlobals.DefaultRate) Then
             optBoleta.Checked = True
@@ -199,7 +195,7 @@ Partial Public Class frmCobrar_Estetica
                 txtEntrega.Focus()
             End If
         End If
-        _customerName = lblNomFPago.Text
+        _paymentMethod = lblNomFPago.Text
     End Sub
 
 
@@ -264,9 +260,10 @@ Partial Public Class frmCobrar_Estetica
                 txtEntrega.Text = ""
             End If
 
-            Dim co As New Comprobaciones()
+            Dim comprobaciones As New Comprobaciones()
             ' textoNumerico may replace the typed character, which keeps the box numeric.
-            e.KeyChar = co.textoNumerico(e.KeyChar, s, SalesGlobals.TaxPercent)
+            e.KeyChar = comprobaciones.textoNumerico(e.KeyChar, s, SalesGlobals.TaxPercent)
+
         End If
     End Sub
 

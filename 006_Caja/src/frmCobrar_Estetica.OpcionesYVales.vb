@@ -18,7 +18,7 @@ Partial Public Class frmCobrar_Estetica
         SalesGlobals.AllowCredit = chkImprimirTicket.Checked
         ' Both writes carry the user code and name. Only the second carries the SI/NO value and
         ' the date, so keep them in this order.
-        Dim ss As Integer = SalesGlobals.Database.GrabacionBD(an.Correo_ModoImpresionTicket & SalesGlobals.UserCode & SalesGlobals.UserName & QQ)
+        SalesGlobals.Database.GrabacionBD(an.Correo_ModoImpresionTicket & SalesGlobals.UserCode & SalesGlobals.UserName & QQ)
         SalesGlobals.Database.GrabacionBD(AutoPrint_Ticket & SalesGlobals.UserCode & SalesGlobals.UserName & SQLsiguiente & SNTicket & SQLfecha)
     End Sub
 
@@ -27,8 +27,8 @@ Partial Public Class frmCobrar_Estetica
         SalesGlobals.AllowCashback = chk_Cajetin.Checked
 
         ' Same two-step write as the ticket setting, here for the cash-drawer flag.
-        Dim ss As Integer = SalesGlobals.Database.GrabacionBD(AutoAbrirCajetin & SalesGlobals.UserCode & SalesGlobals.UserName & QQ)
-        Dim zz As Integer = SalesGlobals.Database.GrabacionBD(AutoOpen_Drawer & SalesGlobals.UserCode & SalesGlobals.UserName & SQLsiguiente & SNCajetin & SQLfecha)
+        SalesGlobals.Database.GrabacionBD(AutoAbrirCajetin & SalesGlobals.UserCode & SalesGlobals.UserName & QQ)
+        SalesGlobals.Database.GrabacionBD(AutoOpen_Drawer & SalesGlobals.UserCode & SalesGlobals.UserName & SQLsiguiente & SNCajetin & SQLfecha)
     End Sub
 
     Private Sub UpdateObservationsVisibility(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkFactura.CheckedChanged
@@ -45,14 +45,15 @@ Partial Public Class frmCobrar_Estetica
 
     Private Sub SelectInvoiceClient(ByVal sender As Object)
         'preguntar que cliente es y grabarlo
-        If _currentSale Is Nothing Then
+        If _customer Is Nothing Then
             ' The dialog sits right of the vertical separator and below the top one. Example: Left
             ' 100, separator Left 200, Width 5 gives X = 305.
             Dim Posicion As New System.Drawing.Point(Left + fr_SeparacionV.Left + fr_SeparacionV.Width, Top + fr_SeparacionH1.Height)
-            Dim tmSize As New System.Drawing.Size(Me.Width - Posicion.X, Me.Height - fr_SeparacionH1.Height)
-            Dim frm = New frmSelClienteFactura(Posicion, tmSize, _clientSearchCriteria)
-            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                _currentSale = frm._selectedClient
+            Dim tamaño As New System.Drawing.Size(Me.Width - Posicion.X, Me.Height - fr_SeparacionH1.Height)
+            Dim selector = New frmSelClienteFactura(Posicion, tamaño, _employee)
+            If selector.ShowDialog = Windows.Forms.DialogResult.OK Then
+                _customer = selector._selectedClient
+
             Else
                 ' Unchecking raises CheckedChanged again with Checked False, which hides the notes
                 ' panel.
@@ -62,7 +63,7 @@ Partial Public Class frmCobrar_Estetica
 
         ' Checked is still True here only if a client was already held or the dialog returned OK.
         If sender.Checked = True Then
-            lblNomCliente.Text = sender.Text & " " & _currentSale.Code & " " & _currentSale.Description
+            lblNomCliente.Text = sender.Text & " " & _customer.Code & " " & _customer.Description
             lblNomCliente.Visible = True
         End If
     End Sub
@@ -119,7 +120,7 @@ Partial Public Class frmCobrar_Estetica
 
     Private Sub InitializeSale(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEntregarVale.Click
         'option="descuento por vale"
-        _isDeliveryMode = True
+        _handOutVoucher = True
         ' Set the payment tag and delivery flag before ConfirmSale runs.
         lblNomFPago.Tag = Vale_Descuento
         ConfirmSale(cmdTerminarVenta, Nothing)
@@ -161,7 +162,7 @@ Partial Public Class frmCobrar_Estetica
             If AplicaVale(txtnumVale.Text, numVale, fecha, empleado, fCaduca) Then 'aplica el descuento del vale
                 cmdSalirCobrar.Visible = False 'es obligatorio meter el vale y el cliente y no puede ser anonimo
 
-                _amountPaidCents = CType(txtnumVale.Text, Long)
+                _appliedVoucher = CType(txtnumVale.Text, Long)
                 ' Reuses the cancel handler to hide the voucher panel and enable the buttons
                 ' again.
                 ShowDeliveryInput(cmdCancelaVale, Nothing)

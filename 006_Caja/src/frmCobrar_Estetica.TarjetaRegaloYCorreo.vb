@@ -29,13 +29,11 @@ Partial Public Class frmCobrar_Estetica
             Cliente = "anonimo"
         End If
 
-        Dim ImporteEnTarjeta As Double
-        ImporteEnTarjeta = NuevoImporte
         Dim NuevoImporteDisponibleEnTarjeta As Double
 
         ' For example, a balance of 50 before and 20 spent leaves 30 stored as
         ' importe_disponible_actu.
-        NuevoImporteDisponibleEnTarjeta = AnteriorImporte - ImporteEnTarjeta
+        NuevoImporteDisponibleEnTarjeta = AnteriorImporte - NuevoImporte
 
         Dim strSqlInsertarGasto As String
         strSqlInsertarGasto = "INSERT INTO Tarjetas_regalo_movim_historico (tarjetaRegalo,fecha_hora_consumo,importe_disponible_anterior,importe,importe_disponible_actu,fecha_actu_caja,hora_actu_caja,num_factura,observaciones) values (" & numTarjeta & (",")
@@ -74,8 +72,8 @@ Partial Public Class frmCobrar_Estetica
         tam.Height = frAbonoInfo.Height
         tam.Width = frAbonoInfo.Width
         Dim frmObs As New frmObsFinalesVales_TarjetasRegalo(InfVales, ubicacion, tam)
-        Dim result As DialogResult
-        result = frmObs.ShowDialog()
+        frmObs.ShowDialog()
+
     End Sub
 
     Private Sub HandleUnusedEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnumVale.TextChanged
@@ -132,7 +130,7 @@ Partial Public Class frmCobrar_Estetica
         If chkTicketEmail.Checked Then
             Dim ubicacion As Point = New Point(Me.Left, Me.Top)
             Dim tam As Size = New Size(Me.Width, Me.Height)
-            Dim frmEmail As New frmBuscarEmail(ubicacion, tam, _clientSearchCriteria)
+            Dim frmEmail As New frmBuscarEmail(ubicacion, tam, _employee)
             Dim result As DialogResult
             result = frmEmail.ShowDialog()
             ' The stored default and the recipient fields change only on OK. Cancelling keeps
@@ -148,8 +146,8 @@ Partial Public Class frmCobrar_Estetica
                 Dim datCliente As String = SalesGlobals.GetFormattedNumber(SalesGlobals.Database, _customerCode)
                 lblNomCliente.Text = "Cliente: " & datCliente
                 lblNomCliente.Visible = True
-                _cardNumber = frmEmail.Destinatario
-                _employeeCode = frmEmail.RemitenteCorreo
+                _emailRecipient = frmEmail.Destinatario
+                _emailSender = frmEmail.RemitenteCorreo
                 _companyName = frmEmail.NombreEmp
 
             End If

@@ -30,14 +30,12 @@ Partial Public Class frmCobrar_Estetica
     Private Sub ShowDebtDialog(sender As Object, e As EventArgs) Handles cmdDeuda.Click
         ' Places the debt dialog right of the vertical separator and below the top separator, so
         ' it covers the rest of this form.
-        Dim nl As New Point(Left + fr_SeparacionV.Left + fr_SeparacionV.Width, Top + fr_SeparacionH1.Height)
-        Dim nTam As New Size(Width - nl.X, Height - fr_SeparacionH1.Height)
-        Dim VTotal As Double = ComputeChange()
-        Dim Frm As New frmInfoDeuda(nl, nTam, _customerCode, _customerLabel, VTotal)
-        Dim Resp As DialogResult = Frm.ShowDialog()
-        ' Abort is the debt dialog's signal to close the sale with confirmation requested.
-        If Resp = Windows.Forms.DialogResult.Abort Then
-            _askConfirmation = True
+        Dim ubicacion As New Point(Left + fr_SeparacionV.Left + fr_SeparacionV.Width, Top + fr_SeparacionH1.Height)
+        Dim tamaño As New Size(Width - ubicacion.X, Height - fr_SeparacionH1.Height)
+        Dim dialogoDeuda As New frmInfoDeuda(ubicacion, tamaño, _customerCode, _customerLabel, ComputeAmountDue())
+        ' Abort is the debt dialog's signal to close the sale leaving the rest as debt.
+        If dialogoDeuda.ShowDialog() = Windows.Forms.DialogResult.Abort Then
+            _leaveAsDebt = True
             FinalizarVenta()
             DialogResult = Windows.Forms.DialogResult.OK
             Close()
@@ -49,8 +47,7 @@ Partial Public Class frmCobrar_Estetica
     ''' total of 50 with 30 entered returns 20. A negative value means more than the total was
     ''' entered.
     ''' </summary>
-    Private Function ComputeChange() As Double
-        Dim D As Double = 0
+    Private Function ComputeAmountDue() As Double
         Dim Entrega As Double
         If lblNomFPago.Tag = EnumFormasPagos.Mixto Then
             Dim IngresadoEfectivo As Double = 0
@@ -65,8 +62,7 @@ Partial Public Class frmCobrar_Estetica
                 Entrega = 0
             End If
         End If
-        D = CDbl(txtTotal.Text) - Entrega
-        Return D
+        Return CDbl(txtTotal.Text) - Entrega
     End Function
 
     ''' <summary>
@@ -75,20 +71,21 @@ Partial Public Class frmCobrar_Estetica
     ''' sides of it. Any fields after a second tab are not checked.
     ''' </summary>
     Private Function IsValidPaymentString(ByVal Linea As String) As Boolean
-        Dim Contiene As Boolean = False
+        Dim valida As Boolean = False
         If Linea.Length > 5 Then
             If Linea.Contains(ControlChars.Tab) Then
-                Dim NC, Val As String
-                NC = Split(Linea, ControlChars.Tab, , CompareMethod.Text)(0)
-                Val = Split(Linea, ControlChars.Tab, , CompareMethod.Text)(1)
-                If NC.Length > 0 And Val.Length > 0 Then
-                    If Val.Contains(cCaja.ValueDelimiter) Then
-                        If Split(Val, cCaja.ValueDelimiter, , CompareMethod.Text)(0).Length > 0 And Split(Val, cCaja.ValueDelimiter, , CompareMethod.Text)(1).Length > 0 Then Contiene = True
+                Dim clave, valor As String
+                clave = Split(Linea, ControlChars.Tab, , CompareMethod.Text)(0)
+                valor = Split(Linea, ControlChars.Tab, , CompareMethod.Text)(1)
+                If clave.Length > 0 And valor.Length > 0 Then
+                    If valor.Contains(cCaja.ValueDelimiter) Then
+                        If Split(valor, cCaja.ValueDelimiter, , CompareMethod.Text)(0).Length > 0 And Split(valor, cCaja.ValueDelimiter, , CompareMethod.Text)(1).Length > 0 Then valida = True
                     End If
                 End If
             End If
         End If
-        Return Contiene
+        Return valida
+
     End Function
 
     Private Sub KeypadClick(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click, _
@@ -100,13 +97,13 @@ Partial Public Class frmCobrar_Estetica
         EscribirTeclado(sender)
     End Sub
     ''' <summary>
-    ''' _isMixedPayment and _allowCredit act as re-entry guards. This handler raises _isMixedPayment
+    ''' _writingCashBox and _writingCardBox act as re-entry guards. This handler raises _writingCashBox
     ''' while it writes the cash box, so SyncCashAmount skips its write-back and the two TextChanged
     ''' handlers do not loop.
     ''' </summary>
     Private Sub SyncCardAmount(sender As Object, e As EventArgs) Handles txtMixtoTarjeta.TextChanged
-        If _allowCredit = False Then
-            _isMixedPayment = True
+        If _writingCardBox = False Then
+            _writingCashBox = True
             If txtMixtoTarjeta.Text.Length > 0 Then
                 Dim IngresadoTarjeta As Double = CDbl(txtMixtoTarjeta.Text)
                 Dim IngresadoEfectivo As Double = 0
@@ -128,17 +125,17 @@ Partial Public Class frmCobrar_Estetica
             Else
                 txtMixtoEfectivo.Text = txtTotal.Text
             End If
-            _isMixedPayment = False
+            _writingCashBox = False
         End If
         UpdateChange()
     End Sub
     ''' <summary>
-    ''' Mirror of SyncCardAmount. _allowCredit stays raised while the card box is written, so
+    ''' Mirror of SyncCardAmount. _writingCardBox stays raised while the card box is written, so
     ''' SyncCardAmount does not recompute the cash box.
     ''' </summary>
     Private Sub SyncCashAmount(sender As Object, e As EventArgs) Handles txtMixtoEfectivo.TextChanged
-        If _isMixedPayment = False Then
-            _allowCredit = True
+        If _writingCashBox = False Then
+            _writingCardBox = True
             If txtMixtoEfectivo.Text.Length > 0 Then
                 Dim IngresadoEfectivo As Double = CDbl(txtMixtoEfectivo.Text)
                 Dim IngresadoTarjeta As Double = 0
@@ -155,7 +152,7 @@ Partial Public Class frmCobrar_Estetica
             Else
                 txtMixtoTarjeta.Text = txtTotal.Text
             End If
-            _allowCredit = False
+            _writingCardBox = False
         End If
         UpdateChange()
     End Sub
@@ -192,19 +189,19 @@ Partial Public Class frmCobrar_Estetica
         txtEntrega.ReadOnly = True
     End Sub
     Private Sub ConfirmCashPayment(sender As Object, e As EventArgs) Handles cmdAceptarDinDep.Click
-        _cashEntered = True
+        _depositUsed = True
         ' A deposit that covers the total pays it all and closes the sale; a smaller one is spent
         ' whole and lowers the total.
-        If _currentSale.Amount >= CDbl(txtTotal.Text) Then
-            _amountPaid = CDbl(txtTotal.Text)
+        If _customer.Amount >= CDbl(txtTotal.Text) Then
+            _depositAmount = CDbl(txtTotal.Text)
             txtEntrega.Text = txtTotal.Text
             lblNomFPago.Tag = EnumFormasPagos.Deposito
             FinalizarVenta()
             DialogResult = Windows.Forms.DialogResult.OK
             Close()
         Else
-            _amountPaid = _currentSale.Amount
-            Dim NuevoTotal As Double = CDbl(txtTotal.Text) - _currentSale.Amount
+            _depositAmount = _customer.Amount
+            Dim NuevoTotal As Double = CDbl(txtTotal.Text) - _customer.Amount
             txtTotal.Text = FormatNumber(NuevoTotal, SalesGlobals.TaxPercent)
             ' In this branch the dialog stays open, with the deposit panel hidden and the amount
             ' box locked, as after cancelling.

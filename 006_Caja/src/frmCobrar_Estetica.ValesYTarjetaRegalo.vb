@@ -49,18 +49,18 @@ Partial Public Class frmCobrar_Estetica
                         AplicaVale = True
                         _importeVale = CDbl(dataReaderVale.Item("precio"))
                         ' Keeps the full voucher value before it is capped below.
-                        _changeDue = _importeVale
+                        _voucherOriginal = _importeVale
                         ' When the voucher covers the whole amount due, the leftover stays on the
                         ' voucher and the amount applied is capped at the total. Example: voucher
                         ' 30, total 25.50 gives 4.50 left and 25.50 applied, and nothing remains
                         ' to pay.
                         If _importeVale >= CDbl(stringImporteVale) Then
-                            _cardAmount = Math.Round(_importeVale - CDbl(stringImporteVale), SalesGlobals.TaxPercent)
+                            _voucherBalance = Math.Round(_importeVale - CDbl(stringImporteVale), SalesGlobals.TaxPercent)
                             _importeVale = CDbl(stringImporteVale)
                             stringImporteVale = DECIMOS_ZERO
                         Else
                             'de lo contrario, no hay diferencia (devolución), y el "nuevo" importe total de la venta es la suma de ambos importes deducidos de lo que debía anteriormente el cliente
-                            _cardAmount = CANTIDAD_INICIAL
+                            _voucherBalance = CANTIDAD_INICIAL
                             ' When the voucher is smaller than the total, it is used in full and
                             ' the rest is still due. Example: voucher 10, total 25.50 leaves
                             ' 15.50.
@@ -154,37 +154,37 @@ Partial Public Class frmCobrar_Estetica
         Tamanyo.Width = Me.Width - posicion.X
         Tamanyo.Height = Me.Height - fr_SeparacionH1.Height
 
-        Dim frAlmvale = New frmSelTarjetaRegalo(posicion, Tamanyo)
-        If frAlmvale.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            _changeCents = frAlmvale.numTarjetaRegal
+        Dim selectorTarjeta = New frmSelTarjetaRegalo(posicion, Tamanyo)
+        If selectorTarjeta.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            _giftCard = selectorTarjeta.numTarjetaRegal
             'Valor actual a cobrar
             Dim localImporteTotal As String = CStr(CDbl(IIf(txtTotal.Text.Length > 0, txtTotal.Text, "0")))
             'Valor de la cantidad de la tarjeta
-            _cashAmount = frAlmvale.importeTotalVale
+            _giftCardAmount = selectorTarjeta.importeTotalVale
             ' Keeps the card value before it is capped at the total.
-            _importeTarjetaOriginal = _cashAmount
+            _importeTarjetaOriginal = _giftCardAmount
             'Se usa la cantidad menor (la de la tarjeta o la del Total de la compra)
-            If _cashAmount >= CDbl(localImporteTotal) Then
+            If _giftCardAmount >= CDbl(localImporteTotal) Then
                 'Se guarda la diferencia que queda en la tarjeta
-                _cashReceived = Math.Round(_cashAmount - CDbl(localImporteTotal), SalesGlobals.TaxPercent)
+                _giftCardBalance = Math.Round(_giftCardAmount - CDbl(localImporteTotal), SalesGlobals.TaxPercent)
                 'Se aplica el importe de la actual venta
-                _cashAmount = CDbl(localImporteTotal)
+                _giftCardAmount = CDbl(localImporteTotal)
                 localImporteTotal = CStr(CANTIDAD_TARJETA_CONSUMIDA)
                 SeleccionFPago(CStr(CANTIDAD_TARJETA_CONSUMIDA), FORMA_PAGOPRINCIPAL_TR)
                 ConfirmSale(cmdTerminarVenta, EventArgsHolder.LastEventArgs)
             Else
                 'Update the amount of money used in the current invoice
-                _cashReceived = CDbl(CANTIDAD_TARJETA_CONSUMIDA)
+                _giftCardBalance = CDbl(CANTIDAD_TARJETA_CONSUMIDA)
                 ' The card is smaller than the total, so it is fully used and the difference is
                 ' still due. Example: card 20, total 32.40 leaves 12.40.
-                localImporteTotal = CDbl(localImporteTotal) - _cashAmount
+                localImporteTotal = CDbl(localImporteTotal) - _giftCardAmount
 
                 txtTotal.Text = FormatNumber(localImporteTotal, SalesGlobals.TaxPercent, TriState.True, TriState.False, TriState.False)
                 ' Puts the gift card label in the same place and at the same size as the voucher
                 ' label.
                 lblInfoTarjetaRegalo.Location = lblInfoVale.Location
                 lblInfoTarjetaRegalo.Size = lblInfoVale.Size
-                lblInfoTarjetaRegalo.Text = lblInfoTarjetaRegalo.Text.Replace(CAMBIA_PRECIO_VALE, FormatNumber(_cashAmount, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.False))
+                lblInfoTarjetaRegalo.Text = lblInfoTarjetaRegalo.Text.Replace(CAMBIA_PRECIO_VALE, FormatNumber(_giftCardAmount, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.False))
 
                 lblInfoTarjetaRegalo.Visible = True
             End If

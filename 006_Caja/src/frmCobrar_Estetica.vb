@@ -8,16 +8,16 @@ Partial Public Class frmCobrar_Estetica
     Private _customerCode As Long
     Private _customerLabel As String
     Private _incomeInCashOrDeposit As Boolean
-    Private _currentSale As CommissionEntry
+    Private _customer As CommissionEntry
     Private _saleDate As Date
     Private _colorizer As Colorear
-    Private _clientSearchCriteria As EmployeeEntry
+    Private _employee As EmployeeEntry
     Private _components As System.ComponentModel.IContainer
 
     Private _focusedTextBox As System.Windows.Forms.TextBox
-    Private _customerName As String
-    Private _subtotal As Double
-    Private _discountAmount As Double
-    Private _taxAmount As Double
+    Private _paymentMethod As String
+    Private _amountHandedOver As Double
+    Private _total As Double
+    Private _change As Double
 
 End Class
