@@ -263,7 +263,6 @@ Partial Public Class frmCobrar_Estetica
             Dim comprobaciones As New Comprobaciones()
             ' textoNumerico may replace the typed character, which keeps the box numeric.
             e.KeyChar = comprobaciones.textoNumerico(e.KeyChar, s, SalesGlobals.TaxPercent)
-
         End If
     End Sub
 

@@ -53,7 +53,6 @@ Partial Public Class frmCobrar_Estetica
             Dim selector = New frmSelClienteFactura(Posicion, tamaño, _employee)
             If selector.ShowDialog = Windows.Forms.DialogResult.OK Then
                 _customer = selector._selectedClient
-
             Else
                 ' Unchecking raises CheckedChanged again with Checked False, which hides the notes
                 ' panel.

@@ -73,7 +73,6 @@ Partial Public Class frmCobrar_Estetica
         tam.Width = frAbonoInfo.Width
         Dim frmObs As New frmObsFinalesVales_TarjetasRegalo(InfVales, ubicacion, tam)
         frmObs.ShowDialog()
-
     End Sub
 
     Private Sub HandleUnusedEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtnumVale.TextChanged

@@ -85,7 +85,6 @@ Partial Public Class frmCobrar_Estetica
             End If
         End If
         Return valida
-
     End Function
 
     Private Sub KeypadClick(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click, _
