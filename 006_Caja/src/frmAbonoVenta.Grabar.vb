@@ -56,23 +56,21 @@ Partial Public Class frmAbonoVenta
 
 
     End Function
-    Private Sub OnDetailCellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_Detalles_abono.CellClick
+    Private Sub OnPaymentCellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_Detalles_abono.CellClick
 
         If e.RowIndex > -1 Then
-            Dim index_fila As Integer = e.RowIndex
-
-            MoveRowToPayments(grid_Detalles_abono, grid_Detalles, index_fila)
+            MoveRowToPayments(grid_Detalles_abono, grid_Detalles, e.RowIndex)
         End If
 
 
     End Sub
 
-    Private Sub OnAcceptClick2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
+    Private Sub OnAcceptClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
 
 
         If grid_Detalles_abono.Rows.Count > 0 Then
 
-            obj_Venta.AbrirNuevaVenta(SalesGlobals.Database, _lastSaleId, _employee.Name & " - " & _employee.Surname, _employee.Code)
+            obj_Venta.AbrirNuevaVenta(SalesGlobals.Database, _customerCode, _employee.Name & " - " & _employee.Surname, _employee.Code)
 
             'cargo todos los detalles al grid detalles
             For index As Integer = 0 To grid_Detalles_abono.Rows.Count - 1

@@ -6,13 +6,13 @@ Partial Public Class frmAbonoVenta
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         obj_Venta = New Venta(SalesGlobals.Database)
 
-        LoadSaleId()
+        LoadCustomerCode()
         ObtenerDatosDetalle(grid_Detalles)
     End Sub
 
 
     'este devuelve el numero de cliente
-    Private Sub LoadSaleId()
+    Private Sub LoadCustomerCode()
 
         Dim SQL As String = "SELECT CLIENTE FROM movimientosEnCuenta WHERE ID = " & SalesGlobals.MinimumAmount
 
@@ -20,7 +20,7 @@ Partial Public Class frmAbonoVenta
 
         If reader.Read Then
             ' A null CLIENTE gives 0. If no row is read, the earlier value stays.
-            _lastSaleId = IIf(IsDBNull(reader("CLIENTE")) = True, 0, reader("CLIENTE"))
+            _customerCode = IIf(IsDBNull(reader("CLIENTE")) = True, 0, reader("CLIENTE"))
         End If
 
     End Sub
@@ -67,37 +67,36 @@ Partial Public Class frmAbonoVenta
             ' This stores the zero-based grid row index.
             grid.Rows(fila).Cells("numero_ticket").Value = fila
             If reader("MONTO") <> EMPTY Then
-                Dim newTextDocumento As String = ""
+                Dim nombres As String = ""
                 Dim newTexto As String = "SELECT C.NOMBRE FROM detallesEnCuenta AS D INNER JOIN clientes AS C ON C.ID=D.CLIENTE " & _
                 "WHERE (D.ID_MAESTRO = " & SalesGlobals.MinimumAmount & " AND D.ID = " & SalesGlobals.MinimumAmount & " AND D.LETRA = '" & Replace(Mid(reader("DOCUMENTO"), 1, 1), "'", "''") & "')"
                 Dim newReader As OleDb.OleDbDataReader = SalesGlobals.Database.ConsultaBD(newTexto)
                 While newReader.Read
                     ' Names from several matching rows are joined with no separator between them.
-                    newTextDocumento &= newReader("NOMBRE") & " " & newReader("APELLIDO")
+                    nombres &= newReader("NOMBRE") & " " & newReader("APELLIDO")
                 End While
 
                 ' Names over 10 characters are cut to 15, so a 20-character name keeps its first
                 ' 15 and one of 11 to 15 stays whole.
-                If newTextDocumento.Length > 10 Then
-                    newTextDocumento = Mid(newTextDocumento, 1, 15)
+                If nombres.Length > 10 Then
+                    nombres = Mid(nombres, 1, 15)
                 End If
-                grid.Rows(fila).Cells("Cod_Barra").Value = newTextDocumento
+                grid.Rows(fila).Cells("Cod_Barra").Value = nombres
             End If
         End While
     End Sub
 
-    Private Sub OnAcceptClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+    Private Sub OnCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
         ' This clears the shared selection on cancel.
         SalesGlobals.MinimumAmount = 0
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
 
-    Private Sub OnDetailCellClick2(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_Detalles.CellClick
+    Private Sub OnDetailCellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grid_Detalles.CellClick
         ' A RowIndex of -1 is a header click, so it moves nothing.
         If e.RowIndex > -1 Then
-            Dim codigo_fila As Integer = e.RowIndex
-            MoveRowToPayments(grid_Detalles, grid_Detalles_abono, codigo_fila)
+            MoveRowToPayments(grid_Detalles, grid_Detalles_abono, e.RowIndex)
         End If
     End Sub
 
@@ -128,11 +127,11 @@ Partial Public Class frmAbonoVenta
                 ' A DataGridViewRow can belong to only one grid, so it is removed here before it
                 ' is added to the payment grid.
                 grid_Detalles.Rows.Remove(filaCliente)
-                Dim rowDeuda = grid_abono.Rows.Add(filaCliente)
+                grid_abono.Rows.Add(filaCliente)
 
 
             Else
-                Dim newRow = grid_abono.Rows.Add
+                grid_abono.Rows.Add()
                 Dim total = filaCliente.Cells.Count - uno
                 For inicio As Integer = cero To total Step uno 'recorro desde cero hasta total
                     If cantidad = inicio Then ' si la variable cantidad es igual que inicio
@@ -161,7 +160,7 @@ Partial Public Class frmAbonoVenta
         Else
             ' This message is shown only when CalculateBalance gives zero or less, and nothing
             ' moves.
-            Dim response = MsgBox(cantidadCantSelectDel, MsgBoxStyle.Information, texto)
+            MsgBox(cantidadCantSelectDel, MsgBoxStyle.Information, texto)
         End If
 
     End Sub

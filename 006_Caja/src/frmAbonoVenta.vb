@@ -12,7 +12,7 @@ Partial Public Class frmAbonoVenta
     Private _components As System.ComponentModel.IContainer
 
     Public obj_Venta As Venta
-    Dim _lastSaleId As Long
+    Dim _customerCode As Long
 
     Public Sub New(ByVal posicion As Point, ByVal tamaño As Size, ByVal _empleado As Object)
         ' The colorizer has to exist before lanzarPrincipal runs, because that method calls
