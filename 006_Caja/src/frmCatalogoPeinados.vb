@@ -51,17 +51,17 @@ Public Class frmCatalogoPeinados
 
     ''' <summary>
     ''' The form is first put back to its pre-drag size, so CambiarTamaño scales from the old size
-    ''' (ancho, alto) to the new one (xx, yy). For example, dragging from 1032 to 1200 wide scales
+    ''' (ancho, alto) to the new one (anchoNuevo, altoNuevo). For example, dragging from 1032 to 1200 wide scales
     ''' by 1200/1032. The result then becomes the base for the next resize.
     ''' </summary>
     Private Sub frmCatalogoPeinados_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
-        Dim xx, yy As Double
+        Dim anchoNuevo, altoNuevo As Double
 
-        xx = Me.Width
-        yy = Me.Height
+        anchoNuevo = Me.Width
+        altoNuevo = Me.Height
         Me.Width = ancho
         Me.Height = alto
-        SalesGlobals.Resizer.CambiarTamaño(Me, ancho, alto, xx, yy, True)
+        SalesGlobals.Resizer.CambiarTamaño(Me, ancho, alto, anchoNuevo, altoNuevo, True)
         ancho = Me.Width
         alto = Me.Height
 
@@ -70,13 +70,13 @@ Public Class frmCatalogoPeinados
         ' Only maximising rescales here (a drag is rescaled on ResizeEnd); any other resize,
         ' including the ones this handler makes, would rescale the window without end.
         If Me.WindowState = FormWindowState.Maximized Then
-            Dim xx, yy As Double
+            Dim anchoNuevo, altoNuevo As Double
 
-            xx = Me.Width
-            yy = Me.Height
+            anchoNuevo = Me.Width
+            altoNuevo = Me.Height
             Me.Width = ancho
             Me.Height = alto
-            SalesGlobals.Resizer.CambiarTamaño(Me, ancho, alto, xx, yy, True)
+            SalesGlobals.Resizer.CambiarTamaño(Me, ancho, alto, anchoNuevo, altoNuevo, True)
             ancho = Me.Width
             alto = Me.Height
         End If
@@ -112,8 +112,7 @@ Public Class frmCatalogoPeinados
         ' For example, "Catalogo de peinados" gives Manuales\catalogodepeinados.htm. Nothing
         ' happens if that file is absent.
         If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\Manuales\" & LCase(Replace(Me.lblTitulo.Text, " ", "")) & ".htm") Then
-            Dim t As System.Diagnostics.Process
-            t = System.Diagnostics.Process.Start(System.Windows.Forms.Application.StartupPath & "\Manuales\" & LCase(Replace(Me.lblTitulo.Text, " ", "")) & ".htm")
+            System.Diagnostics.Process.Start(System.Windows.Forms.Application.StartupPath & "\Manuales\" & LCase(Replace(Me.lblTitulo.Text, " ", "")) & ".htm")
         End If
 
     End Sub
@@ -139,7 +138,6 @@ Public Class frmCatalogoPeinados
         If imagen.Length > 4 Then
             If System.IO.File.Exists(Application.StartupPath & "\imagenes\" & imagen) Then
 
-                Dim ficheroImagen As String = Application.StartupPath & "\imagenes\" & imagen
                 ' The image is read through a stream that is then closed, instead of opening the
                 ' file by path.
                 Dim fs As New System.IO.FileStream( _
@@ -185,10 +183,8 @@ Public Class frmCatalogoPeinados
         objetoNuevo.Valor = Valor
         Return objetoNuevo
     End Function
-    Private Sub panelFotos_Selecciona(ByVal sender As System.Object, ByVal CajaTextoBotonActivado As PanelTactil.ObjetoPanel)
+    Private Sub panelFotos_Selecciona(ByVal sender As System.Object, ByVal objeto As PanelTactil.ObjetoPanel)
 
-        Dim objeto As PanelTactil.ObjetoPanel
-        objeto = CajaTextoBotonActivado
         Dim imagen As String
         ' Valor holds the file name relative to the imagenes folder.
         imagen = objeto.Valor
@@ -286,7 +282,7 @@ Public Class frmCatalogoPeinados
             Me.frGoogle.Visible = True
             cmdBuscarGoogle_Click(sender, Nothing)
         Else
-            Dim respuesta As MsgBoxResult = MsgBox("", MsgBoxStyle.Exclamation, "")
+            MsgBox("", MsgBoxStyle.Exclamation, "")
         End If
     End Sub
 
@@ -296,10 +292,8 @@ Public Class frmCatalogoPeinados
         BuscarImagenes()
     End Sub
 
-    Private Sub PanelImagenes_Selecciona(ByVal sender As System.Object, ByVal objetoSeleccionado As PanelTactil.ObjetoPanel)
+    Private Sub PanelImagenes_Selecciona(ByVal sender As System.Object, ByVal objeto As PanelTactil.ObjetoPanel)
 
-        Dim objeto As PanelTactil.ObjetoPanel
-        objeto = objetoSeleccionado
         ' CType raises an error unless Valor holds an imagenWeb.
         Dim imagen As imagenWeb = CType(objeto.Valor, imagenWeb)
 
@@ -356,18 +350,18 @@ Public Class frmCatalogoPeinados
     Private Sub cmdSalirGoogle_Click(sender As Object, e As EventArgs) Handles cmdSalirGoogle.Click
         Me.frGoogle.Visible = False
     End Sub
-    Dim bInicioPB1 As Boolean = True
+    Dim progresoSubiendo As Boolean = True
 
     ''' <summary>
     ''' Each call moves pbTimer one step of 10, rising up to 90 and then falling to 10. The call
     ''' that reverses direction leaves the value unchanged. Refresh repaints the form at once.
     ''' </summary>
     Private Sub CambiarImagen()
-        If bInicioPB1 Then
+        If progresoSubiendo Then
             If pbTimer.Value < 90 Then
                 pbTimer.Value += 10
             Else
-                bInicioPB1 = False
+                progresoSubiendo = False
             End If
 
 
@@ -375,7 +369,7 @@ Public Class frmCatalogoPeinados
             If pbTimer.Value > 10 Then
                 pbTimer.Value -= 10
             Else
-                bInicioPB1 = True
+                progresoSubiendo = True
 
             End If
 
