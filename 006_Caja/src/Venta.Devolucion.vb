@@ -21,7 +21,7 @@ Partial Public Class Venta
 
             Dim precioCompartido As Double = (filaGrid.Cells(StringTable.GetString(768)).Value / listaEmpleadosVenta.Count)
             For Each empleadoVenta As SalesGlobals.EmployeeEntry In listaEmpleadosVenta 'creamos los registros de los empleados relacionados a la venta
-                AñadirEmpleadoVentaCompartidaTemp(bd, numventa, CLng(empleadoVenta.Code), CLng(filaGrid.Cells(StringTable.GetString(2551)).Value), SalesGlobals.ReportPath, precioCompartido, empleadoVenta.Price)
+                AñadirEmpleadoVentaCompartidaTemp(bd, numventa, CLng(empleadoVenta.Code), CLng(filaGrid.Cells(StringTable.GetString(2551)).Value), SalesGlobals.CurrentSection, precioCompartido, empleadoVenta.Price)
             Next
         End If
         RecalcularTotalVenta(bd, numventa, cajaTotal)

@@ -144,8 +144,8 @@ Partial Public Class frmCobrar_Estetica
             SeleccionFPago(FP_EFECTIVO, SalesGlobals.GetFieldByCode(SalesGlobals.Database, COD_EFECTIVO))
         End If
 
-        chkImprimirTicket.Checked = SalesGlobals.AllowCredit
-        chk_Cajetin.Checked = SalesGlobals.AllowCashback
+        chkImprimirTicket.Checked = SalesGlobals.AutoPrintTicket
+        chk_Cajetin.Checked = SalesGlobals.AutoOpenDrawer
         tmrFormasPago.Enabled = True
         frBoletaFactura.Visible = SalesGlobals.HasAuditTrail
 

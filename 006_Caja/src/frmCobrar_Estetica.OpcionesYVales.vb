@@ -15,7 +15,7 @@ Partial Public Class frmCobrar_Estetica
 
     Private Sub SaveTicketPrintSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkImprimirTicket.CheckedChanged
         Dim SNTicket As String = IIf(chkImprimirTicket.Checked, mdlGeneral.SI, mdlGeneral.NO)
-        SalesGlobals.AllowCredit = chkImprimirTicket.Checked
+        SalesGlobals.AutoPrintTicket = chkImprimirTicket.Checked
         ' Both writes carry the user code and name. Only the second carries the SI/NO value and
         ' the date, so keep them in this order.
         SalesGlobals.Database.GrabacionBD(an.Correo_ModoImpresionTicket & SalesGlobals.UserCode & SalesGlobals.UserName & QQ)
@@ -24,7 +24,7 @@ Partial Public Class frmCobrar_Estetica
 
     Private Sub SaveBoxPrintSetting(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_Cajetin.CheckedChanged
         Dim SNCajetin As String = IIf(chk_Cajetin.Checked, mdlGeneral.SI, mdlGeneral.NO)
-        SalesGlobals.AllowCashback = chk_Cajetin.Checked
+        SalesGlobals.AutoOpenDrawer = chk_Cajetin.Checked
 
         ' Same two-step write as the ticket setting, here for the cash-drawer flag.
         SalesGlobals.Database.GrabacionBD(AutoAbrirCajetin & SalesGlobals.UserCode & SalesGlobals.UserName & QQ)

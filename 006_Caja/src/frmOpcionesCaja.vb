@@ -113,7 +113,7 @@ Public Class frmOpcionesCaja
         ' only settings that are on cause a write here.
         LoadCustomerFlags(Database)
         LoadSessionSettings(Database, ClientTag)
-        If SequenceNumber = 1 Then
+        If TillType = 1 Then
             chkTipoCaja.Checked = True
         Else
             chkTipoCaja.Checked = False
@@ -237,11 +237,11 @@ Public Class frmOpcionesCaja
             Database.Update_BD_Local("1", sField, Comment, False, "", False, "", "", "", 3744)
             ' Checked stores 1 and unchecked stores 2. PantallaInicial treats any value other than
             ' 1 as unchecked.
-            SequenceNumber = 1
+            TillType = 1
         Else
             sField = "N"
             Database.Update_BD_Local("1", sField, Comment, False, "", False, "", "", "", 3744)
-            SequenceNumber = 2
+            TillType = 2
         End If
     End Sub
 

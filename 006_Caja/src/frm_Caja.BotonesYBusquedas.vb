@@ -66,7 +66,7 @@ Partial Public Class frm_Caja
 
     ''' <summary>Switches the items view between the touch tiles (favourites) and the classic list.</summary>
     Private Sub ToggleItemsView(sender As Object, e As EventArgs) Handles lbl_Vista.Click
-        SalesGlobals.SequenceNumber = If(SalesGlobals.SequenceNumber = 1, 0, 1)
+        SalesGlobals.TillType = If(SalesGlobals.TillType = 1, 0, 1)
         ApplyMenuLayout()
     End Sub
 End Class

@@ -3,7 +3,7 @@ Imports App
 Partial Public Class frm_Caja
     Inherits System.Windows.Forms.Form
 
-    ' The four sections whose items the till sells; SalesGlobals.ReportPath holds the current one.
+    ' The four sections whose items the till sells; SalesGlobals.CurrentSection holds the current one.
     Friend Const CONST_SECCION_SERVICIOS As String = "Servicios"
     Friend Const CONST_SECCION_PRODUCTOS As String = "Productos"
     Friend Const CONST_SECCION_FAMILIAS As String = "Familias"
@@ -67,7 +67,7 @@ Partial Public Class frm_Caja
 
     ''' <summary>Whether the item sold is a voucher or pack consumption, which needs a customer.</summary>
     Private Function ShowBonusConsumption(valor As Object) As Boolean
-        Return SalesGlobals.ReportPath = CONST_SECCION_PACK
+        Return SalesGlobals.CurrentSection = CONST_SECCION_PACK
     End Function
 
     ''' <summary>The employee chosen in the picker becomes the till's: its name shows and its entry is kept on the label.</summary>

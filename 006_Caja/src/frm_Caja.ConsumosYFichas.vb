@@ -22,15 +22,15 @@ Partial Public Class frm_Caja
 
         If resultadoDLG = DialogResult.OK Then
 
-            ' ReportPath is changed only while the bonus line is added and is put back below.
-            Dim rutaAnterior As String = SalesGlobals.ReportPath
+            ' CurrentSection is changed only while the bonus line is added and is put back below.
+            Dim seccionAnterior As String = SalesGlobals.CurrentSection
             Dim prod As SalesGlobals.ProductLine = Nothing
 
             If frInfoConsumos.TipoBono = "" Then
-                SalesGlobals.ReportPath = ""
+                SalesGlobals.CurrentSection = ""
                 prod = CType(SalesGlobals.Sale.ObtenerItemXCodigo(SalesGlobals.Database, frInfoConsumos.Valor, ""), SalesGlobals.ProductLine)
             ElseIf frInfoConsumos.TipoBono = "" Then
-                SalesGlobals.ReportPath = ""
+                SalesGlobals.CurrentSection = ""
                 prod = CType(SalesGlobals.Sale.ObtenerItemXCodigo(SalesGlobals.Database, frInfoConsumos.Valor, ""), SalesGlobals.ProductLine)
             End If
 
@@ -39,7 +39,7 @@ Partial Public Class frm_Caja
                 Me.Venta(prod)
             End If
 
-            SalesGlobals.ReportPath = rutaAnterior
+            SalesGlobals.CurrentSection = seccionAnterior
         End If
     End Sub
 

@@ -96,7 +96,7 @@ Partial Public Class frm_Caja
         Dim pSize As New Size(fr_ItemsTactil.Width, ChildPanel.Height - fr_ItemsTactil.Top - _alturavisor)
         Dim _rtn As New List(Of Object)
         Dim mtsolonech As Boolean = SalesGlobals.AllowDiscount
-        If SalesGlobals.ReportPath = "" Or IngDinDeposito Then
+        If SalesGlobals.CurrentSection = "" Or IngDinDeposito Then
             mtsolonech = True
         End If
         Dim _pFrm As New frmEmpleados(pPos, pSize, mtsolonech)
@@ -155,7 +155,7 @@ Partial Public Class frm_Caja
         Dim hayempleado As Boolean = True
         ' _mParcial is 1, or -1 when a minimum amount is set. VentaItem receives it as its sign.
         If SalesGlobals.MinimumAmount > 0 Then
-            If SalesGlobals.Sale.TieneEsteItemEnVentaCerrada(SalesGlobals.Database, SalesGlobals.MinimumAmount, valor, SalesGlobals.ReportPath) Then
+            If SalesGlobals.Sale.TieneEsteItemEnVentaCerrada(SalesGlobals.Database, SalesGlobals.MinimumAmount, valor, SalesGlobals.CurrentSection) Then
                 hayempleado = True
                 MsgBox("Seleccione el empleado que desee.", vbInformation, ObjectHolder.StoredObject)
             End If
@@ -180,10 +180,10 @@ Partial Public Class frm_Caja
                     End If
                 End If
                 If hayempleado Then
-                    Dim mtrf As String = SalesGlobals.ReportPath
+                    Dim mtrf As String = SalesGlobals.CurrentSection
 
                     If ShowBonusConsumption(valor) Then
-                        Dim tipoActual As String = SalesGlobals.ReportPath
+                        Dim tipoActual As String = SalesGlobals.CurrentSection
                         Select Case tipoActual
                             Case ""
                                 mtrf = ""

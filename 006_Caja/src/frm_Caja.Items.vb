@@ -15,13 +15,13 @@ Partial Public Class frm_Caja
         Select Case cmd.Name
 
             Case cmdServicios.Name
-                SalesGlobals.ReportPath = CONST_SECCION_SERVICIOS
+                SalesGlobals.CurrentSection = CONST_SECCION_SERVICIOS
             Case cmdFamilias.Name
-                SalesGlobals.ReportPath = CONST_SECCION_FAMILIAS
+                SalesGlobals.CurrentSection = CONST_SECCION_FAMILIAS
             Case cmdPack.Name
-                SalesGlobals.ReportPath = CONST_SECCION_PACK
+                SalesGlobals.CurrentSection = CONST_SECCION_PACK
             Case cmdProductos.Name
-                SalesGlobals.ReportPath = CONST_SECCION_PRODUCTOS
+                SalesGlobals.CurrentSection = CONST_SECCION_PRODUCTOS
         End Select
         lblDescItem.Text = cmd.Text & Me.Label12.Text
 
@@ -73,7 +73,7 @@ Partial Public Class frm_Caja
         Dim MsgGrid As String = ""
 
 
-        Select Case SalesGlobals.ReportPath
+        Select Case SalesGlobals.CurrentSection
             Case CONST_SECCION_SERVICIOS
                 Msg = My.Resources.msgError_SELECT_SERVICIOS_PV
                 MsgGrid = My.Resources.msg_Servicio
@@ -104,7 +104,7 @@ Partial Public Class frm_Caja
 
         ' Products only. A row whose column 3 is below column 4 gets red text. Column 4 stays
         ' hidden and is kept just for this comparison.
-        If SalesGlobals.ReportPath = CONST_SECCION_PRODUCTOS Then
+        If SalesGlobals.CurrentSection = CONST_SECCION_PRODUCTOS Then
             Me.gridItems.Columns(3).Visible = True
             Me.gridItems.Columns(3).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
             Me.gridItems.Columns(3).FillWeight = 25
@@ -128,7 +128,7 @@ Partial Public Class frm_Caja
         ' The services, products and families SELECTs have no FROM clause. The text in
         ' lblInfoSeccion.Tag is appended to complete them, except when the Tag equals
         ' CONST_CLIENTE_ELIMINADO.
-        Select Case SalesGlobals.ReportPath
+        Select Case SalesGlobals.CurrentSection
             Case CONST_SECCION_SERVICIOS
                 sql = "SELECT " & _
                                     "MIN(Servicios.[num_servicio]) AS num_servicio, " & _
@@ -195,7 +195,7 @@ Partial Public Class frm_Caja
                 ColorFondo = _colorizer.ObtenercolorFondoBoton
             End If
 
-            If SalesGlobals.ReportPath = CONST_SECCION_PRODUCTOS Then
+            If SalesGlobals.CurrentSection = CONST_SECCION_PRODUCTOS Then
                 If dr.Item(3) < dr(4) Then
                     ColorLetra = Color.Red
                 End If
@@ -204,7 +204,7 @@ Partial Public Class frm_Caja
 
 
             Dim it As SalesGlobals.ProductLine
-            If SalesGlobals.ReportPath = CONST_SECCION_PRODUCTOS Then
+            If SalesGlobals.CurrentSection = CONST_SECCION_PRODUCTOS Then
                 ' For products, a DBNull PVP_ORIGINAL becomes 0. Other sections pass CONST_IVA in
                 ' place of column 3.
                 it = New SalesGlobals.ProductLine(dr.Item(0).ToString, dr.Item(2).ToString, dr.Item(4).ToString, dr.Item(5).ToString, dr.Item(6).ToString, CDbl(dr.Item(1)), CDbl(dr.Item(3)), CDbl(dr.Item(4)), CDbl(IIf(IsDBNull(dr("PVP_ORIGINAL")), 0, dr("PVP_ORIGINAL"))))

@@ -76,7 +76,7 @@ Partial Public Class frm_Caja
         fr_ItemsClasica.Size = fr_ItemsTactil.Size
 
         'favoritos
-        If SalesGlobals.SequenceNumber = 1 Then
+        If SalesGlobals.TillType = 1 Then
             fr_ItemsTactil.Visible = True
             fr_ItemsClasica.Visible = False
             lbl_Vista.Text = "Favoritos"
@@ -96,7 +96,7 @@ Partial Public Class frm_Caja
         Dim listaObjetos As New List(Of Object)
 
         Dim sql As String = ""
-        Select Case SalesGlobals.ReportPath
+        Select Case SalesGlobals.CurrentSection
             Case Vis_Servicios
                 sql = "AND ItemFamilia=0"
             Case Vis_Productos

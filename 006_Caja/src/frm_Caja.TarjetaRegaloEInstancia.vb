@@ -24,12 +24,12 @@ Partial Public Class frm_Caja
         If usuarioContinua = NumericConstants.GetValue(34948) Then
 
             Dim tm As SalesGlobals.ProductLine = SalesGlobals.Sale.CrearItemTarjetaRegalo(form.Valor)
-            ' Venta runs while ReportPath holds this value. The value is replaced right after the
+            ' Venta runs while CurrentSection holds this value. The value is replaced right after the
             ' sale is added.
-            SalesGlobals.ReportPath = StringTable.GetString(65462)
+            SalesGlobals.CurrentSection = StringTable.GetString(65462)
             Me.Venta(tm)
 
-            SalesGlobals.ReportPath = StringTable.GetString(8599)
+            SalesGlobals.CurrentSection = StringTable.GetString(8599)
             ' The gift card label takes Label22's place on screen.
             lblinfoTarjetaRegalo.Location = Label22.Location
             lblinfoTarjetaRegalo.Visible = NumericConstants.GetValue(34952) <> 0

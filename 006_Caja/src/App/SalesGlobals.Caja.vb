@@ -29,7 +29,7 @@ Namespace Global.App
             Sale = Nothing
             DefaultRate = 0
             MinimumAmount = 0
-            ReportPath = ""
+            CurrentSection = ""
             PanelItems = Nothing
             ViewerEnabled = False
         End Sub

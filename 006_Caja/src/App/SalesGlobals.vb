@@ -19,7 +19,7 @@ Namespace Global.App
         Public SecondaryConnection As OleDbConnection
         Public Viewer As Visor.utVisor
         Private Theme As Utilidades.Colorear
-        Public SequenceNumber As Integer
+        Public TillType As Integer
         Public AppTitle As String = StringTable.GetString(6678)
         Public AgendaMode As Integer
         Public IsLicensed As Boolean = NumericConstants.GetInt32(40164) <> 0
@@ -59,13 +59,13 @@ Namespace Global.App
         Public MaxRowsPerPage As Integer = NumericConstants.GetInt32(40200)
         Public SellerNote As String = ""
         Public ReceiptNumber As Integer = NumericConstants.GetInt32(40204)
-        Public AllowCredit As Boolean = NumericConstants.GetInt32(40208) <> 0
-        Public AllowCashback As Boolean = NumericConstants.GetInt32(40212) <> 0
+        Public AutoPrintTicket As Boolean = NumericConstants.GetInt32(40208) <> 0
+        Public AutoOpenDrawer As Boolean = NumericConstants.GetInt32(40212) <> 0
         Public CompanyName As String = ""
         Public CompanyAddress As String = ""
         Public FirstQuota As Integer
         Public SecondQuota As Integer
-        Public ReportPath As String
+        Public CurrentSection As String
 
         Public Const CodeSingle As String = "S"
         Public Const CodePair As String = "P"
@@ -136,7 +136,7 @@ Namespace Global.App
             If reader.Read Then
                 sessionFlag = CBool(IIf(reader(StringTable.GetString(70688)) = NumericConstants.GetInt32(38456), NumericConstants.GetInt32(38464) <> 0, NumericConstants.GetInt32(38468) <> 0))
                 TaxPercent = CInt(IIf(IsDBNull(reader(StringTable.GetString(70709))), NumericConstants.GetInt32(38472), reader(StringTable.GetString(70709))))
-                SequenceNumber = CInt(IIf(IsDBNull(reader(StringTable.GetString(70734))), NumericConstants.GetInt32(38476), reader(StringTable.GetString(70734))))
+                TillType = CInt(IIf(IsDBNull(reader(StringTable.GetString(70734))), NumericConstants.GetInt32(38476), reader(StringTable.GetString(70734))))
                 AgendaMode = CInt(IIf(IsDBNull(reader(StringTable.GetString(70767))), NumericConstants.GetInt32(38480), reader(StringTable.GetString(70767))))
                 IsLicensed = CBool(reader(StringTable.GetString(70780)))
                 Dim tools As New Utilidades.Utilidades1(db, UserCode, UserName, UserRole, Application.StartupPath)
@@ -153,18 +153,18 @@ Namespace Global.App
             reader = db.ConsultaBD(StringTable.GetString(71013) & UserCode & UserName & StringTable.GetString(4625))
             If reader.Read Then
                 If IsDBNull(reader(StringTable.GetString(71171))) Then
-                    AllowCredit = NumericConstants.GetInt32(38520) <> 0
+                    AutoPrintTicket = NumericConstants.GetInt32(38520) <> 0
                 Else
-                    AllowCredit = CBool(IIf(reader(StringTable.GetString(71171)) = StringTable.GetString(21399), NumericConstants.GetInt32(38528) <> 0, NumericConstants.GetInt32(38532) <> 0))
+                    AutoPrintTicket = CBool(IIf(reader(StringTable.GetString(71171)) = StringTable.GetString(21399), NumericConstants.GetInt32(38528) <> 0, NumericConstants.GetInt32(38532) <> 0))
                 End If
             End If
 
             reader = db.ConsultaBD(StringTable.GetString(71182) & UserCode & UserName & StringTable.GetString(4625))
             If reader.Read Then
                 If IsDBNull(reader(StringTable.GetString(71171))) Then
-                    AllowCashback = NumericConstants.GetInt32(38536) <> 0
+                    AutoOpenDrawer = NumericConstants.GetInt32(38536) <> 0
                 Else
-                    AllowCashback = CBool(IIf(reader(StringTable.GetString(71171)) = StringTable.GetString(21399), NumericConstants.GetInt32(38544) <> 0, NumericConstants.GetInt32(38548) <> 0))
+                    AutoOpenDrawer = CBool(IIf(reader(StringTable.GetString(71171)) = StringTable.GetString(21399), NumericConstants.GetInt32(38544) <> 0, NumericConstants.GetInt32(38548) <> 0))
                 End If
             End If
 
