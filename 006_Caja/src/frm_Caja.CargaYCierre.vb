@@ -147,10 +147,10 @@ Partial Public Class frm_Caja
             Case Keys.F9
 
             Case Keys.F10
-                Dim focoNombre = ct_buscar_n.Focus()
+                ct_buscar_n.Focus()
 
             Case Keys.F11
-                Dim focoCodigo = ct_buscar_c.Focus()
+                ct_buscar_c.Focus()
 
             Case Keys.F12
 

@@ -21,7 +21,7 @@ Partial Public Class frm_Caja
         lector1 = SalesGlobals.Database.ConsultaBD(consFichaClientes & codCliente)
         If lector1.Read Then
             ' Null bonus and discount columns are read as 0, because CDbl on DBNull would throw.
-            Dim lec_FichaCliente As New SalesGlobals.CommissionEntry(SalesGlobals.DbConnection, SalesGlobals.Database, CLng(lector1(col_ciudad)), CStr(lector1(col_Nombre)), CStr(lector1(col_Apellidos)), CStr(lector1(col_Barrio)), CBool(lector1(col_DatosFactElec)), _
+            Dim fichaCliente As New SalesGlobals.CommissionEntry(SalesGlobals.DbConnection, SalesGlobals.Database, CLng(lector1(col_ciudad)), CStr(lector1(col_Nombre)), CStr(lector1(col_Apellidos)), CStr(lector1(col_Barrio)), CBool(lector1(col_DatosFactElec)), _
                                                     CDbl(IIf(IsDBNull(lector1(col_bonificaciones)), 0, lector1(col_bonificaciones))), _
                                                     CDbl(IIf(IsDBNull(lector1(col_PorcDescuento)), 0, lector1(col_PorcDescuento))))
             txtnomCliente.Text = lector1(col_Nombre) & " " & lector1(col_Apellidos)
@@ -29,7 +29,7 @@ Partial Public Class frm_Caja
             ' that CLng can convert.
             txtnomCliente.Tag = codCliente
             'Dinero depósito
-            DineroDeposito(lec_FichaCliente)
+            DineroDeposito(fichaCliente)
 
             cmd_Observaciones.Text = lblObserva & txtnomCliente.Text
             ' The button caption takes at most the first 27 characters of the full name.
@@ -40,7 +40,7 @@ Partial Public Class frm_Caja
             lb_Observaciones.ClearSelection()
 
             'Carga del grid de consumo
-            gridConsumo.DataSource = lec_FichaCliente.RawValue
+            gridConsumo.DataSource = fichaCliente.RawValue
 
             gridConsumo.ClearSelection()
 
@@ -48,7 +48,7 @@ Partial Public Class frm_Caja
             MostrarPanelPacks(codCliente)
 
             'Mostrar la etiqueta del descuento
-            MostrarDescuentoFichaCliente(lec_FichaCliente.Discount)
+            MostrarDescuentoFichaCliente(fichaCliente.Discount)
 
             Dim cantDeudaCliente As Double = 0
             ' The debt panel is hidden first, so a previous customer's debt does not stay on
@@ -61,10 +61,10 @@ Partial Public Class frm_Caja
             ' The deposit and consumption panels share this spot, so this starts the movement
             ' timer only when the deposit panel already occupies it.
             If (SalesGlobals.DefaultRate = EvroRia) = True Then
-                SalesGlobals.Sale.AsignarClienteCabeceraFactura(SalesGlobals.Database, SalesGlobals.DefaultRate, lec_FichaCliente.RecordId)
+                SalesGlobals.Sale.AsignarClienteCabeceraFactura(SalesGlobals.Database, SalesGlobals.DefaultRate, fichaCliente.RecordId)
             End If
             ' The loaded customer record is kept on the panel's Tag.
-            frCliente.Tag = lec_FichaCliente
+            frCliente.Tag = fichaCliente
             frCliente.Visible = True
             cmdFichaTecnica.Visible = SalesGlobals.IsTaxDocument(SalesGlobals.UserRole)
             ' This must run before cmdTerminarVenta is hidden below, because its visibility
@@ -235,10 +235,10 @@ Partial Public Class frm_Caja
         ' Without a licence the deposit panel's visibility is left as it was.
         If SalesGlobals.IsLicensed Then
             ' Passing anything other than a CommissionEntry throws InvalidCastException.
-            Dim lec_FichaCliente As SalesGlobals.CommissionEntry = CType(cliente, SalesGlobals.CommissionEntry)
+            Dim fichaCliente As SalesGlobals.CommissionEntry = CType(cliente, SalesGlobals.CommissionEntry)
 
-            If lec_FichaCliente.IsActive Then
-                txtValDinDep.Text = lec_FichaCliente.Amount
+            If fichaCliente.IsActive Then
+                txtValDinDep.Text = fichaCliente.Amount
                 frDindep.Visible = True
             Else
                 frDindep.Visible = False

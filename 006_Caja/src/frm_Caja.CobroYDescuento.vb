@@ -3,7 +3,7 @@ Imports App
 Partial Public Class frm_Caja
     Inherits System.Windows.Forms.Form
 
-    Private Sub ApplyPermissions(sender As Object, e As System.EventArgs) Handles cmdSalirTop.Click
+    Private Sub CloseTopPanel(sender As Object, e As System.EventArgs) Handles cmdSalirTop.Click
         tmrTopBaja.Enabled = True
         ' The exit button shows again while the top-sales panel slides away.
         cmd_Salir.Visible = True
@@ -30,7 +30,7 @@ Partial Public Class frm_Caja
 
     Private Sub OpenDiscountDialog(sender As Object, e As System.EventArgs) Handles cmdDescuentoXPorcentaje.Click, cmdDescuentoXImporte.Click
 
-        Dim _btn As Button = CType(sender, Button)
+        Dim boton As Button = CType(sender, Button)
         Dim borde_arriba_sin_titlebar As Integer
         ' Half the gap between outer and client width is one side border, e.g. Width 816 and
         ' ClientSize.Width 800 give 8. The same value is also used as the vertical offset, so no
@@ -41,18 +41,17 @@ Partial Public Class frm_Caja
         Dim _tipoDescuento As String = "Coseguro"
         ' The discount type is chosen by the designer name of the button. Any button other than
         ' cmdDescuentoXImporte applies "Coseguro".
-        If _btn.Name = "cmdDescuentoXImporte" Then
+        If boton.Name = "cmdDescuentoXImporte" Then
             _tipoDescuento = "Importe"
 
         End If
 
-        Dim _f As New frmDescuento(ubic, tamaño, _btn.Text, _tipoDescuento)
-        Dim _intResultado As DialogResult = _f.ShowDialog()
+        Dim dialogo As New frmDescuento(ubic, tamaño, boton.Text, _tipoDescuento)
+        Dim resultado As DialogResult = dialogo.ShowDialog()
         ' The discount is applied only when the dialog returns OK.
-        If _intResultado = Windows.Forms.DialogResult.OK Then
+        If resultado = Windows.Forms.DialogResult.OK Then
 
-            Dim _Valor As Double = _f.Valor
-            SalesGlobals.Sale.AplicarDescuento(SalesGlobals.Database, _tipoDescuento, _Valor, grid_Detalles, CajaText_Pago)
+            SalesGlobals.Sale.AplicarDescuento(SalesGlobals.Database, _tipoDescuento, dialogo.Valor, grid_Detalles, CajaText_Pago)
 
 
 
@@ -80,9 +79,9 @@ Partial Public Class frm_Caja
             End If
 
             ' CDbl throws if CajaText_Pago holds text that is not a number.
-            Dim _FrmCobr As New frmCobrar_Estetica(_Ubic, _Tamaño, CDbl(CajaText_Pago.Text), frCliente.Tag, _EsDeposito, dtpFechaVenta.Value, lbl_Empleado.Tag)
-            Dim _rtn As DialogResult = _FrmCobr.ShowDialog()
-            If _rtn = Windows.Forms.DialogResult.OK Then
+            Dim cobro As New frmCobrar_Estetica(_Ubic, _Tamaño, CDbl(CajaText_Pago.Text), frCliente.Tag, _EsDeposito, dtpFechaVenta.Value, lbl_Empleado.Tag)
+            Dim resultado As DialogResult = cobro.ShowDialog()
+            If resultado = Windows.Forms.DialogResult.OK Then
 
                 ' Keeps the label text up to and including the first vbCr and replaces what
                 ' follows with the new active-sale count. If there is no vbCr, IndexOf returns -1,
@@ -95,10 +94,10 @@ Partial Public Class frm_Caja
                 Dim _ubicUltimaVenta As New System.Drawing.Point(grid_Detalles.Left + grid_Detalles.Width - fr_UltimaVenta.Width - 8, cmd_Salir.Top - fr_UltimaVenta.Height)
                 ' The second argument of FormatNumber is the number of digits after the decimal
                 ' point, so SalesGlobals.TaxPercent sets how many decimals these totals show.
-                txtTotal.Text = FormatNumber(_FrmCobr.Total, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.True)
-                txtEntrega.Text = FormatNumber(_FrmCobr.Entrega, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.True)
-                txtCambio.Text = FormatNumber(_FrmCobr.Devolucion, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.True)
-                lblFormaPago.Text = _FrmCobr.FormaPago
+                txtTotal.Text = FormatNumber(cobro.Total, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.True)
+                txtEntrega.Text = FormatNumber(cobro.Entrega, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.True)
+                txtCambio.Text = FormatNumber(cobro.Devolucion, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.True)
+                lblFormaPago.Text = cobro.FormaPago
                 fr_UltimaVenta.Location = _ubicUltimaVenta
                 fr_UltimaVenta.Visible = True
 
@@ -150,8 +149,8 @@ Partial Public Class frm_Caja
         Dim ubic As Point = New Point(borde_arriba_sin_titlebar, borde_arriba_sin_titlebar + ChildPanel.Top + grid_Detalles.Top + grid_Detalles.Height + 2)
         Dim tamaño As Size = New Size(ChildPanel.Width, Me.Height - ubic.Y - 5)
         Dim _Lupa As New frmLupa(ubic, tamaño, grid_Detalles.Rows(e.RowIndex), CajaText_Pago)
-        Dim _intResultado As DialogResult = _Lupa.ShowDialog()
-        If _intResultado = Windows.Forms.DialogResult.OK Then
+        Dim resultado As DialogResult = _Lupa.ShowDialog()
+        If resultado = Windows.Forms.DialogResult.OK Then
 
             ' Every row is removed before ObtenerDatosDetalle refills the grid.
             Do While grid_Detalles.Rows.Count > 0
@@ -183,10 +182,10 @@ Partial Public Class frm_Caja
             _floatingPanelMovesRight = True
             Exit Sub
         End If
-        Dim bbb As Integer = 15
-        If _floatingPanelMovesRight = False Then bbb = -bbb
+        Dim paso As Integer = 15
+        If _floatingPanelMovesRight = False Then paso = -paso
 
-        _floatingPanel.Left = _floatingPanel.Left + bbb
+        _floatingPanel.Left = _floatingPanel.Left + paso
     End Sub
 
     Private Sub ShowAdvancePanel()
@@ -205,8 +204,8 @@ Partial Public Class frm_Caja
         Dim _ubic As New System.Drawing.Point(ChildPanel.Left + frCliente.Left + 8, ChildPanel.Top + frCliente.Top + 8)
         Dim _Tamaño As New Size(frCliente.Width, cmd_Salir.Top + cmd_Salir.Height - frCliente.Top)
         Dim _Deposito As New frmImporteDinDep(_ubic, _Tamaño, True)
-        Dim _rtn As DialogResult = _Deposito.ShowDialog()
-        If _rtn = Windows.Forms.DialogResult.OK Then
+        Dim resultado As DialogResult = _Deposito.ShowDialog()
+        If resultado = Windows.Forms.DialogResult.OK Then
 
             ' Read before LimpiarPantalla so the same client is reloaded after the screen is
             ' cleared. Converting Tag to Long throws if it holds no numeric id.
@@ -255,11 +254,11 @@ Partial Public Class frm_Caja
 
     Private Sub OpenClientHistory(sender As Object, e As System.EventArgs) Handles cmdHistXFechas.Click
 
-        Dim _varEmp As SalesGlobals.EmployeeEntry = lbl_Empleado.Tag
+        Dim empleado As SalesGlobals.EmployeeEntry = lbl_Empleado.Tag
 
         ' CLng throws if the employee code or the client Tag is not numeric. The history window is
         ' modeless, so this screen stays usable.
-        Dim _Historial As New Clientes.frmHistorial(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, SalesGlobals.Comment, SalesGlobals.UseRemoteSync, CLng(_varEmp.Code), CLng(txtnomCliente.Tag))
+        Dim _Historial As New Clientes.frmHistorial(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, SalesGlobals.Comment, SalesGlobals.UseRemoteSync, CLng(empleado.Code), CLng(txtnomCliente.Tag))
         _Historial.Show()
         ' Restores the Consumo button to the height of the Observaciones button.
         cmd_Consumo.Height = cmd_Observaciones.Height

@@ -79,7 +79,7 @@ Partial Public Class frm_Caja
     End Sub
 
     ''' <summary>A sale loaded from the active ones brings its employee back to the till.</summary>
-    Private Sub TratarCliente(empleado As SalesGlobals.EmployeeEntry)
+    Private Sub TratarEmpleado(empleado As SalesGlobals.EmployeeEntry)
         If empleado IsNot Nothing Then _CambioEmpleado(empleado)
     End Sub
 

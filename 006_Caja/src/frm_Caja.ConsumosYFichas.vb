@@ -17,8 +17,8 @@ Partial Public Class frm_Caja
         Dim tamaño As New Size(Me.ChildPanel.Width - (Me.fr_SeparacionV.Left + Me.fr_SeparacionV.Width), Me.ChildPanel.Height - (Me.fr_SeparacionH1.Top + Me.fr_SeparacionH1.Height))
         ' txtnomCliente.Tag must convert to Long; a non-numeric Tag throws InvalidCastException
         ' before the dialog opens.
-        Dim frInfoConsumos As New frmInfoConsumos(ubicacion, tamaño, "", CLng(Me.txtnomCliente.Tag), Me.txtnomCliente.Text, "", Me.grid_Detalles, Me.CajaText_Pago)
-        Dim resultadoDLG As DialogResult = frInfoConsumos.ShowDialog
+        Dim consumos As New frmInfoConsumos(ubicacion, tamaño, "", CLng(Me.txtnomCliente.Tag), Me.txtnomCliente.Text, "", Me.grid_Detalles, Me.CajaText_Pago)
+        Dim resultadoDLG As DialogResult = consumos.ShowDialog
 
         If resultadoDLG = DialogResult.OK Then
 
@@ -26,12 +26,12 @@ Partial Public Class frm_Caja
             Dim seccionAnterior As String = SalesGlobals.CurrentSection
             Dim prod As SalesGlobals.ProductLine = Nothing
 
-            If frInfoConsumos.TipoBono = "" Then
+            If consumos.TipoBono = "" Then
                 SalesGlobals.CurrentSection = ""
-                prod = CType(SalesGlobals.Sale.ObtenerItemXCodigo(SalesGlobals.Database, frInfoConsumos.Valor, ""), SalesGlobals.ProductLine)
-            ElseIf frInfoConsumos.TipoBono = "" Then
+                prod = CType(SalesGlobals.Sale.ObtenerItemXCodigo(SalesGlobals.Database, consumos.Valor, ""), SalesGlobals.ProductLine)
+            ElseIf consumos.TipoBono = "" Then
                 SalesGlobals.CurrentSection = ""
-                prod = CType(SalesGlobals.Sale.ObtenerItemXCodigo(SalesGlobals.Database, frInfoConsumos.Valor, ""), SalesGlobals.ProductLine)
+                prod = CType(SalesGlobals.Sale.ObtenerItemXCodigo(SalesGlobals.Database, consumos.Valor, ""), SalesGlobals.ProductLine)
             End If
 
             ' If no branch matched or the lookup returned nothing, the sale is left unchanged.
@@ -46,33 +46,33 @@ Partial Public Class frm_Caja
     Private Sub ReloadSaleAfterConsumos(sender As System.Object, e As System.EventArgs) Handles cmdConsumoPackSpa.Click
         Dim ubicacion As New Point(Me.ChildPanel.Left + Me.fr_SeparacionV.Left + Me.fr_SeparacionV.Width + 1, Me.ChildPanel.Top + Me.fr_SeparacionH1.Top + Me.fr_SeparacionH1.Height + 1)
         Dim tamaño As New Size(Me.ChildPanel.Width - (Me.fr_SeparacionV.Left + Me.fr_SeparacionV.Width), Me.ChildPanel.Height - (Me.fr_SeparacionH1.Top + Me.fr_SeparacionH1.Height))
-        Dim frInfoConsumos As New frmInfoConsumos(ubicacion, tamaño, "", CLng(Me.txtnomCliente.Tag), Me.txtnomCliente.Text, "", Me.grid_Detalles, Me.CajaText_Pago)
-        Dim resultadoDLG As DialogResult = frInfoConsumos.ShowDialog
+        Dim consumos As New frmInfoConsumos(ubicacion, tamaño, "", CLng(Me.txtnomCliente.Tag), Me.txtnomCliente.Text, "", Me.grid_Detalles, Me.CajaText_Pago)
+        Dim resultadoDLG As DialogResult = consumos.ShowDialog
 
         If resultadoDLG = DialogResult.OK Then
 
             ' The id is read before the screen is cleared, then MostrarVenta reloads the sale with
             ' it.
-            Dim idProd As Long = SalesGlobals.DefaultRate
+            Dim numVenta As Long = SalesGlobals.DefaultRate
 
             LimpiarPantalla()
-            MostrarVenta(idProd)
+            MostrarVenta(numVenta)
         End If
     End Sub
 
     Private Sub ReloadSaleAfterPayment(sender As System.Object, e As System.EventArgs) Handles cmdConsumoPackServ.Click
         Dim ubicacion As New Point(Me.ChildPanel.Left + Me.fr_SeparacionV.Left + Me.fr_SeparacionV.Width + 1, Me.ChildPanel.Top + Me.fr_SeparacionH1.Top + Me.fr_SeparacionH1.Height + 1)
         Dim tamaño As New Size(Me.ChildPanel.Width - (Me.fr_SeparacionV.Left + Me.fr_SeparacionV.Width), Me.ChildPanel.Height - (Me.fr_SeparacionH1.Top + Me.fr_SeparacionH1.Height))
-        Dim frInfoConsumos As New frmInfoConsumos(ubicacion, tamaño, "", CLng(Me.txtnomCliente.Tag), Me.txtnomCliente.Text, "", Me.grid_Detalles, Me.CajaText_Pago)
+        Dim consumos As New frmInfoConsumos(ubicacion, tamaño, "", CLng(Me.txtnomCliente.Tag), Me.txtnomCliente.Text, "", Me.grid_Detalles, Me.CajaText_Pago)
 
-        Dim resultadoDLG As DialogResult = frInfoConsumos.ShowDialog
+        Dim resultadoDLG As DialogResult = consumos.ShowDialog
 
         If resultadoDLG = DialogResult.OK Then
 
-            Dim idProd As Long = SalesGlobals.DefaultRate
+            Dim numVenta As Long = SalesGlobals.DefaultRate
 
             LimpiarPantalla()
-            MostrarVenta(idProd)
+            MostrarVenta(numVenta)
         End If
     End Sub
 
@@ -154,7 +154,7 @@ Partial Public Class frm_Caja
 
         'Creamos la impresión
 
-        Dim puntoAux As New Point(CInt(Me.Width / 2 - 89), CInt(Me.Height / 2 - 108))
+        Dim ubicacion As New Point(CInt(Me.Width / 2 - 89), CInt(Me.Height / 2 - 108))
 
         ' 89 and 108 are half of 178 and 216, so the print message is centred on the form.
         Dim tamañoMensaje As New Size(178, 216)
@@ -162,8 +162,8 @@ Partial Public Class frm_Caja
         ' The secondary connection is open only while the quote is created. The screen is cleared
         ' before it is closed.
         SalesGlobals.SecondaryConnection.Open()
-        Dim Impresion1 As New Ticket.ImprimirFactura(SalesGlobals.DbConnection, SalesGlobals.SecondaryConnection, puntoAux, tamañoMensaje, Me._colorizer, SalesGlobals.Resizer, SalesGlobals.BranchCode)
-        Impresion1.CrearPresupuesto(SalesGlobals.DefaultRate)
+        Dim impresion As New Ticket.ImprimirFactura(SalesGlobals.DbConnection, SalesGlobals.SecondaryConnection, ubicacion, tamañoMensaje, Me._colorizer, SalesGlobals.Resizer, SalesGlobals.BranchCode)
+        impresion.CrearPresupuesto(SalesGlobals.DefaultRate)
         LimpiarPantalla()
 
         SalesGlobals.SecondaryConnection.Close()
@@ -195,11 +195,11 @@ Partial Public Class frm_Caja
 
     Private Sub LoadSaleTotalIntoPayment()
         Dim empleado As SalesGlobals.EmployeeEntry = Nothing
-        Dim numero As String = CStr(0)
+        Dim codCliente As String = CStr(0)
         Dim total As Double = 0
         Dim fecha As DateTime = DateTime.Now
 
-        SalesGlobals.Sale.ObtenerDatosCabecera(SalesGlobals.Database, SalesGlobals.DefaultRate, empleado, numero, fecha, total)
+        SalesGlobals.Sale.ObtenerDatosCabecera(SalesGlobals.Database, SalesGlobals.DefaultRate, empleado, codCliente, fecha, total)
         ' The second argument of FormatNumber is the number of decimal places, so
         ' SalesGlobals.TaxPercent sets how many digits follow the point. Example: with 2, a total
         ' of 1234.5 shows as 1,234.50 in a culture that groups with commas and uses a point.

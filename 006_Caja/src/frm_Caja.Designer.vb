@@ -2,14 +2,14 @@
 Partial Class frm_Caja
     Inherits System.Windows.Forms.Form
 
-    Private _dataSet As App.SalesGlobals.ProductLine
+    Private _currentSection As App.SalesGlobals.ProductLine
     Private _utilities As Utilidades.Utilidades1
 
     Friend WithEvents objPanel_Empleado As PanelTactil.ObjetoPanel
     Friend WithEvents objpanel_Secc As PanelTactil.ObjetoPanel
     Friend WithEvents objpanel_Item As PanelTactil.ObjetoPanel
-    Private _lastWidth As Double
-    Private _changeAmount As Double
+    Private _previousWidth As Double
+    Private _previousHeight As Double
     Private _colorizer As Utilidades.Colorear
     Private Shared _cachedInstance As frm_Caja
     Private _components As System.ComponentModel.IContainer

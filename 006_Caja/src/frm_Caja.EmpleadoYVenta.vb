@@ -31,8 +31,8 @@ Partial Public Class frm_Caja
 
             ' lbl_Empleado.Tag must hold an EmployeeEntry and txtnomCliente.Tag the customer code.
             ' Anything else fails the cast or conversion before the note is stored.
-            Dim _E As SalesGlobals.EmployeeEntry = CType(lbl_Empleado.Tag, SalesGlobals.EmployeeEntry)
-            SalesGlobals.InsertDetailRows(SalesGlobals.Database, _E.Code, txtObservaciones.Text, CStr(txtnomCliente.Tag), Now)
+            Dim empleado As SalesGlobals.EmployeeEntry = CType(lbl_Empleado.Tag, SalesGlobals.EmployeeEntry)
+            SalesGlobals.InsertDetailRows(SalesGlobals.Database, empleado.Code, txtObservaciones.Text, CStr(txtnomCliente.Tag), Now)
             ' Reloading the grid after the insert makes the new note show in it.
             SalesGlobals.FillAgendaGrid(SalesGlobals.DbConnection, CLng(txtnomCliente.Tag), lb_Observaciones, _currentCode)
             lb_Observaciones.Visible = True
@@ -42,7 +42,7 @@ Partial Public Class frm_Caja
 
     Private Sub OnShowConsumptionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Consumo.Click
         If frModificandoCerrada.Visible Then
-            Dim dd = MsgBox("", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "")
+            MsgBox("", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "")
             Exit Sub
         End If
         ' The note buttons are hidden so a note cannot be written while the consumption grid
@@ -71,43 +71,43 @@ Partial Public Class frm_Caja
         ' Offsets are summed because fr_ItemsTactil sits inside ChildPanel. For example,
         ' ChildPanel.Left 10 plus fr_ItemsTactil.Left 200 gives 210, so the picker lies over the
         ' item panel.
-        Dim pPos As New Point(ChildPanel.Left + fr_ItemsTactil.Left, ChildPanel.Top + fr_ItemsTactil.Top)
-        Dim pSize As New Size(fr_ItemsTactil.Width, ChildPanel.Height - fr_ItemsTactil.Top)
-        Dim mtsolonech As Boolean = SalesGlobals.AllowDiscount
+        Dim posicion As New Point(ChildPanel.Left + fr_ItemsTactil.Left, ChildPanel.Top + fr_ItemsTactil.Top)
+        Dim tamaño As New Size(fr_ItemsTactil.Width, ChildPanel.Height - fr_ItemsTactil.Top)
+        Dim ventasMultiEmpleado As Boolean = SalesGlobals.AllowDiscount
         If IngDinDeposito Then
             ' A deposit always opens the picker with this flag set, whatever AllowDiscount says.
-            mtsolonech = True
+            ventasMultiEmpleado = True
         End If
-        Dim _pFrm As New frmEmpleados(pPos, pSize, mtsolonech)
-        Dim _dr As DialogResult = _pFrm.ShowDialog
-        If _dr = System.Windows.Forms.DialogResult.OK Then
+        Dim selector As New frmEmpleados(posicion, tamaño, ventasMultiEmpleado)
+        Dim resultado As DialogResult = selector.ShowDialog
+        If resultado = System.Windows.Forms.DialogResult.OK Then
             If IngDinDeposito Then
-                Dim _ventaFolderEmp As SalesGlobals.EmployeeEntry = CType(_pFrm.Valor(0), SalesGlobals.EmployeeEntry)
-                _CambioEmpleado(_ventaFolderEmp)
+                Dim empleado As SalesGlobals.EmployeeEntry = CType(selector.Valor(0), SalesGlobals.EmployeeEntry)
+                _CambioEmpleado(empleado)
                 ChildPanel.Visible = True
             End If
         End If
-        _pFrm.Dispose()
+        selector.Dispose()
     End Sub
 
     Public Function ObtenerEmpleadoVenta(Optional ByVal IngDinDeposito As Boolean = False) As List(Of Object)
-        Dim pPos As New Point(ChildPanel.Left + fr_ItemsTactil.Left, ChildPanel.Top + fr_ItemsTactil.Top)
+        Dim posicion As New Point(ChildPanel.Left + fr_ItemsTactil.Left, ChildPanel.Top + fr_ItemsTactil.Top)
         ' The height also leaves room for the viewer strip. For example, 700 - 100 - 60 = 540.
-        Dim pSize As New Size(fr_ItemsTactil.Width, ChildPanel.Height - fr_ItemsTactil.Top - _alturavisor)
-        Dim _rtn As New List(Of Object)
-        Dim mtsolonech As Boolean = SalesGlobals.AllowDiscount
+        Dim tamaño As New Size(fr_ItemsTactil.Width, ChildPanel.Height - fr_ItemsTactil.Top - _alturavisor)
+        Dim empleados As New List(Of Object)
+        Dim ventasMultiEmpleado As Boolean = SalesGlobals.AllowDiscount
         If SalesGlobals.CurrentSection = "" Or IngDinDeposito Then
-            mtsolonech = True
+            ventasMultiEmpleado = True
         End If
-        Dim _pFrm As New frmEmpleados(pPos, pSize, mtsolonech)
+        Dim selector As New frmEmpleados(posicion, tamaño, ventasMultiEmpleado)
 
-        Dim _dr As DialogResult = _pFrm.ShowDialog
-        If _dr = System.Windows.Forms.DialogResult.OK Then
+        Dim resultado As DialogResult = selector.ShowDialog
+        If resultado = System.Windows.Forms.DialogResult.OK Then
             ' On cancel the caller gets an empty list, never Nothing.
-            _rtn = _pFrm.Valor
+            empleados = selector.Valor
         End If
 
-        Return _rtn
+        Return empleados
     End Function
 
     Private Sub OnSelectEmployeeClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmd_CambioEmpleado.Click
@@ -132,14 +132,14 @@ Partial Public Class frm_Caja
     End Sub
 
     Private Sub ShowEmployeePicker()
-        Dim pPos As New Point(ChildPanel.Left + fr_ItemsTactil.Left, ChildPanel.Top + fr_ItemsTactil.Top)
-        Dim pSize As New Size(fr_ItemsTactil.Width, ChildPanel.Height - fr_ItemsTactil.Top - _alturavisor)
-        Dim _pFrm As New frmEmpleados(pPos, pSize)
+        Dim posicion As New Point(ChildPanel.Left + fr_ItemsTactil.Left, ChildPanel.Top + fr_ItemsTactil.Top)
+        Dim tamaño As New Size(fr_ItemsTactil.Width, ChildPanel.Height - fr_ItemsTactil.Top - _alturavisor)
+        Dim selector As New frmEmpleados(posicion, tamaño)
         ChildPanel.Visible = True
-        Dim _dr As DialogResult = _pFrm.ShowDialog
-        If _dr = System.Windows.Forms.DialogResult.OK Then
-            Dim _ventaFolderEmp As SalesGlobals.EmployeeEntry = CType(_pFrm.Valor(0), SalesGlobals.EmployeeEntry)
-            _CambioEmpleado(_ventaFolderEmp)
+        Dim resultado As DialogResult = selector.ShowDialog
+        If resultado = System.Windows.Forms.DialogResult.OK Then
+            Dim empleado As SalesGlobals.EmployeeEntry = CType(selector.Valor(0), SalesGlobals.EmployeeEntry)
+            _CambioEmpleado(empleado)
             ' ChildPanel stays visible only while the picker is open. Cancelling the picker closes
             ' the whole register form.
             ChildPanel.Visible = False
@@ -147,13 +147,13 @@ Partial Public Class frm_Caja
             Me.Close()
         End If
         txtnomCliente.Focus()
-        _pFrm.Dispose()
+        selector.Dispose()
     End Sub
 
     Public Sub Venta(ByVal valor As Object)
         fr_UltimaVenta.Visible = True
         Dim hayempleado As Boolean = True
-        ' _mParcial is 1, or -1 when a minimum amount is set. VentaItem receives it as its sign.
+        ' unidades is 1, or -1 when a minimum amount is set. VentaItem receives it as its sign.
         If SalesGlobals.MinimumAmount > 0 Then
             If SalesGlobals.Sale.TieneEsteItemEnVentaCerrada(SalesGlobals.Database, SalesGlobals.MinimumAmount, valor, SalesGlobals.CurrentSection) Then
                 hayempleado = True
@@ -162,8 +162,8 @@ Partial Public Class frm_Caja
         End If
 
         If hayempleado Then
-            Dim pResultSet As List(Of Object) = CType(ResolveSaleEmployees(valor), List(Of Object))
-            If pResultSet.Count > 0 Then
+            Dim empleadosVenta As List(Of Object) = CType(ResolveSaleEmployees(valor), List(Of Object))
+            If empleadosVenta.Count > 0 Then
 
                 If SalesGlobals.DefaultRate = 0 And (SalesGlobals.ShowPrices = True And txtnomCliente.Tag = 0) Then
                     hayempleado = PickCustomer()
@@ -180,37 +180,36 @@ Partial Public Class frm_Caja
                     End If
                 End If
                 If hayempleado Then
-                    Dim mtrf As String = SalesGlobals.CurrentSection
+                    Dim tipoItem As String = SalesGlobals.CurrentSection
 
                     If ShowBonusConsumption(valor) Then
-                        Dim tipoActual As String = SalesGlobals.CurrentSection
-                        Select Case tipoActual
+                        Select Case SalesGlobals.CurrentSection
                             Case ""
-                                mtrf = ""
+                                tipoItem = ""
                             Case ""
-                                mtrf = ""
+                                tipoItem = ""
                         End Select
                     End If
-                    If (mtrf = "" Or mtrf = "") And txtnomCliente.Tag = 0 Then
+                    If (tipoItem = "" Or tipoItem = "") And txtnomCliente.Tag = 0 Then
                         hayempleado = PickCustomer()
                     End If
                     If hayempleado Then
-                        Dim _mParcial As Integer = 1
+                        Dim unidades As Integer = 1
                         If SalesGlobals.MinimumAmount > 0 Then
-                            _mParcial = -_mParcial
+                            unidades = -unidades
                         End If
                         ' A new sale is opened only when DefaultRate is 0. Otherwise the item goes
                         ' to the sale already open.
                         If SalesGlobals.DefaultRate = 0 Then
-                            Dim _etiquetaVenta As SalesGlobals.EmployeeEntry = CType(lbl_Empleado.Tag, SalesGlobals.EmployeeEntry)
-                            SalesGlobals.Sale.AbrirNuevaVenta(SalesGlobals.Database, CLng(txtnomCliente.Tag), lbl_Empleado.Text, _etiquetaVenta.Code)
+                            Dim empleado As SalesGlobals.EmployeeEntry = CType(lbl_Empleado.Tag, SalesGlobals.EmployeeEntry)
+                            SalesGlobals.Sale.AbrirNuevaVenta(SalesGlobals.Database, CLng(txtnomCliente.Tag), lbl_Empleado.Text, empleado.Code)
                         End If
 
-                        SalesGlobals.Sale.VentaItem(SalesGlobals.Database, valor, pResultSet, _mParcial, grid_Detalles, CajaText_Pago, mtrf)
+                        SalesGlobals.Sale.VentaItem(SalesGlobals.Database, valor, empleadosVenta, unidades, grid_Detalles, CajaText_Pago, tipoItem)
 
                         If SalesGlobals.ViewerEnabled Then
-                            Dim vta2 As SalesGlobals.ProductLine = CType(valor, SalesGlobals.ProductLine)
-                            Dim mostrowen As Boolean = SalesGlobals.Viewer.MostrarTexto(SalesGlobals.ViewerTitle, vta2.Name, FormatNumber(vta2.Weight, SalesGlobals.TaxPercent))
+                            Dim producto As SalesGlobals.ProductLine = CType(valor, SalesGlobals.ProductLine)
+                            SalesGlobals.Viewer.MostrarTexto(SalesGlobals.ViewerTitle, producto.Name, FormatNumber(producto.Weight, SalesGlobals.TaxPercent))
                         End If
                         frDindep.Visible = True
                     End If
@@ -222,20 +221,20 @@ Partial Public Class frm_Caja
     End Sub
 
     Private Function PickCustomer() As Boolean
-        Dim flag As Boolean = False
-        Dim fclientes As New Buscar.Clientes
+        Dim cancelado As Boolean = False
+        Dim buscador As New Buscar.Clientes
 
-        Dim ruta As String = fclientes.Buscar(SalesGlobals.DbConnection)
+        Dim respuesta As String = buscador.Buscar(SalesGlobals.DbConnection)
 
-        If ruta = "Cancelado por el Usuario." Then
-            flag = True
+        If respuesta = "Cancelado por el Usuario." Then
+            cancelado = True
         Else
             ' The search must return "code:description". A string without ':' makes the index 1
             ' lookup throw.
-            Dim cod_cliente_byn As String = Split(ruta, ":")(0)
-            Dim desc_descr_cliente_byn As String = Split(ruta, ":")(1)
-            LoadCustomer(CLng(cod_cliente_byn))
+            Dim codCliente As String = Split(respuesta, ":")(0)
+            Dim descCliente As String = Split(respuesta, ":")(1)
+            LoadCustomer(CLng(codCliente))
         End If
-        Return flag
+        Return cancelado
     End Function
 End Class

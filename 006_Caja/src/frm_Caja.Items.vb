@@ -29,21 +29,21 @@ Partial Public Class frm_Caja
         Call HighlightSelectedButton(cmd)
         Call LoadSections()
 
-        ' Falls back to white unless _dataSet.Tag holds a non-empty value. The Nothing and DBNull
+        ' Falls back to white unless _currentSection.Tag holds a non-empty value. The Nothing and DBNull
         ' checks must run before .Length is read. The Tag is parsed with CInt as an ARGB integer,
         ' and COLOR_AMARILLO is then applied as the alpha.
-        Dim c As Color = Color.White
-        If Not _dataSet Is Nothing Then
-            If Not _dataSet.Tag Is Nothing Then
-                If Not IsDBNull(_dataSet.Tag) Then
-                    If _dataSet.Tag.Length > 0 Then
-                        c = Color.FromArgb(COLOR_AMARILLO, Color.FromArgb(CInt(_dataSet.Tag)))
+        Dim colorSeccion As Color = Color.White
+        If Not _currentSection Is Nothing Then
+            If Not _currentSection.Tag Is Nothing Then
+                If Not IsDBNull(_currentSection.Tag) Then
+                    If _currentSection.Tag.Length > 0 Then
+                        colorSeccion = Color.FromArgb(COLOR_AMARILLO, Color.FromArgb(CInt(_currentSection.Tag)))
                     End If
                 End If
             End If
         End If
 
-        Call LoadItems(c)
+        Call LoadItems(colorSeccion)
     End Sub
     ''' <summary>
     ''' Every button is reset first, so only the pressed one stays 5 px lower and in the accent
@@ -66,7 +66,6 @@ Partial Public Class frm_Caja
 
     End Sub
     Private Sub LoadItems(ByVal colorSeccion As Color)
-        Dim c As Integer = 1
         Dim Items As New List(Of Object)
 
         Dim Msg As String = ""
@@ -179,8 +178,6 @@ Partial Public Class frm_Caja
         sql = sql & " ORDER BY " & SalesGlobals.DefaultSeriesCode
         Dim dr As OleDbDataReader = SalesGlobals.Database.ConsultaBD(sql)
 
-        Dim TotalPaneles As Integer = 0
-
         ' Columns are read by position below, so reordering a SELECT list changes which values
         ' reach ProductLine and the panel.
         Do While dr.Read()
@@ -220,7 +217,6 @@ Partial Public Class frm_Caja
             AddHandler Me.objpanel_Item.MouseMouveBoton, AddressOf Me.PanelRegalos_MouseMouveBoton
 
             Items.Add(Me.objpanel_Item)
-            c += 1
         Loop
 
         ' All panels are shown at once, after the reader is exhausted.
@@ -234,12 +230,10 @@ Partial Public Class frm_Caja
     ''' </summary>
     Private Sub OnItemClicked(ByVal sender As Object, ByVal panel As PanelTactil.ObjetoPanel)
 
-        Dim o As New PanelTactil.ObjetoPanel
-        o = panel
-        If o.Valor Is Nothing Then
+        If panel.Valor Is Nothing Then
             Exit Sub
         End If
-        Dim it As SalesGlobals.ProductLine = CType(o.Valor, SalesGlobals.ProductLine)
+        Dim it As SalesGlobals.ProductLine = CType(panel.Valor, SalesGlobals.ProductLine)
 
         Call Venta(it)
 

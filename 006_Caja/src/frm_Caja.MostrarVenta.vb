@@ -20,16 +20,16 @@ Partial Public Class frm_Caja
         ' The outer width minus the client width is both side borders, so half is one border. For
         ' example, a width of 1000 and a client width of 984 give 8. That offset places the dialog
         ' over ChildPanel's content.
-        Dim Anchor_Busqueda As Integer = CInt((Me.Width - Me.ClientSize.Width) / 2)
-        Dim posicionTablaAcciones As New Point(Anchor_Busqueda + ChildPanel.Left + fr_SeparacionV.Left + fr_SeparacionV.Width, Anchor_Busqueda + ChildPanel.Top + fr_SeparacionH1.Top + fr_SeparacionH1.Height + 3)
+        Dim borde As Integer = CInt((Me.Width - Me.ClientSize.Width) / 2)
+        Dim posicionTablaAcciones As New Point(borde + ChildPanel.Left + fr_SeparacionV.Left + fr_SeparacionV.Width, borde + ChildPanel.Top + fr_SeparacionH1.Top + fr_SeparacionH1.Height + 3)
         Dim sizeTablaAcciones As New Size(ChildPanel.Width - (fr_SeparacionV.Left + fr_SeparacionV.Width), ChildPanel.Height - (fr_SeparacionH1.Top + fr_SeparacionH1.Height) - 6)
-        Dim frmVentasActivas As New frmVentasActivas(posicionTablaAcciones, sizeTablaAcciones)
+        Dim ventasActivas As New frmVentasActivas(posicionTablaAcciones, sizeTablaAcciones)
 
-        Dim result = frmVentasActivas.ShowDialog()
+        Dim result = ventasActivas.ShowDialog()
         If result = Windows.Forms.DialogResult.OK Then
             SalesGlobals.MostrarUltimaVenta()
             LimpiarPantalla()
-            MostrarVenta(frmVentasActivas.Valor)
+            MostrarVenta(ventasActivas.Valor)
         End If
 
         txtnomCliente.Focus()
@@ -101,11 +101,11 @@ Partial Public Class frm_Caja
             ' LimpiarPantalla resets it to 0.
             SalesGlobals.DefaultRate = numVentaMostrar
             SalesGlobals.MinimumAmount = 0
-            Dim numVenta As String = "0"
-            Dim idcliente As SalesGlobals.EmployeeEntry = Nothing
+            Dim codCliente As String = "0"
+            Dim empleado As SalesGlobals.EmployeeEntry = Nothing
             Dim fechaVentaNueva As DateTime = DateTime.Now
             Dim totalpago As Double = 0
-            SalesGlobals.Sale.ObtenerDatosCabecera(SalesGlobals.Database, SalesGlobals.DefaultRate, idcliente, numVenta, fechaVentaNueva, totalpago)
+            SalesGlobals.Sale.ObtenerDatosCabecera(SalesGlobals.Database, SalesGlobals.DefaultRate, empleado, codCliente, fechaVentaNueva, totalpago)
 
             SalesGlobals.Sale.ObtenerDatosDetalle(SalesGlobals.Database, SalesGlobals.DefaultRate, Me.grid_Detalles)
 
@@ -115,17 +115,17 @@ Partial Public Class frm_Caja
             End If
             CajaText_Pago.Tag = totalpago
             CajaText_Pago.Text = FormatNumber(totalpago, SalesGlobals.TaxPercent, TriState.True, TriState.False, TriState.True)
-            TratarCliente(idcliente)
-            LoadCustomer(numVenta)
+            TratarEmpleado(empleado)
+            LoadCustomer(codCliente)
 
             SalesGlobals.cargarPanelPagoCtaCte(SalesGlobals.DefaultRate)
             ' For a closed sale, this date is replaced below by the one stored with its payment.
             ' Each change also recolours the date panel.
             dtpFechaVenta.Value = fechaVentaNueva
 
-            Dim num_Caja_VentaCerradaAModificar As Long = Nothing
+            Dim numFacturaCerrada As Long = Nothing
 
-            If SalesGlobals.Sale.VentaYaCerrada(SalesGlobals.Database, SalesGlobals.DefaultRate, num_Caja_VentaCerradaAModificar) Then
+            If SalesGlobals.Sale.VentaYaCerrada(SalesGlobals.Database, SalesGlobals.DefaultRate, numFacturaCerrada) Then
                 ' Show the "modifying closed sale" frame just below the gift-card button.
                 frModificandoCerrada.Top = cmdTarjetaRegalo.Top + cmdTarjetaRegalo.Height + 2
                 frModificandoCerrada.Left = cmdTarjetaRegalo.Left
@@ -134,15 +134,15 @@ Partial Public Class frm_Caja
                 ' Only a closed sale starts the modify timer. LimpiarPantalla stops it again.
                 tmrModificarVenta.Enabled = True
 
-                Dim num_Caja_FPago As Long = Nothing
-                dtpFechaVenta.Value = SalesGlobals.Sale.obtenerFechaVentaYaCerrada_ConFormaPago(SalesGlobals.Database, SalesGlobals.DefaultRate, num_Caja_VentaCerradaAModificar, num_Caja_FPago)
+                Dim formaPago As Long = Nothing
+                dtpFechaVenta.Value = SalesGlobals.Sale.obtenerFechaVentaYaCerrada_ConFormaPago(SalesGlobals.Database, SalesGlobals.DefaultRate, numFacturaCerrada, formaPago)
 
                 cmd_Borrar.Visible = True
-                txtNumeroMod.Text = num_Caja_VentaCerradaAModificar
+                txtNumeroMod.Text = numFacturaCerrada
                 txtFechaMod.Text = CStr(dtpFechaVenta.Value)
 
-                If num_Caja_FPago > SalesGlobals.SIN_DEPENDENCIA Then
-                    txtFPagoMod.Text = SalesGlobals.GetFieldByCode(SalesGlobals.Database, CStr(num_Caja_FPago))
+                If formaPago > SalesGlobals.SIN_DEPENDENCIA Then
+                    txtFPagoMod.Text = SalesGlobals.GetFieldByCode(SalesGlobals.Database, CStr(formaPago))
                 End If
             Else
                 frModificandoCerrada.Visible = False
@@ -209,7 +209,7 @@ Partial Public Class frm_Caja
             Exit Sub
         End If
 
-        Dim b As Button = CType(sender, Button)
+        Dim boton As Button = CType(sender, Button)
         ' The report covers the two years before now, up to the current "to" date.
         dtpdesdeTop.Value = DateTime.Now.AddYears(-2)
         lblTopInfoServ.Visible = False
@@ -229,7 +229,7 @@ Partial Public Class frm_Caja
         frTop.Visible = True
 
         ' The clicked button is matched by name to choose the report and the tag stored on frTop.
-        Select Case b.Name
+        Select Case boton.Name
             Case cmd_TopServicios.Name
                 SalesGlobals.LoadReportByPeriod(SalesGlobals.DbConnection, SalesGlobals.CAJA_TOP_SERV, Me.dtpdesdeTop.Value, dtphastaTop.Value, gridTops)
 

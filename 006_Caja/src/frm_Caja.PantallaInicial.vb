@@ -28,7 +28,7 @@ Partial Public Class frm_Caja
 
         SalesGlobals.HidePanelIfCompany(Frame4)
         If SalesGlobals.ViewerEnabled Then
-            Dim textoMostrado As Boolean = SalesGlobals.Viewer.MostrarTexto(SalesGlobals.ViewerTitle, StringTable.GetString(60068))
+            SalesGlobals.Viewer.MostrarTexto(SalesGlobals.ViewerTitle, StringTable.GetString(60068))
         End If
 
         ' Or evaluates all three Contains calls, with no short-circuit. UserRole must not be

@@ -9,24 +9,24 @@ Partial Public Class frm_Caja
 #Region "Evento_Resize"
 
     ''' <summary>
-    ''' _lastWidth and _changeAmount hold the size from before the drag, so ResizeEnd can pass both
+    ''' _previousWidth and _previousHeight hold the size from before the drag, so ResizeEnd can pass both
     ''' the old and the new size to CambiarTamaño.
     ''' </summary>
     Private Sub RememberSize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeBegin
-        _lastWidth = Me.Width
-        _changeAmount = Me.Height
+        _previousWidth = Me.Width
+        _previousHeight = Me.Height
     End Sub
     Private Sub ResizeForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         Dim actual_width As Double = Me.Width
         Dim actual_height As Double = Me.Height
 
         '' ponemos el ancho y el alto que tenía antes 
-        Me.Width = _lastWidth
-        Me.Height = _changeAmount
-        SalesGlobals.Resizer.CambiarTamaño(Me, _lastWidth, _changeAmount, actual_width, actual_height)
+        Me.Width = _previousWidth
+        Me.Height = _previousHeight
+        SalesGlobals.Resizer.CambiarTamaño(Me, _previousWidth, _previousHeight, actual_width, actual_height)
         ' Whatever size CambiarTamaño leaves becomes the baseline for the next resize.
-        _lastWidth = Me.Width
-        _changeAmount = Me.Height
+        _previousWidth = Me.Width
+        _previousHeight = Me.Height
     End Sub
     Private Sub ResizeWhenMaximized(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Only maximizing rescales here (a drag is rescaled on ResizeEnd); any other resize,
@@ -37,11 +37,11 @@ Partial Public Class frm_Caja
         Dim actual_height As Double = Me.Height
 
         '' ponemos el ancho y el alto que tenía antes 
-        Me.Width = _lastWidth
-        Me.Height = _changeAmount
-        SalesGlobals.Resizer.CambiarTamaño(Me, _lastWidth, _changeAmount, actual_width, actual_height)
-        _lastWidth = Me.Width
-        _changeAmount = Me.Height
+        Me.Width = _previousWidth
+        Me.Height = _previousHeight
+        SalesGlobals.Resizer.CambiarTamaño(Me, _previousWidth, _previousHeight, actual_width, actual_height)
+        _previousWidth = Me.Width
+        _previousHeight = Me.Height
 
     End Sub
 #End Region

@@ -7,8 +7,7 @@ Partial Public Class frm_Caja
 
 
     Private Sub ApplyMenuLayout()
-        Dim Paquete As String = SalesGlobals.UserRole
-        Select Case Paquete
+        Select Case SalesGlobals.UserRole
 
             Case Pq_Consulta, Pq_Profesional
                 cmdServicios.Visible = False
@@ -109,19 +108,18 @@ Partial Public Class frm_Caja
         ' "WHERE 1=1" lets the family filter be appended or left empty. Any other view loads every
         ' section, in Orden order.
         Dim consulta As String = "SELECT * FROM TPVSecciones WHERE 1=1 " & sql & " ORDER BY Orden"
-        Dim res As OleDbDataReader = SalesGlobals.Database.ConsultaBD(consulta)
+        Dim secciones As OleDbDataReader = SalesGlobals.Database.ConsultaBD(consulta)
         Dim borde As Color
 
-        While res.Read
-            If res(9).ToString.Length > 1 Then
+        While secciones.Read
+            If secciones(9).ToString.Length > 1 Then
                 ' When column 9 holds more than one character it is read as an integer colour, so
                 ' it must be numeric; shorter values fall back to the colorizer's button colour.
-                borde = Color.FromArgb(0, Color.FromArgb(CInt(res(9))))
+                borde = Color.FromArgb(0, Color.FromArgb(CInt(secciones(9))))
             Else
-                Dim col_Id As Integer = posY Mod 20
                 borde = _colorizer.ObtenercolorFondoBoton
             End If
-            Dim objSeccion As New SalesGlobals.ProductLine(res(0).ToString, res(1).ToString, res(2).ToString, res(3).ToString, res(4).ToString, 0, 0, 0, 0)
+            Dim objSeccion As New SalesGlobals.ProductLine(secciones(0).ToString, secciones(1).ToString, secciones(2).ToString, secciones(3).ToString, secciones(4).ToString, 0, 0, 0, 0)
             objpanel_Secc = SalesGlobals.BuildPanelObject(objSeccion, objSeccion.Name, "", SalesGlobals.LabelFontColor, SalesGlobals.ButtonFontColor, borde, SalesGlobals.ButtonFontColor, "", False)
             AddHandler objpanel_Secc.ClickBoton, AddressOf OnSectionClick
             listaObjetos.Add(objpanel_Secc)
@@ -132,26 +130,24 @@ Partial Public Class frm_Caja
         ' The first section becomes current so the label shows it before any touch. With no rows,
         ' the previous section stays.
         If listaObjetos.Count > 0 Then
-            Dim objseccion_p As SalesGlobals.ProductLine = CType(CType(listaObjetos(0), ObjetoPanel).Valor, SalesGlobals.ProductLine)
-            _dataSet = objseccion_p
-            lblInfoSeccion.Text = objseccion_p.Name
-            lblInfoSeccion.Tag = objseccion_p.Code
+            Dim primeraSeccion As SalesGlobals.ProductLine = CType(CType(listaObjetos(0), ObjetoPanel).Valor, SalesGlobals.ProductLine)
+            _currentSection = primeraSeccion
+            lblInfoSeccion.Text = primeraSeccion.Name
+            lblInfoSeccion.Tag = primeraSeccion.Code
         End If
 
     End Sub
 
     Private Sub OnSectionClick(sender As Object, panel As PanelTactil.ObjetoPanel)
         'Cargar nuevo grupo de zonas
-        Dim objseccion As New PanelTactil.ObjetoPanel
         Dim color_botones As Color = Color.White
         Dim idpadre As String
-        objseccion = panel
         ' When the panel holds ObjectHolder.StoredObject, the current section and its label are
         ' kept and items load with white buttons.
-        If objseccion.Valor Is ObjectHolder.StoredObject Then
+        If panel.Valor Is ObjectHolder.StoredObject Then
         Else
-            Dim objSecc As SalesGlobals.ProductLine = CType(objseccion.Valor, SalesGlobals.ProductLine)
-            _dataSet = objSecc
+            Dim objSecc As SalesGlobals.ProductLine = CType(panel.Valor, SalesGlobals.ProductLine)
+            _currentSection = objSecc
             idpadre = objSecc.Code
 
             ' As with section borders, a Tag of two or more characters must be an integer colour.

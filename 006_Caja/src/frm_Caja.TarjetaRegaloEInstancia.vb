@@ -17,17 +17,17 @@ Partial Public Class frm_Caja
         ' The height covers the customer panel plus the help and technical sheet button heights.
         Dim tamanoFormHijo As Size = New Size(Me.frCliente.Width + NumericConstants.GetValue(34940), Me.frCliente.Height + Me.HtmlHelpButton.Height + Me.cmdFichaTecnica.Height)
 
-        Dim form As New frmImporteDinDep(ubicacionFormHijo, tamanoFormHijo, NumericConstants.GetValue(34944) <> 0)
+        Dim importe As New frmImporteDinDep(ubicacionFormHijo, tamanoFormHijo, NumericConstants.GetValue(34944) <> 0)
 
-        Dim usuarioContinua As DialogResult = form.ShowDialog
+        Dim usuarioContinua As DialogResult = importe.ShowDialog
 
         If usuarioContinua = NumericConstants.GetValue(34948) Then
 
-            Dim tm As SalesGlobals.ProductLine = SalesGlobals.Sale.CrearItemTarjetaRegalo(form.Valor)
+            Dim tarjeta As SalesGlobals.ProductLine = SalesGlobals.Sale.CrearItemTarjetaRegalo(importe.Valor)
             ' Venta runs while CurrentSection holds this value. The value is replaced right after the
             ' sale is added.
             SalesGlobals.CurrentSection = StringTable.GetString(65462)
-            Me.Venta(tm)
+            Me.Venta(tarjeta)
 
             SalesGlobals.CurrentSection = StringTable.GetString(8599)
             ' The gift card label takes Label22's place on screen.
@@ -112,12 +112,12 @@ Partial Public Class frm_Caja
         ' InitializeComponent must run first so the controls exist before colouring, resizing and
         ' translation.
         _colorizer.ColorearFormulario(Me)
-        SalesGlobals.Resizer.ObtenerDimensiones(_lastWidth, _changeAmount)
-        ' _lastWidth and _changeAmount come from ObtenerDimensiones here. Afterwards they are
+        SalesGlobals.Resizer.ObtenerDimensiones(_previousWidth, _previousHeight)
+        ' _previousWidth and _previousHeight come from ObtenerDimensiones here. Afterwards they are
         ' overwritten with the form's current width and height.
-        SalesGlobals.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, _lastWidth, _changeAmount, False)
-        _lastWidth = Me.Width
-        _changeAmount = Me.Height
+        SalesGlobals.Resizer.CambiarTamaño(Me, Me.Width, Me.Height, _previousWidth, _previousHeight, False)
+        _previousWidth = Me.Width
+        _previousHeight = Me.Height
         TranslateFormIfNeeded()
     End Sub
 

@@ -60,10 +60,10 @@ Partial Public Class frm_Caja
     End Sub
 
     Private Sub ValidarCierreCaja(sender As System.Object, e As System.EventArgs) Handles cmd_Salir.Click
-        Dim numVentasSinLinea As Integer = SalesGlobals.Sale.ObtenerCantidadVentasActivas(SalesGlobals.Database)
+        Dim numVentasActivas As Integer = SalesGlobals.Sale.ObtenerCantidadVentasActivas(SalesGlobals.Database)
         ' The message appears only above the limit; the order and form close either way.
-        If numVentasSinLinea > NumericConstants.GetValue(31632) Then
-            Dim resp As MsgBoxResult = MsgBox(StringTable.GetString(59365), CType(NumericConstants.GetValue(31636), MsgBoxStyle), ObjectHolder.StoredObject)
+        If numVentasActivas > NumericConstants.GetValue(31632) Then
+            MsgBox(StringTable.GetString(59365), CType(NumericConstants.GetValue(31636), MsgBoxStyle), ObjectHolder.StoredObject)
         End If
         SalesGlobals.CerrarOrden()
         Me.Close()
