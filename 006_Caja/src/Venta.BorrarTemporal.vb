@@ -84,13 +84,13 @@ Partial Public Class Venta
         If codigo > 0 Then
             Sql = Sql & " and codigo = " & codigo & " and Tipo_Item = '" & Replace(tipo_item, "'", "''") & "'"
         End If
-        Dim numFilas As Integer = bd.GrabacionBD(Sql)
+        bd.GrabacionBD(Sql)
 
     End Sub
 
     Public Sub BorrarCabecera_Factura_Temp(ByVal bd As Utilidades.ConexionBD, ByVal numVenta As Long)
         Dim Sql As String = My.Resources.Resource.Delete & My.Resources.Resource.Facturas_Cabecera_Temp & My.Resources.Resource.Where & My.Resources.Resource.IdVentaFactura_e & numVenta
-        Dim numFilas As Integer = bd.GrabacionBD(Sql)
+        bd.GrabacionBD(Sql)
     End Sub
 
     Public Sub ObtenerDatosCabecera(ByVal bd As Utilidades.ConexionBD, ByVal numVenta As Long, ByRef emp As Object, ByRef codCliente As Long, ByRef fechaInicio As Date, ByRef totalCabecera As Double)

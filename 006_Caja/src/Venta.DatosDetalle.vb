@@ -17,7 +17,7 @@ Partial Public Class Venta
         Dim consulta As String = "select * from Detalle_Venta Where NumVenta=" & NumVenta & ";"
         Dim dr As OleDbDataReader = bd.ConsultaBD(consulta)
         While dr.Read()
-            Dim index As Integer = grid.Rows.Add
+            grid.Rows.Add()
             Dim ultimoidx As Integer = grid.Rows.Count - 1
             grid.Rows(ultimoidx).Cells("Cantidad").Value = dr("Cantidad")
             ' An empty ArtCodigo marks a free-text item, shown as "-Otro-" followed by its

@@ -33,7 +33,7 @@ Partial Public Class Venta
     End Sub
 
     Public Sub AbrirCajetin(ByVal bd As Utilidades.ConexionBD, ByVal con As OleDb.OleDbConnection)
-        Dim devuelto As Boolean = False
+        Dim cajonAbierto As Boolean = False
 
         Dim cadenaConex As OleDb.OleDbDataReader
         cadenaConex = bd.ConsultaBD("Select * from Configuracion where Id_Tienda=" & App.SalesGlobals.LastDocumentCode & "")
@@ -66,15 +66,15 @@ Partial Public Class Venta
                 End If
 
                 Dim PosImp As String = IIf(IsDBNull(cadenaConex("PosImpresora")) = True, "", cadenaConex("PosImpresora"))
-                Dim CajoNSArancel As New Ticket.CajonMonedas
-                CajoNSArancel.Abrir(cadenaConex("Dispositivo"), PosImp, Pagina2, Pagina3, Pagina4, Pagina5, Pagina6)
-                devuelto = True
+                Dim cajon As New Ticket.CajonMonedas
+                cajon.Abrir(cadenaConex("Dispositivo"), PosImp, Pagina2, Pagina3, Pagina4, Pagina5, Pagina6)
+                cajonAbierto = True
             End If
         End If
 
-        If devuelto = True Then
-            Dim ventanita As Ticket.frm_ConfCajetin = Ticket.frm_ConfCajetin.Instance(con, App.SalesGlobals.UserCode, App.SalesGlobals.UserName, App.SalesGlobals.Resizer, App.SalesGlobals.BranchCode)
-            ventanita.Show()
+        If cajonAbierto = True Then
+            Dim configuracionCajetin As Ticket.frm_ConfCajetin = Ticket.frm_ConfCajetin.Instance(con, App.SalesGlobals.UserCode, App.SalesGlobals.UserName, App.SalesGlobals.Resizer, App.SalesGlobals.BranchCode)
+            configuracionCajetin.Show()
         End If
     End Sub
 

@@ -76,7 +76,7 @@ Partial Public Class Venta
                                        codigo As String, _
                                        tipo_Item As String) As Object
 
-        Dim prrItem As SalesGlobals.ProductLine = Nothing
+        Dim producto As SalesGlobals.ProductLine = Nothing
         Dim strSql As String = ""
 
         ' Tables other than items rename UDs to unidades and fill estados, restriccion_orden and
@@ -111,7 +111,7 @@ Partial Public Class Venta
                 ' Only this branch reads coste from the row and treats a null basesiniva as 0. The
                 ' other branch always uses a cost of 0.0.
                 If (tipo_Item = "") Then
-                    prrItem = New SalesGlobals.ProductLine(reader("Cod_Barra").ToString, _
+                    producto = New SalesGlobals.ProductLine(reader("Cod_Barra").ToString, _
                                              reader("Cod").ToString, _
                                              reader("Nombre").ToString, _
                                              reader("Grupo").ToString, _
@@ -123,7 +123,7 @@ Partial Public Class Venta
                                              )
                 Else
 
-                    prrItem = New SalesGlobals.ProductLine(reader("Cod_Barra").ToString, _
+                    producto = New SalesGlobals.ProductLine(reader("Cod_Barra").ToString, _
                                              reader("Cod").ToString, _
                                              reader("Nombre").ToString, _
                                              reader("Grupo").ToString, _
@@ -137,7 +137,7 @@ Partial Public Class Venta
                 End If
 
             End If
-            Return prrItem
+            Return producto
 
 
     End Function
@@ -154,19 +154,15 @@ Partial Public Class Venta
     'Crea un ITEM de varios con importe == Parametro
     Public Function CrearItemDinDeposito(importe As Double) As Object
 
-        Dim prrItem As SalesGlobals.ProductLine = Nothing
         ' Built in memory only: price equals importe, cost 0, one unit, base 0. Nothing is read
         ' from the database.
-        prrItem = New SalesGlobals.ProductLine("DIN", "DIN", "DEPÓSITOS", "DIN", "DEPÓSITO", importe, 0.0, 1, 0.0)
-        Return prrItem
+        Return New SalesGlobals.ProductLine("DIN", "DIN", "DEPÓSITOS", "DIN", "DEPÓSITO", importe, 0.0, 1, 0.0)
     End Function
     Public Function CrearItemTarjetaRegalo(importe As Double) As Object
 
-        Dim prrItem As SalesGlobals.ProductLine = Nothing
         ' Same shape as the deposit item, but with code "TRG". The description is still
         ' "DEPÓSITO".
-        prrItem = New SalesGlobals.ProductLine("TRG", "TRG", "TARJETA REGALO", "TRG", "DEPÓSITO", importe, 0.0, 1, 0.0)
-        Return prrItem
+        Return New SalesGlobals.ProductLine("TRG", "TRG", "TARJETA REGALO", "TRG", "DEPÓSITO", importe, 0.0, 1, 0.0)
     End Function
 
 

@@ -150,7 +150,7 @@ Partial Public Class Venta
 
     Private Function ExisteDetallePack(bd As Utilidades.ConexionBD, codigopack As Long, factura As Long) As Boolean
 
-        Dim bln As Boolean = 0
+        Dim existe As Boolean = 0
 
         Dim consulta = _
             "SELECT * FROM packs_servicios WHERE " & _
@@ -160,10 +160,10 @@ Partial Public Class Venta
         Dim datos As OleDbDataReader = bd.ConsultaBD(consulta)
 
         If datos.Read() Then
-            bln = 1
+            existe = 1
         End If
 
-        Return bln
+        Return existe
 
     End Function
 
@@ -219,7 +219,7 @@ Partial Public Class Venta
     ''' </summary>
     Private Function EstaPackCerrado(codigopack As Long, factura As Long) As Boolean
 
-        Dim bln As Boolean = 1
+        Dim cerrado As Boolean = 1
 
         Dim consulta As String = _
             "SELECT * FROM marcados_agenda WHERE " & _
@@ -229,10 +229,10 @@ Partial Public Class Venta
         Dim datos As OleDbDataReader = SalesGlobals.Database.ConsultaBD(consulta)
 
         If datos.Read() Then
-            bln = 0
+            cerrado = 0
         End If
 
-        Return bln
+        Return cerrado
 
     End Function
 

@@ -11,7 +11,7 @@ Partial Public Class Venta
         Dim uds As Double = unidades
         Dim repetirItem As Boolean = gl_suprimirVerificacionItem
 
-        Dim cadenaDescuentoCat As String = ""
+        Dim cadenaEmpleados As String = ""
         Dim cod_empleado As Long = gl_codEmpleado
 
         ' item must be a SalesGlobals.ProductLine; any other type makes CType throw.
@@ -22,12 +22,12 @@ Partial Public Class Venta
         ' Each entry adds its Name and the first letter of its Surname, then a ";".
         ' ListaEmpleadosVenta must hold at least one entry, or the trim below gets a negative
         ' length.
-        For Each c As SalesGlobals.EmployeeEntry In ListaEmpleadosVenta
-            cadenaDescuentoCat = cadenaDescuentoCat & c.Name & "" & Mid(c.Surname, 1, 1) & ";"
+        For Each empleado As SalesGlobals.EmployeeEntry In ListaEmpleadosVenta
+            cadenaEmpleados = cadenaEmpleados & empleado.Name & "" & Mid(empleado.Surname, 1, 1) & ";"
         Next
 
-        'cadenaDescuentoCat=Eliminamos el ultimo ;
-        cadenaDescuentoCat = Mid(cadenaDescuentoCat, 1, cadenaDescuentoCat.Length - 1)
+        'cadenaEmpleados=Eliminamos el ultimo ;
+        cadenaEmpleados = Mid(cadenaEmpleados, 1, cadenaEmpleados.Length - 1)
 
         'Si existe solo un empleado, se usa su código de empleado
         If ListaEmpleadosVenta.Count = 1 Then
@@ -66,7 +66,7 @@ Partial Public Class Venta
         grid_detalles.Rows(indexFila).Cells("dg_Cod_Item").Value = itemVenta.Code
         grid_detalles.Rows(indexFila).Cells("Column1").Value = IIf(tipo_itemVenta = "Bono-Bono", gl_nombre_mat_fungible & ": " & itemVenta.Name, itemVenta.Name)
         grid_detalles.Rows(indexFila).Cells("dg_preciou").Value = precioSinIVA
-        grid_detalles.Rows(indexFila).Cells("dg_Concepto").Value = cadenaDescuentoCat
+        grid_detalles.Rows(indexFila).Cells("dg_Concepto").Value = cadenaEmpleados
         grid_detalles.Rows(indexFila).Cells("dg_uds").Value = unidades
         grid_detalles.Rows(indexFila).Cells("dg_total").Value = precioSinIVA * unidades
         grid_detalles.Rows(indexFila).Cells("dg_cod_familia").Value = SalesGlobals.DefaultRate
