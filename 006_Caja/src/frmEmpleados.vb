@@ -162,14 +162,14 @@ Public Class frmEmpleados
 
     Private Sub RellenarCaja()
 
-        Dim Elementos As PanelTactil.ObjetoPanel
+        Dim elemento As PanelTactil.ObjetoPanel
 
-        For Each Elementos In PanelesTactiles
+        For Each elemento In PanelesTactiles
 
-            Elementos.MostrarImagen = (App.SalesGlobals.UseBarcode = True)
+            elemento.MostrarImagen = (App.SalesGlobals.UseBarcode = True)
 
             'A&ntilde;adimos a cada elemento el codigo para que se active cuando toquemos sobre cada elemento que contiene el panel
-            AddHandler Elementos.ClickBoton, AddressOf BtnbotoncseleccionadoPanelFamilia
+            AddHandler elemento.ClickBoton, AddressOf EmpleadoSeleccionado
 
         Next
 
@@ -178,18 +178,15 @@ Public Class frmEmpleados
 
     End Sub
 
-    Private Sub BtnbotoncseleccionadoPanelFamilia(ByVal senter As Object, ByVal e As PanelTactil.ObjetoPanel)
+    Private Sub EmpleadoSeleccionado(ByVal sender As Object, ByVal e As PanelTactil.ObjetoPanel)
 
         'En esta clase objeto empleado cargaremos el objeto que se ha seleccionado en el panel para obtener toda su informacion
-        Dim objEmpleado As New PanelTactil.ObjetoPanel
-
-        objEmpleado = e
 
         ' Throws InvalidCastException if the tile's value is not an EmployeeEntry.
-        Dim EmpSelect As App.SalesGlobals.EmployeeEntry = CType(objEmpleado.Valor, App.SalesGlobals.EmployeeEntry)
+        Dim empleado As App.SalesGlobals.EmployeeEntry = CType(e.Valor, App.SalesGlobals.EmployeeEntry)
         ' No duplicate check: tapping the same tile twice adds the same employee twice. In single
         ' mode the dialog closes after the first tap, so OK returns exactly one entry.
-        Valor.Add(EmpSelect)
+        Valor.Add(empleado)
 
         If Me.VentasMultiEmp = False Then
 
@@ -203,7 +200,7 @@ Public Class frmEmpleados
             Me.lblEmpSeleccionados.Visible = True
             ' Each tap appends the name plus the first two letters of the surname, e.g. "Ana Ruiz"
             ' adds "Ana Ru ".
-            Me.lblEmpSeleccionados.Text = Me.lblEmpSeleccionados.Text & EmpSelect.Name & " " & EmpSelect.Surname.Substring(0, 2) & " "
+            Me.lblEmpSeleccionados.Text = Me.lblEmpSeleccionados.Text & empleado.Name & " " & empleado.Surname.Substring(0, 2) & " "
 
         End If
 
@@ -217,7 +214,7 @@ Public Class frmEmpleados
     End Sub
 
 
-    Private Sub Panel2_ColorActivadoChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles panelEmpleados.ColorActivadoChanged
+    Private Sub panelEmpleados_ColorActivadoChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles panelEmpleados.ColorActivadoChanged
         ' VB turns the Boolean into "True" or "False", giving for example Activado='True'.
         Dim SQL As String = "Activado='" & panelEmpleados.ColorActivado & "'"
 

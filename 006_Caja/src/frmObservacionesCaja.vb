@@ -82,18 +82,16 @@ Public Class frmObservacionesCaja
     Private Sub CargarListaEmpleados()
         For Each obj As PanelTactil.ObjetoPanel In SalesGlobals.PanelItems
             obj.MostrarImagen = (SalesGlobals.UseBarcode = 1)
-            AddHandler obj.ClickBoton, AddressOf CargarDatosPaciente
+            AddHandler obj.ClickBoton, AddressOf CargarDatosEmpleado
         Next
         panelEmpleados.MostrarLista(SalesGlobals.PanelItems)
     End Sub
 
-    Private Sub CargarDatosPaciente(ByVal sender As System.Object, ByVal e As PanelTactil.ObjetoPanel)
-        Dim obj As New PanelTactil.ObjetoPanel
-        obj = e
-        Dim trab As SalesGlobals.EmployeeEntry
-        trab = obj.Valor
-        lblNomEmpleado.Text = trab.Name & " - " & trab.Surname.Substring(0, 3) & "..."
-        lblNomEmpleado.Tag = trab.Code
+    Private Sub CargarDatosEmpleado(ByVal sender As System.Object, ByVal e As PanelTactil.ObjetoPanel)
+        Dim empleado As SalesGlobals.EmployeeEntry
+        empleado = e.Valor
+        lblNomEmpleado.Text = empleado.Name & " - " & empleado.Surname.Substring(0, 3) & "..."
+        lblNomEmpleado.Tag = empleado.Code
         txtNuevaObs.Focus()
     End Sub
 

@@ -85,15 +85,15 @@ Public Class frmSelClienteFactura
     ''' prikod.
     ''' </summary>
     Private Sub cmdBuscarCliente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuscarCliente.Click
-        Dim res As String
+        Dim respuesta As String
         Dim BuscarClientes As New Buscar.Clientes()
-        res = BuscarClientes.Buscar(SalesGlobals.DbConnection)
+        respuesta = BuscarClientes.Buscar(SalesGlobals.DbConnection)
         ' PRIKOD
-        If res <> Buscar.Clientes.CANCELADO Then
+        If respuesta <> Buscar.Clientes.CANCELADO Then
             Dim clientes As String()
-            clientes = Split(res, Conexion.c_separador_campo, , CompareMethod.Text)
+            clientes = Split(respuesta, Conexion.c_separador_campo, , CompareMethod.Text)
             Dim nombres() As String
-            nombres = Split(res, Conexion.c_separador_campo, , CompareMethod.Text)
+            nombres = Split(respuesta, Conexion.c_separador_campo, , CompareMethod.Text)
             consultaCliente(CLng(clientes(0)))
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()

@@ -3,7 +3,7 @@ Imports App
 Public Class frmSeleccionVentasCerradas
   Dim clrs As Utilidades.Colorear
   Public tipoVenta As String = SalesGlobals.DefaultPrinter
-  Dim conEsta As Boolean = False
+  Dim esBoleta As Boolean = False
   Dim mValor As Long = 0
 
   Sub New(ByVal posicion As Point, ByVal tamaño As Size, ByVal titulo As String)
@@ -108,11 +108,11 @@ Public Class frmSeleccionVentasCerradas
     dVentas.TableName = "cliente"
     Me.grid_ventas.DataSource = dVentas
 
-    If tipoVenta = gTipoVentas_Presupuesto Then Me.conEsta = True
+    If tipoVenta = gTipoVentas_Presupuesto Then Me.esBoleta = True
 
     For Each regVenta As DataGridViewRow In Me.grid_ventas.Rows
       Dim numFacturaActual As Long = CLng(regVenta.Cells("Numero").Value)
-      If SalesGlobals.Sale.VentaconDeudaXNumFactura(SalesGlobals.Database, numFacturaActual, Me.conEsta) Then regVenta.DefaultCellStyle.ForeColor = Color.Red
+      If SalesGlobals.Sale.VentaconDeudaXNumFactura(SalesGlobals.Database, numFacturaActual, Me.esBoleta) Then regVenta.DefaultCellStyle.ForeColor = Color.Red
       ' A customer code of "0" is shown as GENERAL.
       If regVenta.Cells("codcliente").Value.ToString = "0" Then regVenta.Cells("codcliente").Value = GENERAL
     Next
@@ -137,21 +137,21 @@ Public Class frmSeleccionVentasCerradas
   Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
     ' An empty box does nothing and shows no message.
     If Me.txtNumFactura.Text.Length > 0 Then
-      ' The grid colouring ran with conEsta set True for presupuesto sales. It is set False here,
+      ' The grid colouring ran with esBoleta set True for presupuesto sales. It is set False here,
       ' and the existence, debt and date checks below all use this value.
-      If Me.tipoVenta = gTipoVentas_Presupuesto Then Me.conEsta = False
-      If compruebaUltimaVentaaMostrar(Me.txtNumFactura.Text, Me.conEsta) Then
+      If Me.tipoVenta = gTipoVentas_Presupuesto Then Me.esBoleta = False
+      If compruebaUltimaVentaaMostrar(Me.txtNumFactura.Text, Me.esBoleta) Then
         ' The text has already passed Long.TryParse, so these CLng calls get a valid number.
-        If SalesGlobals.Sale.VentaconDeudaXNumFactura(SalesGlobals.Database, CLng(Me.txtNumFactura.Text), Me.conEsta) Then
-          Dim rw As MsgBoxResult = MsgBox("¡VENTA CON DEUDA! No se puede modificar.", MsgBoxStyle.OkOnly, "Atención")
+        If SalesGlobals.Sale.VentaconDeudaXNumFactura(SalesGlobals.Database, CLng(Me.txtNumFactura.Text), Me.esBoleta) Then
+          MsgBox("¡VENTA CON DEUDA! No se puede modificar.", MsgBoxStyle.OkOnly, "Atención")
         Else
           Dim esClave As Boolean = True
           ' A sale of today is returned as it is; one dated other than today opens the password
           ' dialog, and is returned only when that dialog returns OK.
-          If Date.Now.Date <> SalesGlobals.Sale.obtenerFechaVentaYaCerrada(SalesGlobals.Database, CLng(Me.txtNumFactura.Text), Me.conEsta) Then
+          If Date.Now.Date <> SalesGlobals.Sale.obtenerFechaVentaYaCerrada(SalesGlobals.Database, CLng(Me.txtNumFactura.Text), Me.esBoleta) Then
             esClave = False
-            Dim vclave As New frmPedirClave(Me.Location, Me.Size, False)
-            Select Case vclave.ShowDialog
+            Dim pedirClave As New frmPedirClave(Me.Location, Me.Size, False)
+            Select Case pedirClave.ShowDialog
               Case Windows.Forms.DialogResult.OK
                 esClave = True
             End Select
@@ -164,19 +164,19 @@ Public Class frmSeleccionVentasCerradas
           End If
         End If
       Else
-        Dim rw As MsgBoxResult = MsgBox("No existe ninguna venta cerrada con ese número.", MsgBoxStyle.OkOnly, "Venta no encontrada")
-        Dim b As Boolean = Me.txtNumFactura.Focus
+        MsgBox("No existe ninguna venta cerrada con ese número.", MsgBoxStyle.OkOnly, "Venta no encontrada")
+        Me.txtNumFactura.Focus()
       End If
     End If
   End Sub
 
-  Private Function compruebaUltimaVentaaMostrar(ByVal numFac As String, ByVal conEsta As Boolean) As Boolean
+  Private Function compruebaUltimaVentaaMostrar(ByVal numFac As String, ByVal esBoleta As Boolean) As Boolean
     Dim resultado As Boolean = False
     Dim numero As Long
     ' Text that fails Long.TryParse, such as a number beyond the Long range, counts as not found.
     If Not Long.TryParse(numFac, numero) Then Return resultado
     Dim cadena As String = lSQL_SELECT_ULTIMO_PEDIDO_CERRADO & numero.ToString
-    If conEsta Then
+    If esBoleta Then
       cadena = lSQL_SELECT_ULTIMO_PEDIDO_CERRADO & numero.ToString
     End If
     Dim registro As OleDb.OleDbDataReader = SalesGlobals.Database.ConsultaBD(cadena)
@@ -199,6 +199,6 @@ Public Class frmSeleccionVentasCerradas
 
   Private Sub frmSeleccionVentasCerradas_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
     ' Focus is set on Shown because a control that is not yet visible cannot take it.
-    Dim b As Boolean = Me.txtNumFactura.Focus
+    Me.txtNumFactura.Focus()
   End Sub
 End Class

@@ -68,10 +68,10 @@ Public Class frmVentasActivas
 #Region " Panel Ventas Activas"
     ' Carga el panel  con las ventas activas
     Private Sub CargarPanelVentasActivas()
-        Dim letra As Integer
-        letra = 1
+        Dim contador As Integer
+        contador = 1
         Dim VectorElementosMostrar As New List(Of Object)
-        Dim IndexImagenClases As Integer
+        Dim indiceColor As Integer
 
         Dim strSQL As String
         strSQL = "Select CODIGO_VENTA, IDENTIFICADOR_NOMBRE_CLIENTE, " &
@@ -84,47 +84,45 @@ Public Class frmVentasActivas
 
         ' Ascending code keeps the button order the same on each load.
         strSQL = strSQL & " ORDER BY CODIGO_VENTA ASC"
-        Dim drVENTASPANE As OleDbDataReader
-        drVENTASPANE = SalesGlobals.Database.ConsultaBD(strSQL)
+        Dim ventas As OleDbDataReader
+        ventas = SalesGlobals.Database.ConsultaBD(strSQL)
         Dim cColor As Color
         Dim textoMostrar As String
         Dim idVenta As Long
-        While drVENTASPANE.Read
-            ' letra starts at 1, so colours run through indexes 1 to 19 and then 0; the 20th sale
+        While ventas.Read
+            ' contador starts at 1, so colours run through indexes 1 to 19 and then 0; the 20th sale
             ' gets index 0.
-            IndexImagenClases = letra Mod 20
+            indiceColor = contador Mod 20
 
-            cColor = SalesGlobals.GetStatusColor(IndexImagenClases)
-            textoMostrar = drVENTASPANE.Item("CODIGO_VENTA") & " " & drVENTASPANE.Item("IDENTIFICADOR_NOMBRE_CLIENTE") & " " & drVENTASPANE.Item("OPERADOR_1") & vbLf & drVENTASPANE.Item("OPERADOR_2")
+            cColor = SalesGlobals.GetStatusColor(indiceColor)
+            textoMostrar = ventas.Item("CODIGO_VENTA") & " " & ventas.Item("IDENTIFICADOR_NOMBRE_CLIENTE") & " " & ventas.Item("OPERADOR_1") & vbLf & ventas.Item("OPERADOR_2")
             idVenta = 0
             ' Si se ha cobrado , panel especial
-            If SalesGlobals.Sale.VentaYaCerrada(SalesGlobals.Database, CLng(drVENTASPANE.Item("CODIGO_VENTA")), idVenta) Then
+            If SalesGlobals.Sale.VentaYaCerrada(SalesGlobals.Database, CLng(ventas.Item("CODIGO_VENTA")), idVenta) Then
                 ' Paid sales are only marked, and they can still be picked.
                 textoMostrar = "[COBRADA]" & textoMostrar
             End If
 
-            objPanel_Venta = SalesGlobals.BuildPanelObject(drVENTASPANE.Item("CODIGO_VENTA"), textoMostrar, "", SalesGlobals.LabelFontColor, SalesGlobals.ButtonFontColor, cColor, SalesGlobals.ButtonFontColor, "", False)
+            objPanel_Venta = SalesGlobals.BuildPanelObject(ventas.Item("CODIGO_VENTA"), textoMostrar, "", SalesGlobals.LabelFontColor, SalesGlobals.ButtonFontColor, cColor, SalesGlobals.ButtonFontColor, "", False)
             AddHandler objPanel_Venta.ClickBoton, AddressOf objPanelVentas_ClickBoton
             VectorElementosMostrar.Add(objPanel_Venta)
 
-            letra = letra + 1
+            contador = contador + 1
         End While
 
-        drVENTASPANE.Close()
+        ventas.Close()
         ' With no rows, the panel gets an empty list.
         panelVentasActivas.MostrarLista(VectorElementosMostrar)
     End Sub
 
     ' El panel ha sido trabajado proceder a ver que accion debe realizar
     Private Sub objPanelVentas_ClickBoton(ByVal sender As Object, ByVal objPanel As PanelTactil.ObjetoPanel)
-        Dim objPanel_Activado As New PanelTactil.ObjetoPanel
         Dim cerrarPanel As Boolean
         cerrarPanel = True
         ' Valor is set before the terminal check, so after a blocked pick it keeps that code while
         ' the form stays open; callers should read it only after an OK result.
-        objPanel_Activado = objPanel
         ' CARGAR VENTA
-        Me.Valor = objPanel_Activado.Valor
+        Me.Valor = objPanel.Valor
         'NO Ticket cerrado , no se puede reactivar la venta
         If SalesGlobals.HasRemoteAccess Then
             Dim terActivo As String

@@ -148,7 +148,7 @@ Public Class CajaPruebas
 
     ''' <summary>Taps the employee's tile in the open picker, as the picker's hidden list would show it.</summary>
     Private Shared Sub ElegirEmpleado(picker As Form)
-        Base.Lanzar(picker, "BtnbotoncseleccionadoPanelFamilia", picker, Empleado("3", "Ana", "Ruiz"))
+        Base.Lanzar(picker, "EmpleadoSeleccionado", picker, Empleado("3", "Ana", "Ruiz"))
     End Sub
 
     ''' <summary>The employee picker that the till opens when shown (behind its licence date check): the employee picked is the till's, their name shown.</summary>
