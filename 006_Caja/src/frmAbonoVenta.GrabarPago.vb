@@ -36,7 +36,7 @@ Partial Public Class frmAbonoVenta
             ' The pieces are joined with no separator, so any spacing or quoting must come from
             ' the fragments themselves.
             Dim sql As String = String.Concat(sqlComando)
-            Dim consult As Integer = SalesGlobals.Database.GrabacionBD(sql)
+            SalesGlobals.Database.GrabacionBD(sql)
         End If
     End Sub
 

@@ -318,7 +318,7 @@ Public Class frmOpcionesCaja
         ' The refresh notice shows only when the order really changes. DefaultSeriesCode is
         ' updated afterwards, so repeat calls with the same order stay silent.
         If DefaultSeriesCode <> orden Then
-            Dim respuesta As MsgBoxResult = MsgBox(My.Resources.msg_RefrescaCambioOrden, MsgBoxStyle.OkCancel, My.Resources.msg_aCaja)
+            MsgBox(My.Resources.msg_RefrescaCambioOrden, MsgBoxStyle.OkCancel, My.Resources.msg_aCaja)
         End If
         DefaultSeriesCode = orden
     End Sub
@@ -427,7 +427,7 @@ Public Class frmOpcionesCaja
 
     Private Sub cmdObservaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdObservaciones.Click
         Dim frmObservaciones As New frmObservacionesCaja(Me.Location, Me.Size)
-        Dim dr As DialogResult = frmObservaciones.ShowDialog()
+        frmObservaciones.ShowDialog()
     End Sub
 
     Private Sub cmdPresupuesto_Click(sender As System.Object, e As System.EventArgs) Handles cmdPresupuesto.Click
