@@ -58,8 +58,8 @@ Partial Public Class frm_Caja
             If SalesGlobals.Sale.TieneDeuda(SalesGlobals.Database, codCliente, cantDeudaCliente) Then
                 ShowDebtPanel(cantDeudaCliente)
             End If
-            ' The deposit and consumption panels share this spot, so this starts the movement
-            ' timer only when the deposit panel already occupies it.
+            ' The customer goes onto the header of the sale on screen only while its number
+            ' equals EvroRia.
             If (SalesGlobals.DefaultRate = EvroRia) = True Then
                 SalesGlobals.Sale.AsignarClienteCabeceraFactura(SalesGlobals.Database, SalesGlobals.DefaultRate, fichaCliente.RecordId)
             End If
