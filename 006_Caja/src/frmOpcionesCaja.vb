@@ -113,7 +113,7 @@ Public Class frmOpcionesCaja
         ' only settings that are on cause a write here.
         LoadCustomerFlags(Database)
         LoadSessionSettings(Database, ClientTag)
-        If SequenceNumber = 1 Then
+        If TillType = 1 Then
             chkTipoCaja.Checked = True
         Else
             chkTipoCaja.Checked = False
@@ -237,11 +237,11 @@ Public Class frmOpcionesCaja
             Database.Update_BD_Local("1", sField, Comment, False, "", False, "", "", "", 3744)
             ' Checked stores 1 and unchecked stores 2. PantallaInicial treats any value other than
             ' 1 as unchecked.
-            SequenceNumber = 1
+            TillType = 1
         Else
             sField = "N"
             Database.Update_BD_Local("1", sField, Comment, False, "", False, "", "", "", 3744)
-            SequenceNumber = 2
+            TillType = 2
         End If
     End Sub
 
@@ -318,7 +318,7 @@ Public Class frmOpcionesCaja
         ' The refresh notice shows only when the order really changes. DefaultSeriesCode is
         ' updated afterwards, so repeat calls with the same order stay silent.
         If DefaultSeriesCode <> orden Then
-            Dim respuesta As MsgBoxResult = MsgBox(My.Resources.msg_RefrescaCambioOrden, MsgBoxStyle.OkCancel, My.Resources.msg_aCaja)
+            MsgBox(My.Resources.msg_RefrescaCambioOrden, MsgBoxStyle.OkCancel, My.Resources.msg_aCaja)
         End If
         DefaultSeriesCode = orden
     End Sub
@@ -427,7 +427,7 @@ Public Class frmOpcionesCaja
 
     Private Sub cmdObservaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdObservaciones.Click
         Dim frmObservaciones As New frmObservacionesCaja(Me.Location, Me.Size)
-        Dim dr As DialogResult = frmObservaciones.ShowDialog()
+        frmObservaciones.ShowDialog()
     End Sub
 
     Private Sub cmdPresupuesto_Click(sender As System.Object, e As System.EventArgs) Handles cmdPresupuesto.Click
