@@ -16,13 +16,13 @@ CREATE TABLE Incidencias (Id COUNTER PRIMARY KEY, Tipo TEXT(255), Descripcion ME
 -- ConfRegional: the culture chosen in the regional settings window.
 CREATE TABLE ConfiguracionRegional (Cultura TEXT(20));
 
--- 014_BaseRestaurarCopiaSeguridad: the Director password (DatoA of the row 'Director'), the
+-- BaseRestaurarCopiaSeguridad: the Director password (DatoA of the row 'Director'), the
 -- employees whose own password may be used instead, and the language of the program.
 CREATE TABLE Relaciones_Fijas (indice TEXT(255), DatoA TEXT(255));
 -- The employees table is shared: 029's columns are here too.
 CREATE TABLE empleados (idempleado COUNTER PRIMARY KEY, nombre TEXT(255), apellido1 TEXT(100), apellido2 TEXT(100), telefono TEXT(50), direccion TEXT(255), n_tarjeta TEXT(50), Color_Tactil TEXT(50), codigo LONG, apellidos TEXT(255), imagen TEXT(255), color LONG, codigocliente LONG, clave TEXT(255), baja BIT);
 CREATE TABLE opciones (idioma TEXT(50));
--- 019_Mascotas: the pet record (Mascotas.frm_Principal): one row per pet, with its customer and the paths of its photos.
+-- Mascotas: the pet record (Mascotas.frm_Principal): one row per pet, with its customer and the paths of its photos.
 CREATE TABLE Mascotas (Codigo LONG PRIMARY KEY, CodCliente LONG, Nombre TEXT(255), Especie TEXT(255), Raza TEXT(255), Sexo TEXT(50), FechaNacimiento DATETIME, FechaAlta DATETIME, Peso TEXT(50), Alzada TEXT(50), Color TEXT(255), TipoPelo TEXT(255), Identificacion TEXT(255), Estado BIT, Alergias MEMO, Enfermedades MEMO, Notas MEMO, Foto1 TEXT(255), Foto2 TEXT(255), Foto3 TEXT(255), Foto4 TEXT(255), Foto5 TEXT(255), Foto6 TEXT(255));
 -- 029 Stock: the articles (stock, internal-use stock, cost, price, supplier, section, lot), the
 -- sections and suppliers of the stock screens' tiles, the stock movements of the movement viewer,
@@ -58,7 +58,7 @@ CREATE TABLE Tallas (Codigo LONG, Nombre TEXT(50));
 CREATE TABLE DatosIni (CodigoIni LONG, Valor TEXT(255));
 CREATE TABLE CONSECUENCIA (Cod_consecuencia LONG, TipoIdFiscal TEXT(10), NIF TEXT(50));
 CREATE TABLE Libros (CodLibro COUNTER PRIMARY KEY, Isbn TEXT(20), Editorial TEXT(255), Genero TEXT(255), Autor TEXT(255), Lengua TEXT(50), Encuadernacion TEXT(100), NroPaginas LONG, Ubicacion TEXT(255), Sinopsis MEMO);
--- 012_Ticket: the printer of each kind of document (none named: the system's default printer;
+-- Ticket: the printer of each kind of document (none named: the system's default printer;
 -- ModoImpresion 1 = Utilidades.ModoImpresion.NuevaImpresionExterna), the cash drawer's settings
 -- (the device, the receipt printer, the opening sequence after a first element that the till
 -- skips), the shop's ticket lines, the document lines that tickets, invoices and budgets print
@@ -74,7 +74,7 @@ CREATE TABLE tDiseñoTicket (Linea LONG, Etiqueta TEXT(50), Texto TEXT(255));
 CREATE TABLE ConfiguracionUsuario (TickRegalo BIT, TickTicket BIT, TickFactura BIT, TickFacturaA5 BIT, TickAbono BIT, TickAbonoA4 BIT, TickConsumoBonos BIT, TickConsumoBonosConsul MEMO, VerDll BIT);
 INSERT INTO ConfiguracionUsuario (TickRegalo, TickTicket, TickFactura, TickFacturaA5, TickAbono, TickAbonoA4, TickConsumoBonos, VerDll) VALUES (True, True, True, False, True, False, False, False);
 
--- 013_ListadosEstadisticasStockAgendaB: what the statistics, appointment and voucher listings
+-- Listados_Estadisticas_Stock_Agenda_Bonos: what the statistics, appointment and voucher listings
 -- read: the company heading (opciones); appointments, customers, services and their families;
 -- vouchers and their use; invoices (also the auxiliary and the voided ones) with their lines,
 -- payment methods, pending payments and their collection; credit notes; the opening cash,
@@ -123,7 +123,7 @@ CREATE TABLE Talleres (Codigo LONG PRIMARY KEY, Nombre TEXT(255));
 CREATE TABLE Arreglos (Codigo LONG PRIMARY KEY, Nombre TEXT(255));
 CREATE TABLE Arreglos_Productos (Num_Arreglo LONG, cod_Arreglo LONG, cod_taller LONG, Telefono_recogida TEXT(50), Nom_cliente_recogida TEXT(255));
 
--- 015_Graficos: the company of the sales charts and the sales they add up per employee, day or
+-- Graficos: the company of the sales charts and the sales they add up per employee, day or
 -- month: tickets (TiquetsT, their headers cabeceraTicket), rectifying tickets (TiquetsE,
 -- CabeceraTicketE) and restaurant tickets (TPVCabecera, TPVTickets).
 CREATE TABLE Empresa (Empresa TEXT(255), Nif TEXT(50), email_empresa TEXT(255), EMPRESA_TLF TEXT(50));
@@ -134,11 +134,11 @@ CREATE TABLE CabeceraTicketE (Ticket LONG);
 CREATE TABLE TPVCabecera (Ticket LONG, Fecha DATETIME, Empleado LONG, Base DOUBLE);
 CREATE TABLE TPVTickets (Ticket LONG);
 
--- 007_Clientes: the customers (the customers window lists them by Codigo) and the customers'
+-- Clientes: the customers (the customers window lists them by Codigo) and the customers'
 -- events, whose highest IDHISTORIAL and Nº comunicación give a new customer's proposed code.
 -- Clientes: see the 013 block (one customers table).
 CREATE TABLE EventosClientes (IDHISTORIAL LONG, [Nº comunicación] LONG);
--- 009_Configuracion: the settings rows of the COMUN table (code, description, value; the scale's
+-- Configuracion: the settings rows of the COMUN table (code, description, value; the scale's
 -- barcode row also its tick), the eight background colour schemes ("R,G,B"), each user's chosen
 -- scheme, and the services table, which the import fills and the demo-data removal empties
 -- (as it does the Productos and Clientes tables of the 025 and 026 blocks).
@@ -229,7 +229,7 @@ CREATE TABLE cobros_deudas (numventa LONG, fecha DATETIME, local LONG, cinterno 
 CREATE TABLE FaTArtHor (FecFra DATETIME, CodFra LONG, ClienteId LONG);
 CREATE TABLE FaCrApCe (FecFra DATETIME, CodFra LONG, ClienteId LONG);
 CREATE TABLE ClientesVarios (CodCta LONG, CtaVen DOUBLE, TipoIva1 DOUBLE, TipoIva3 DOUBLE, NIF TEXT(20), NombreFiscal TEXT(255), Nombre TEXT(255), Contacto TEXT(255), Cuenta TEXT(50));
--- 011_FichaTecnica: a customer's technical sheet. The colours of the sheet per branch
+-- FichaTecnica: a customer's technical sheet. The colours of the sheet per branch
 -- (Delegaciones, joined to the machine's row of Productos), the migration device (Dispositivos),
 -- the customer (cliente, the customers of Clientes), the choices of the characteristics combos,
 -- the characteristics (codigo numbers them: obtenerCodigo gives MAX(codigo)+1 as the next ID),
@@ -266,7 +266,7 @@ INSERT INTO colores (id_color, we, too) VALUES (0, True, True);
 CREATE TABLE tbl_ObservacionesTrabajos (CodigoCliente LONG, Fecha DATETIME, CodigoEmpleado TEXT(50), observaciones MEMO, Zona LONG, NumeroObservacion LONG);
 CREATE VIEW TablaObsClientes AS SELECT CodigoCliente AS idObsCliente, observaciones AS observacionObsCliente, Fecha AS fechaentradaObsCliente, CodigoEmpleado AS idEmpleadoObsCliente, NULL AS nombreEmpresa, (SELECT nombre FROM EMPLEADO WHERE n_llamador = CodigoEmpleado) AS nombreEmpleado FROM tbl_ObservacionesTrabajos;
 
--- 028_Servicios: the services are 013's table servicios (codigo, nombre) with the columns of the
+-- Servicios: the services are 013's table servicios (codigo, nombre) with the columns of the
 -- services window (Estado False marks a deleted one; a service added elsewhere is in use), and
 -- codigo_servicio and id_servicio, which the window reads, are its code. The window's grid reads
 -- them through the view TPV_SER (the first seven letters of the data file's name, then _SER). Also
@@ -291,7 +291,7 @@ CREATE TABLE configuracion_servicios (biva BIT, bimporteimpuestoseguro BIT, tipo
 INSERT INTO configuracion_servicios VALUES (False, False, NULL);
 CREATE TABLE migracion_facturar (varios_impuestos BIT, nombre_impuesto_pro TEXT(50));
 
--- 023_PackServicios: the packs and the services they are made of (PackServicios: Tipo 'Pack',
+-- PackServicios: the packs and the services they are made of (PackServicios: Tipo 'Pack',
 -- 'Servicio' or 'Subpack'; Estado False = deleted), each pack's services with their share of the
 -- commission (DatosPack), the packs as the code proposal reads them (view TPACKSERVICIOS: ID and
 -- IDPACKSERVICIO are both the pack's code), and
@@ -306,7 +306,7 @@ CREATE TABLE semaforofactura (campoenlace TEXT(255), NumArticulos LONG);
 ALTER TABLE Articulos ADD COLUMN codigoArti LONG;
 ALTER TABLE Articulos ADD COLUMN nombreArti TEXT(255);
 
--- 006_Caja: the till's sections (TPVSecciones: the first column holds the section's code, which
+-- Caja: the till's sections (TPVSecciones: the first column holds the section's code, which
 -- the till adds to its item query; ItemFamilia 0 services, 1 products, 2 packs, 3 families; the
 -- tenth column is the tile's border colour), the customer card's columns, the language of the
 -- till's second start (parametros), the vouchers whose items a voucher sale expands into (Bono),
@@ -321,7 +321,7 @@ CREATE TABLE Bono (CodItem LONG, DescrProducto TEXT(255), Referencia TEXT(50), C
 CREATE TABLE EmpleadoVentaArticulo (Codigo_Empleado TEXT(50), NumVenta LONG, Codigo_Articulo TEXT(50), Importe DOUBLE);
 CREATE TABLE Venta (CODIGO_VENTA COUNTER PRIMARY KEY, Estado TEXT(50), IdSucursal TEXT(50), IDENTIFICADOR_NOMBRE_CLIENTE TEXT(255), OPERADOR_1 TEXT(50), OPERADOR_2 TEXT(50), OPERADOR_3 TEXT(50), ID_ESTADO LONG, ID_TIENDA LONG);
 
--- 008_ClientesConDeuda: customers with debt. Deudas: a customer's debts (the customer; the series
+-- ClientesConDeuda: customers with debt. Deudas: a customer's debts (the customer; the series
 -- and number the debt is filed under, which for the debts window is the customer's code; what was
 -- sold, the date, the amount, what is owed, the seller); pagos: the payments against them (the
 -- customer, date, amount, employee, series, payment method and the payment's number, in the order
@@ -332,7 +332,7 @@ CREATE TABLE Deudas (id_cliente LONG, serieFactura TEXT(50), factura LONG, produ
 CREATE TABLE pagos (id_cliente LONG, fecha DATETIME, totalPago DOUBLE, codempleado LONG, serieFactura TEXT(50), forma_pago TEXT(50), num_pago COUNTER PRIMARY KEY);
 CREATE TABLE T_MotivosDeuda (id_deuda LONG, producto TEXT(255), motivo TEXT(255), fecha DATETIME, Empleado TEXT(255));
 CREATE TABLE usuarios (cod_vendedor LONG, cedula TEXT(50));
--- 004_Bonos: the language the classic menu keeps (Version, one row); the desk's settings (view of
+-- Bonos: the language the classic menu keeps (Version, one row); the desk's settings (view of
 -- the services, EXTRAS row 1), its services (TiposServicios), the vouchers sold (Bonos: Código,
 -- customer, type, dates, uses, service), their types (TiposBonos: 'Bono Ventas' or 'Bono
 -- Servicio') and uses (BonosUtilizados), and the customers' code as the desk reads it (Código);
@@ -380,7 +380,7 @@ CREATE TABLE bonos_conexiones (nincidencia LONG);
 CREATE TABLE BI_articulos_incidentes (nincidencia LONG);
 CREATE TABLE BI_reparaciones (nincidencia LONG);
 
--- 006_Caja, 2 of 2 (payment, refunds, till options, the till's dialogs): the payment methods
+-- Caja, 2 of 2 (payment, refunds, till options, the till's dialogs): the payment methods
 -- (TBL_FORMAS_PAGO: cash, code 1, pays cash and card together; card, code 3); the shop's details
 -- for the e-mailed ticket (p_externos_tienda); the open sale's header and the closed invoice and
 -- boleta headers that the payment writes from it, the payments of a mixed payment and the sales
