@@ -177,7 +177,7 @@ Public Class frmPrincipal
             Dim marcasDiacriticas As New System.Text.RegularExpressions.Regex("\p{IsCombiningDiacriticalMarks}+")
             telefono = marcasDiacriticas.Replace(telefono, "")
 
-            rdr = con.ConsultaBD_DataTableReader("select DLL_PROVINCIA_TEXTO from DirDLLsi " & disco & proc & ".dbo.DirProvinciasTexto where DLL_PROVINCIA=5")
+            rdr = con.ConsultaBD_DataTableReader("select DLL_PROVINCIA_TEXTO from " & disco & proc & ".dbo.DirProvinciasTexto where DLL_PROVINCIA=5")
 
             ' With no matching row, provincia stays "".
             If rdr.Read Then
@@ -222,7 +222,7 @@ Public Class frmPrincipal
             End If
 
             Dim BD As String = NombreBaseDatos
-            If NombreBaseDatos = "DirLocal" Then
+            If NombreBaseDatos = "DIRLOCAL" Then
                 BD = "MAIN"
             End If
 
@@ -237,7 +237,7 @@ Public Class frmPrincipal
 
                 mensajeCab = "<p>Tiene una nueva solicitud de soporte de una demo.</p> <p>"
                 progreso.Value += 10
-            ElseIf (NombreBaseDatos.Contains("DirLocal")) Then
+            ElseIf (NombreBaseDatos.Contains("DIRLOCAL")) Then
                 mensajeCab = "<p>Tiene un nuevo mensaje de soporte del área local.</p> <p>"
                 progreso.Value += 10
             Else
@@ -412,7 +412,7 @@ Public Class frmPrincipal
         ' Databases whose name contains "SESION" are sent to a separate number.
         If NombreBaseDatos.Contains("SESION") Then
             telefono = "34600000001"
-        ElseIf (NombreBaseDatos.Contains("DirLocal")) Then
+        ElseIf (NombreBaseDatos.Contains("DIRLOCAL")) Then
             telefono = "34600000002"
         End If
         EnvioMensaje("", telefono, mensaje)
@@ -433,7 +433,7 @@ Public Class frmPrincipal
                    ByVal tamaño As Utilidades.Redimensionar,
                    ByVal idiomaTrad As String) As frmPrincipal
         Get
-            If _frmInstance Is Nothing Then
+            If _frmInstance Is Nothing OrElse _frmInstance.IsDisposed Then
                 _frmInstance = New frmPrincipal(conexion,
                                                       disco,
                                                       proc,
@@ -507,6 +507,7 @@ Public Class frmPrincipal
                     Try
                         cn.Open()
                     Catch ex As Exception
+                        MessageBox.Show("No se ha podido abrir la base de datos: " & ex.Message)
                     End Try
                 End If
             Catch ex As Exception
