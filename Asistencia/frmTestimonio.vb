@@ -138,12 +138,12 @@ Public Class frmTestimonio
                 If ruta.Length > 0 Then
                     Dim cadenaAcceso As String = My.Resources.StrCadenaAccesoP & ruta
                     _conexion = New OleDb.OleDbConnection(cadenaAcceso)
-                    ' A failed Open is swallowed here, so _conexion can be left closed; only
-                    ' errors outside this block reach the message.
+                    ' A failed Open is passed on to the outer block, which shows the message.
                     Try
                         _conexion.Open()
 
                     Catch ex As Exception
+                        Throw
                     End Try
                 End If
             Catch ex As Exception
