@@ -78,6 +78,7 @@ Public Class frmAvisoBaseDatos
         ' Passes the same connection, disk, type, resizer and language, and blocks until closed.
         Dim frmInfoSqlServer As New frmAvisoInfoSqlServer(conn, discoDestino, TipoProc, obj_redimension, fichero_idioma)
         frmInfoSqlServer.ShowDialog()
+        frmInfoSqlServer.Dispose()
     End Sub
    
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
