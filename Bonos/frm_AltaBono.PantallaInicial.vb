@@ -7,9 +7,9 @@ Partial Public Class frm_AltaBono
         ' The accent colour must be read before LoadPanelButtons, which uses it for the button
         ' frames.
         _accentColor = _colorHelper.ObtenerColor_MarcoBoton
-        LayoutPanels()
         CargarDatosMigracion()
         CargarDatosIniciales()
+        LayoutPanels()
         LoadPanelButtons()
         LoadServices()
         ReloadBonos()
@@ -56,6 +56,7 @@ Partial Public Class frm_AltaBono
 
         ' Needs a current cell in the grid. The voucher code comes from the "Codigo" column of the
         ' row holding that cell.
+        If gridBonos.CurrentCell Is Nothing Then Exit Sub
         Dim frm As New frm_EliminacionBono(_accessMode, gridBonos.Rows(gridBonos.CurrentCell.RowIndex).Cells("Codigo").Value)
         Dim resul As DialogResult
 
@@ -187,7 +188,7 @@ Partial Public Class frm_AltaBono
             objpanel_Secc.ModoTamañoImagenPictureBox = PictureBoxSizeMode.StretchImage
             objpanel_Secc.ColorMarcoBoton = _accentColor
             objpanel_Secc.FuenteTextoBoton = New Font(ResourceStrings.ReadString(168), 9.75F, FontStyle.Bold)
-            objpanel_Secc.TextoBoton = CStr(Resultado(ResourceStrings.ReadString(1825)))
+            objpanel_Secc.TextoBoton = Resultado(ResourceStrings.ReadString(1825)).ToString
             objpanel_Secc.Anchor = AnchorStyles.Top Or AnchorStyles.Left
             ' ToString turns null columns into empty strings, so BonoInfo never gets DBNull.
             Dim info As New BonoInfo(Resultado(ResourceStrings.ReadString(1812)).ToString, Resultado(ResourceStrings.ReadString(1825)).ToString, Resultado(ResourceStrings.ReadString(3241)).ToString, Resultado(ResourceStrings.ReadString(3254)).ToString, Resultado(ResourceStrings.ReadString(1785)).ToString)
