@@ -71,14 +71,16 @@ Partial Public Class frm_AltaBono
                 clientes.Add(rs.Item("codLectura"))
             Else
                 rsCNEnt = rs.Item("codGaBono")
-                ' The first reader is replaced here without being read further, since only its
-                ' first row matters.
+                ' The first reader is closed and replaced here without being read further, since
+                ' only its first row matters.
+                rs.Close()
                 rs = _database.ConsultaBD(sqlBONO_HIJAS_TITULAR & rsCNEnt)
                 While rs.Read
                     clientes.Add(rs.Item("codLectura"))
                 End While
             End If
         End If
+        rs.Close()
         Return clientes
 
     End Function
@@ -137,7 +139,7 @@ Partial Public Class frm_AltaBono
     End Sub
 
     Private Sub HandleConsumoCellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles gridConsumos.CellClick
-        If e.RowIndex > LONG_NUM_CERO Then
+        If e.RowIndex >= LONG_NUM_CERO Then
             If e.ColumnIndex = gridConsumos.Columns.Item("eliminar").Index Then
                 Dim resu As MsgBoxResult = MsgBox(MSG_LIQ_CERO, MsgBoxStyle.YesNo, MSG_ELIMINAR)
                 If resu = MsgBoxResult.Yes Then
