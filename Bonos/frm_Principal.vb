@@ -85,6 +85,7 @@ Public Class frm_Principal
         If reader.Read Then
             idiomaTrad = IIf(IsDBNull(reader.Item("idioma")), Micelaneos, reader.Item("idioma"))
         End If
+        reader.Close()
 
 
         lanzarPrincipal()
@@ -298,13 +299,16 @@ Public Class frm_Principal
                                 "\CLI.MDB;Persist Security Info=False"
         Dim cnn As New OleDbConnection(cad)
         cnn.Open()
-        Dim p As New ConexionBD(cnn)
-        Dim reader As OleDbDataReader = p.ConsultaBD("Select * from minombre")
-        If reader.Read Then
-            disco = reader.Item("disco")
-            procesador = reader.Item("procesador")
-        End If
-        cnn.Close()
+        Try
+            Dim p As New ConexionBD(cnn)
+            Dim reader As OleDbDataReader = p.ConsultaBD("Select * from minombre")
+            If reader.Read Then
+                disco = reader.Item("disco")
+                procesador = reader.Item("procesador")
+            End If
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
 
