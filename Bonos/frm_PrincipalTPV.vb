@@ -62,6 +62,7 @@ Public Class frm_PrincipalTPV
         If cn.Read Then
             _idiomaTrad = IIf(IsDBNull(cn("idioma")), "castellano", cn("idioma"))
         End If
+        cn.Close()
         lanzarPrincipal()
 
     End Sub
@@ -83,7 +84,7 @@ Public Class frm_PrincipalTPV
     Public Sub lanzarPrincipal()
         InitializeComponent()
 
-        If (_nombreBD.Contains("MelsaRex")) Then
+        If (_nombreBD.Contains("MELSAREX")) Then
             Me.PanelMelsaRex.Location = Me.PanelTPV.Location
             ' GetSetting defaults to 3, and CBool(3) is True, so both panels are visible when the
             ' registry value is missing.
@@ -301,7 +302,7 @@ Public Class frm_PrincipalTPV
         _theInstance = Nothing
     End Sub
     Private Sub frm_PrincipalTPV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        If (_nombreBD.Contains("MelsaRex")) Then
+        If (_nombreBD.Contains("MELSAREX")) Then
             Me.lblTitulo.ForeColor = Color.Black
             Me.PanelMelsaRex.BackColor = Me._colores.ObtenerColor_Barras
         Else
@@ -323,7 +324,7 @@ Public Class frm_PrincipalTPV
     ''' </summary>
     Private Sub fr_menu_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles fr_menu.Paint
 
-        If _nombreBD.Contains("MelsaRex") = True Then
+        If _nombreBD.Contains("MELSAREX") = True Then
             Dim y As Integer = 50
             Dim x As Integer = 156
             Dim mahistotalportes As Integer = sender.width()
@@ -333,6 +334,7 @@ Public Class frm_PrincipalTPV
             Dim pincel As Brush
             pincel = New LinearGradientBrush(New Point(x, y), New Point(x, y + mahistohprima), colorSuperior, colorinferior)
             e.Graphics.FillRectangle(pincel, x, y, mahistotalportes, mahistohprima)
+            pincel.Dispose()
             y = y + (mahistohprima + 25)
 
         End If
