@@ -76,7 +76,7 @@ Partial Public Class frm_VenderBono
             End If
         End If
     End Sub
-    Private Sub OnTextBoxLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEntrega.LostFocus, txtDesc.GotFocus, txtPrecio.LostFocus, txtNumSesiones.LostFocus
+    Private Sub OnTextBoxLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEntrega.LostFocus, txtDesc.LostFocus, txtPrecio.LostFocus, txtNumSesiones.LostFocus
         Dim txt As TextBox = DirectCast(sender, TextBox)
         ' Restores the normal colour and restarts the highlight timer.
         txt.BackColor = _colorizer.ObtenercolorTextBox
