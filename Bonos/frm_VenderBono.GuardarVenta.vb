@@ -26,8 +26,9 @@ Partial Public Class frm_VenderBono
             txtDesc.Text = FormatNumber(dPctDesc, 2, TriState.False, TriState.False, TriState.False)
         End If
 
-        ' In this branch lFac is never assigned and keeps its default of 0.
+        ' In this branch lFac is the invoice of the sale being changed.
         If _isDebtMode Then
+            lFac = CLng(txtNumFactura.Text)
             UpdateSaleWithDebt()
             UpdateSaleWithoutDebt()
             FinalizeDebtSale()
@@ -60,10 +61,10 @@ Partial Public Class frm_VenderBono
             ' counts as 0.
             If frPagoMixto.Visible Then
                 sDatoEntrega = _
-                IIf(txtMixtoTarjeta.Text.Length > 0, CDbl(txtMixtoTarjeta.Text), 0) + _
-                IIf(txtMixtoEfectivo.Text.Length > 0, CDbl(txtMixtoEfectivo.Text), 0)
+                If(txtMixtoTarjeta.Text.Length > 0, CDbl(txtMixtoTarjeta.Text), 0) + _
+                If(txtMixtoEfectivo.Text.Length > 0, CDbl(txtMixtoEfectivo.Text), 0)
                 sDatoCambio = _
-                IIf(txtMixtoCambio.Text.Length > 0, CDbl(txtMixtoCambio.Text), 0)
+                If(txtMixtoCambio.Text.Length > 0, CDbl(txtMixtoCambio.Text), 0)
             Else
                 sDatoEntrega = _
                     IIf(txtEntrega.Text.Length > 0, txtEntrega.Text, 0)
