@@ -170,6 +170,7 @@ Partial Public Class frm_VenderBono
 
             Me._isInitialized = True
         End If
+        dr.Close()
 
     End Sub
 
@@ -194,9 +195,9 @@ Partial Public Class frm_VenderBono
         strUpdate = strUpdate & " Numero_Sesiones=" & CLng(Me.txtNumSesiones.Text) & ","
         ' Dots are removed before conversion and treated as thousands separators. Under a
         ' comma-decimal culture, "1.250,50" becomes 1250.5.
-        strUpdate = strUpdate & " Precio_Bono=" & CDbl(Replace(Me.txtPrecio.Text, ".", "")) & ","
+        strUpdate = strUpdate & " Precio_Bono=" & CDbl(Replace(Me.txtPrecio.Text, ".", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
-        strUpdate = strUpdate & " Descuento_Bono=" & Me.txtDesc.Tag & ","
+        strUpdate = strUpdate & " Descuento_Bono=" & CDbl(Me.txtDesc.Tag).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
         strUpdate = strUpdate & " IdCliente=" & Me.VoucherId & ","
         strUpdate = strUpdate & " IdEmpleado=" & Me.Observation & ","
@@ -218,9 +219,9 @@ Partial Public Class frm_VenderBono
         Dim strNumFactura As String = CLng(Me.txtNumFactura.Text).ToString()
 
         strUpdate = strUpdate & " IdEmpleado=" & Me.Observation & ","
-        strUpdate = strUpdate & " Precio_Bono=" & CDbl(Replace(Me.txtPrecio.Text, ".", "")) & ","
+        strUpdate = strUpdate & " Precio_Bono=" & CDbl(Replace(Me.txtPrecio.Text, ".", "")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
-        strUpdate = strUpdate & " Descuento_Bono=" & Me.txtDesc.Tag & ","
+        strUpdate = strUpdate & " Descuento_Bono=" & CDbl(Me.txtDesc.Tag).ToString(System.Globalization.CultureInfo.InvariantCulture) & ","
 
         strUpdate = strUpdate & " IdBono=" & Me.VoucherId & ","
 
