@@ -26,6 +26,7 @@ Partial Public Class frm_VenderBono
         ' Creamos la Conexion
         Dim MiConexion As New System.Data.OleDb.OleDbConnection(ResourceStrings.ReadString(25229) & Application.StartupPath & ResourceStrings.ReadString(25322))
         MiConexion.Open()
+        Try
 
         ' Nueva conexion y grabar
         Dim DBConn As New ConexionBD(MiConexion)
@@ -97,7 +98,9 @@ Partial Public Class frm_VenderBono
             Dim PrecioNeto As Double = FormatNumber(Me.txtPrecio.Tag - Me.txtDesc.Tag, _decimalDigits, TriState.True, TriState.False, TriState.True)
             R_Ticket(ResourceStrings.ReadString(30452)) = IIf(IsDBNull(PrecioNeto), 0, PrecioNeto)
 
-            R_Ticket(ResourceStrings.ReadString(30471)) = IIf(IsDBNull(Val(Me.txtEntrega.Text)), 0, Val(Me.txtEntrega.Text))
+            Dim Entrega As Double
+            If Not Double.TryParse(Me.txtEntrega.Text, Entrega) Then Entrega = Val(Me.txtEntrega.Text)
+            R_Ticket(ResourceStrings.ReadString(30471)) = Entrega
 
             ' Net price minus the amount handed over. For example, 45 - 50 = -5.
             Dim Resto As Double = R_Ticket(ResourceStrings.ReadString(30452)) - R_Ticket(ResourceStrings.ReadString(30471))
@@ -119,6 +122,9 @@ Partial Public Class frm_VenderBono
 
         'Actualizamos los cambios realizados
         Dim RowsAffected2 As Integer = da_Ticket.Update(dt_Ticket)
+        Finally
+            MiConexion.Close()
+        End Try
 
         ' ShowRpt only decides which embedded report opens. The rows are saved either way.
         If ShowRpt = True Then
