@@ -94,14 +94,18 @@ Namespace Global.App
             Dim strConexion As String = StringTable.GetString(65467) & Application.StartupPath & StringTable.GetString(65560)
             Dim dbConectBD As New OleDbConnection(strConexion)
             dbConectBD.Open()
-            Dim localConBD As New Utilidades.ConexionBD(dbConectBD)
-            Dim drLeer As OleDbDataReader
-            drLeer = localConBD.ConsultaBD(StringTable.GetString(70042))
-            If drLeer.Read Then
-                strVariable2 = CStr(drLeer.Item(StringTable.GetString(70103)))
-                strVariable1 = CStr(drLeer.Item(StringTable.GetString(70114)))
-            End If
-            dbConectBD.Close()
+            Dim drLeer As OleDbDataReader = Nothing
+            Try
+                Dim localConBD As New Utilidades.ConexionBD(dbConectBD)
+                drLeer = localConBD.ConsultaBD(StringTable.GetString(70042))
+                If drLeer.Read Then
+                    strVariable2 = CStr(drLeer.Item(StringTable.GetString(70103)))
+                    strVariable1 = CStr(drLeer.Item(StringTable.GetString(70114)))
+                End If
+            Finally
+                If drLeer IsNot Nothing Then drLeer.Close()
+                dbConectBD.Close()
+            End Try
         End Sub
 
         Public Sub LoadCustomerFlags(ByVal db As Utilidades.ConexionBD)
@@ -150,6 +154,7 @@ Namespace Global.App
                 MaxRowsPerPage = CInt(IIf(IsDBNull(reader(StringTable.GetString(70980))), NumericConstants.GetInt32(38516), reader(StringTable.GetString(70980))))
             End If
 
+            reader.Close()
             reader = db.ConsultaBD(StringTable.GetString(71013) & UserCode & UserName & StringTable.GetString(4625))
             If reader.Read Then
                 If IsDBNull(reader(StringTable.GetString(71171))) Then
@@ -159,6 +164,7 @@ Namespace Global.App
                 End If
             End If
 
+            reader.Close()
             reader = db.ConsultaBD(StringTable.GetString(71182) & UserCode & UserName & StringTable.GetString(4625))
             If reader.Read Then
                 If IsDBNull(reader(StringTable.GetString(71171))) Then
@@ -168,6 +174,7 @@ Namespace Global.App
                 End If
             End If
 
+            reader.Close()
             reader = db.ConsultaBD(StringTable.GetString(71336))
             If reader.Read Then
                 optionFlag = CBool(reader(StringTable.GetString(71486)))
@@ -179,6 +186,7 @@ Namespace Global.App
                 End If
             End If
 
+            reader.Close()
             reader = db.ConsultaBD(StringTable.GetString(71579) & code & StringTable.GetString(4625))
             If reader.Read Then
                 documentId = CLng(reader(StringTable.GetString(22571)))
@@ -188,6 +196,7 @@ Namespace Global.App
             DefaultSeriesCode = ReadDefaultSeriesCode(db)
 
             query = StringTable.GetString(71742) & code & StringTable.GetString(4625)
+            reader.Close()
             reader = db.ConsultaBD(query)
             If reader.Read Then
                 SellerNote = CStr(IIf(IsDBNull(reader(StringTable.GetString(72216))), "", reader(StringTable.GetString(72216))))
@@ -200,9 +209,11 @@ Namespace Global.App
             FirstQuota = GetFirstQuota()
             SecondQuota = GetSecondQuota()
 
+            reader.Close()
             reader = db.ConsultaBD(StringTable.GetString(72311))
             If reader.Read Then
                 If reader(StringTable.GetString(72447)) > NumericConstants.GetInt32(38584) Then
+                    reader.Close()
                     reader = db.ConsultaBD(StringTable.GetString(72474))
                     If reader.Read Then
                         If reader(StringTable.GetString(43213)) = StringTable.GetString(21399) Then HasRemoteAccess = NumericConstants.GetInt32(38596) <> 0
@@ -216,6 +227,7 @@ Namespace Global.App
             Dim quota As Integer = NumericConstants.GetInt32(38600)
             Dim reader As OleDbDataReader = Database.ConsultaBD(StringTable.GetString(72628))
             If reader.Read Then quota = CInt(IIf(IsDBNull(reader(StringTable.GetString(72782))), NumericConstants.GetInt32(38604), reader(StringTable.GetString(72782))))
+            reader.Close()
             Return quota
         End Function
 
@@ -223,6 +235,7 @@ Namespace Global.App
             Dim quota As Integer = NumericConstants.GetInt32(38608)
             Dim reader As OleDbDataReader = Database.ConsultaBD(StringTable.GetString(72793))
             If reader.Read Then quota = CInt(IIf(IsDBNull(reader(StringTable.GetString(72782))), NumericConstants.GetInt32(38612), reader(StringTable.GetString(72782))))
+            reader.Close()
             Return quota
         End Function
 
@@ -231,7 +244,7 @@ Namespace Global.App
             Dim reader As OleDbDataReader = Database.ConsultaBD(StringTable.GetString(72947) & UserCode & UserName & StringTable.GetString(4625))
             If reader.Read Then
                 enabled = NumericConstants.GetInt32(38620) <> 0
-                ViewerConnection = CStr(reader(StringTable.GetString(71171)))
+                ViewerConnection = CStr(IIf(IsDBNull(reader(StringTable.GetString(71171))), "", reader(StringTable.GetString(71171))))
                 ViewerTitle = CStr(IIf(IsDBNull(reader(StringTable.GetString(73052))), "", reader(StringTable.GetString(73052))))
                 Try
                     Viewer = New Visor.utVisor(ViewerConnection)
@@ -239,6 +252,7 @@ Namespace Global.App
                     enabled = NumericConstants.GetInt32(38624) <> 0
                 End Try
             End If
+            reader.Close()
             Return enabled
         End Function
 
@@ -317,7 +331,7 @@ Namespace Global.App
             panelObject.TextoLabel = labelText
             ' A hidden font size reads as 0, which a font refuses: the button then keeps its default font.
             If NumericConstants.GetSingle(38656) > 0 Then panelObject.FuenteTextoBoton = New Font(StringTable.GetString(14688), NumericConstants.GetSingle(38656), CType(NumericConstants.GetInt32(38660), FontStyle))
-            panelObject.ColorLetraLabel = fontColor
+            panelObject.ColorLetraBoton = fontColor
             panelObject.TextoBoton = buttonText
             panelObject.Anchor = CType(NumericConstants.GetInt32(38664), AnchorStyles)
             panelObject.Valor = value
@@ -432,7 +446,7 @@ Namespace Global.App
                     Else
                         AddGridRow(notes, currentKey, recordCode, grid, label)
                         recordCode = CStr(row(StringTable.GetString(22571)))
-                        currentKey = CStr(row(StringTable.GetString(53051)))
+                        currentKey = keyValue
                         currentName = CStr(IIf(IsDBNull(row(StringTable.GetString(4628))), "", row(StringTable.GetString(4628))))
                         label = CStr(IIf(IsDBNull(row(StringTable.GetString(4628))), StringTable.GetString(639), row(StringTable.GetString(4628))) & StringTable.GetString(4641) & Mid(CStr(IIf(IsDBNull(row(StringTable.GetString(4644))), StringTable.GetString(76066), row(StringTable.GetString(4644)))), NumericConstants.GetInt32(39084), NumericConstants.GetInt32(39088)))
                         notes = CStr(row(StringTable.GetString(42140)))
@@ -577,7 +591,7 @@ Namespace Global.App
                     backColor = GetStatusColor(colorIndex)
                 End If
                 entry = New EmployeeEntry(reader(StringTable.GetString(3945)).ToString, reader(StringTable.GetString(4628)).ToString, reader(StringTable.GetString(4644)).ToString, reader(StringTable.GetString(20776)).ToString, reader(StringTable.GetString(20789)).ToString, reader(StringTable.GetString(20800)).ToString, reader(StringTable.GetString(82842)).ToString, Sale.obtenerComisionCompartidaXCodEmpleado(db, CLng(reader(StringTable.GetString(3945)))))
-                panelObject = BuildPanelObject(entry, "", CStr(IIf(IsDBNull(reader(StringTable.GetString(20776))), "", reader(StringTable.GetString(20776)))), LabelFontColor, ButtonFontColor, backColor, ButtonFontColor, CStr(reader(StringTable.GetString(4628)) & StringTable.GetString(4641) & reader(StringTable.GetString(4644)).ToString.Substring(NumericConstants.GetInt32(39920), NumericConstants.GetInt32(39924)) & StringTable.GetString(8890)), NumericConstants.GetInt32(39928) <> 0)
+                panelObject = BuildPanelObject(entry, "", CStr(IIf(IsDBNull(reader(StringTable.GetString(20776))), "", reader(StringTable.GetString(20776)))), LabelFontColor, ButtonFontColor, backColor, ButtonFontColor, CStr(reader(StringTable.GetString(4628)) & StringTable.GetString(4641) & Mid(reader(StringTable.GetString(4644)).ToString, NumericConstants.GetInt32(39920) + 1, NumericConstants.GetInt32(39924)) & StringTable.GetString(8890)), NumericConstants.GetInt32(39928) <> 0)
                 items.Add(panelObject)
                 index += NumericConstants.GetInt32(39932)
             End While
@@ -609,6 +623,7 @@ Namespace Global.App
             Dim query As String = StringTable.GetString(82853) & Format(DateTime.Now, dateFormat) & StringTable.GetString(83123) & CStr(id) & StringTable.GetString(83190)
             Dim reader As OleDbDataReader = Database.ConsultaBD(query)
             If reader.Read Then found = NumericConstants.GetInt32(39972) <> 0
+            reader.Close()
             Return found
         End Function
 
@@ -617,6 +632,7 @@ Namespace Global.App
             Dim query As String = StringTable.GetString(83265) & CStr(id)
             Dim reader As OleDbDataReader = Database.ConsultaBD(query)
             If reader.Read Then found = NumericConstants.GetInt32(39980) <> 0
+            reader.Close()
             Return found
         End Function
 
@@ -626,6 +642,7 @@ Namespace Global.App
                 Dim query As String = StringTable.GetString(83577) & CStr(id)
                 Dim reader As OleDbDataReader = Database.ConsultaBD(query)
                 If reader.Read Then eligible = NumericConstants.GetInt32(40004) <> 0
+                reader.Close()
             End If
             Return eligible
         End Function
@@ -660,7 +677,7 @@ Namespace Global.App
             Dim reader As OleDbDataReader = db.ConsultaBD(StringTable.GetString(84183) & key & StringTable.GetString(4625))
             If reader.Read Then
             Else
-                db.ConsultaBD(StringTable.GetString(84317) & key & StringTable.GetString(84440))
+                db.ConsultaBD(StringTable.GetString(84317) & key & StringTable.GetString(84440)).Close()
             End If
             reader.Close()
         End Sub
