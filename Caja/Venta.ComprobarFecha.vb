@@ -20,7 +20,7 @@ Partial Public Class Venta
             sMsg(0) = CStr(101602)
             sMsg(1) = fechaSel.ToLongDateString
             sMsg(2) = My.Resources.Recursos.cstr(103633)
-            sMsg(3) = fechaSel.ToShortDateString
+            sMsg(3) = fechaventa.ToShortDateString
             sMsg(4) = My.Resources.Recursos.cstr(103752)
             Dim msg As MsgBoxResult = MsgBox(Join(sMsg, ""), MsgBoxStyle.YesNo, My.Resources.Recursos.cstr(103815))
             If msg = MsgBoxResult.Yes Then
