@@ -61,6 +61,7 @@ Partial Public Class Venta
                 If oRs.Item("tipo_item") = "CI" Or oRs.Item("tipo_item") = "VC" Then bd.GenerarIncidencia("ANULADO ITEM DE VENTA EN CAJA", "La factura de venta número " & numVenta, "", "", Utilidades.Incidencia.URGENTE_FAC, oRs.Item("cod_especie"), "Se ha anulado el detalle de la factura " & numVenta & ", que incluía vacuna o cirugía. Uds.: " & oRs.Item("cant"))
             End If
         Loop
+        oRs.Close()
 
     End Sub
 
