@@ -1,6 +1,7 @@
 Imports System.Data.OleDb
 Imports Utilidades
 Imports System.Data.SqlClient
+Imports System.Globalization
 Partial Public Class Venta
 
     ''' <summary>
@@ -33,7 +34,7 @@ Partial Public Class Venta
             sqlIns &= "'A' ,"
 
             '    'La fecha y Hora del dia que nos han mostrado en pantalla al abrir la caja
-            sqlIns &= "#" & fechaVentaActualLaboral & "# ,"
+            sqlIns &= "#" & fechaVentaActualLaboral.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "# ,"
 
             'el resto de los datos
             sqlIns &= "'" & Replace(dr("Nombre") & "", "'", "''") & "','" & Replace(dr("Apellidos") & "", "'", "''") & "','" & Replace(dr("NIF") & "", "'", "''") & "','" & Replace(dr("Direccion") & "", "'", "''") & "', '" &
@@ -41,7 +42,7 @@ Partial Public Class Venta
 
             'Todos los tipos de IVA son a 1 porque tenemos que poner el total a 0 y estos campos no admiten nulos
             'Ya que si admitiera nulos hay que ponerlos a 1 porque sino dan error el listado cuando hace la suma
-            sqlIns &= "'anulada'" & ", " & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & ",#" & fechaVentaActualLaboral & "#," &
+            sqlIns &= "'anulada'" & ", " & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & ",#" & fechaVentaActualLaboral.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "#," &
              "#" & Date.Now.ToShortTimeString & "#," & dr("Identificador") & "," & If(dr("Error"), 1, 0) & ")"
 
             ' The main database is written first, so if the local insert fails the main database
@@ -57,7 +58,7 @@ Partial Public Class Venta
             sqlLocal &= "'A' ,"
 
             'La fecha y Hora del dia que nos han mostrado en pantalla al abrir la caja ' FechaVenta
-            sqlLocal &= "#" & fechaVentaActualLaboral & "# ,"
+            sqlLocal &= "#" & fechaVentaActualLaboral.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "# ,"
 
             'el resto de los datos
             sqlLocal &= "'" & Replace(dr("Nombre") & "", "'", "''") & "','" & Replace(dr("Apellidos") & "", "'", "''") & "','" & Replace(dr("NIF") & "", "'", "''") & "','" & Replace(dr("Direccion") & "", "'", "''") & "', '" & Replace(dr("cp") & "", "'", "''") & "', " & dr("CodClinica") & "," &
@@ -68,7 +69,7 @@ Partial Public Class Venta
 
             ' Unlike the main insert, the local row also copies Eliminado from the original row
             ' and stamps fechaEliminado with today's date in MM/dd/yyyy form.
-            sqlLocal &= "'anulada'" & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & ",#" & fechaVentaActualLaboral & "# ,'" & Date.Now.ToShortTimeString & "'," & dr("Identificador") & "," & If(dr("Eliminado"), 1, 0) & "," & "'" & Date.Now.ToString("MM/dd/yyyy") & "', " & If(dr("Error"), 1, 0) & ")"
+            sqlLocal &= "'anulada'" & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & "," & 1 & ",#" & fechaVentaActualLaboral.ToString("MM/dd/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "# ,'" & Date.Now.ToShortTimeString & "'," & dr("Identificador") & "," & If(dr("Eliminado"), 1, 0) & "," & "'" & Date.Now.ToString("MM/dd/yyyy") & "', " & If(dr("Error"), 1, 0) & ")"
 
             bd.Insert_BD_Local("", sqlLocal, App.SalesGlobals.Comment, App.SalesGlobals.UseRemoteSync, "")
 
@@ -94,6 +95,8 @@ Partial Public Class Venta
             End If
 
         End If
+
+        dr.Close()
 
     End Sub
 
@@ -157,6 +160,8 @@ Partial Public Class Venta
             formapago = IIf(IsDBNull(dr("FormaPago")), 0, dr("FormaPago")) 'la forma de pago
 
         End If
+
+        dr.Close()
 
 
     End Function
