@@ -104,7 +104,7 @@ Partial Public Class Venta
             fechaInicio = resultBD(My.Resources.Resource.Fecha_Inicio)
             If App.SalesGlobals.RoundTotals Then
                 Dim total_Dcto As Double = CDbl(IIf(IsDBNull(resultBD(My.Resources.Resource.DSCTO_VG)), 0, resultBD(My.Resources.Resource.DSCTO_VG)))
-                Dim total As Double = resultBD(My.Resources.Resource.Total)
+                Dim total As Double = CDbl(IIf(IsDBNull(resultBD(My.Resources.Resource.Total)), 0, resultBD(My.Resources.Resource.Total)))
                 totalCabecera = CDbl(IIf(IsDBNull(resultBD(My.Resources.Resource.Total)), 0, total))
             Else
                 totalCabecera = CDbl(IIf(IsDBNull(resultBD(My.Resources.Resource.Total)), 0, resultBD(My.Resources.Resource.Total)))
