@@ -40,7 +40,7 @@ Partial Public Class Venta
             grid.Rows(ultimoidx).Cells("Estado").Value = dr("Estado")
             grid.Rows(ultimoidx).Cells("ArtCodigo").Value = dr("ArtCodigo")
             grid.Rows(ultimoidx).Cells("Moneda").Value = dr("Moneda")
-            grid.Rows(ultimoidx).Cells("IdDetalleVenta").Value = BranchCode
+            grid.Rows(ultimoidx).Cells("IdDetalleVenta").Value = dr("IdDetalleVenta")
 
             grid.Rows(ultimoidx).Cells("NumeroVetIdVet").Value = dr("NumeroVetIdVet")
             grid.Rows(ultimoidx).Cells("NumeroVetIdPdc").Value = dr("NumeroVetIdPdc")
@@ -55,7 +55,7 @@ Partial Public Class Venta
             If (dr("Estado") = 0) Then
                 Dim concep As String = ""
                 ' Single quotes are doubled so the values stay inside their SQL string literals.
-                Dim consultaConceptosCuenta As String = "select det.Fecha_Cuenta,det.IdDetalleCuenta,det.Concepto,det.NumVenta,det.Efectivo,det.Transferencia,det.Cheque,det.Tarjeta,det.Cuenta,det.TarjetaMonto,det.TarjetaCupon,det.Debito,det.CreditoMonto,det.CreditoCupon,det.Moneda,det.Estado,det.FormaPago From Detalle_Cuenta_Corriente as det Where NumVenta =" & NumVenta & " and Concepto ='" & Replace(dr("Cantidad").ToString(), "'", "''") & "' and ArtCodigo ='" & Replace(dr("ArtCodigo").ToString(), "'", "''") & "'"
+                Dim consultaConceptosCuenta As String = "select det.Fecha_Cuenta,det.IdDetalleCuenta,det.Concepto,det.NumVenta,det.Efectivo,det.Transferencia,det.Cheque,det.Tarjeta,det.Cuenta,det.TarjetaMonto,det.TarjetaCupon,det.Debito,det.CreditoMonto,det.CreditoCupon,det.Moneda,det.Estado,det.FormaPago From Detalle_Cuenta_Corriente as det Where NumVenta =" & NumVenta & " and Concepto ='" & Replace(dr("Concepto").ToString(), "'", "''") & "' and ArtCodigo ='" & Replace(dr("ArtCodigo").ToString(), "'", "''") & "'"
                 Dim drConceptosCuenta As OleDbDataReader = bd.ConsultaBD(consultaConceptosCuenta)
                 While drConceptosCuenta.Read()
                     ' Each entry adds Concepto, "  -  ", the first five characters of Fecha_Cuenta
