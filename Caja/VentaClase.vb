@@ -157,6 +157,7 @@ Partial Public Class Venta
 
             End If
         End If
+        lectorDatos.Close()
     End Sub
 
     ''' <summary>
