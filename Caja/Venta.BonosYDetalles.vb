@@ -23,6 +23,7 @@ Partial Public Class Venta
             consulta = consulta & StringTable.GetString(97811) & DateTime.Now.Date.ToShortDateString() & StringTable.GetString(5479)
             bd.Insert_BD_Local(StringTable.GetString(97840), consulta, SalesGlobals.Comment, SalesGlobals.UseRemoteSync, "")
         End While
+        datos.Close()
     End Sub
 
     ''' <summary>
@@ -137,6 +138,7 @@ Partial Public Class Venta
         Dim usadas As Integer = NumericConstants.GetInt32(42644)
         Dim datos As OleDbDataReader = bd.ConsultaBD(StringTable.GetString(99208) & numBono)
         If datos.Read Then usadas = CInt(datos(StringTable.GetString(56970)))
+        datos.Close()
         Return usadas
     End Function
 
@@ -194,6 +196,7 @@ Partial Public Class Venta
                 bd.Insert_BD_Local(StringTable.GetString(99714), valores, BranchCode, IsTemporary, "")
             End If
         End While
+        detalles.Close()
     End Sub
 
 End Class
