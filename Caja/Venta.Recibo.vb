@@ -39,8 +39,10 @@ Partial Public Class Venta
             cadena = cadena & StringTable.GetString(94461) & vacio & StringTable.GetString(5479)
             cadena = cadena & StringTable.GetString(94490) & vacio & StringTable.GetString(5479)
             cadena &= StringTable.GetString(94531)
+            dr.Close()
             bd.Insert_BD_Local(StringTable.GetString(102443), cadena, BranchCode, IsTemporary, "")
         End If
+        dr.Close()
     End Sub
 
     Private Sub InsertSaleHeaderLocal(ByVal bd As Utilidades.ConexionBD, ByVal numVentaOriginal As Long, ByVal numVentaNueva As Long, ByVal fecha As DateTime, ByVal sincronizado As Boolean)
@@ -52,8 +54,10 @@ Partial Public Class Venta
             cadena = cadena & StringTable.GetString(99996) & dr(StringTable.GetString(55462)) & StringTable.GetString(5479)
             cadena = cadena & StringTable.GetString(102678) & dr(StringTable.GetString(67329)) & StringTable.GetString(5479)
             cadena = cadena & StringTable.GetString(86917) & sincronizado & StringTable.GetString(5479)
+            dr.Close()
             bd.Insert_BD_Local(StringTable.GetString(102699), cadena, BranchCode, IsTemporary, "")
         End If
+        dr.Close()
     End Sub
 
     Public Sub BorrarVentaTemporal(ByVal bd As Utilidades.ConexionBD, ByVal numVentaTemporal As Long, ByVal disco_num As String, ByVal EsBoleta As Boolean)
@@ -89,6 +93,7 @@ Partial Public Class Venta
         linea = CType(item, SalesGlobals.ProductLine)
         dr = bd.ConsultaBD(StringTable.GetString(102788) & NumAbono & StringTable.GetString(5094) & linea.Code & StringTable.GetString(102899) & tabla & StringTable.GetString(51468))
         If dr.Read Then resultado = NumericConstants.GetValue(43380) <> 0
+        dr.Close()
         Return resultado
     End Function
 
