@@ -50,12 +50,13 @@ Partial Public Class Venta
             consulta = consulta & "EsBoleta = " & EsBoleta & ";"
             ' The customer's last purchase date is updated only for a positive customer code, so
             ' the -1 and 0 codes skip it.
-            If rs("CODIGO_CLIENTE") > 0 Then
+            If Not IsDBNull(rs("CODIGO_CLIENTE")) AndAlso rs("CODIGO_CLIENTE") > 0 Then
                 Dim datosCliente As String = "FECHA_ULTIMA_COMPRA = " & System.DateTime.Now.Date & ";"
                 bd.Update_BD_Local("CLIENTES", datosCliente, Me.BranchCode, Me.IsTemporary, "CODIGO=" & rs("CODIGO_CLIENTE") & " AND CODIGO_SUCURSAL='" & Me.BranchCode & "'", False, "", "", "", 0)
             End If
             bd.Insert_BD_Local("FacturasVenta_Abonos", consulta, Me.BranchCode, Me.IsTemporary, "")
         End If
+        rs.Close()
     End Sub
 
     Public Sub AumentarDinDeposito(ByVal bd As ConexionBD, ByVal codigoCliente As Long, ByVal importe As Double)
@@ -69,8 +70,10 @@ Partial Public Class Venta
             ' minimum whenever the minimum is higher.
             If dinero_tras_venta < MIN_DINERO_DEPOSITO Then dinero_tras_venta = MIN_DINERO_DEPOSITO
             Dim consulta As String = "DINERO_DEPOSITO = " & dinero_tras_venta & ";"
+            rs.Close()
             bd.Update_BD_Local("CLIENTES", consulta, Me.BranchCode, Me.IsTemporary, "CODIGO = " & codigoCliente, False, "", "", "", 0)
         End If
+        rs.Close()
     End Sub
 
     Public Sub VentaConDinDeposito(ByVal bd As ConexionBD, ByVal numFactura As Long, ByVal ValorConsumoDinDeposito As Double)
