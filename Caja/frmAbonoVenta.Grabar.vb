@@ -50,7 +50,7 @@ Partial Public Class frmAbonoVenta
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
         Return precio
 
@@ -91,7 +91,7 @@ Partial Public Class frmAbonoVenta
         If fila.Cells("tipo").Value = "TEL" Then
             strSQL = strSQL & "descripcion = '" & Replace(CStr(fila.Cells("descripcion").Value), "'", "") & "', "
         Else
-            strSQL = strSQL & "descripcion = '" & fila.Cells("descripcion").Value & "', "
+            strSQL = strSQL & "descripcion = '" & Replace(CStr(fila.Cells("descripcion").Value), "'", "''") & "', "
         End If
         strSQL = strSQL & "id_rubro = '" & fila.Cells("id_rubro").Value & "', "
         strSQL = strSQL & "id_proveedor = '" & fila.Cells("id_proveedor").Value & "', "
