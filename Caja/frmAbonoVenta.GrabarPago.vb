@@ -1,4 +1,5 @@
 Imports App
+Imports System.Globalization
 
 Partial Public Class frmAbonoVenta
     Inherits Form
@@ -12,9 +13,9 @@ Partial Public Class frmAbonoVenta
 
             ' The balance, payment and remaining balance are appended in this order, each followed
             ' by the same fragment.
-            consulta = StringTable.GetText(6073) & bsaldo & StringTable.GetText(5479)
-            consulta = consulta & StringTable.GetText(6098) & bsabono & StringTable.GetText(5479)
-            consulta = consulta & StringTable.GetText(6135) & bsalSaldo & StringTable.GetText(5479)
+            consulta = StringTable.GetText(6073) & bsaldo.ToString(CultureInfo.InvariantCulture) & StringTable.GetText(5479)
+            consulta = consulta & StringTable.GetText(6098) & bsabono.ToString(CultureInfo.InvariantCulture) & StringTable.GetText(5479)
+            consulta = consulta & StringTable.GetText(6135) & bsalSaldo.ToString(CultureInfo.InvariantCulture) & StringTable.GetText(5479)
             SalesGlobals.Database.Update_BD_Local(StringTable.GetText(6180), consulta, "", NumericConstants.GetValue(1808) <> 0, StringTable.GetText(6223) & CStr(SalesGlobals.DefaultRate), NumericConstants.GetValue(1812) <> 0, "", "", "", NumericConstants.GetValue(1816))
         Else
             ' SQL fragments and values alternate, in the order balance, payment, remaining
