@@ -140,13 +140,13 @@ Public Class frmCatalogoPeinados
 
                 ' The image is read through a stream that is then closed, instead of opening the
                 ' file by path.
-                Dim fs As New System.IO.FileStream( _
+                Using fs As New System.IO.FileStream( _
                              Application.StartupPath & "\imagenes\" & imagen, _
                              IO.FileMode.Open, IO.FileAccess.Read)
-
-                objetoNuevo.ImagenPictureBox = Image.FromStream(fs)
-
-                fs.Close()
+                    Using img As Image = Image.FromStream(fs)
+                        objetoNuevo.ImagenPictureBox = New Bitmap(img)
+                    End Using
+                End Using
                 objetoNuevo.MostrarImagen = True
             End If
         End If
@@ -190,13 +190,13 @@ Public Class frmCatalogoPeinados
         imagen = objeto.Valor
         objeto.Dispose()
 
-        Dim fs As New System.IO.FileStream( _
+        Using fs As New System.IO.FileStream( _
                          Application.StartupPath & "\imagenes\" & imagen, _
                          IO.FileMode.Open, IO.FileAccess.Read)
-
-        Me.picFoto.Image = Image.FromStream(fs)
-
-        fs.Close()
+            Using img As Image = Image.FromStream(fs)
+                Me.picFoto.Image = New Bitmap(img)
+            End Using
+        End Using
         ' The Tag keeps the full path, which cmdAceptar_Click deletes on confirmation.
         Me.picFoto.Tag = Application.StartupPath & "\imagenes\" & imagen
         Me.frEliminar.Location = Me.frHijo.Location
@@ -206,6 +206,7 @@ Public Class frmCatalogoPeinados
 
     Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         Me.frEliminar.Visible = False
+        Me.CargarFotosCatalogo()
 
     End Sub
 
