@@ -56,6 +56,7 @@ Partial Public Class frmCobrar_Estetica
             btns.Add(objFPago)
             ind = ind + 1
         End While
+        oDR.Close()
 
         ' Buttons are shown in reader order, so the SQL ORDER BY decides their layout.
         panelFormasPago.MostrarLista(btns)
@@ -99,7 +100,7 @@ Partial Public Class frmCobrar_Estetica
         Else
             If txtEntrega.Text.Length > 0 Then
                 ' CDbl throws if either box holds text that is not a number.
-                If (CDbl(txtEntrega.Text) >= CDbl(txtTotal.Text)) = False Then
+                If CDbl(txtEntrega.Text) = 0 Or CDbl(txtEntrega.Text) >= CDbl(txtTotal.Text) Then
                     cmdTerminarVenta.Visible = True
                 Else
                     txtEntrega.Focus()
@@ -186,7 +187,7 @@ Partial Public Class frmCobrar_Estetica
             cmdTerminarVenta.Visible = True
         Else
             If txtEntrega.Text.Length > 0 Then
-                If (CDbl(txtEntrega.Text) >= CDbl(txtTotal.Text)) = False Then
+                If CDbl(txtEntrega.Text) = 0 Or CDbl(txtEntrega.Text) >= CDbl(txtTotal.Text) Then
                     cmdTerminarVenta.Visible = True
                 Else
                     txtEntrega.Focus()
@@ -256,8 +257,8 @@ Partial Public Class frmCobrar_Estetica
             End If
         Else
             ' When the whole text is selected, the next key replaces it instead of appending.
-            If txtEntrega.SelectionLength = Len(txtEntrega.Text) Then
-                txtEntrega.Text = ""
+            If CType(s, TextBox).SelectionLength = Len(CType(s, TextBox).Text) Then
+                CType(s, TextBox).Text = ""
             End If
 
             Dim comprobaciones As New Comprobaciones()
