@@ -84,6 +84,7 @@ Partial Public Class frmCobrar_Estetica
         'Pintar horizontas
         Dim Brush As New Drawing2D.LinearGradientBrush(New Point(horizonal, vertical), New Point(horizonal, vertical + altoVBarra), cBarras, cFin)
         e.Graphics.FillRectangle(Brush, horizonal, vertical, width, altoVBarra)
+        Brush.Dispose()
         vertical += altoVBarra + 3
     End Sub
 
