@@ -86,6 +86,7 @@ Partial Public Class frmCobrar_Estetica
                     numFacturaAplicada = dataReaderVale.Item(CAJA_NUMFACTURAAPLICADO_STR)
 
                     consultaVale = cs_InfoFacturaAplicadoVale & CStr(numFacturaAplicada)
+                    dataReaderVale.Close()
                     dataReaderVale = SalesGlobals.Database.ConsultaBD(consultaVale)
                     If dataReaderVale.Read Then
                         fechaFacturaAplicada = CStr(dataReaderVale.Item("fecha") & " " & dataReaderVale.Item("hora"))
@@ -95,6 +96,7 @@ Partial Public Class frmCobrar_Estetica
                 End If
             End If
         End If
+        dataReaderVale.Close()
     End Function
 
     Public Sub GraboFacturaAplicadaEnValesDescuento(ByVal valeAplicado As Long, ByVal NumeroFacturaReal As Long)
@@ -124,6 +126,7 @@ Partial Public Class frmCobrar_Estetica
         If dataReaderFecha.Read Then
             If (IsDBNull(dataReaderFecha.Item("fecha_caducidad"))) = False Then fecha = CDate(dataReaderFecha.Item("fecha_caducidad"))
         End If
+        dataReaderFecha.Close()
         Return fecha
     End Function
 
@@ -139,6 +142,7 @@ Partial Public Class frmCobrar_Estetica
                 If dataReaderSaldo.Item(CAJA_SALDO_FLD) > 0 Then TieneSaldoPositivo = True
             End If
         End If
+        dataReaderSaldo.Close()
     End Function
 #End Region
 
@@ -187,6 +191,8 @@ Partial Public Class frmCobrar_Estetica
                 lblInfoTarjetaRegalo.Text = lblInfoTarjetaRegalo.Text.Replace(CAMBIA_PRECIO_VALE, FormatNumber(_giftCardAmount, SalesGlobals.TaxPercent, TriState.True, TriState.True, TriState.False))
 
                 lblInfoTarjetaRegalo.Visible = True
+                'Invisible el botón de tarjeta de regalo
+                Me.cmdPagoTarjetaRegalo.Visible = False
             End If
         End If
 
