@@ -63,6 +63,7 @@ Public Class frmSelClienteFactura
         Dim colorf As Color = col.ObtenercolorHijo
         Dim myBrush As New Drawing2D.LinearGradientBrush(New Point(left, top), New Point(left, top + height), colori, colorf)
         e.Graphics.FillRectangle(myBrush, left, top, width, height)
+        myBrush.Dispose()
         top = top + (height + 10)
     End Sub
 
@@ -122,6 +123,7 @@ Public Class frmSelClienteFactura
 
             resultado = CLng(lector("prikod"))
         End If
+        lector.Close()
 
 
     End Sub
@@ -139,13 +141,17 @@ Public Class frmSelClienteFactura
             Dim result As System.Windows.Forms.DialogResult = form.ShowDialog()
             If result = Windows.Forms.DialogResult.OK Then
                 consultaCliente(form.Valor)
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                form.Dispose()
+                Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
+            Else
+                form.Dispose()
             End If
         Else
             Dim form2 As Avisos.frmAvisoLimite
             form2 = New Avisos.frmAvisoLimite(SalesGlobals.DbConnection, SalesGlobals.UserCode, SalesGlobals.UserName, SalesGlobals.Resizer, SalesGlobals.BranchCode, "20")
             form2.ShowDialog()
+            form2.Dispose()
         End If
     End Sub
 
