@@ -52,6 +52,7 @@ Partial Public Class frm_Caja
             cmdDescuentoXImporte.Visible = NumericConstants.GetValue(34976) <> 0
             cmdDescuentoXPorcentaje.Visible = NumericConstants.GetValue(34980) <> 0
         End If
+        importe.Dispose()
 
     End Sub
 
@@ -72,6 +73,7 @@ Partial Public Class frm_Caja
         Dim frm As frmObsFinalesVales_TarjetasRegalo
         frm = New frmObsFinalesVales_TarjetasRegalo(NumericConstants.GetValue(34992) <> 0, UbicacionFrmHijo, TamañoFrmHijo)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub AnimateMovimiento(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrMovimientoItem.Tick
