@@ -10,6 +10,7 @@ Partial Public Class frm_Caja
             Dim salir As MsgBoxResult = MsgBox("¿Desea salir de la modificación de una caja cerrada? (Podrán existir diferencias)", vbYesNo, "Salir")
             ' Only Yes lets the form close; No keeps the closed-register edit open.
             e.Cancel = salir <> MsgBoxResult.Yes
+            If e.Cancel Then Exit Sub
         End If
         If SalesGlobals.ViewerEnabled Then
             SalesGlobals.Viewer.MostrarTexto(SalesGlobals.ViewerTitle, "Min.1340")
