@@ -85,6 +85,7 @@ Partial Public Class frm_Caja
 
             txtnomCliente.Focus()
         End If
+        lector1.Close()
 
     End Sub
 
@@ -104,9 +105,9 @@ Partial Public Class frm_Caja
 
     Public Sub MostrarPanelPacks(ByVal codCliente As Long)
         'Inicializar los Panel de consumo , pasar los panel a los botones
-        cmdConsumoBonos.Visible = True
-        cmdConsumoPackServ.Visible = True
-        cmdConsumoPackSpa.Visible = True
+        cmdConsumoBonos.Visible = False
+        cmdConsumoPackServ.Visible = False
+        cmdConsumoPackSpa.Visible = False
         frInfoConsumos.Visible = True
 
         'Combinamos los packs activos para redistribuir el ancho de los botones
@@ -273,7 +274,7 @@ Partial Public Class frm_Caja
                 frModObs.Visible = True
                 frCliente.Visible = False
                 cmdFichaTecnica.Visible = False
-                txtobs.Text = id_Observacion
+                txtobs.Text = txtObservacion
             End If
         End If
 
