@@ -55,6 +55,7 @@ Partial Public Class frm_Caja
         If reader1.Read Then
             SalesGlobals.BranchCode = IIf(IsDBNull(reader1("idioma")), "ESP", reader1("idioma"))
         End If
+        reader1.Close()
         lanzarPrincipal()
 
     End Sub
