@@ -42,6 +42,7 @@ Public Class frmAltaClientesCaja
         CadenaConexionPrograma = Resolucion_Alto + Resolucion_Ancho
         AbroConexionInformes()
         Call AbrirDialogoconexion()
+        If bd Is Nothing OrElse bd.State <> Data.ConnectionState.Open Then Throw New OperationCanceledException()
         NombreBD = obtenerNombreBD()
         ts = New Redimensionar(bd, Resolucion_Alto, Resolucion_Ancho)
         Dim tam As New Size(IntConstants.GetInt32(1720), IntConstants.GetInt32(1724))
@@ -140,6 +141,7 @@ Public Class frmAltaClientesCaja
                     Try
                         bd.Open()
                     Catch ex As Exception
+                        Throw
                     End Try
 
                 End If
