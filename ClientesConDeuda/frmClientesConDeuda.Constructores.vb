@@ -76,6 +76,7 @@ Partial Public Class frmClientesConDeuda
             ' that default stays.
             A.idioma_trad = IIf(IsDBNull(consul(TextoCifrado(10168))), TextoCifrado(156), consul(TextoCifrado(10168)))
         End If
+        consul.Close()
         lanzarPrincipal()
 
         If LCase(A.conBaseDatos._conexion.ConnectionString).Contains(TextoCifrado(304)) Or
