@@ -42,6 +42,7 @@ Partial Public Class frmClientesConDeuda
                 End If
             End If
         End If
+        rs.Close()
     End Sub
 
     ''' <summary>
@@ -58,6 +59,7 @@ Partial Public Class frmClientesConDeuda
             ' A null flag counts as True, so the migration data is treated as present.
             CCDModuloFunt.impTieneDatosMigracion = CBool(IIf(IsDBNull(rs(strImpTieneDatosMigracion)), True, rs(strImpTieneDatosMigracion)))
         End If
+        rs.Close()
     End Sub
 
 End Class
