@@ -196,6 +196,7 @@ Partial Public Class frmClientesConDeuda
             ' A NULL sum counts as 0.
             valorDeuda = IIf(IsDBNull(ConsultaDeuda("Suma")), 0, ConsultaDeuda("Suma"))
         End If
+        ConsultaDeuda.Close()
 
         ' Payments are read only when some debt exists; with no debt row, the value passed in by
         ' the caller is kept.
@@ -210,6 +211,7 @@ Partial Public Class frmClientesConDeuda
                 Dim valor As Double = IIf(IsDBNull(ConsultaDeuda("Suma")), 0, ConsultaDeuda("Suma"))
                 valorDeuda = valorDeuda - valor
             End If
+            ConsultaDeuda.Close()
         End If
         ' Overpayment leaves a negative balance and counts as no debt.
         If valorDeuda > 0 Then TieneDeuda = True
