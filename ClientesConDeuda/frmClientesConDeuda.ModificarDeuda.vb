@@ -218,7 +218,7 @@ Partial Public Class frmClientesConDeuda
     Private Sub eliminarNombreEmpleadoVisible(fila As DataGridViewRow)
         Dim StrSQL As String = SELECT_count_ & TABLA_PAGOS_DEUDAS & " WHERE " & PAGOS_DEUDAS_EMPLEADO_REALIZADO_VISIBLE_ & strIgual_ & "'0'"
         Dim drConsulta As OleDb.OleDbDataReader = BD_Local.ConsultaBD(StrSQL)
-        If drConsulta.Read Then
+        If drConsulta.Read AndAlso Convert.ToInt64(drConsulta.GetValue(0)) > 1 Then
             'Quiere decir que hay mas de un pago hecho por este empleado en esta fecha, por lo que no podremos eliminar su nombre
             'Si deseamos eliminarlo debemos eliminar uno de los pagos
         Else
