@@ -39,10 +39,11 @@ Partial Public Class frmClientesConDeuda
 
             Dim nStrCambio As String = FormatNumber(0, dgNumDecimales, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
             Dim frmTicket As New Ticket.Imprimir(miConexion, ColSerieGrab, dgNumDecimales)
-            ' Option Strict is off here, so the text is read as a Double and the difference
-            ' becomes a String, e.g. 100 - "40" gives "60"; empty or non-numeric text throws
-            ' InvalidCastException.
-            Dim DblDeuda As String = dblPendientePago - txtPendientePago.Text
+            ' The text is read as a Double and the difference becomes a String, e.g. 100 - "40"
+            ' gives "60"; empty or non-numeric text counts as 0.
+            Dim dblPagado As Double
+            Double.TryParse(txtPendientePago.Text, dblPagado)
+            Dim DblDeuda As String = dblPendientePago - dblPagado
 
             frmTicket.ImprimirTicketCobroDeuda(strNombreGestor, strCadenaImpresora, lngCodTipoPago, dblPendientePago, _
                 DblDeuda, nStrPendientePago, txtPendientePago.Text, txt_Operario, txt_BARRA)
@@ -63,16 +64,18 @@ Partial Public Class frmClientesConDeuda
         ' If the catalogue query returns a row, the edit dialog is not opened.
         If rsAux.Read Then
 
+            rsAux.Close()
             Exit Sub
 
         End If
+        rsAux.Close()
 
 
         ' Screen position adds the offsets of the form, frHijo and frPagos plus 10px, e.g. Top 100
-        ' + 50 + 20 + 10 = 180; height then runs to 30px above the form bottom: 600 - 180 - 30 =
-        ' 390.
+        ' + 50 + 20 + 10 = 180; height then runs to 30px above the form bottom: 100 + 600 - 180 -
+        ' 30 = 490.
         Dim ptLoc As New Point(Left + frHijo.Left + frPagos.Left + 10, Top + frHijo.Top + frPagos.Top + 10)
-        Dim szDime As New Size(frPagos.Width, Height - ptLoc.Y - 30)
+        Dim szDime As New Size(frPagos.Width, Top + Height - ptLoc.Y - 30)
         Dim f As New ClientesConDeuda.frmModificarDetallePago(ptLoc, szDime, dgvRow)
 
 
