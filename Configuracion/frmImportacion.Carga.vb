@@ -115,6 +115,8 @@ Partial Public Class frmImportacion
             MsgBox("ERROR: " & ex.Message, MsgBoxStyle.Critical, gc_strAPLICACION)
             Me.Close()
 
+        Finally
+            cnx.Dispose()
         End Try
 
 
@@ -145,6 +147,8 @@ Partial Public Class frmImportacion
 
             End If
         Catch ex As Exception
+        Finally
+            cnx.Dispose()
         End Try
 
         ' An empty result reaches the caller's query as "[]", so the error is reported there
