@@ -111,6 +111,8 @@ Partial Public Class frmImportacion
             End If
         Catch ex As Exception
             Dim r As MsgBoxResult = MsgBox(StringDecoder.GetString(6968), vbCritical, ObjectHolder.Value)
+        Finally
+            Connection.Dispose()
         End Try
     End Sub
 
