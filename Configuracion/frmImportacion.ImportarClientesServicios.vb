@@ -85,23 +85,23 @@ Partial Public Class frmImportacion
                     Datos(IntConstants.GetValue(4488)) = StringDecoder.GetString(6540)
                     Datos(IntConstants.GetValue(4492)) = numCliente
                     Datos(IntConstants.GetValue(4496)) = StringDecoder.GetString(6545)
-                    Datos(IntConstants.GetValue(4500)) = Nombre
+                    Datos(IntConstants.GetValue(4500)) = Replace(Nombre, "'", "''")
                     Datos(IntConstants.GetValue(4504)) = StringDecoder.GetString(6581)
-                    Datos(IntConstants.GetValue(4508)) = Apellidos
+                    Datos(IntConstants.GetValue(4508)) = Replace(Apellidos, "'", "''")
                     Datos(IntConstants.GetValue(4512)) = StringDecoder.GetString(7381)
-                    Datos(IntConstants.GetValue(4516)) = Cif
+                    Datos(IntConstants.GetValue(4516)) = Replace(Cif, "'", "''")
                     Datos(IntConstants.GetValue(4520)) = StringDecoder.GetString(6581)
-                    Datos(IntConstants.GetValue(4524)) = Telefono
+                    Datos(IntConstants.GetValue(4524)) = Replace(Telefono, "'", "''")
                     Datos(IntConstants.GetValue(4528)) = StringDecoder.GetString(6581)
-                    Datos(IntConstants.GetValue(4532)) = Movil
+                    Datos(IntConstants.GetValue(4532)) = Replace(Movil, "'", "''")
                     Datos(IntConstants.GetValue(4536)) = StringDecoder.GetString(6581)
-                    Datos(IntConstants.GetValue(4540)) = Direccion
+                    Datos(IntConstants.GetValue(4540)) = Replace(Direccion, "'", "''")
                     Datos(IntConstants.GetValue(4544)) = StringDecoder.GetString(6581)
-                    Datos(IntConstants.GetValue(4548)) = Poblacion
+                    Datos(IntConstants.GetValue(4548)) = Replace(Poblacion, "'", "''")
                     Datos(IntConstants.GetValue(4552)) = StringDecoder.GetString(6581)
-                    Datos(IntConstants.GetValue(4556)) = Provincia
+                    Datos(IntConstants.GetValue(4556)) = Replace(Provincia, "'", "''")
                     Datos(IntConstants.GetValue(4560)) = StringDecoder.GetString(6581)
-                    Datos(IntConstants.GetValue(4564)) = CP
+                    Datos(IntConstants.GetValue(4564)) = Replace(CP, "'", "''")
                     Datos(IntConstants.GetValue(4568)) = StringDecoder.GetString(7408)
                     Datos(IntConstants.GetValue(4572)) = Now.Date
                     Datos(IntConstants.GetValue(4576)) = StringDecoder.GetString(7441)
@@ -140,6 +140,8 @@ Partial Public Class frmImportacion
 
             MsgBox(StringDecoder.GetString(6968), CType(IntConstants.GetValue(4608), MsgBoxStyle), ObjectHolder.Value)
 
+        Finally
+            conExportar.Dispose()
         End Try
 
     End Sub
@@ -207,7 +209,7 @@ Partial Public Class frmImportacion
                     Datos(IntConstants.GetValue(4680)) = StringDecoder.GetString(6540)
                     Datos(IntConstants.GetValue(4684)) = numServicio
                     Datos(IntConstants.GetValue(4688)) = StringDecoder.GetString(6545)
-                    Datos(IntConstants.GetValue(4692)) = Descripcion
+                    Datos(IntConstants.GetValue(4692)) = Replace(Descripcion, "'", "''")
                     Datos(IntConstants.GetValue(4696)) = StringDecoder.GetString(7748)
                     Datos(IntConstants.GetValue(4700)) = IntConstants.GetValue(4704)
                     Datos(IntConstants.GetValue(4708)) = StringDecoder.GetString(6545)
@@ -252,6 +254,8 @@ Partial Public Class frmImportacion
 
             MsgBox(StringDecoder.GetString(6968), CType(IntConstants.GetValue(4756), MsgBoxStyle), ObjectHolder.Value)
 
+        Finally
+            conExportar.Dispose()
         End Try
 
     End Sub
