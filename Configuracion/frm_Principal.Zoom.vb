@@ -144,6 +144,7 @@ Partial Public Class frm_Principal
         ' A null Nombre_Picture falls back to "Spanish"; otherwise _configPath holds that column's
         ' value, not the language name.
         If Registro.Read Then _configPath = IIf(IsDBNull(Registro("Nombre_Picture")), "Spanish", Registro("Nombre_Picture"))
+        Registro.Close()
         ' Spanish needs no translation; any other value translates the form's texts from the
         ' database.
         If _configPath <> "Spanish" Then
