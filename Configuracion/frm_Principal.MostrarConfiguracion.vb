@@ -19,6 +19,7 @@ Partial Public Class frm_Principal
                 venderConBalanza = IntConstants.GetValue(7164) <> 0
             End If
         End If
+        registro.Close()
         ' True converts to -1, so this test holds exactly when venderConBalanza is True.
         If venderConBalanza <> 0 Then
             chkBalanza.Checked = IntConstants.GetValue(7168) <> 0
@@ -38,6 +39,7 @@ Partial Public Class frm_Principal
                 codigoean13 = IntConstants.GetValue(7188) <> 0
             End If
         End If
+        registro.Close()
         ' The checkboxes reflect the fields only as they stand after the code128 query.
         If codigocode128 <> 0 Then
             check_code128.Checked = IntConstants.GetValue(7192) <> 0
@@ -62,6 +64,7 @@ Partial Public Class frm_Principal
                 codigocode128 = IntConstants.GetValue(7220) <> 0
             End If
         End If
+        registro.Close()
 
     End Sub
 
@@ -118,6 +121,7 @@ Partial Public Class frm_Principal
             chkEspDinDep.Checked = registro(StringDecoder.GetString(17099))
             chkPrivacidad.Checked = registro(StringDecoder.GetString(17116))
         End If
+        registro.Close()
 
 
         'OPCIONES CONFIGURACION
@@ -127,6 +131,7 @@ Partial Public Class frm_Principal
 
             _configValue = registro(StringDecoder.GetString(17285))
         End If
+        registro.Close()
 
         'MOSTRAR EL CAMPO FILTRO POR TERMINAL
         chkActivarFiltroTerminal.Visible = IntConstants.GetValue(7280) <> 0
@@ -140,6 +145,7 @@ Partial Public Class frm_Principal
             If registro(StringDecoder.GetString(17438)) > IntConstants.GetValue(7288) Then
                 chkActivarFiltroTerminal.Visible = IntConstants.GetValue(7296) <> 0
 
+                registro.Close()
                 registro = _dbConnection.ConsultaBD(StringDecoder.GetString(17465))
                 If registro.Read Then
                     If registro(StringDecoder.GetString(12557)) = StringDecoder.GetString(16414) Then
@@ -148,6 +154,7 @@ Partial Public Class frm_Principal
                 End If
             End If
         End If
+        registro.Close()
 
         'MOSTRAR VARIABLES CONFIGURACION
         'numero incial de facturas
@@ -155,6 +162,7 @@ Partial Public Class frm_Principal
         If registro.Read Then
             txtNumFacInicial.Text = registro(StringDecoder.GetString(17736))
         End If
+        registro.Close()
 
         'numero inicial de boletas por numeracion doble
         txtBoletaInicial.Text = StringDecoder.GetString(17026)
@@ -165,6 +173,7 @@ Partial Public Class frm_Principal
         Else
             _dbConnection.GrabacionBD(StringDecoder.GetString(17862))
         End If
+        registro.Close()
 
         ' A match, a mismatch and a missing row each take their own value.
         registro = _dbConnection.ConsultaBD(StringDecoder.GetString(17992))
@@ -177,6 +186,7 @@ Partial Public Class frm_Principal
         Else
             chkCajaDiaria.Checked = IntConstants.GetValue(7324) <> 0
         End If
+        registro.Close()
 
         'cargar el boton de contraseña pedir empleado contraseña
         registro = _dbConnection.ConsultaBD(StringDecoder.GetString(18144))
@@ -191,6 +201,7 @@ Partial Public Class frm_Principal
             ChkPedirEmpleado.Checked = IntConstants.GetValue(7340) <> 0
             _dbConnection.GrabacionBD(StringDecoder.GetString(18282))
         End If
+        registro.Close()
 
         registro = _dbConnection.ConsultaBD(StringDecoder.GetString(18438))
         If registro.Read Then
@@ -204,6 +215,7 @@ Partial Public Class frm_Principal
             ' password check.
             chkBloqueoSinStock.Checked = IntConstants.GetValue(7356) <> 0
         End If
+        registro.Close()
 
         'obtener ultimo numero de factura
         txtUltimoNum.Text = UltimoNumFactura()
@@ -230,6 +242,7 @@ Partial Public Class frm_Principal
             ' The fallback is text, so it must convert to Long on assignment or the cast fails.
             facturafinal = IIf(IsDBNull(registro(StringDecoder.GetString(18730))), StringDecoder.GetString(6013), registro(StringDecoder.GetString(18730)))
         End If
+        registro.Close()
         Return facturafinal
     End Function
 
@@ -243,6 +256,7 @@ Partial Public Class frm_Principal
         If registro.Read Then
             facturafinal = IIf(IsDBNull(registro(StringDecoder.GetString(18730))), StringDecoder.GetString(6013), registro(StringDecoder.GetString(18730)))
         End If
+        registro.Close()
         Return facturafinal
     End Function
 
