@@ -109,6 +109,7 @@ Partial Public Class frm_Principal
         If sql.Read Then
             HaEliminadoDatosPrueba = True
         End If
+        sql.Close()
     End Function
 #End Region
 
@@ -217,6 +218,7 @@ Partial Public Class frm_Principal
         Else
             UsesNewInvoices = False
         End If
+        sql.Close()
 
     End Function
 
