@@ -6,7 +6,7 @@ Partial Class frm_Principal
 
     Private Sub LoadDateRange()
         Dim sql As String = StringDecoder.GetString(24828) & _dataPath & _dataSource & StringDecoder.GetString(6007)
-        Dim reader As OleDbDataReader = _dbConnection.ConsultaBD(sql)
+        Using reader As OleDbDataReader = _dbConnection.ConsultaBD(sql)
         If reader.Read() Then
             txtDesde.Text = StringDecoder.GetString(24968)
             ' The default from the line above is written first, so it stays whenever the stored
@@ -19,6 +19,7 @@ Partial Class frm_Principal
             txtDesde.Text = StringDecoder.GetString(24968)
             txtHasta.Text = StringDecoder.GetString(25015)
         End If
+        End Using
     End Sub
 
     Private Sub SaveOpeningHours(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAceptarHorario.Click
