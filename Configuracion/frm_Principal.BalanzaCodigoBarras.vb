@@ -5,7 +5,7 @@ Partial Public Class frm_Principal
 #Region "Parte De Comportamiento"
     Private Sub UpdateScaleVisibility(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_salir_balanza.Click
         If chkBalanza.Checked = True Then
-            If check_code128.Checked = True And check_ean13.Checked = True = False Then
+            If check_code128.Checked = True And check_ean13.Checked = True Then
                 MsgBox(Lenguaje.get_msg(40088), MsgBoxStyle.OkOnly, MDI.lenguaje.get_msg(8791))
             Else
                 ' If neither barcode type is ticked, the scale panels and buttons keep whatever
