@@ -258,6 +258,8 @@ Partial Public Class frm_Principal
 
             End If
 
+            lee_color.Close()
+
         Next
 
 
