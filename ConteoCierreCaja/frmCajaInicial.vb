@@ -105,7 +105,7 @@ Partial Public Class frmCajaInicial
 
     Private Sub cmd_Aceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Aceptar.Click
 
-        If txtCajaInicial.Text.Length > cero Then
+        If txtCajaInicial.Text.Length > cero AndAlso IsNumeric(txtCajaInicial.Text) Then
             caja_inicial = CDbl(txtCajaInicial.Text)
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
