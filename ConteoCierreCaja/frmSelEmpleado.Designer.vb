@@ -29,11 +29,11 @@ Partial Class frmSelEmpleado
         'fr_menu
         '
         Me.fr_menu.BackColor = System.Drawing.SystemColors.ButtonFace
-        Me.fr_menu.Controls.Add(Me.panelEmpleados)
         Me.fr_menu.Controls.Add(Me.lblNomEmpleado)
         Me.fr_menu.Controls.Add(Me.Label1)
         Me.fr_menu.Controls.Add(Me.Label2)
         Me.fr_menu.Controls.Add(Me.txtPW)
+        Me.fr_menu.Controls.Add(Me.panelEmpleados)
         Me.fr_menu.Location = New System.Drawing.Point(43, 29)
         Me.fr_menu.Name = "fr_menu"
         Me.fr_menu.Padding = New System.Windows.Forms.Padding(5)
