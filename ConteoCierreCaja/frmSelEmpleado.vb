@@ -74,6 +74,7 @@ Public Class frmSelEmpleado
 
 
         End If
+        reg.Close()
 
     End Sub
 
@@ -114,7 +115,7 @@ Public Class frmSelEmpleado
                 End If
             End If
 
-            If reg("ColorCruz").ToString.Length > 12 Then
+            If IsNumeric(reg("ColorCruz")) Then
                 objPanel_Empleado.ColorBoton = Color.FromArgb(255, Color.FromArgb(CInt(reg("ColorCruz"))))
             Else
                 'Como no hay color lo asigno con el model
@@ -138,6 +139,7 @@ Public Class frmSelEmpleado
             listaPersonas.Add(objPanel_Empleado)
             imgPer += 1
         Loop
+        reg.Close()
 
 
         Me.panelEmpleados.MostrarLista(listaPersonas)
@@ -333,6 +335,7 @@ Public Class frmSelEmpleado
 
         ' Create rectangle. 
         e.Graphics.FillRectangle(dibujarBrush, YIni, XIni, ancho, alto)
+        dibujarBrush.Dispose()
 
 
         XIni = XIni + (alto + Separacion)
