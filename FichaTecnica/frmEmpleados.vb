@@ -203,8 +203,9 @@ Public Class frmEmpleados
         nuevoPanel = New ObjetoPanel
         nuevoPanel = objPanel
         Dim dat As Datos = nuevoPanel.Valor
-        ' Valor is Long, so the caller number string is converted implicitly, and an empty or
-        ' non-numeric value throws here.
+        ' Valor is Long, so the caller number string is converted implicitly; an empty or
+        ' non-numeric value leaves the dialog open.
+        If Not IsNumeric(dat.nLlamador) Then Return
         Valor = dat.nLlamador
         DialogResult = DialogResult.OK
         Me.Close()
