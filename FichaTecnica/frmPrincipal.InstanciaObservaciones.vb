@@ -61,19 +61,15 @@ Partial Public Class frmPrincipal
         strcomas = Replace(strcomas, Chr(13), "")
         Dim caden As String = ""
 
-        If (Len(cadena) > 500) Then
+        If (Len(cadena) > 0) Then
 
-            ' A remainder over 50 characters gets its own extra chunk. For example, 1120
-            ' characters gives CInt(2.24 + 1) = 3 rows of 500, 500 and 120.
-            If (Len(cadena) Mod 500 > 50) Then
-                j = CInt(Val(Len(strcomas) / 500 + 1))
-            Else
-                j = Val(Len(strcomas) / 500)
-            End If
+            ' Any remainder gets its own extra chunk. For example, 1120
+            ' characters gives 3 rows of 500, 500 and 120.
+            j = (Len(strcomas) + 499) \ 500
             For i = 0 To j - 1
                 strsql = "Insert into tbl_ObservacionesTrabajos (CodigoCliente, Fecha, CodigoEmpleado, observaciones, Zona,NumeroObservacion) VALUES (" + CStr(Val(codCliente)) + ", "
                 ' Access SQL needs date literals between # signs.
-                strsql = strsql + "#" + FECHA.ToShortDateString + "#, "
+                strsql = strsql + "#" + FECHA.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) + "#, "
                 ' Single quotes are doubled so the text stays inside the SQL string literal.
                 strsql = strsql + "'" + Replace(empleado, "'", "''") + "', "
                 strsql = strsql + "'" + Replace(Trim(Mid(strcomas, (500 * i) + 1, 500)), "'", "''") + "', "
@@ -103,7 +99,7 @@ Partial Public Class frmPrincipal
     End Function
 
     Private Sub cmdModificarObservacion_Click(sender As Object, e As EventArgs) Handles cmdModificarObservacion.Click
-        If lb_Observaciones.Rows.Count > 0 Then
+        If lb_Observaciones.Rows.Count > 0 AndAlso lb_Observaciones.CurrentRow IsNot Nothing Then
             Dim Codigo As String
             Dim Nombre As String
             Dim obs As String

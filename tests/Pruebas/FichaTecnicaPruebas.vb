@@ -173,7 +173,7 @@ Public Class FichaTecnicaPruebas
             Pulsar("cmdNuevaObservacion")
             Dim texto = Control(Of TextBox)("txtObservaciones")
             Assert.True(texto.Visible)
-            texto.Text = New String("a"c, 510)
+            texto.Text = New String("a"c, 500)
             Dim firma = ConDialogo(Sub() Pulsar("cmdNuevaObservacion"),
                 Sub(d)
                     Dim luis = CType(Base.Campo(d, "_objPanel_Empleado"), PanelTactil.ObjetoPanel)
@@ -203,8 +203,7 @@ Public Class FichaTecnicaPruebas
             f.GuardarObservacion("7", New String("c"c, 600), "5", Date.Today)
             f.GuardarObservacion("7", "corta", "5", Date.Today)
         End Sub)
-        ' A note of up to 500 characters is not kept, as written.
-        Assert.Equal({"1 1 500", "1 2 500", "1 3 120", "2 1 500", "2 2 100"}, Valores(bd, "SELECT NumeroObservacion || ' ' || Zona || ' ' || LENGTH(observaciones) FROM tbl_ObservacionesTrabajos ORDER BY NumeroObservacion, Zona"))
+        Assert.Equal({"1 1 500", "1 2 500", "1 3 120", "2 1 500", "2 2 100", "3 1 5"}, Valores(bd, "SELECT NumeroObservacion || ' ' || Zona || ' ' || LENGTH(observaciones) FROM tbl_ObservacionesTrabajos ORDER BY NumeroObservacion, Zona"))
     End Sub
 
     <Fact>
