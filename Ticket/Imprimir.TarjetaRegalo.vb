@@ -37,7 +37,6 @@ Partial Public Class Imprimir
         Dim Ticket As String = PreparaTarjetaRegalo(numCaracteres, numTarjetaRegalo)
 
         'Imprimimos
-        If LCase(impresora).Contains("microsoft") Or secuenciaCorte.Length > 1 Then Ticket += vbCrLf + "hola mundo"
         ' A printer name of zero or one character shows the slip on screen instead of printing it.
         If impresora.Length > 1 Then
             ImprimeTicket(Ticket, impresora, secuenciaCorte, modoImpresionGrafica, numTarjetaRegalo, Nothing)
