@@ -51,9 +51,8 @@ Partial Public Class frmReimpresion
         consulta(41) = Reservas
         consulta(45) = Reservas
         consulta(49) = Reservas
-        ' Concat rejoins the tokens with no separator, so any spacing between tokens must be
-        ' carried inside the tokens themselves.
-        Dim consultafinal As String = String.Concat(consulta)
+        ' Join rejoins the tokens with a single space between each one.
+        Dim consultafinal As String = String.Join(" ", consulta)
         Dim dataTable As DataTable = _dbConnection.ConsultaBD_DataTable(consultafinal)
         dataTable.TableName = "ventas"
         Me.grid_ventas.DataSource = dataTable
