@@ -33,6 +33,8 @@ Partial Public Class frmReimpresion
         ' with the same columns instead of being filled row by row.
         If _filterMode <> "000000" Then
 
+            grid_ventas.DataSource = Nothing
+
             If grid_ventas.Rows.Count > 0 Then
                 ' Rows are removed one at a time from the front until the grid is empty.
                 Do While grid_ventas.Rows.Count > 0
