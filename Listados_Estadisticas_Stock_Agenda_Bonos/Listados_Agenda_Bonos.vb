@@ -48,6 +48,7 @@ Public Class Listados_Agenda_Bonos
             Emp_Dir = IIf(IsDBNull(dr("direccion")), "", dr("direccion"))
             Emp_Cif = IIf(IsDBNull(dr("CIF")), "", dr("CIF"))
         End If
+        dr.Close()
         ' Header line printed as TEXTO34: CIF, a dash and the address; empty parts stay blank
         ' because nulls were turned into "".
         espacio = Emp_Cif & " -  " & Emp_Dir
@@ -195,6 +196,7 @@ Public Class Listados_Agenda_Bonos
 
 
         End While
+        dr.Close()
         Ad1.Update(ds)
 
         ' No where clause, so the header fields are stamped on every row; it must run after
@@ -327,6 +329,7 @@ Public Class Listados_Agenda_Bonos
                 ds.Rows.Add(DtRow)
 
             End While
+            dr1.Close()
 
             ' One row with zero usage and blank usage texts keeps the voucher in the list.
             If hay = False Then
@@ -353,6 +356,7 @@ Public Class Listados_Agenda_Bonos
             End If
 
         End While
+        dr.Close()
 
 
         Ad1.Update(ds)
