@@ -179,8 +179,8 @@ Public Class frm_Principal
     ''' Restores the chosen zip over the current database in a fixed order. First it keeps a copy
     ''' named tipo_programa &amp; "_anterior.accdb" in StartupPath, then deletes the live file, then
     ''' extracts the archive, and copies the kept file back if the expected .accdb did not appear.
-    ''' Returns False when no file was picked, the file no longer exists, or any entry fails to
-    ''' extract.
+    ''' Returns False when no file was picked, the file no longer exists, the kept copy cannot be
+    ''' made, the archive cannot be read, or any entry fails to extract.
     ''' </summary>
     Private Function RestaurarCopiaSeguridad() As Boolean
         Dim PathFicheroZip As String
@@ -210,12 +210,13 @@ Public Class frm_Principal
                 End Try
 
                 ' This copy must come before the File.Delete below, since it is the only copy the
-                ' recovery step can fall back on. A failure here only shows a message and the
-                ' restore still goes on.
+                ' recovery step can fall back on. A failure here shows a message and the
+                ' restore stops.
                 Try
                     File.Copy(Me.pathConexionBD, RutaDestinoOrigen & "\" & Me.tipo_programa & "_anterior.accdb")
                 Catch ex As Exception
                     MsgBox("2 Error al crear el archivo anterior: " & ex.ToString)
+                    Return False
                 End Try
 
                 Me.con.Close()
@@ -231,24 +232,36 @@ Public Class frm_Principal
 
 
                 'Realizamos la copia desde el zip
-                Dim zip1 As ZipFile = ZipFile.Read(PathFicheroZip)
+                Dim zip1 As ZipFile = Nothing
+                Try
+                    zip1 = ZipFile.Read(PathFicheroZip)
+                Catch ex As Exception
+                    MsgBox("4 Error al restaurar copia: " & ex.ToString)
+                    Me.RecuperarCopiaAnterior(RutaDestinoOrigen)
+                    Return False
+                End Try
 
                 Dim e As ZipEntry
                 ' Every entry is written relative to StartupPath, and files already there are
                 ' overwritten without asking. The first entry that throws returns False at once,
                 ' and entries already extracted stay on disk.
-                For Each e In zip1
-                    Try ' nos extraera el fichero que este en el zip  y no extrae los subfolders que se puedan comprimir
-                        e.Extract(RutaDestinoOrigen, ExtractExistingFileAction.OverwriteSilently)
-                    Catch ex As Exception
-                        MsgBox("4 Error al restaurar copia: " & ex.ToString)
-                        Return False
-                    End Try
-                Next
+                Try
+                    For Each e In zip1
+                        Try ' nos extraera el fichero que este en el zip  y no extrae los subfolders que se puedan comprimir
+                            e.Extract(RutaDestinoOrigen, ExtractExistingFileAction.OverwriteSilently)
+                        Catch ex As Exception
+                            MsgBox("4 Error al restaurar copia: " & ex.ToString)
+                            Me.RecuperarCopiaAnterior(RutaDestinoOrigen)
+                            Return False
+                        End Try
+                    Next
+                Finally
+                    zip1.Dispose()
+                End Try
                 ' Both conditions are evaluated because And does not short-circuit. The copy back
-                ' runs only when tipo_programa & ".accdb" is absent from StartupPath and the path
-                ' built by ObtenerRutaBDAnterior exists. True is still returned after this branch.
-                If Not System.IO.File.Exists(RutaDestinoOrigen & "\" & Me.tipo_programa & ".accdb") And System.IO.File.Exists(Me.ObtenerRutaBDAnterior) Then
+                ' runs only when the database file is absent after the extraction and the kept
+                ' _anterior.accdb copy exists. True is still returned after this branch.
+                If Not System.IO.File.Exists(Me.pathConexionBD) And System.IO.File.Exists(RutaDestinoOrigen & "\" & Me.tipo_programa & "_anterior.accdb") Then
                     'Intentamos recuperar la copia de seguridad
                     System.IO.File.Copy(RutaDestinoOrigen & "\" & Me.tipo_programa & "_anterior.accdb", Me.pathConexionBD)
                     System.IO.File.Delete(RutaDestinoOrigen & "\" & Me.tipo_programa & "_anterior.accdb")
@@ -264,6 +277,13 @@ Public Class frm_Principal
 
 
     End Function
+    Private Sub RecuperarCopiaAnterior(ByVal RutaDestinoOrigen As String)
+        Dim rutaAnterior As String = RutaDestinoOrigen & "\" & Me.tipo_programa & "_anterior.accdb"
+        If File.Exists(rutaAnterior) Then
+            File.Copy(rutaAnterior, Me.pathConexionBD, True)
+        End If
+    End Sub
+
     ''' <summary>
     ''' Builds the path from the product name. For example, "SUPERMERCADO" gives
     ''' StartupPath\solver\servidornet\SuperMercado\SUPERMERCADO.mdb, and any other name X gives
@@ -443,8 +463,8 @@ Public Class frm_Principal
         ' Only the first row is read: list2 becomes the disk value and list1 the processor value.
         rs = bd1.ConsultaBD("select * from listadostemporal")
         If rs.Read Then
-            disco = rs.Item("list2")
-            procesador = rs.Item("list1")
+            disco = rs.Item("list2").ToString
+            procesador = rs.Item("list1").ToString
         End If
         con1.Close()
     End Sub
@@ -508,6 +528,7 @@ Public Class frm_Principal
         If rs.Read Then
             Me.idioma = IIf(IsDBNull(rs.Item("idioma")), "Castellano", rs.Item("idioma"))
         End If
+        rs.Close()
 
         If Me.idioma <> "Castellano" Then
             Me.traductor = New Utilidades.Idiomas
