@@ -256,10 +256,10 @@ Public Class GraficosVentasEmpleados
         dr = bdtrabajo.ConsultaBD(sql)
         Do While dr.Read
             dfila = dt.NewRow
-            ' The query already negates the sum, and this line negates it again. A refund Base
-            ' total of 50 therefore comes back as -50 and is stored as 50. The minus sign on the
-            ' formatted string converts it back to a number.
-            dfila.Item("CantInt") = -FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True)
+            ' The query already negates the sum. A refund Base
+            ' total of 50 therefore comes back as -50 and is stored as -50. The formatted
+            ' string is converted back to a number.
+            dfila.Item("CantInt") = CDbl(FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True))
             dfila.Item("Cant") = dr("Empleado")
             dfila.Item("Cod") = DatosGlobales.NombreEmpleado(CStr(dr("Empleado")))
             dt.Rows.Add(dfila)
@@ -343,7 +343,7 @@ Public Class GraficosVentasEmpleados
         ' no tickets returns no row at all, which is why the zero rows above are needed.
         sql = "Select Isnull(Sum(Base),0) as Cantidad"
         If mes > 0 Then
-            sql = sql & ",Fecha"
+            sql = sql & ",Cast(tiquetsT.Fecha as Date) as Fecha"
         Else
             sql = sql & ",Month(Fecha) as Fecha"
         End If
@@ -400,7 +400,7 @@ Public Class GraficosVentasEmpleados
 
             sql = "Select Isnull(Sum(Base),0) as Cantidad"
             If mes > 0 Then
-                sql = sql & ",Fecha"
+                sql = sql & ",Cast(tiquetsT.Fecha as Date) as Fecha"
             Else
                 sql = sql & ",Month(Fecha) as Fecha"
             End If
@@ -453,7 +453,7 @@ Public Class GraficosVentasEmpleados
         '3. Ventas Rectificativa Simplificada
         sql = "Select -Isnull(Sum(Base),0) as Cantidad"
         If mes > 0 Then
-            sql = sql & ",Fecha"
+            sql = sql & ",Cast(tiquetsE.Fecha as Date) as Fecha"
         Else
             sql = sql & ",Month(Fecha) as Fecha"
         End If
@@ -471,9 +471,9 @@ Public Class GraficosVentasEmpleados
         dr = bdtrabajo.ConsultaBD(sql)
         Do While dr.Read
             Dim dfila As DataRow = dt.NewRow
-            ' Same double negation as in the all-employees refunds: a refund total of 50 is stored
-            ' as 50.
-            dfila.Item("CantInt") = -FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True)
+            ' As in the all-employees refunds, the query negates the sum: a refund total of 50 is stored
+            ' as -50.
+            dfila.Item("CantInt") = CDbl(FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True))
             If mes > 0 Then
                 Dim fecha As Date = CDate(dr("Fecha"))
                 dfila.Item("Cant") = Format(fecha, "short date")
@@ -492,7 +492,7 @@ Public Class GraficosVentasEmpleados
             dr = bdtrabajo.ConsultaBD(sql)
             Do While dr.Read
                 Dim dfila As DataRow = dt.NewRow
-                dfila.Item("CantInt") = -FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True)
+                dfila.Item("CantInt") = CDbl(FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True))
                 If mes > 0 Then
                     Dim fecha As Date = CDate(dr("Fecha"))
                     dfila.Item("Cant") = Format(fecha, "short date")
@@ -509,7 +509,7 @@ Public Class GraficosVentasEmpleados
 
         sql = "Select Isnull(Sum(Base),0) as Cantidad"
         If mes > 0 Then
-            sql = sql & ",Fecha"
+            sql = sql & ",Cast(TPVCabecera.Fecha as Date) as Fecha"
         Else
             sql = sql & ",Month(Fecha) as Fecha"
         End If
@@ -693,7 +693,7 @@ Public Class GraficosVentasEmpleados
         dr = bdtrabajo.ConsultaBD(sql)
         Do While dr.Read
             Dim dfila As DataRow = dt.NewRow()
-            dfila.Item("CantInt") = -FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True)
+            dfila.Item("CantInt") = CDbl(FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True))
             dfila.Item("Cant") = dr("Empleado")
             dfila.Item("Cod") = anyo
             If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyo
@@ -712,7 +712,7 @@ Public Class GraficosVentasEmpleados
         dr = bdtrabajo.ConsultaBD(sql)
         Do While dr.Read
             Dim dfila As DataRow = dt.NewRow()
-            dfila.Item("CantInt") = -FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True)
+            dfila.Item("CantInt") = CDbl(FormatNumber(dr("Cantidad"), DatosGlobales.DecimalesMostrar, TriState.True, TriState.True, TriState.True))
             dfila.Item("Cant") = dr("Empleado")
             dfila.Item("Cod") = anyocomp
             If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyocomp

@@ -27,16 +27,16 @@ Public Class GraficosPruebas
 
     <Fact>
     Public Sub VentasXEmpleados_CadaFuenteSumaPorEmpleadoEnElAñoOEnElMes()
-        Assert.Equal({"Ana Gil / 1 / 150", "Luis Pérez / 2 / 30", "Ana Gil / 1 / 20", "Luis Pérez / 2 / 15", "Ventas (2024)"},
+        Assert.Equal({"Ana Gil / 1 / 150", "Luis Pérez / 2 / 30", "Ana Gil / 1 / -20", "Luis Pérez / 2 / 15", "Ventas (2024)"},
                      Grafico("rptGraficoVentasXEmpleados", "MostrarVentasXEmpleados", "Ventas", "", "2024", "0", "False", "", ""))
         ' Con la lista completa, el mismo mes de los otros años se añade con el mismo empleado.
-        Assert.Equal({"Ana Gil / 1 / 100", "Luis Pérez / 2 / 30", "Luis Pérez / 2 / 99", "Ana Gil / 1 / 20", "Luis Pérez / 2 / 15", "Ventas (" & Globalization.CultureInfo.CurrentCulture.DateTimeFormat.GetMonthName(3) & " 2024)"},
+        Assert.Equal({"Ana Gil / 1 / 100", "Luis Pérez / 2 / 30", "Luis Pérez / 2 / 99", "Ana Gil / 1 / -20", "Luis Pérez / 2 / 15", "Ventas (" & Globalization.CultureInfo.CurrentCulture.DateTimeFormat.GetMonthName(3) & " 2024)"},
                      Grafico("GraficoVEmpleados", "MostrarVentasXEmpleados", "Ventas", "", "2024", "3", "True", "", "Subactivos"))
     End Sub
 
     <Fact>
     Public Sub Comparacion_CadaFuenteParaLosDosAñosConElAñoComoSerie()
-        Assert.Equal({"2024 / 1 / 150", "2024 / 2 / 30", "2023 / 2 / 99", "2024 / 1 / 20", "2024 / 2 / 15", "2023 / 1 / 8", "Ventas"},
+        Assert.Equal({"2024 / 1 / 150", "2024 / 2 / 30", "2023 / 2 / 99", "2024 / 1 / -20", "2024 / 2 / 15", "2023 / 1 / 8", "Ventas"},
                      Grafico("rptGraficoVentasXEmpleadosComp", "MostrarVentasXEmpleadosComparacion", "Ventas", "", "2024", "2023", "0", "False", "", ""))
     End Sub
 End Class
