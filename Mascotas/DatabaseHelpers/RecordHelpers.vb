@@ -89,7 +89,7 @@ Module RecordHelpers
             consulta = "SELECT * FROM (select A.*, asuntos.asunombre  from ((avisos AS A inner join clientes on clientes.cliidcliente = A.aviidcliente) left join asuntos on A.avicoasunto = asuntos.asucoasunto) where A.aviidcliente=" & CStr(idCliente) & ") as tabla "
         End If
         If Not (fechaDesde = #1/1/1900#) And Not (fechaHasta = #1/1/1900#) Then
-            consulta = consulta & " WHERE tabla.avifechayhora >= #" & Format(fechaDesde, "MM/dd/yyyy") & "#" & " AND tabla.avifechayhora <= #" & Format(fechaHasta, "MM/dd/yyyy") & "#"
+            consulta = consulta & " WHERE tabla.avifechayhora >= #" & Format(fechaDesde, "MM/dd/yyyy") & "#" & " AND tabla.avifechayhora < #" & Format(fechaHasta.AddDays(1), "MM/dd/yyyy") & "#"
         End If
         consulta = consulta & " ORDER BY tabla.idavisofecha, tabla.avihora DESC;"
         adaptador = New OleDbDataAdapter(consulta, cMasConexion)
@@ -121,7 +121,7 @@ Module RecordHelpers
                 Else
                     AddSplitRows(descripcion, fechaAnterior, idAnterior, t, prefijo) 'grabar la fila anterior del grid
                     idAnterior = CStr(cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(268)))
-                    fechaAnterior = cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(7030))
+                    fechaAnterior = fechaActual
                     grupoAnterior = IIf(IsDBNull(cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(668))), "", cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(668)))
                     prefijo = IIf(IsDBNull(cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(668))), ResourceStrings.ReadString(7082), cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(668))) & ResourceStrings.ReadString(7099) & Mid(IIf(IsDBNull(cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(681))), ResourceStrings.ReadString(7102), cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(681))), 1, 1)
                     descripcion = cdbs.Tables(ResourceStrings.ReadString(7003)).Rows(i).Item(ResourceStrings.ReadString(7059))
@@ -147,7 +147,7 @@ Module RecordHelpers
             longitud = 75
             'Me aseguro de que no dejo una parrafada de una descripcion muy grande y la muestro
             posicion = 1
-            While posicion < Len(texto)
+            While posicion <= Len(texto)
                 longitud = 75
                 trozo = Mid(texto, posicion, longitud)
                 If InStr(trozo, ResourceStrings.ReadString(7125)) <> 0 Then
