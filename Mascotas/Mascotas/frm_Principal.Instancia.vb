@@ -107,7 +107,7 @@ Partial Public Class frm_Principal
     Public Sub ObtenerDisco_Procesador(ByRef disco As String, ByRef procesador As String)
         Dim conexion_auxliar As OleDb.OleDbConnection
         Dim utiles_aux As Utilidades.ConexionBD
-        Dim drw As DataTableReader
+        Dim drw As DataTableReader = Nothing
 
         ' Both outputs start empty, so a query that returns no row hands back empty strings.
         disco = ""
@@ -115,19 +115,23 @@ Partial Public Class frm_Principal
 
         'Conexión a la BBDD
         conexion_auxliar = New OleDb.OleDbConnection(DatabaseHelpers.ResourceStrings.ReadString(2696) & Application.StartupPath & DatabaseHelpers.ResourceStrings.ReadString(2789))
-        conexion_auxliar.Open()
-        utiles_aux = New Utilidades.ConexionBD(conexion_auxliar)
+        Try
+            conexion_auxliar.Open()
+            utiles_aux = New Utilidades.ConexionBD(conexion_auxliar)
 
-        'Consultar el disco a instalar
-        drw = utiles_aux.ConsultaBD_DataTableReader(DatabaseHelpers.ResourceStrings.ReadString(2820))
-        ' Only the first row is read; any further rows are ignored.
-        If drw.Read = True Then
-            disco = drw.Item(DatabaseHelpers.ResourceStrings.ReadString(2881))
-            procesador = drw.Item(DatabaseHelpers.ResourceStrings.ReadString(2892))
-        End If
+            'Consultar el disco a instalar
+            drw = utiles_aux.ConsultaBD_DataTableReader(DatabaseHelpers.ResourceStrings.ReadString(2820))
+            ' Only the first row is read; any further rows are ignored.
+            If drw.Read = True Then
+                disco = drw.Item(DatabaseHelpers.ResourceStrings.ReadString(2881))
+                procesador = drw.Item(DatabaseHelpers.ResourceStrings.ReadString(2892))
+            End If
 
-        'Cerrar la conexión
-        conexion_auxliar.Close()
+        Finally
+            If drw IsNot Nothing Then drw.Close()
+            'Cerrar la conexión
+            conexion_auxliar.Close()
+        End Try
 
     End Sub
     Public Function obtenerNombreBD() As String
