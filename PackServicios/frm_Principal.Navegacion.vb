@@ -69,7 +69,7 @@ Partial Public Class frm_Principal
         For i = 2 To grid_ServiciosUtilizados.Columns.Count - 1
             grid_ServiciosUtilizados.Columns(i).Visible = False
 
-            If (LCase(grid_ServiciosUtilizados.Columns(i).Name) = "estado") = True Or (LCase(grid_ServiciosUtilizados.Columns(i).HeaderText) = "Id") = True Then
+            If (LCase(grid_ServiciosUtilizados.Columns(i).Name) = "estado") = True Or (LCase(grid_ServiciosUtilizados.Columns(i).HeaderText) = "id") = True Then
 
                 grid_ServiciosUtilizados.Columns(i).Visible = True
 
@@ -202,6 +202,10 @@ Partial Public Class frm_Principal
 
         If lCodigo < 0 Or lCodigo >= grid_PackServicios.Rows.Count Then
             lCodigo = 0
+        End If
+
+        If grid_PackServicios.Rows.Count = 0 Then
+            Exit Sub
         End If
 
         ' Tenemos que indicar el foto donde está posicionado y mostrarlo
