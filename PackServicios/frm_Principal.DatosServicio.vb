@@ -14,17 +14,22 @@ Partial Class frm_Principal
         procesador = ""
         Dim cadena As String = "" & Application.StartupPath & ""
         Dim conexion As New OleDbConnection(cadena)
-        conexion.Open()
-        Dim bd As New Utilidades.ConexionBD(conexion)
-        Dim lector As DataTableReader = bd.ConsultaBD_DataTableReader("")
-        ' Only the first row is read; any further rows are ignored.
-        If lector.Read() Then
-            ' CStr throws on a DBNull field, so a null in either column ends the call with an
-            ' exception.
-            disco = CStr(lector(""))
-            procesador = CStr(lector(""))
-        End If
-        conexion.Close()
+        Dim lector As DataTableReader = Nothing
+        Try
+            conexion.Open()
+            Dim bd As New Utilidades.ConexionBD(conexion)
+            lector = bd.ConsultaBD_DataTableReader("")
+            ' Only the first row is read; any further rows are ignored.
+            If lector.Read() Then
+                ' CStr throws on a DBNull field, so a null in either column ends the call with an
+                ' exception.
+                disco = CStr(lector(""))
+                procesador = CStr(lector(""))
+            End If
+        Finally
+            If lector IsNot Nothing Then lector.Close()
+            conexion.Close()
+        End Try
     End Sub
 
     ''' <summary>
