@@ -71,16 +71,19 @@ Partial Public Class frm_PrincipalTPV
         strConex = Utilidades.ConexionBD.ObtenerConexionUtilidades(Application.StartupPath & "\TPV.mdb")
         conex = New OleDbConnection(strConex)
         conex.Open()
-        conect = New Utilidades.ConexionBD(conex)
+        Try
+            conect = New Utilidades.ConexionBD(conex)
 
-        dr = conect.ConsultaBD("SELECT * from Ordenador")
-        ' Only the first row is read; any further rows in Ordenador are ignored.
-        If (dr.Read) Then
-            disco = dr("Num_serie")
-            ' The processor value comes from the id column, and the disk value from Num_serie.
-            procesador = dr("id")
-        End If
-        conex.Close()
+            dr = conect.ConsultaBD("SELECT * from Ordenador")
+            ' Only the first row is read; any further rows in Ordenador are ignored.
+            If (dr.Read) Then
+                disco = dr("Num_serie")
+                ' The processor value comes from the id column, and the disk value from Num_serie.
+                procesador = dr("id")
+            End If
+        Finally
+            conex.Close()
+        End Try
     End Sub
 #End Region
 
