@@ -19,6 +19,7 @@ Partial Public Class frm_PrincipalTPV
             ' at Y 5 plus the panel height.
             Dim degradado As New LinearGradientBrush(New Point(P_X, P_Y), New Point(P_X, P_Y + P_alto), color1, color2)
             e.Graphics.FillRectangle(degradado, P_X, P_Y, P_ancho, P_alto)
+            degradado.Dispose()
             P_Y += P_alto + 7
         End If
     End Sub
