@@ -44,7 +44,7 @@ Public Class EnviarRecordatorios
     ''' the sends below succeed.
     ''' </summary>
     Public Sub enviarRecordatorios()
-        Dim recordatoriocumple As Boolean = True
+        Dim recordatoriocumple As Boolean = False
         Dim carga As String = "select a.* , b.* from TB_Maestro_Correos_Recordatorios a,TB_Ejecuciones_Recordtorios b where RecordatorioCorreo='Recordatorios_Diarios' and a.prestaticaja=b.prestaticaja and b.fecha_ejecucio='"
         Dim dr As OleDb.OleDbDataReader
         Dim Fecha As Date = Date.Now()
@@ -159,7 +159,7 @@ Public Class EnviarRecordatorios
     Public Sub cargarCLientesCitas(ByVal cuando As Integer)
         Dim enviar As Boolean = True
 
-        Dim llamada As String = "select Codigo_Cliente,email,Fecha_llamada from TB_Gestiones_Llamadas where Fecha_llamada='" + Format(Date.Now.AddDays(cuando), formatoFecha) + "' and tipo="
+        Dim llamada As String = "select Codigo_Cliente,email,Fecha_llamada,hora from TB_Gestiones_Llamadas where Fecha_llamada='" + Format(Date.Now.AddDays(cuando), formatoFecha) + "' and tipo="
 
         Dim dr As OleDb.OleDbDataReader = bd.ConsultaBD(llamada)
         Dim Nomcliente, correo, fecha, hora As String
@@ -269,6 +269,7 @@ Public Class EnviarRecordatorios
         If dr.Read() Then
             correo = IIf(IsDBNull(dr.Item("email")), "", dr.Item("email"))
         End If
+        dr.Close()
         Return correo
     End Function
     Public Function obtenernombreCliente(codigo As Long) As String
@@ -277,6 +278,7 @@ Public Class EnviarRecordatorios
         If dr.Read() Then
             nombre = dr.Item("Nombre") & " " & dr.Item("Apellido1")
         End If
+        dr.Close()
         Return nombre
     End Function
     ''' <summary>
@@ -337,8 +339,7 @@ Public Class EnviarRecordatorios
     ''' <summary>
     ''' Every send in every instance is serialised by the shared correoCliente lock. errorEnvio is a
     ''' Boolean returned as Integer, so VB gives 0 on success and -1 when it was set to 1 (True).
-    ''' Exceptions outside the inner Try land in the outer empty Catch and leave errorEnvio as it
-    ''' was.
+    ''' Exceptions outside the inner Try land in the outer Catch, which sets errorEnvio to 1.
     ''' </summary>
     Public Function EnviarCorreoRecordatorio() As Integer
         SyncLock correoCliente
@@ -409,7 +410,7 @@ Public Class EnviarRecordatorios
                         ' and writes no log row.
                         smtp.Send(Correo)
                         Dim creditos As Integer = channel.ActualizarCreditos(departamento, 1)
-                        bd.GrabacionBD("update TB_Correos_Config set numero_envio=numero_envio-1")
+                        bd.GrabacionBD("update TB_Correos_Config set numero_envios=numero_envios-1")
                         GuardarRegistroCorreos(aliasInterno, correoOculto, asunto, mensaje, estado, tipoCorreo, -1)
 
                     Catch oerror As Exception
@@ -424,7 +425,7 @@ Public Class EnviarRecordatorios
                 Dim channel2 As IClientChannel = CType(channel, IClientChannel)
                 channel2.Close()
             Catch Ex As Exception
-
+                errorEnvio = 1
             End Try
             Return errorEnvio
         End SyncLock
@@ -506,7 +507,7 @@ Public Class EnviarRecordatorios
                 Dim channel2 As IClientChannel = CType(channel, IClientChannel)
                 channel2.Close()
             Catch Ex As Exception
-
+                errorEnvio = 1
             End Try
             Return errorEnvio
         End SyncLock

@@ -96,15 +96,18 @@ Public Class ServicioCorreosPruebas
     Public Sub LosRecordatoriosAnotanLaProximaEjecucionYSeParanEnLosSeparadoresOcultos()
         Dim bd = Base.Nueva()
         Dim recordatorios As New ServicioCorreos.EnviarRecordatorios(bd)
-        recordatorios.enviarRecordatorios()
-        Dim ejecucion = CStr(bd.ConsultaBD_DataTable("SELECT fecha_ejecucio FROM TB_Ejecuciones_Recordtorios").Rows.Cast(Of DataRow)().Single()(0))
-        Assert.StartsWith(Date.Today.AddDays(1).ToShortDateString(), ejecucion)
         Dim mañana = Date.Today.AddDays(1)
         bd.GrabacionBD("INSERT INTO TB_Maestro_Correos_Recordatorios (RecordatorioCorreo, prestaticaja) VALUES ('Recordatorios_Cumpleanos', 1)")
         bd.GrabacionBD("INSERT INTO TB_Correos_Recordatorios_Cumple (prestaticaja, estado, dias) VALUES (1, 'ACTIVADO', 1)")
         bd.GrabacionBD("INSERT INTO TB_Clientes (Codigo, Nombre, Apellido1, Contacto) VALUES (3, 'Ana', 'Ruiz', 30)")
         bd.GrabacionBD($"INSERT INTO Datos_Personales (Codigo, Dia, mes) VALUES (30, {mañana.Day}, {mañana.Month})")
         bd.GrabacionBD("INSERT INTO Auxiliar_Email (Codigo, email, Tipo) VALUES (30, 'ana@cliente.es', 'Otros')")
+        ' With no run noted for today nothing is sent; only tomorrow's run is noted.
+        recordatorios.enviarRecordatorios()
+        Dim ejecucion = CStr(bd.ConsultaBD_DataTable("SELECT fecha_ejecucio FROM TB_Ejecuciones_Recordtorios").Rows.Cast(Of DataRow)().Single()(0))
+        Assert.StartsWith(mañana.ToShortDateString(), ejecucion)
+        bd.GrabacionBD("INSERT INTO TB_Maestro_Correos_Recordatorios (RecordatorioCorreo, prestaticaja) VALUES ('Recordatorios_Diarios', 1)")
+        bd.GrabacionBD($"INSERT INTO TB_Ejecuciones_Recordtorios (prestaticaja, fecha_ejecucio) VALUES (1, '{Date.Today.ToShortDateString()}')")
         Assert.Throws(Of IndexOutOfRangeException)(Sub() recordatorios.enviarRecordatorios())
     End Sub
 
