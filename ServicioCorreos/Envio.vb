@@ -85,6 +85,9 @@ Public Class Envio
         Catch ex As Exception
             MsgBox("No se pudo enviar el correo debido a: " & ex.Message, vbOKOnly + vbCritical, "Error")
             error_envio = True
+        Finally
+            NuevoCorreo.Dispose()
+            smtp.Dispose()
         End Try
 
         ' Returns True when sending failed and False when it succeeded.
