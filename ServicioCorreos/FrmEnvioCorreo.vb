@@ -105,6 +105,8 @@ Public Class FrmEnvioCorreo
                 Exit Sub
             End If
         Catch ex As Exception
+            lblEnviado.Visible = False
+            MessageBox.Show("No se pudo enviar el correo: " & ex.Message)
             Exit Sub
         End Try
 
