@@ -39,6 +39,7 @@ Public Class FrmOpcionesEstadisticas
         rs.CambiarTamaño(Me, Me.Width, Me.Height, Me.ancho, Me.alto, False)
         Me.ancho = Me.Width
         Me.alto = Me.Height
+        Me.titulo_caption = Me.Text
         Me.TraducirFormulario()
     End Sub
 
