@@ -124,7 +124,7 @@ Public Class FrmSelPlantilla
 
     Private Sub grid_Plantillas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grid_Plantillas.CellClick
         'Funcion que nos permite acceder a la plantilla en cuestión.
-        If e.RowIndex >= 0 AndAlso e.RowIndex < 2 Then
+        If e.RowIndex >= 0 Then
             With CType(sender.Rows(e.RowIndex), DataGridViewRow)
                 Dim FormularioFiltro As New frmFiltro(Me.conexion, _disco_num, _procesador, idiomatrad, .Cells("nombre").Value.ToString)
                 FormularioFiltro.ShowDialog()

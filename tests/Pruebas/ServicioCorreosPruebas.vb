@@ -137,7 +137,7 @@ Public Class ServicioCorreosPruebas
     End Sub
 
     <Fact>
-    Public Sub LaListaDeGruposAbreLosDosPrimeros()
+    Public Sub LaListaDeGruposAbreElGrupoPulsado()
         Dim bd = Base.Nueva()
         For Each g In {"Clientas", "Novias", "Antiguas"}
             bd.GrabacionBD($"INSERT INTO TbEmailsGrupo (nombre, fecha) VALUES ('{g}', #2025-03-07#)")
@@ -154,9 +154,7 @@ Public Class ServicioCorreosPruebas
                                          v.Close()
                                      End Sub)
             Base.Lanzar(f, "grid_Plantillas_CellClick", grid, New DataGridViewCellEventArgs(0, 2))
-            Assert.False(f.IsDisposed)
-            Base.Lanzar(f, "grid_Plantillas_CellClick", grid, New DataGridViewCellEventArgs(0, 1))
-            Assert.Equal("Novias", grupo)
+            Assert.Equal("Antiguas", grupo)
             Assert.True(f.IsDisposed)
         End Using
     End Sub
