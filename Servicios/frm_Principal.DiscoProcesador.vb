@@ -18,7 +18,7 @@ Partial Public Class frm_Principal
         ' directory, so it resolves the same however the program is launched. The ACE 12.0 OLE DB
         ' provider must be installed to open it.
         Dim prov = "Provider=Microsoft.ACE.OLEDB.12.0; Data Source=" & Application.StartupPath & "\BDD\Servicios.gfx"
-        Dim con As New OleDbConnection(prov)
+        Using con As New OleDbConnection(prov)
         con.Open()
         Dim datos As New ConexionBD(con)
         Dim rs = datos.ConsultaBD_DataTableReader("select * from sisconfi")
@@ -28,6 +28,7 @@ Partial Public Class frm_Principal
             procesador = CStr(rs.Item("PROCESADORCOPIAS"))
         End If
         con.Close()
+        End Using
     End Sub
 
 End Class
