@@ -110,6 +110,7 @@ Public Module AppState
         ' returned.
         If rsconsulta.Read Then _
             valor = rsconsulta.Item(ResourceStrings.ReadString(44702)) & ResourceStrings.ReadString(44735) & rsconsulta.Item(ResourceStrings.ReadString(4022))
+        rsconsulta.Close()
         Return valor
     End Function
 
@@ -128,6 +129,7 @@ Public Module AppState
             valor = rsconsulta.Item(ResourceStrings.ReadString(44702)) & ResourceStrings.ReadString(44735) & rsconsulta.Item(ResourceStrings.ReadString(4022))
             valordecimales = rsconsulta.Item(ResourceStrings.ReadString(4491))
         End If
+        rsconsulta.Close()
         Return valor
     End Function
 
@@ -144,6 +146,7 @@ Public Module AppState
             ' number.
             valor = IIf(IsDBNull(rsconsulta.Item(ResourceStrings.ReadString(4491))), PackedResource.ReadInt32(16640), rsconsulta.Item(ResourceStrings.ReadString(4491)))
         End If
+        rsconsulta.Close()
 
         Return valor
     End Function
@@ -160,6 +163,7 @@ Public Module AppState
                 button.Enabled = PackedResource.ReadInt32(16652) <> 0
             End If
         End If
+        rsconsulta.Close()
     End Sub
 #End Region
 
