@@ -15,6 +15,7 @@ Partial Public Class frmMovimientos
             ' table. With no row at all, numDecimales keeps its previous value.
             numDecimales = IIf(IsDBNull(rsValores.Item(ResourceStrings.ReadString(7227))), PackedResource.ReadInt32(4916), rsValores.Item(ResourceStrings.ReadString(7227)))
         End If
+        rsValores.Close()
     End Sub
 
     Private Sub OnCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Salir.Click
