@@ -20,14 +20,16 @@ Partial Public Class frmMovimientos
 
         ' Both dates go inside # delimiters, so _currentFilter must give a date the provider reads
         ' as a date literal. Both ends of the range are inclusive.
-        strSQL = "SELECT  Sum(NumBultos) as Bultos  FROM LinStock " & _
+        Dim strGroup As String = " GROUP BY FechaMovimiento, CodCliente, CodArticulo, CodAlmacen"
+        strSQL = "SELECT  FechaMovimiento, CodCliente, CodArticulo, CodAlmacen, Sum(NumBultos) as Bultos  FROM LinStock " & _
                  " WHERE CodMovimientoT=" & MovimientoEntregaT & _
                  " AND FechaMovimiento >= #" & Format(dtpDesde.Value, _currentFilter) & "# AND FechaMovimiento <= #" & Format(dtpHasta.Value, _currentFilter) & "#"
 
         ' If any of the four keys is active, this query replaces the one above. It sums
         ' DifNumBultos instead and also returns NumBultos.
         If AppState.ActiveKey.Contains(EntregasQuitarS) = True Or AppState.ActiveKey.Contains(ReparacionesQuitarS) = True Or AppState.ActiveKey.Contains(PlantaQuitarS) = True Or AppState.ActiveKey.Contains(CorreosQuitarS) = True Then
-            strSQL = "SELECT   NumBultos , Sum(DifNumBultos) as Bultos  FROM LinStock " & _
+            strGroup = strGroup & ", NumBultos"
+            strSQL = "SELECT   FechaMovimiento, CodCliente, CodArticulo, CodAlmacen, NumBultos , Sum(DifNumBultos) as Bultos  FROM LinStock " & _
                      " WHERE CodMovimientoT=" & MovimientoEntregaT & _
                      " AND FechaMovimiento >= #" & Format(dtpDesde.Value, _currentFilter) & "# AND FechaMovimiento <= #" & Format(dtpHasta.Value, _currentFilter) & "# "
 
@@ -38,6 +40,7 @@ Partial Public Class frmMovimientos
             strSQL = strSQL & " AND CodArticulo='" & Replace(CStr(lblNomProducto.Tag), "'", "''")
             strSQL = strSQL & "'"
         End If
+        strSQL = strSQL & strGroup
         Dim rs As OleDbDataReader
         rs = _connection.ConsultaBD(strSQL)
         While rs.Read
@@ -92,6 +95,7 @@ Partial Public Class frmMovimientos
             row.DefaultCellStyle.BackColor = colorFondo
             row = Nothing
         End While
+        rs.Close()
 
         ' Without this the first row stays selected and its colour is hidden.
         gridStock.ClearSelection()
@@ -159,6 +163,7 @@ Partial Public Class frmMovimientos
         Dim rs As OleDbDataReader = conn.ConsultaBD("SELECT Descripcion FROM Articulos WHERE CodArticulo='" & Replace(Referencia, "'", "''") & "'")
         ' A missing row or a null description both give "".
         If rs.Read Then Nombre = CStr(IIf(IsDBNull(rs("Descripcion")), "", rs("Descripcion")))
+        rs.Close()
         Return Nombre
     End Function
 
