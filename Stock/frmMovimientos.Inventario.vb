@@ -16,7 +16,7 @@ Partial Public Class frmMovimientos
         AppState.SecondaryConnection.Open()
         Dim BD As New Utilidades.ConexionBD(AppState.SecondaryConnection)
         Dim Sql As String
-        Sql = "INSERT INTO [Inventario] ([Codigo], [Fecha], [ImporteUnidad]) VALUES ([?], [?], [?])"
+        Sql = "DELETE FROM [Inventario]"
 
         BD.GrabacionBD(Sql)
 
