@@ -58,6 +58,7 @@ Partial Public Class frmPrincipal
         If rs.Read Then
             AppState.CurrentStep = IIf(IsDBNull(rs("valor")), ResourceStrings.ReadString(932), rs("valor"))
         End If
+        rs.Close()
 
         lanzarPrincipal()
 
@@ -214,6 +215,7 @@ Partial Public Class frmPrincipal
             ' range.
             ii = ii + PackedResource.ReadInt32(5868)
         End While
+        rs.Close()
         Return lista
     End Function
 
@@ -347,7 +349,7 @@ Partial Public Class frmPrincipal
             Exit Sub
         End If
 
-        Dim frmSt As New frmStockBase(PackedResource.ReadInt32(5952), cmdEntrada.Text)
+        Dim frmSt As New frmStockBase(PackedResource.ReadInt32(5952), cmdEntradaSinPedido.Text)
 
         frmSt.ShowDialog()
     End Sub
