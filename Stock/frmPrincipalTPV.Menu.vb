@@ -60,7 +60,7 @@ Partial Public Class frmPrincipalTPV
             Me.Close()
         Else
 
-            Dim frm As New frmStockBase(3, cmdEntrada.Text)
+            Dim frm As New frmStockBase(3, cmdEntradaSinPedido.Text)
             Dim res = frm.ShowDialog()
         End If
     End Sub
@@ -104,6 +104,7 @@ Partial Public Class frmPrincipalTPV
 
 
             e.Graphics.FillRectangle(deg, posx, posY, ancho, alto)
+            deg.Dispose()
 
             posY += alto + 10
         End If
@@ -143,6 +144,7 @@ Partial Public Class frmPrincipalTPV
         Dim ObjetoEntrada As AppState.RecordInfo
         Dim Obj As ObjetoPanel
 
+        Try
         While Empleados.Read
 
             ' A stored colour longer than 8 characters is taken as a packed ARGB integer, and its
@@ -164,15 +166,18 @@ Partial Public Class frmPrincipalTPV
                                                Empleados("direccion").ToString, Empleados("n_tarjeta").ToString, 128)
 
 
-            ' apellido1 must have at least two characters, or Substring throws and no list is
-            ' returned. apellido2 goes in as the image name, which loads only if it is longer than
-            ' 20 characters and the file exists under Recursos.
+            ' Up to the first two characters of apellido1 are shown. apellido2 goes in as the image
+            ' name, which loads only if it is longer than 20 characters and the file exists under
+            ' Recursos.
             Obj = CrearObjetoPanel(ObjetoEntrada, "", IIf(IsDBNull(Empleados("apellido2")), "", Empleados("apellido2")), AppState.PrimaryColor, AppState.SecondaryColor, ColorBotonSup, _
-                           Empleados("nombre") & " " & Empleados("apellido1").ToString.Substring(0, 2) & ".")
+                           Empleados("nombre") & " " & Microsoft.VisualBasic.Strings.Left(Empleados("apellido1").ToString, 2) & ".")
             CargarListaEmpleados.Add(Obj)
             numElementos += 1
 
         End While
+        Finally
+            Empleados.Close()
+        End Try
 
 
     End Function
