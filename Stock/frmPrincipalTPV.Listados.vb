@@ -22,6 +22,7 @@ Partial Public Class frmPrincipalTPV
         ' Opened before the order dialog and closed after it, whether or not a listing is
         ' produced.
         AppState.SecondaryConnection.Open()
+        Try
         Dim _ConexionMulti As New ConexionBD(AppState.SecondaryConnection)
 
         ' 1 is DialogResult.OK; any other result skips the listing.
@@ -30,7 +31,9 @@ Partial Public Class frmPrincipalTPV
             listado.CrearListadoProductos_DesdeStock("", "", limiteMultialmacenes, 0, "", False, fr.orden)
         End If
 
-        AppState.SecondaryConnection.Close()
+        Finally
+            AppState.SecondaryConnection.Close()
+        End Try
     End Sub
 
     Private Sub OpenStockFromButton6(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
