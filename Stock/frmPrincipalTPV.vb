@@ -109,6 +109,7 @@ Partial Public Class frmPrincipalTPV
         Else
             AppState.CurrentStep = IIf(IsDBNull(conPais.Item(ResourceStrings.ReadString(17306))), ResourceStrings.ReadString(932), conPais.Item(ResourceStrings.ReadString(17306)))
         End If
+        conPais.Close()
 
         lanzarPrincipal()
 
