@@ -63,10 +63,12 @@ Partial Public Class frmStockBase
             For Each fila As DataGridViewRow In grid_Stock.Rows
 
                 If IsDBNull(fila.Cells(g_Stock.BASE_IVA).Value) Then
-                    If IsDBNull(fila.Cells(g_Stock.PC_PVP_IVA).Value) Then
+                    If Not IsDBNull(fila.Cells(g_Stock.PC_PVP_IVA).Value) Then
                         fila.Cells(g_Stock.PC_COSTE).Value = fila.Cells(g_Stock.PC_PVP_IVA).Value
                     Else
-                        fila.Cells(g_Stock.PC_COSTE).Value = "N/A"
+                        ' The cost column holds numbers, so "N/A" is shown for an empty cost.
+                        fila.Cells(g_Stock.PC_COSTE).Value = DBNull.Value
+                        fila.Cells(g_Stock.PC_COSTE).Style.NullValue = "N/A"
                     End If
                 End If
             Next
@@ -129,6 +131,7 @@ Partial Public Class frmStockBase
         lista.Add(objpanel_Prov)
         ind = ind + ConstantesGlobales.MAX_CARACTERES_FUNCIONES
 
+        Try
         While drTpv.Read
             objpanel_Prov = New ObjetoPanel
             objpanel_Prov.VisibleLabel = ConstantesGlobales.MOSTRAR_NOMBRE_SECCION
@@ -158,6 +161,9 @@ Partial Public Class frmStockBase
             lista.Add(objpanel_Prov)
             ind = ind + ConstantesGlobales.MAX_CARACTERES_FUNCIONES
         End While
+        Finally
+            drTpv.Close()
+        End Try
         ' The "Resto" button comes first, then suppliers in query order.
         panelProveedor.MostrarLista(lista)
     End Sub
