@@ -94,6 +94,7 @@ Partial Public Class frmStockBase
                 End If
             End If
         End If
+        resQry.Close()
 
     End Sub
 
@@ -109,6 +110,7 @@ Partial Public Class frmStockBase
             ' A null field turns average cost on.
             AppState.IsActive = IIf(IsDBNull(resQry("chkStockCosteMedio")), True, resQry("chkStockCosteMedio"))
         End If
+        resQry.Close()
 
     End Sub
 
