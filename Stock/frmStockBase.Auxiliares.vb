@@ -19,6 +19,7 @@ Partial Public Class frmStockBase
             ' A missing item or a null cost both give 0.
             result = IIf(IsDBNull(dr.Item("ART_Coste")), 0, dr.Item("ART_Coste"))
         End If
+        dr.Close()
         Return result
     End Function
     Private Function GetAmountForItem(ByVal itemId As Long) As Double
@@ -30,6 +31,7 @@ Partial Public Class frmStockBase
         If dr.Read Then
             result = IIf(IsDBNull(dr.Item("Unidades")), 0, dr.Item("Unidades"))
         End If
+        dr.Close()
         Return result
     End Function
     Private Function GetFilteredAmount(ByVal itemId As Long, ByVal feature As String) As Double
@@ -38,15 +40,19 @@ Partial Public Class frmStockBase
         Dim sql As String = "SELECT SUM(CCLAC_Unidades) as Unidades FROM GA_ClienteArticuloCaracteristica WHERE " & "ART_Codigo =" & itemId & " AND CLC_Codigo = " & "1" & " AND CCLAC_Caracteristica = """ & Replace(feature, """", """""") & """"
         Dim dr As OleDb.OleDbDataReader
         dr = _connection.ConsultaBD(sql)
-        If dr.Read Then
-            If IsDBNull(dr.Item("Unidades")) Then
-                Return 0.0
+        Try
+            If dr.Read Then
+                If IsDBNull(dr.Item("Unidades")) Then
+                    Return 0.0
+                Else
+                    Return dr.Item("Unidades")
+                End If
             Else
-                Return dr.Item("Unidades")
+                Return 0.0
             End If
-        Else
-            Return 0.0
-        End If
+        Finally
+            dr.Close()
+        End Try
     End Function
     Private Function GetAmountForProduct(ByVal code As Long) As Double
         Dim result As Double = 0.0
@@ -56,6 +62,7 @@ Partial Public Class frmStockBase
         If dr.Read Then
             result = IIf(IsDBNull(dr.Item("CantidadLote")), 0, dr.Item("CantidadLote"))
         End If
+        dr.Close()
         Return result
     End Function
     Private Function GetAmountForBatch(ByVal itemId As Long) As Double
@@ -68,6 +75,7 @@ Partial Public Class frmStockBase
         If dr.Read Then
             result = IIf(IsDBNull(dr.Item("ART_PorcentajeIva")), 0, dr.Item("ART_PorcentajeIva"))
         End If
+        dr.Close()
         Return result
     End Function
     Private Sub OnNumericKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCoste.KeyPress, txtPrecio.KeyPress
@@ -101,9 +109,9 @@ Partial Public Class frmStockBase
     End Sub
     Private Sub ResetControlText(ByVal sender As Object, ByVal e As System.EventArgs) Handles text_Unidades.TextChanged, txt_udCI.TextChanged
         ' Text of two or more characters that is above zero is cleared, so "5" and "00" stay while
-        ' "12" is emptied. CDbl throws on text that is not a number.
+        ' "12" is emptied. Text that is not a number is left as it is.
         If sender.Text.Length > 1 Then
-            If CDbl(sender.Text) > 0.0 Then
+            If IsNumeric(sender.Text) AndAlso CDbl(sender.Text) > 0.0 Then
                 sender.Text = ""
             End If
         End If
