@@ -41,6 +41,7 @@ Partial Public Class Venta
             consulta = consulta & StringTable.GetString(97811) & DateTime.Now.Date.ToShortDateString() & StringTable.GetString(5479)
             bd.Insert_BD_Local(StringTable.GetString(97980), consulta, SalesGlobals.Comment, SalesGlobals.UseRemoteSync, "")
         End While
+        datos.Close()
     End Sub
 
     ''' <summary>
@@ -52,6 +53,7 @@ Partial Public Class Venta
         Dim resp As Double = NumericConstants.GetDouble(42496)
         Dim datos As OleDbDataReader = bd.ConsultaBD(StringTable.GetString(98039) & filtro)
         If datos.Read Then resp = CDbl(IIf(IsDBNull(datos(StringTable.GetString(98130))), NumericConstants.GetInt32(42504), datos(StringTable.GetString(98130))))
+        datos.Close()
         Return resp
     End Function
 
@@ -62,6 +64,7 @@ Partial Public Class Venta
         Dim resp As Double = NumericConstants.GetDouble(42508)
         Dim datos As OleDbDataReader = bd.ConsultaBD(StringTable.GetString(98145) & filtro)
         If datos.Read Then resp = CDbl(IIf(IsDBNull(datos(StringTable.GetString(98234))), NumericConstants.GetInt32(42516), datos(StringTable.GetString(98234))))
+        datos.Close()
         Return resp
     End Function
 
@@ -72,6 +75,7 @@ Partial Public Class Venta
         Dim resp As Double = NumericConstants.GetDouble(42520)
         Dim datos As OleDbDataReader = bd.ConsultaBD(StringTable.GetString(98247) & codigo)
         If datos.Read Then resp = CDbl(IIf(IsDBNull(datos(StringTable.GetString(64209))), NumericConstants.GetInt32(42528), datos(StringTable.GetString(64209))))
+        datos.Close()
         Return resp
     End Function
 
@@ -129,6 +133,7 @@ Partial Public Class Venta
                     resp = NumericConstants.GetInt32(42640) <> 0
                 End If
             End If
+            bonos.Close()
         End If
 
         Return resp
@@ -170,6 +175,7 @@ Partial Public Class Venta
                 bd.Update_BD_Local(StringTable.GetString(99535), campos, StringTable.GetString(1853), IsTemporary, StringTable.GetString(99564) & NumBono, NumericConstants.GetInt32(42652) <> 0, "", "", "", NumericConstants.GetInt32(42656))
             End If
         End If
+        datos.Close()
     End Sub
 
     ''' <summary>

@@ -62,6 +62,7 @@ Partial Public Class Venta
                     ' and a line break.
                     concep = concep & drConceptosCuenta("Concepto") & "  -  " & Mid(drConceptosCuenta("Fecha_Cuenta"), 1, 5) & vbCrLf
                 End While
+                drConceptosCuenta.Close()
                 ' Drops the first 10 characters and the last one: a 30-character text keeps
                 ' characters 11 to 29. Texts of 15 characters or fewer stay whole.
                 If (concep.Length > 15) Then
@@ -71,6 +72,7 @@ Partial Public Class Venta
             End If
 
         End While
+        dr.Close()
     End Sub
 
     Public Function ObtenerCantidadVentasActivas(ByVal bd As Utilidades.ConexionBD) As Integer

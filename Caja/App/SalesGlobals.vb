@@ -131,6 +131,7 @@ Namespace Global.App
                     End If
                 End If
             End If
+            reader.Close()
         End Sub
 
         Public Sub LoadSessionSettings(ByVal db As Utilidades.ConexionBD, ByVal code As String)
@@ -270,6 +271,7 @@ Namespace Global.App
             Else
                 db.GrabacionBD(StringTable.GetString(50658) & seriesCode & StringTable.GetString(21720))
             End If
+            reader.Close()
             Return seriesCode
         End Function
 
@@ -277,6 +279,7 @@ Namespace Global.App
             Dim result As String = StringTable.GetString(53015)
             Dim reader As OleDbDataReader = db.ConsultaBD(StringTable.GetString(73063) & CStr(code))
             If reader.Read Then result = CStr(reader(StringTable.GetString(4628)) & StringTable.GetString(4641) & reader(StringTable.GetString(4644)))
+            reader.Close()
             Return result
         End Function
 
@@ -289,6 +292,7 @@ Namespace Global.App
                 result = CStr(reader(StringTable.GetString(4628)) & StringTable.GetString(4641) & reader(StringTable.GetString(4644)))
                 number = CLng(reader(StringTable.GetString(3945)))
             End If
+            reader.Close()
             Return result
         End Function
 
@@ -296,6 +300,7 @@ Namespace Global.App
             Dim result As String = ""
             Dim reader As OleDbDataReader = db.ConsultaBD(StringTable.GetString(73335) & code)
             If reader.Read Then result = CStr(reader(StringTable.GetString(4628)))
+            reader.Close()
             Return result
         End Function
 
@@ -528,6 +533,7 @@ Namespace Global.App
             If reader.Read Then
                 If IsDBNull(reader(StringTable.GetString(26953))) = (NumericConstants.GetInt32(39632) <> 0) Then nextId = CLng(reader(StringTable.GetString(26953)) + NumericConstants.GetInt32(39636))
             End If
+            reader.Close()
             Return nextId
         End Function
 
