@@ -722,4 +722,26 @@ Public Class CajaPruebas
         Assert.Equal(0L, App.SalesGlobals.MinimumAmount)
         Assert.True(f.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub AnularVentaProvisional_ConFechasDiaPrimero_GuardaLaFechaDeHoy()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO fac (num, Serie, Nombre, CodClinica, Telefono, Identificador, Eliminado, Error) VALUES (5, 'B', 'Ana', 1, '600', 1, False, False)")
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Call New Caja.Venta(bd).AnularCabecera_Factura_Temp(bd, "", 5)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Dim anuladas = Filas(bd, "SELECT FechaVenta, FechaTicket FROM fac WHERE Serie = 'A'").Cast(Of DataRow)
+        Assert.Equal(2, anuladas.Count)
+        Assert.All(anuladas, Sub(r) Assert.Equal({Date.Today, Date.Today}, {CDate(r(0)).Date, CDate(r(1)).Date}))
+    End Sub
+
+    <Fact>
+    Public Sub BotonTactil_ConSuColorDeLetra_YSuEtiquetaConElSuyo()
+        Dim boton = App.SalesGlobals.BuildPanelObject("1", "Corte", "", Color.Empty, Color.Blue, Color.Empty, Color.Red)
+        Assert.Equal({Color.Red, Color.Blue}, {boton.ColorLetraBoton, boton.ColorLetraLabel})
+    End Sub
 End Class
