@@ -22,6 +22,7 @@ Partial Public Class frmAbonoVenta
             ' A null CLIENTE gives 0. If no row is read, the earlier value stays.
             _customerCode = IIf(IsDBNull(reader("CLIENTE")) = True, 0, reader("CLIENTE"))
         End If
+        reader.Close()
 
     End Sub
 
@@ -75,6 +76,7 @@ Partial Public Class frmAbonoVenta
                     ' Names from several matching rows are joined with no separator between them.
                     nombres &= newReader("NOMBRE") & " " & newReader("APELLIDO")
                 End While
+                newReader.Close()
 
                 ' Names over 10 characters are cut to 15, so a 20-character name keeps its first
                 ' 15 and one of 11 to 15 stays whole.
@@ -84,6 +86,7 @@ Partial Public Class frmAbonoVenta
                 grid.Rows(fila).Cells("Cod_Barra").Value = nombres
             End If
         End While
+        reader.Close()
     End Sub
 
     Private Sub OnCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click

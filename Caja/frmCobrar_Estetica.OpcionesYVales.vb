@@ -58,6 +58,7 @@ Partial Public Class frmCobrar_Estetica
                 ' panel.
                 sender.Checked = False
             End If
+            selector.Dispose()
         End If
 
         ' Checked is still True here only if a client was already held or the dialog returned OK.

@@ -62,6 +62,7 @@ Public Class frmObservacionesCaja
         While dr1.Read
             Me.lbObservaciones.Rows.Add(dr1.Item("Fecha") & " - " & Mid(dr1.Item("Observaciones"), 1, 15) & "..." & dr1.Item("Observaciones"), dr1.Item("Empleado"))
         End While
+        dr1.Close()
     End Sub
 
 #End Region

@@ -314,6 +314,7 @@ Public Class frmOpcionesCaja
         Else
             Database.GrabacionBD("INSERT INTO CAJACONFIG (CodEmp,OrdenItems) VALUES (1,'" & Replace(orden, "'", "''") & "');")
         End If
+        Dr_Datos.Close()
 
         ' The refresh notice shows only when the order really changes. DefaultSeriesCode is
         ' updated afterwards, so repeat calls with the same order stay silent.

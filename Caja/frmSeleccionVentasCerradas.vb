@@ -186,6 +186,7 @@ Public Class frmSeleccionVentasCerradas
         resultado = True
       End If
     End If
+    registro.Close()
 
     Return resultado
   End Function

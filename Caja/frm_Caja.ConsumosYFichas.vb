@@ -131,6 +131,7 @@ Partial Public Class frm_Caja
         ' not accept.
         Dim oGradient As New System.Drawing.Drawing2D.LinearGradientBrush(New Point(pX, pY), New Point(pX, (pY + rY)), color1, color2)
         e.Graphics.FillRectangle(oGradient, pX, pY, rX, rY)
+        oGradient.Dispose()
 
         pY += (rY + 20)
     End Sub

@@ -218,6 +218,7 @@ Partial Public Class frm_Caja
 
             Items.Add(Me.objpanel_Item)
         Loop
+        dr.Close()
 
         ' All panels are shown at once, after the reader is exhausted.
         Me.PanelItems.MostrarLista(Items)

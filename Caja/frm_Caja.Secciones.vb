@@ -126,6 +126,7 @@ Partial Public Class frm_Caja
             posY += 50
 
         End While
+        secciones.Close()
         panelSecciones.MostrarLista(listaObjetos)
         ' The first section becomes current so the label shows it before any touch. With no rows,
         ' the previous section stays.
