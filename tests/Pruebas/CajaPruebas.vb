@@ -283,6 +283,59 @@ Public Class CajaPruebas
         Return bd.ConsultaBD_DataTable(sql).Rows
     End Function
 
+    ''' <summary>
+    ''' A card chosen with less than the total handed over offers no finishing (nothing handed over
+    ''' pays the total); a key typed in a split box leaves the handed-over box as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub Cobrar_ConTarjetaYEntregaCorta_NoOfreceTerminar()
+        Base.Nueva()
+        Dim f = Cobro(30)
+        Dim entrega = Control(Of TextBox)(f, "txtEntrega")
+        entrega.Text = "10"
+        PulsarBoton(f, "TARJETA")
+        Assert.False(Control(Of Button)(f, "cmdTerminarVenta").Visible)
+        entrega.SelectAll()
+        Base.Lanzar(f, "OnDeliveryKeyPress", Control(Of TextBox)(f, "txtMixtoTarjeta"), New KeyPressEventArgs("5"c))
+        Assert.Equal("10", entrega.Text)
+        f.Dispose()
+    End Sub
+
+    ''' <summary>A gift card smaller than the total lowers it, and its button goes, so no second card overwrites it.</summary>
+    <Fact>
+    Public Sub TarjetaRegalo_MenorQueElTotal_BajaElTotalYSuBotonSeVa()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO TarjetasRegalo (NumFactura, IMPORTE_BASE, saldo) VALUES (200, 10, 10)")
+        Dim f = Cobro(30)
+        ConDialogos(Sub() Control(Of Button)(f, "cmdPagoTarjetaRegalo").PerformClick(),
+                    Sub(d)
+                        CType(d, Caja.frmSelTarjetaRegalo).txtTarjeta.Text = "200"
+                        CType(d, Caja.frmSelTarjetaRegalo).cmdAceptar.PerformClick()
+                    End Sub)
+        Assert.Equal("20", Control(Of TextBox)(f, "txtTotal").Text)
+        Assert.False(Control(Of Button)(f, "cmdPagoTarjetaRegalo").Visible)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Catalogo_CancelarElBorrado_DejaLaFoto()
+        Base.Nueva()
+        Dim carpeta = IO.Path.Combine(Application.StartupPath, "imagenes")
+        If IO.Directory.Exists(carpeta) Then IO.Directory.Delete(carpeta, True)
+        IO.Directory.CreateDirectory(carpeta)
+        Using foto As New Bitmap(4, 4)
+            foto.Save(IO.Path.Combine(carpeta, "tinte.png"))
+        End Using
+        Dim f = CType(TPV.Inicio.AbrirParte("CatalogoPeinados"), Caja.frmCatalogoPeinados)
+        f.Show()
+        Dim fotos = Control(Of PanelTactil.PanelTactil)(f, "panelFotos")
+        PulsarBoton(fotos, "")
+        Control(Of Button)(f, "cmdCancelar").PerformClick()
+        Assert.Single(Todos(fotos).OfType(Of PanelTactil.ObjetoPanel)())
+        f.Dispose()
+        IO.Directory.Delete(carpeta, True)
+    End Sub
+
     <Fact>
     Public Sub Cobrar_EnEfectivoConCambio_EscribeLaFacturaYCierraLaVenta()
         Dim bd = Base.Nueva()
