@@ -148,6 +148,16 @@ Public Class StockPruebas
     End Sub
 
     <Fact>
+    Public Sub MenuTactil_SeAbreConEmpleadosSinApellidoOConUnaLetra()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO Empleados (nombre, apellido1, Color_Tactil) VALUES ('Luis', 'P', '')")
+        bd.GrabacionBD("INSERT INTO Empleados (nombre, Color_Tactil) VALUES ('Ana', '')")
+        Using f = CType(Abrir("StockTPV"), Stock.frmPrincipalTPV)
+            Assert.Equal({"Ana .", "Luis P."}, f.CargarListaEmpleados().Cast(Of PanelTactil.ObjetoPanel)().Select(Function(o) o.TextoLabel).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MenuTactil_ComprobarPreciosTieneLaLicenciaAlReves()
         Base.Nueva()
         Dim f = Abrir("StockTPV")
@@ -183,6 +193,21 @@ Public Class StockPruebas
                     Assert.Equal({"Aceite corporal", "Champú", "Crema facial"}, Listados(d))
                 End Sub)
             Assert.IsType(Of Stock.frmStockBase)(stock)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Regularizacion_UnasUnidadesQueNoSonNumeroSeDejan()
+        Base.Nueva()
+        Using f = Abrir("StockTPV")
+            ConDialogo(Sub() Boton(f, "cmdRegularizacion").PerformClick(),
+                Sub(d)
+                    Dim unidades = Control(Of TextBox)(d, "text_Unidades")
+                    unidades.Text = "ab"
+                    Assert.Equal("ab", unidades.Text)
+                    unidades.Text = "12"
+                    Assert.Equal("", unidades.Text)
+                End Sub)
         End Using
     End Sub
 
