@@ -71,6 +71,7 @@ Partial Public Class frmStockBase
             arrpanel.Add(objpanel_Secc)
             i += &H7D4
         Loop
+        dr_Secc.Close()
 
         Dim calendar As New System.Windows.Forms.MonthCalendar
         panelSeccion.MostrarLista(arrpanel)
