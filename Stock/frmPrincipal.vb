@@ -207,9 +207,9 @@ Partial Public Class frmPrincipal
             End If
             Dim valor As New AppState.RecordInfo(rs(ResourceStrings.ReadString(4884)).ToString, rs(ResourceStrings.ReadString(4022)).ToString, rs(ResourceStrings.ReadString(16179)).ToString, rs(ResourceStrings.ReadString(16198)).ToString, rs(ResourceStrings.ReadString(16211)).ToString, rs(ResourceStrings.ReadString(16222)).ToString, rs(ResourceStrings.ReadString(16249)).ToString, PackedResource.ReadDouble(5848))
             ' DBNull in the image column becomes an empty string, so CrearObjetoPanel always
-            ' receives a String. Substring throws ArgumentOutOfRangeException when the third
-            ' column is shorter than the start plus length read from the resources.
-            objeto = CrearObjetoPanel(valor, "", IIf(IsDBNull(rs(ResourceStrings.ReadString(16198))), "", rs(ResourceStrings.ReadString(16198))), AppState.PrimaryColor, AppState.SecondaryColor, col, rs(ResourceStrings.ReadString(4022)) & ResourceStrings.ReadString(9114) & rs(ResourceStrings.ReadString(16179)).ToString.Substring(PackedResource.ReadInt32(5856), PackedResource.ReadInt32(5860)) & ResourceStrings.ReadString(16260), PackedResource.ReadInt32(5864) <> 0)
+            ' receives a String. A third column shorter than the start plus length read from the
+            ' resources gives only what it holds.
+            objeto = CrearObjetoPanel(valor, "", IIf(IsDBNull(rs(ResourceStrings.ReadString(16198))), "", rs(ResourceStrings.ReadString(16198))), AppState.PrimaryColor, AppState.SecondaryColor, col, rs(ResourceStrings.ReadString(4022)) & ResourceStrings.ReadString(9114) & Mid(rs(ResourceStrings.ReadString(16179)).ToString, PackedResource.ReadInt32(5856) + 1, PackedResource.ReadInt32(5860)) & ResourceStrings.ReadString(16260), PackedResource.ReadInt32(5864) <> 0)
             lista.Add(objeto)
             ' The counter advances once per row, so the fallback colours cycle through the modulo
             ' range.
