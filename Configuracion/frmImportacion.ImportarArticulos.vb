@@ -15,6 +15,7 @@ Partial Public Class frmImportacion
         If registrosDestino > 0 Then
             Dim frmAviso As New frmAvisoInfoDestino(_batchCode, registrosDestino)
             Dim res As DialogResult = frmAviso.ShowDialog
+            frmAviso.Dispose()
 
             If res = DialogResult.Yes Then
                 comando = New OleDbCommand(StringDecoder.GetString(6016) & _batchCode, _connection)
@@ -93,7 +94,9 @@ Partial Public Class frmImportacion
 
                 comandoStr = StringDecoder.GetString(6642)
                 comando = New OleDbCommand(comandoStr, _connection)
-                With comando.ExecuteReader
+                Dim filas As New DataTable
+                filas.Load(comando.ExecuteReader)
+                With filas.CreateDataReader
                     While .Read
                         Dim comandoInsercion As New OleDbCommand(StringDecoder.GetString(6822) & .Item(StringDecoder.GetString(6943)) & StringDecoder.GetString(6007), _connection)
                         Dim i As Integer = comandoInsercion.ExecuteNonQuery

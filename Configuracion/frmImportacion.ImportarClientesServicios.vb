@@ -19,6 +19,7 @@ Partial Public Class frmImportacion
         If Numero > IntConstants.GetValue(4368) Then
             Dim f As New frmAvisoInfoDestino(_batchCode, Numero)
             Dim dr As DialogResult = f.ShowDialog
+            f.Dispose()
 
             If dr = IntConstants.GetValue(4372) Then
                 Comando = New System.Data.OleDb.OleDbCommand(StringDecoder.GetString(6016) & _batchCode, _connection)
@@ -156,6 +157,7 @@ Partial Public Class frmImportacion
         If Numero > IntConstants.GetValue(4616) Then
             Dim f As New frmAvisoInfoDestino(_batchCode, Numero)
             Dim dr As DialogResult = f.ShowDialog
+            f.Dispose()
 
             If dr = IntConstants.GetValue(4620) Then
                 Comando = New System.Data.OleDb.OleDbCommand(StringDecoder.GetString(6016) & _batchCode, _connection)
@@ -280,6 +282,7 @@ Partial Public Class frmImportacion
 
                 If lector(StringDecoder.GetString(8006)) = IntConstants.GetValue(4760) Then
 
+                    lector.Close()
                     Comando.Dispose()
 
                     Comando = New OleDbCommand(StringDecoder.GetString(8023), _connection)

@@ -242,6 +242,7 @@ Partial Public Class frm_Principal
         ' that result on to whoever showed it.
         Dim frmCopia As New CopiaSeguridad.frm_copiaSeguridad(_connection, _dataPath, _dataSource, _resizer, _configPath)
         Dim resultado As DialogResult = frmCopia.ShowDialog()
+        frmCopia.Dispose()
         If resultado = DialogResult.OK Then
             Me.DialogResult = DialogResult.OK
             Me.Close()

@@ -171,6 +171,7 @@ Partial Public Class frm_Principal
             ' IIf returns Object, so the numeric fallback is shown as its text.
             txtBoletaInicial.Text = IIf(IsDBNull(registro(StringDecoder.GetString(17736))), IntConstants.GetValue(7308), registro(StringDecoder.GetString(17736)))
         Else
+            registro.Close()
             _dbConnection.GrabacionBD(StringDecoder.GetString(17862))
         End If
         registro.Close()
@@ -199,6 +200,7 @@ Partial Public Class frm_Principal
         Else
             ' A missing row sets the default state and also sends a write.
             ChkPedirEmpleado.Checked = IntConstants.GetValue(7340) <> 0
+            registro.Close()
             _dbConnection.GrabacionBD(StringDecoder.GetString(18282))
         End If
         registro.Close()

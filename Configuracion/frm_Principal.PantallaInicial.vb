@@ -72,6 +72,7 @@ Partial Public Class frm_Principal
         Else
             _identificadorFiscal = StringDecoder.GetString(15921)
         End If
+        Rsl.Close()
         lblIdFiscal.Text = _identificadorFiscal
     End Sub
 
@@ -108,6 +109,7 @@ Partial Public Class frm_Principal
                 End If
             End If
         End If
+        rs.Close()
 
     End Sub
 
@@ -270,6 +272,7 @@ Partial Public Class frm_Principal
                 End If
             End If
         End If
+        rs.Close()
 
 
     End Sub
