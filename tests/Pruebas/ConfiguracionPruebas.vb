@@ -198,6 +198,11 @@ Public Class ConfiguracionPruebas
             Control(Of Button)(f, "bt_salir_balanza").PerformClick()
             Assert.True(Control(Of Panel)(f, "fr_botones").Visible)
             Assert.True(Control(Of Button)(f, "cmd_Generales").Visible)
+            ' Code 128 alone is a chosen code too: no message, the panels come back.
+            Control(Of Button)(f, "cb_balanza").PerformClick()
+            Control(Of CheckBox)(f, "check_code128").Checked = True
+            Assert.Null(Base.PulsarConDialogo(Control(Of Button)(f, "bt_salir_balanza"), Sub(d) d.Close()))
+            Assert.True(Control(Of Panel)(f, "fr_botones").Visible)
         End Using
     End Sub
 
