@@ -12,7 +12,7 @@ Partial Public Class frm_VenderBono
         ' With a "MIXTO" payment, the amount paid is the cash box plus the card box. Otherwise it
         ' is the single amount box.
         If lblNomFPago.Tag = "MIXTO" Then
-            entregado = IIf(txtMixtoEfectivo.Text.Length > 0, CDbl(txtMixtoEfectivo.Text), 0) + IIf(txtMixtoTarjeta.Text.Length > 0, CDbl(txtMixtoTarjeta.Text), 0)
+            entregado = If(txtMixtoEfectivo.Text.Length > 0, CDbl(txtMixtoEfectivo.Text), 0) + If(txtMixtoTarjeta.Text.Length > 0, CDbl(txtMixtoTarjeta.Text), 0)
         Else
             If txtEntrega.Text.Length > 0 Then
                 entregado = txtEntrega.Text
