@@ -256,14 +256,17 @@ Public Class frm_PrincipalTPV
         Dim sCadenaConexion As String = CONEXIONPROVIDER & Application.StartupPath & "\Datos.mdb"
         Dim cnn As New OleDbConnection(sCadenaConexion)
         cnn.Open()
-        Dim conexi As New Utilidades.ConexionBD(cnn)
+        Try
+            Dim conexi As New Utilidades.ConexionBD(cnn)
 
-        Dim cn As OleDbDataReader = conexi.ConsultaBD("Select Disco,PUERTO FROM CONFIGURACIONTPV")
-        If (cn.Read) Then
-            disco = cn("Disco")
-            procesador = cn("PUERTO")
-        End If
-        cnn.Close()
+            Dim cn As OleDbDataReader = conexi.ConsultaBD("Select Disco,PUERTO FROM CONFIGURACIONTPV")
+            If (cn.Read) Then
+                disco = cn("Disco")
+                procesador = cn("PUERTO")
+            End If
+        Finally
+            cnn.Close()
+        End Try
 
     End Sub
     ''' <summary>
