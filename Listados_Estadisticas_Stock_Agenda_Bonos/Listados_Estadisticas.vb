@@ -85,6 +85,7 @@ Public Class Listados_Estadisticas
             Emp_Dir = IIf(IsDBNull(DR1("direccion")), "", DR1("direccion"))
             Emp_Cif = IIf(IsDBNull(DR1("cif")), "", DR1("cif"))
         End If
+        DR1.Close()
 
         ' espacio is the second header line, e.g. CIF X and address Y give "X -  Y".
         espacio = "" + Emp_Cif + " -  " + Emp_Dir
