@@ -257,6 +257,18 @@ Public Class BonosPruebas
     End Sub
 
     <Fact>
+    Public Sub Mostrador_AbreEnLaVistaGuardadaYEliminarSinCeldaActualNoHaceNada()
+        ConBonos().GrabacionBD("UPDATE Configuraciones SET VisualizacionProductos = 1")
+        Dim m = Mostrador()
+        Assert.True(m.frLista.Visible)
+        Assert.False(m.frTactil.Visible)
+        ' El histórico sale vacío: sin celda actual, eliminar no abre nada.
+        Campo(Of Button)(m, "cmdHistorico").PerformClick()
+        m.cmdEliminar.PerformClick()
+        Assert.Empty(Application.OpenForms.OfType(Of Bonos.frm_EliminacionBono)())
+    End Sub
+
+    <Fact>
     Public Sub Mostrador_ElegirUnBonoMuestraSusBotonesYModificarloSeParaEnConsultasOcultas()
         ConBonos()
         Dim m = Mostrador()

@@ -72,6 +72,13 @@ Public Class TicketPruebas
     End Sub
 
     <Fact>
+    Public Sub LaTarjetaRegaloConSecuenciaDeCorteNoLlevaLineasDeMas()
+        Dim ticket As New Imprimir(Base.Nueva(), "", 2)
+        Assert.NotNull(Pdf(Sub() ticket.ImprimirTarjetaRegalo("PDF", 30, 125, "27/105", "")))
+        Assert.DoesNotContain("hola mundo", CStr(Base.Campo(ticket, "_texto")))
+    End Sub
+
+    <Fact>
     Public Sub LaFacturaYElPresupuestoSalenPorLaImpresoraDeFacturas()
         Dim bd = Base.Nueva()
         Vender(bd, 8, "PARTE FACTURA", "CORTE")
