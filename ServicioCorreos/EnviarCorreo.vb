@@ -158,7 +158,7 @@ Public Class EnviarCorreo
 	            Dim canal As IClientChannel = CType(client, IClientChannel)
 	            canal.Close()
 	        Catch ex As Exception
-
+				estado = True
 			End Try
 
             ' estado becomes True only on failure, and CInt(True) is -1 in VB, so this returns 0
@@ -233,7 +233,7 @@ Public Class EnviarCorreo
 	            Dim canal As IClientChannel = CType(client, IClientChannel)
 	            canal.Close()
 	        Catch ex As Exception
-
+				estado = True
 			End Try
 
             Return CInt(estado)
@@ -311,7 +311,7 @@ Public Class EnviarCorreo
                 Dim canal As IClientChannel = CType(client, IClientChannel)
                 canal.Close()
             Catch ex As Exception
-
+                estado = True
             End Try
 
             Return CInt(estado)
