@@ -35,6 +35,7 @@ Partial Public Class frmClientesConDeuda
         If oRead.Read Then
             Cedula = oRead(Querys.CampoCedula)
         End If
+        oRead.Close()
     End Sub
 
     Private Sub ConsultarDeudas()

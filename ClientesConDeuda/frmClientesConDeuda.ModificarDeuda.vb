@@ -25,7 +25,7 @@ Partial Public Class frmClientesConDeuda
         Dim tamPantalla As Size
         ' The dialog size fills the rest of this form from that point, less a 10-pixel right and
         ' 5-pixel bottom margin.
-        tamPantalla = New Size(Me.Width - puntoPantalla.X - 10, Me.Height - puntoPantalla.Y - 5)
+        tamPantalla = New Size(Me.Left + Me.Width - puntoPantalla.X - 10, Me.Top + Me.Height - puntoPantalla.Y - 5)
         Dim frmCobro As New frmCobro(puntoPantalla, tamPantalla, codClientePago, lblNomCliente.Text, codEmpleadoPago, idFamiliaDeudas, deudaPendientePagos)
         If frmCobro.ShowDialog = Windows.Forms.DialogResult.OK Then
             'limpiamos informacion
@@ -244,6 +244,7 @@ Partial Public Class frmClientesConDeuda
                 carga_Info_Importe_Total()
             End If
         End If
+        drConsulta.Close()
 
     End Sub
 
