@@ -227,10 +227,13 @@ Public Class ConteoCierreCajaPruebas
     Public Sub UnEmpleadoConContraseñaLaEscribeEnSuCasillaSobreLaLista()
         Dim bd = Datos()
         Empleados(bd)
+        bd.GrabacionBD("UPDATE empleados SET color = 255 WHERE idempleado = 7")
         Using dlg As New ConteoCierreCaja.frmSelEmpleado(bd._conexion, "1", "", New Redimensionar(bd._conexion, "1", ""), "es")
             dlg.Show()
             Application.DoEvents()
             Dim eva = BuscarObjeto(dlg, "Eva")
+            ' Su botón tiene el color guardado, opaco.
+            Assert.Equal(Color.FromArgb(255, 0, 0, 255), eva.ColorBoton)
             Base.Lanzar(dlg, "BotonPanelTactil_Empleado", eva, eva)
             Dim pw = Control(Of TextBox)(dlg, "txtPW")
             ' Nothing of the list lies over the box and its label, and the box takes what is typed.
@@ -252,8 +255,11 @@ Public Class ConteoCierreCajaPruebas
                                 f.Close()
                             End Sub)
                 Base.Lanzar(dlg, "cmd_Aceptar_Click", Nothing, EventArgs.Empty)
+                ' Un importe que no es número también avisa.
+                dlg.Controls.Find("txtCajaInicial", True)(0).Text = "."
+                Base.Lanzar(dlg, "cmd_Aceptar_Click", Nothing, EventArgs.Empty)
             End Using
-            Assert.Equal(1, avisos)
+            Assert.Equal(2, avisos)
             Assert.Equal(DialogResult.None, dlg.DialogResult)
             dlg.Controls.Find("txtCajaInicial", True)(0).Text = "125.5"
             Base.Lanzar(dlg, "txtCajaInicial_KeyPress", Nothing, New KeyPressEventArgs(ChrW(Keys.Enter)))
