@@ -52,6 +52,13 @@ Public Class ServicioCorreosPruebas
             Assert.Empty(smtp.Correos())
             Assert.Empty(Registro(bd))
         End Using
+        ' With the credits service down, the send is not taken as done either.
+        ServicioCorreos.FrmEnvioCorreo.estado = 0
+        Using smtp As New ServidorCorreo(), dialogos As New Dialogos()
+            EnviarDesdeLaVentana("ana@cliente.es")
+            Assert.Equal(-1, ServicioCorreos.FrmEnvioCorreo.estado)
+            Assert.Empty(smtp.Correos())
+        End Using
     End Sub
 
     <Fact>
