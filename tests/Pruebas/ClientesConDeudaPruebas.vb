@@ -237,6 +237,18 @@ Public Class ClientesConDeudaPruebas
     End Sub
 
     <Fact>
+    Public Sub QuitarElEmpleadoDeUnPagoPideOtro()
+        Probar(Sub(bd, f)
+                   Elegir(f, 1)
+                   Dim d As New Dialogos("frmEmpleados", Sub(e) e.Close())
+                   Using d
+                       PulsarPago(f, "empleadoPago", 0)
+                   End Using
+                   Assert.Equal({"frmEmpleados"}, d.Vistas.Select(Function(v) v.GetType().Name))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EnviarAbreElMensajeDeLaDeuda()
         Probar(Sub(bd, f)
                    Dim texto As String = Nothing
