@@ -133,6 +133,7 @@ Public Class frm_Principal
         Else
             Me.txtClave.Tag = ""
         End If
+        rs.Close()
         Me.txtClave.Focus()
     End Sub
     Private Sub cmd_Ayuda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Ayuda.Click
