@@ -106,6 +106,18 @@ Public Class AsistenciaPruebas
     End Sub
 
     <Fact>
+    Public Sub CerrarConElAspaTambienDaUnaInstanciaNueva()
+        Dim bd = Base.Nueva()
+        Dim tamaño As New Redimensionar(bd._conexion, "", "")
+        Dim p = Asistencia.frmPrincipal.Instance(bd._conexion, "", "", tamaño, "ESP")
+        p.Show()
+        p.Close()
+        Using q = Asistencia.frmPrincipal.Instance(bd._conexion, "", "", tamaño, "ESP")
+            Assert.False(q.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LaSolicitudSeEscalaAlTamañoGuardadoYAlArrastrarla()
         Dim bd = Base.Nueva()
         bd.GrabacionBD("INSERT INTO utlDimensiones (Ancho, Alto) VALUES (1000, 750)")

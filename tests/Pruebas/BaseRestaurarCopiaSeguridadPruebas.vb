@@ -121,6 +121,23 @@ Public Class BaseRestaurarCopiaSeguridadPruebas
     End Sub
 
     <Fact>
+    Public Sub UnZipDañadoNoBorraLosDatos()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("INSERT INTO Relaciones_Fijas (indice, DatoA) VALUES ('Director', 'secreta')")
+        Dim zip = IO.Path.Combine(IO.Path.GetTempPath(), "dañada014.zip")
+        IO.File.WriteAllText(zip, "no es un zip")
+        Using f = Abrir()
+            Control(Of Button)(f, "cmdAceptar").PerformClick()
+            Dim d = Confirmar(f, "secreta", zip)
+            Assert.StartsWith("4 Error al restaurar copia: ", d.Mensajes(0))
+            Assert.Equal("La copia de seguridad no ha podido ser restaurada compruebe que el archivo seleccionado es correcto.", d.Mensajes(1))
+            Assert.Equal("secreta", Valor("SELECT DatoA FROM Relaciones_Fijas WHERE indice = 'Director'"))
+        End Using
+        IO.File.Delete(Anterior)
+        IO.File.Delete(zip)
+    End Sub
+
+    <Fact>
     Public Sub ElegirUnEmpleadoPideSuClaveEnLugarDeLaDelDirector()
         Dim bd = Base.Nueva()
         bd.GrabacionBD("INSERT INTO Relaciones_Fijas (indice, DatoA) VALUES ('Director', 'secreta')")

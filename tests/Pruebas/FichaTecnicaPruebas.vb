@@ -201,9 +201,16 @@ Public Class FichaTecnicaPruebas
         ConFicha(bd, Sub(f)
             f.GuardarObservacion("7", New String("b"c, 1120), "5", Date.Today)
             f.GuardarObservacion("7", New String("c"c, 600), "5", Date.Today)
-            f.GuardarObservacion("7", "corta", "5", Date.Today)
+            ' A day-first regional setting: the 5th of March stays the 5th of March.
+            Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+            f.GuardarObservacion("7", "corta", "5", New Date(2024, 3, 5))
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            f.GuardarObservacion("7", New String("d"c, 510), "5", Date.Today)
+            f.GuardarObservacion("7", New String("e"c, 1400), "5", Date.Today)
         End Sub)
-        Assert.Equal({"1 1 500", "1 2 500", "1 3 120", "2 1 500", "2 2 100", "3 1 5"}, Valores(bd, "SELECT NumeroObservacion || ' ' || Zona || ' ' || LENGTH(observaciones) FROM tbl_ObservacionesTrabajos ORDER BY NumeroObservacion, Zona"))
+        Assert.Equal({"2024-03-05"}, Valores(bd, "SELECT substr(Fecha, 1, 10) FROM tbl_ObservacionesTrabajos WHERE NumeroObservacion = 3"))
+        Assert.Equal({"1 1 500", "1 2 500", "1 3 120", "2 1 500", "2 2 100", "3 1 5", "4 1 500", "4 2 10", "5 1 500", "5 2 500", "5 3 400"}, Valores(bd, "SELECT NumeroObservacion || ' ' || Zona || ' ' || LENGTH(observaciones) FROM tbl_ObservacionesTrabajos ORDER BY NumeroObservacion, Zona"))
     End Sub
 
     <Fact>

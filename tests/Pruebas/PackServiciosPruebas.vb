@@ -47,6 +47,14 @@ Public Class PackServiciosPruebas
     End Sub
 
     <Fact>
+    Public Sub PulsarLaCabeceraSinPacksNoFalla()
+        bd.GrabacionBD("DELETE FROM PackServicios")
+        Dim f = Abrir()
+        Base.Lanzar(f, "grid_PackServicios_CellClick", f, New DataGridViewCellEventArgs(0, -1))
+        Assert.Equal(0, Control(Of DataGridView)(f, "grid_PackServicios").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub NavegaPorLosPacks()
         Dim f = AbrirEnElPack()
         Dim nombre = Control(Of TextBox)(f, "txtnombre")
