@@ -574,18 +574,19 @@ Public Class frmPrincipal
 
         Dim conn As OleDbConnection = New OleDbConnection(cadenaConexion)
         conn.Open()
-        Dim con As Utilidades.ConexionBD = New Utilidades.ConexionBD(conn)
+        Try
+            Dim con As Utilidades.ConexionBD = New Utilidades.ConexionBD(conn)
 
-        Dim Lector As DataTableReader = con.ConsultaBD_DataTableReader("select DISCO_ASIG,PROCESADOR from administracion")
+            Dim Lector As DataTableReader = con.ConsultaBD_DataTableReader("select DISCO_ASIG,PROCESADOR from administracion")
 
-        If Lector.Read Then
-            disco = Lector("DISCO_ASIG")
-            procesador = Lector("PROCESADOR")
+            If Lector.Read Then
+                disco = Lector("DISCO_ASIG")
+                procesador = Lector("PROCESADOR")
 
-        End If
-
-
-        conn.Close()
+            End If
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
 

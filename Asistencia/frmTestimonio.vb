@@ -178,14 +178,17 @@ Public Class frmTestimonio
         Dim cadena As String = My.Resources.CadenaConexion
         Dim conexion As New OleDb.OleDbConnection(cadena)
         conexion.Open()
-        Dim conex As New Utilidades.ConexionBD(conexion)
+        Try
+            Dim conex As New Utilidades.ConexionBD(conexion)
 
-        Dim mdr As DataTableReader = conex.ConsultaBD_DataTableReader(My.Resources.SelDiscoEmp)
-        If mdr.Read Then
-            disco = mdr.Item(My.Resources.Disco)
-            procesador = mdr.Item(My.Resources.Team)
-        End If
-        conexion.Close()
+            Dim mdr As DataTableReader = conex.ConsultaBD_DataTableReader(My.Resources.SelDiscoEmp)
+            If mdr.Read Then
+                disco = mdr.Item(My.Resources.Disco)
+                procesador = mdr.Item(My.Resources.Team)
+            End If
+        Finally
+            conexion.Close()
+        End Try
     End Sub
 
     Private Sub cmd_Salir_Click(sender As Object, e As EventArgs) Handles cmd_Salir.Click

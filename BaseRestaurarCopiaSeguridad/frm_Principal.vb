@@ -459,15 +459,18 @@ Public Class frm_Principal
         Dim cadena_conexion = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\Informes.accdb"
         Dim con1 As New System.Data.OleDb.OleDbConnection(cadena_conexion)
         con1.Open()
-        Dim bd1 As New Utilidades.ConexionBD(con1)
-        Dim rs As OleDbDataReader
-        ' Only the first row is read: list2 becomes the disk value and list1 the processor value.
-        rs = bd1.ConsultaBD("select * from listadostemporal")
-        If rs.Read Then
-            disco = rs.Item("list2").ToString
-            procesador = rs.Item("list1").ToString
-        End If
-        con1.Close()
+        Try
+            Dim bd1 As New Utilidades.ConexionBD(con1)
+            Dim rs As OleDbDataReader
+            ' Only the first row is read: list2 becomes the disk value and list1 the processor value.
+            rs = bd1.ConsultaBD("select * from listadostemporal")
+            If rs.Read Then
+                disco = rs.Item("list2").ToString
+                procesador = rs.Item("list1").ToString
+            End If
+        Finally
+            con1.Close()
+        End Try
     End Sub
 
 #Region "Dimensiones del formulario"
