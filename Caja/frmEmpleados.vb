@@ -200,7 +200,7 @@ Public Class frmEmpleados
             Me.lblEmpSeleccionados.Visible = True
             ' Each tap appends the name plus the first two letters of the surname, e.g. "Ana Ruiz"
             ' adds "Ana Ru ".
-            Me.lblEmpSeleccionados.Text = Me.lblEmpSeleccionados.Text & empleado.Name & " " & empleado.Surname.Substring(0, 2) & " "
+            Me.lblEmpSeleccionados.Text = Me.lblEmpSeleccionados.Text & empleado.Name & " " & Microsoft.VisualBasic.Strings.Left(empleado.Surname, 2) & " "
 
         End If
 

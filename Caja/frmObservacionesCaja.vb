@@ -91,7 +91,7 @@ Public Class frmObservacionesCaja
     Private Sub CargarDatosEmpleado(ByVal sender As System.Object, ByVal e As PanelTactil.ObjetoPanel)
         Dim empleado As SalesGlobals.EmployeeEntry
         empleado = e.Valor
-        lblNomEmpleado.Text = empleado.Name & " - " & empleado.Surname.Substring(0, 3) & "..."
+        lblNomEmpleado.Text = empleado.Name & " - " & Microsoft.VisualBasic.Strings.Left(empleado.Surname, 3) & "..."
         lblNomEmpleado.Tag = empleado.Code
         txtNuevaObs.Focus()
     End Sub
