@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports System.Data.OleDb
 Imports Utilidades
 Imports Utilidades.ModConexion
@@ -46,7 +47,7 @@ Partial Public Class frmCobrar_Estetica
 
         ' The # delimiters mark a date literal in Jet/Access SQL. Only the till date goes here,
         ' with no time part.
-        strSqlInsertarGasto = strSqlInsertarGasto & "#" & fechacaja.ToShortDateString & "#" & (",")
+        strSqlInsertarGasto = strSqlInsertarGasto & "#" & fechacaja.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#" & (",")
         ' The time column is filled with the current clock time as text, not with a time taken
         ' from fechacaja.
         strSqlInsertarGasto = strSqlInsertarGasto & "'" & Date.Now.ToShortTimeString & "'" & (",")

@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports Utilidades
 Imports System.Data.OleDb
 Imports System.IO
@@ -483,16 +484,16 @@ Public Class frmPrincipal
         listado.CrearListadoCajaDiariaGeneralFormatoTicket(System.DateTime.Now, System.DateTime.Now, True, dirExportacion, codApunte, Me.empresaSel)
     End Sub
     Sub GuardarCajaInicial(ByVal codigoEmp As Long, ByVal importe As Double)
-        Dim cadenaConsulta As String = "SELECT * FROM configuracionCajaInicial WHERE (caja_fecha = #" & Date.Now.Date & "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")"
+        Dim cadenaConsulta As String = "SELECT * FROM configuracionCajaInicial WHERE (caja_fecha = #" & Date.Now.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")"
         Dim cont As OleDbDataReader = Me.conBD.ConsultaBD(cadenaConsulta)
         If cont.Read Then
             Dim consulta As String = "Update configuracionCajaInicial Set caja_hora = #" & System.DateTime.Now.ToShortTimeString & "#"
             consulta = consulta & ",caja_Empleado = " & codigoEmp & ""
             consulta = consulta & ",caja_precio = " & importe & ""
-            Me.conBD.Update_BD_Local("configuracionCajaInicial", consulta, Me.dirExportacion, Me.exportarDatos, "WHERE (caja_fecha = #" & Date.Now.Date & "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")")
+            Me.conBD.Update_BD_Local("configuracionCajaInicial", consulta, Me.dirExportacion, Me.exportarDatos, "WHERE (caja_fecha = #" & Date.Now.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "# and caja_cod = 10 AND emp_cod = " & Me.discoProcesador & ")")
 
         Else
-            Dim consulta As String = "INSERT INTO configuracionCajaInicial (caja_fecha, caja_hora, caja_cod, caja_Empleado, caja_precio, emp_cod) VALUES (#" & Date.Now.Date & "#"
+            Dim consulta As String = "INSERT INTO configuracionCajaInicial (caja_fecha, caja_hora, caja_cod, caja_Empleado, caja_precio, emp_cod) VALUES (#" & Date.Now.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#"
             consulta = consulta & ",#" & System.DateTime.Now.ToShortTimeString & "#"
             consulta = consulta & ",10" 'Ponemos el código 10 para no confundirlo con la caja de piezas.
             consulta = consulta & "," & codigoEmp & ""

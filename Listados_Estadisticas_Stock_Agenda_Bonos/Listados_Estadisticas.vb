@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports Utilidades
 Imports System.Data.OleDb
 Imports System.Drawing.Printing
@@ -312,8 +313,8 @@ Public Class Listados_Estadisticas
 
         bdInformes.GrabacionBD("update informes set texto35= '" & TextoSQL(Emp_Nombre) & "', " & _
                                "                    TEXTO34= '" & TextoSQL(espacio) & "', " & _
-                               "                    fecha1= #" & desde.ToShortDateString & "#, " & _
-                               "                    fecha2= #" & hasta.ToShortDateString & "#")
+                               "                    fecha1= #" & desde.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#, " & _
+                               "                    fecha2= #" & hasta.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#")
         ' With migracion, texto33 carries the store caption on every row, written after the rows
         ' exist.
         If migracion = True Then
@@ -403,8 +404,8 @@ Public Class Listados_Estadisticas
 
         bdInformes.GrabacionBD("update informes set texto35= '" & TextoSQL(Emp_Nombre) & "', " & _
                                "                    TEXTO34= '" & TextoSQL(espacio) & "', " & _
-                               "                    fecha1= #" & desde.ToShortDateString & "#, " & _
-                               "                    fecha2= #" & hasta.ToShortDateString & "#")
+                               "                    fecha1= #" & desde.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#, " & _
+                               "                    fecha2= #" & hasta.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#")
 
         If migracion = True Then
             bdInformes.GrabacionBD("update informes set texto33= 'Tienda = " & TextoSQL(tiendaSel) & "'")
@@ -596,8 +597,8 @@ Public Class Listados_Estadisticas
 
         bdInformes.GrabacionBD("update informes set texto35= '" & TextoSQL(Emp_Nombre) & "', " & _
                                "                    TEXTO34= '" & TextoSQL(espacio) & "', " & _
-                               "                    fecha1= #" & desde.ToShortDateString & "#, " & _
-                               "                    fecha2= #" & hasta.ToShortDateString & "#")
+                               "                    fecha1= #" & desde.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#, " & _
+                               "                    fecha2= #" & hasta.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#")
         If migracion = True Then
             bdInformes.GrabacionBD("update informes set texto33= 'Tienda = " & TextoSQL(tiendaSel) & "'")
         End If
@@ -1799,8 +1800,8 @@ Public Class Listados_Estadisticas
         If migracion = True Then
             bdInformes.GrabacionBD("update informes set texto33='Tienda = " & TextoSQL(tiendaSel) & "'")
         End If
-        bdInformes.GrabacionBD("update informes set fecha1= #" & desde.ToShortDateString & "#, " & _
-                               "                    fecha2= #" & hasta.ToShortDateString & "#")
+        bdInformes.GrabacionBD("update informes set fecha1= #" & desde.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#, " & _
+                               "                    fecha2= #" & hasta.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#")
 
     End Sub
 
@@ -2085,8 +2086,8 @@ Public Class Listados_Estadisticas
         If migracion = True Then
             bdInformes.GrabacionBD("update informes set texto33='Tienda = " & TextoSQL(tiendaSel) & "'")
         End If
-        bdInformes.GrabacionBD("update informes set fecha1= #" & desde.ToShortDateString & "#, " & _
-                               "                    fecha2= #" & hasta.ToShortDateString & "#")
+        bdInformes.GrabacionBD("update informes set fecha1= #" & desde.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#, " & _
+                               "                    fecha2= #" & hasta.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#")
 
 
     End Sub
@@ -2296,8 +2297,8 @@ Public Class Listados_Estadisticas
         If migracion = True Then
             bdInformes.GrabacionBD("update informes set texto33='Tienda = " & TextoSQL(tiendaSel) & "'")
         End If
-        bdInformes.GrabacionBD("update informes set fecha1= #" & desde.ToShortDateString & "#, " & _
-                               "                    fecha2= #" & hasta.ToShortDateString & "#")
+        bdInformes.GrabacionBD("update informes set fecha1= #" & desde.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#, " & _
+                               "                    fecha2= #" & hasta.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#")
 
 
     End Sub
@@ -2417,8 +2418,8 @@ Public Class Listados_Estadisticas
 
         ' This report gets no store caption in texto33.
         bdInformes.GrabacionBD("update informes set texto35='" & TextoSQL(Emp_Nombre) & "', texto34='" & TextoSQL(espacio) & "'")
-        bdInformes.GrabacionBD("update informes set fecha1= #" & desde.ToShortDateString & "#, " & _
-                               "                    fecha2= #" & hasta.ToShortDateString & "#")
+        bdInformes.GrabacionBD("update informes set fecha1= #" & desde.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#, " & _
+                               "                    fecha2= #" & hasta.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & "#")
 
 
     End Sub
