@@ -14,6 +14,7 @@ Partial Public Class Venta
             ' A null payment type becomes 0.
             formapago = IIf(IsDBNull(resBD(My.Resources.Resource.Fp)), 0, resBD(My.Resources.Resource.Fp))
         End If
+        resBD.Close()
 
         Return fechavendida
     End Function
@@ -29,6 +30,7 @@ Partial Public Class Venta
         If resBD.Read Then
             If (IsDBNull(resBD.Item(My.Resources.Resource.Fecha_Inicio))) = False Then fechavendida = resBD.Item(My.Resources.Resource.Fecha_Inicio)
         End If
+        resBD.Close()
 
         Return fechavendida
     End Function
@@ -45,6 +47,7 @@ Partial Public Class Venta
                 resp = True
             End If
         End If
+        resBD.Close()
         Return resp
     End Function
 
@@ -111,6 +114,7 @@ Partial Public Class Venta
             End If
 
         End If
+        resultBD.Close()
     End Sub
 
     ''' <summary>
@@ -123,6 +127,7 @@ Partial Public Class Venta
         If resultBD.Read Then
             empleado = New App.SalesGlobals.EmployeeEntry(resultBD(My.Resources.Resource.Nombre).ToString, resultBD(My.Resources.Resource.Descripcion).ToString, resultBD(My.Resources.Resource.Direccion).ToString, resultBD(My.Resources.Resource.Direccion_Comuna).ToString, resultBD(My.Resources.Resource.Direccion_Ciudad).ToString, resultBD(My.Resources.Resource.Direccion_Pais).ToString, resultBD(My.Resources.Resource.Activo).ToString, obtenerComisionCompartidaXCodEmpleado(bd, codigo))
         End If
+        resultBD.Close()
         Return empleado
     End Function
 

@@ -88,6 +88,7 @@ Partial Public Class Venta
         If (dr.Read()) Then
             Cantidad = dr("Cantidad")
         End If
+        dr.Close()
         Return Cantidad
     End Function
 

@@ -15,8 +15,10 @@ Partial Public Class Venta
         ' item type, so repeated calls add no duplicates.
         existeLinea = bd.ConsultaBD("Select * from EmpleadoVentaCompartidaTemp where Id_Venta_Temp = " & NumVentaParametro & " and codEmpleado = " & codEmp & " and codItem = " & codItem & " and Tipo_Item='" & Replace(tipo_Item, "'", "''") & "'")
         If existeLinea.Read Then
+            existeLinea.Close()
             Exit Sub
         End If
+        existeLinea.Close()
         Dim cad As String = ""
 
         ' Fields are joined in a fixed order (sale, employee, item, commission, type, amount),
@@ -71,6 +73,7 @@ Partial Public Class Venta
                 cajonAbierto = True
             End If
         End If
+        cadenaConex.Close()
 
         If cajonAbierto = True Then
             Dim configuracionCajetin As Ticket.frm_ConfCajetin = Ticket.frm_ConfCajetin.Instance(con, App.SalesGlobals.UserCode, App.SalesGlobals.UserName, App.SalesGlobals.Resizer, App.SalesGlobals.BranchCode)

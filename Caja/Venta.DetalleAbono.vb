@@ -97,5 +97,6 @@ Partial Public Class Venta
             bd.Insert_BD_Local(StringTable.Get(103145), valores, BranchCode, _
                                IsTemporary, "")
         Loop
+        lector.Close()
     End Sub
 End Class

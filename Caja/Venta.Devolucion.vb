@@ -12,6 +12,7 @@ Partial Public Class Venta
             bd.GrabacionBD(StringTable.GetString(100635) & contador & StringTable.GetString(100714) & numVenta & StringTable.GetString(87361) & consulta.Item(StringTable.GetString(2218)))
             contador = contador + NumericConstants.GetInt(42836)
         End While
+        consulta.Close()
     End Sub
 
     Public Sub ModificarFilaVenta(bd As ConexionBD, numventa As Long, filaGrid As DataGridViewRow, listaEmpleadosVenta As List(Of Object), cajaTotal As TextBox)
@@ -44,6 +45,7 @@ Partial Public Class Venta
         If reg_venta.Read Then
             VentaconDeudaXNumFactura = NumericConstants.GetInt(42856) <> 0
         End If
+        reg_venta.Close()
     End Function
 
     Public Sub DevolverVenta(bd As ConexionBD, numVenta As Long, ByRef numVentaTemp As String, esBoleta As Boolean)
@@ -69,6 +71,7 @@ Partial Public Class Venta
         If dataReader.Read Then
             obtenerFechaVenta = dataReader.Item(StringTable.GetString(55462))
         End If
+        dataReader.Close()
     End Function
 
     Private Function ObtenerNumeroMaximo(bd As ConexionBD, numVenta As Long, esBoleta As Boolean) As Long
@@ -81,6 +84,7 @@ Partial Public Class Venta
         If (lector.Read()) Then
             ObtenerNumeroMaximo = IIf(IsDBNull(lector.Item(StringTable.GetString(3829))), NumericConstants.GetInt(43220), lector.Item(StringTable.GetString(3829)))
         End If
+        lector.Close()
     End Function
 
     Private Sub RegistrarHistorialVenta(bd As ConexionBD, numFactura As Long, numVenta As Long)

@@ -137,6 +137,7 @@ Partial Public Class Venta
                 End If
 
             End If
+            reader.Close()
             Return producto
 
 
@@ -237,6 +238,7 @@ Partial Public Class Venta
         If reader_comision.Read Then
             comision = reader_comision("Comision")
         End If
+        reader_comision.Close()
 
         Return comision
     End Function

@@ -68,6 +68,7 @@ Partial Public Class Venta
             tbRecoger.Text = FormatNumber(intFallido, SalesGlobals.TaxPercent, TriState.True, TriState.False, TriState.True)
 
         End If
+        datos.Close()
 
     End Sub
 
@@ -94,6 +95,7 @@ Partial Public Class Venta
         While datos.Read()
             lista.Add(datos.Item(ds._120_campo))
         End While
+        datos.Close()
 
         Return lista
 
@@ -162,6 +164,7 @@ Partial Public Class Venta
         If datos.Read() Then
             existe = 1
         End If
+        datos.Close()
 
         Return existe
 
@@ -231,6 +234,7 @@ Partial Public Class Venta
         If datos.Read() Then
             cerrado = 0
         End If
+        datos.Close()
 
         Return cerrado
 

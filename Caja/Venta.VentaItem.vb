@@ -162,6 +162,7 @@ Partial Public Class Venta
             VentaItem(bd, item_Bono_Bono, ListaEmpleadosVenta, 1, grid_detalles, cajaTotal, "Bono-Bono", 0, 0, 0)
 
         End While
+        reader.Close()
 
     End Sub
 

@@ -34,6 +34,7 @@ Partial Public Class Venta
                 End If
             End If
         End If
+        ReadInstancia.Close()
 
     End Sub
 
@@ -60,6 +61,7 @@ Partial Public Class Venta
             ' next call then reads 2 and writes 3.
             Dim insmaes As Integer = bd.GrabacionBD(StringTable.GetString(85080) & tablaFac & StringTable.GetString(85187) & (resul + 1) & " )")
         End If
+        ConReal.Close()
         SalesGlobals.InsertLookupRecord(bd, StringTable.GetString(19347))
 
         Return resul
@@ -74,6 +76,7 @@ Partial Public Class Venta
         If ConReal.Read Then
             resul = IIf(IsDBNull(ConReal(StringTable.GetString(10165))), 1, ConReal(StringTable.GetString(10165)))
         End If
+        ConReal.Close()
         Return resul
     End Function
 
@@ -90,6 +93,7 @@ Partial Public Class Venta
             resul = Cona(StringTable.GetString(72782))
             Dim UpdateMaes As Integer = bd.GrabacionBD(StringTable.GetString(84974) & (resul + 1) & StringTable.GetString(85400))
         End If
+        Cona.Close()
         SalesGlobals.InsertLookupRecord(bd, StringTable.GetString(84164))
         Return resul
     End Function
@@ -115,6 +119,7 @@ Partial Public Class Venta
                 manianafin = CDate(dataInstala("ffinman")).Hour
             End If
         End If
+        dataInstala.Close()
 
         ' A start hour above the end hour means the window runs past midnight. For example, with a
         ' start of 22, an end of 6 and a current time of 03:00, the current moment is shifted by
@@ -134,6 +139,7 @@ Partial Public Class Venta
             resul = con(StringTable.GetString(72782))
             bd.GrabacionBD(StringTable.GetString(85738) & (resul + 1) & StringTable.GetString(85811))
         End If
+        con.Close()
         Return resul
     End Function
 
@@ -158,6 +164,7 @@ Partial Public Class Venta
         If con.Read Then
             resul = con(StringTable.GetString(85907))
         End If
+        con.Close()
         Return resul
     End Function
 
@@ -168,6 +175,7 @@ Partial Public Class Venta
             resul = con(StringTable.GetString(72782))
             bd.GrabacionBD(StringTable.GetString(85738) & (resul + 1) & StringTable.GetString(86033))
         End If
+        con.Close()
         Return resul
     End Function
     ''' <summary>
@@ -181,12 +189,14 @@ Partial Public Class Venta
         If con.Read Then
             valorDeuda = IIf(IsDBNull(con(StringTable.GetString(86267))), NumericConstants.GetInt32(40384), con(StringTable.GetString(86267)))
         End If
+        con.Close()
         If valorDeuda > NumericConstants.GetDouble(40388) Then
             con = bd.ConsultaBD(" SELECT sum(valores_cuenta.Cantidad) as suma_pagos from valores_cuenta,cuenta" & " where ((valores_cuenta.codcli=" & codcliente & StringTable.GetString(86542))
             If con.Read Then
                 Dim pago As Double = IIf(IsDBNull(con(StringTable.GetString(86267))), NumericConstants.GetInt32(40396), con(StringTable.GetString(86267)))
                 valorDeuda = valorDeuda - pago
             End If
+            con.Close()
         End If
         If valorDeuda > NumericConstants.GetDouble(40400) Then
             resul = NumericConstants.GetInt32(40408) <> 0
@@ -208,6 +218,7 @@ Partial Public Class Venta
             numcuentapago = IIf(IsDBNull(conPendiente.Item(StringTable.GetString(86739))), NumericConstants.GetInt32(40432), conPendiente.Item(StringTable.GetString(86739)))
             resul = NumericConstants.GetInt32(40436) <> 0
         End If
+        conPendiente.Close()
         Return resul
     End Function
 
@@ -233,6 +244,7 @@ Partial Public Class Venta
             valoresFac = valoresFac & StringTable.GetString(86917) & esBoleta & StringTable.GetString(5479)
             bd.Insert_BD_Local(StringTable.GetString(86952), valoresFac, BranchCode, IsTemporary, "")
         End If
+        reader.Close()
     End Sub
 
 
@@ -243,6 +255,7 @@ Partial Public Class Venta
             resul = con(StringTable.GetString(72782))
             bd.GrabacionBD(StringTable.GetString(85738) & (resul + 1) & StringTable.GetString(87088))
         End If
+        con.Close()
         Return resul
     End Function
 End Class
