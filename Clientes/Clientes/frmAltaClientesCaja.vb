@@ -114,6 +114,7 @@ Public Class frmAltaClientesCaja
         If dt.Read() Then
             IdiomaTraduccion = IIf(IsDBNull(dt.Item(StringTable.GetString(427))), StringTable.GetString(351), dt.Item(StringTable.GetString(427)))
         End If
+        dt.Close()
         If IdiomaTraduccion <> StringTable.GetString(351) Then
             Traductor = New Idiomas
             Traductor.TraducirFormulario(bd, Me)
@@ -226,6 +227,7 @@ Public Class frmAltaClientesCaja
         Else
             PasaporteDefecto = StringTable.GetString(2167)
         End If
+        dataReader.Close()
         Label22.Text = PasaporteDefecto
 
     End Sub
@@ -259,6 +261,7 @@ Public Class frmAltaClientesCaja
 
 
         End If
+        dataReader.Close()
 
         dataReader = bm.ConsultaBD(StringTable.GetString(2498) + CadenaConexionPrograma + StringTable.GetString(2623))
         If dataReader.Read() Then
@@ -267,6 +270,7 @@ Public Class frmAltaClientesCaja
 
 
         End If
+        dataReader.Close()
 
     End Sub
 
@@ -313,6 +317,7 @@ Public Class frmAltaClientesCaja
 
             End If
         End If
+        dataReader.Close()
 
 
     End Sub
@@ -386,6 +391,7 @@ Public Class frmAltaClientesCaja
                                     Ruta = StringTable.GetString(3495)
                                 End If
                             End If
+                            dataReader.Close()
                             Dim MostrarInformeImagen As frmMostrarInforme
                             MostrarInformeImagen = New frmMostrarInforme
 

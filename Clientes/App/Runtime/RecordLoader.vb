@@ -72,6 +72,7 @@ Namespace App.Runtime
             RegistroConsulta = _cn.ConsultaBD(StringTable.GetString(41390) & NumeroComunicacion & StringTable.GetString(41493) & idcuaderno & StringTable.GetString(41526))
             Numero = 0
             If RegistroConsulta.Read() Then Numero = CLng(RegistroConsulta(StringTable.GetString(4408)))
+            RegistroConsulta.Close()
             Return Numero
         End Function
 
@@ -80,6 +81,7 @@ Namespace App.Runtime
             Dim RegistroConsulta As OleDbDataReader
             RegistroConsulta = _cn.ConsultaBD(StringTable.GetString(41565) & id)
             If RegistroConsulta.Read() Then Nombre = CStr(RegistroConsulta(StringTable.GetString(41703)))
+            RegistroConsulta.Close()
             Return Nombre
         End Function
 
@@ -108,7 +110,9 @@ Namespace App.Runtime
                     SQL = StringTable.GetString(42072) & CampoLogo & StringTable.GetString(42163) & RegistroConsulta("FECHA") & StringTable.GetString(4386) & RegistroConsulta(StringTable.GetString(4389)) & StringTable.GetString(42188) & StringTable.GetString(2623) & RegistroVeterinaria("FECHA") & StringTable.GetString(42188) & StringTable.GetString(2623) & RegistroVeterinaria(StringTable.GetString(1493)) & StringTable.GetString(4386) & RegistroVeterinaria(StringTable.GetString(8466)) & StringTable.GetString(4386) & RegistroVeterinaria(StringTable.GetString(8428)) & StringTable.GetString(4386) & RegistroVeterinaria(StringTable.GetString(8447)) & StringTable.GetString(42195) & ValorLogo & StringTable.GetString(42200)
                     Resultado = ConexionLog.GrabacionBD(SQL)
                 End If
+                RegistroVeterinaria.Close()
             End If
+            RegistroConsulta.Close()
         End Sub
 
         ''' <summary>
