@@ -250,6 +250,7 @@ Public Class Listados_Estadisticas
 
             TbFacturas.Rows.Add(fila)
         End While
+        dr1.Close()
 
 
         If list_completo = True Then
@@ -306,6 +307,7 @@ Public Class Listados_Estadisticas
                     TbFacturas.Rows.Add(fila3)
                 End If
             End While
+            dr1.Close()
         End If
         ' The header updates below change every informes row. They only reach the new rows because
         ' Update has run first.
@@ -399,6 +401,7 @@ Public Class Listados_Estadisticas
 
             TbGastos.Rows.Add(fila)
         End While
+        dr1.Close()
 
         ODaGastos.Update(TbGastos)
 
@@ -505,6 +508,7 @@ Public Class Listados_Estadisticas
                 fila.Item("numerico1") = dr1("totalimporte")
             End If
         End While
+        dr1.Close()
 
         'Ahora de los auxiliares
         sql = "Select count(numero) as numVentas," & _
@@ -546,6 +550,7 @@ Public Class Listados_Estadisticas
                 fila.Item("numerico1") = dr1("totalimporte")
             End If
         End While
+        dr1.Close()
         ' Writes the last open row. If neither query returned anything, this row has no fecha3 and
         ' is still added.
         Tbinformes.Rows.Add(fila)
@@ -590,6 +595,7 @@ Public Class Listados_Estadisticas
                     fila.Item("numerico1") = dr1("totalimporte")
                 End If
             End While
+            dr1.Close()
             Tbinformes.Rows.Add(fila)
         End If
 
@@ -710,9 +716,11 @@ Public Class Listados_Estadisticas
                         fila.Item("numerico22") = dr1("Numero") 'codempleado
                         Tbinformes.Rows.Add(fila)
                     Loop
+                    dr2.Close()
                 End If
             End If
         End While
+        dr1.Close()
         ODa.Update(Tbinformes)
 
 
@@ -855,6 +863,7 @@ Public Class Listados_Estadisticas
                 End If
             End If
         End While
+        dr1.Close()
         ' fila is still Nothing only when the query returned no rows.
         If Not fila Is Nothing Then TbRanking.Rows.Add(fila)
 
@@ -929,6 +938,7 @@ Public Class Listados_Estadisticas
                     End If
                 End If
             End While
+            dr1.Close()
             If Not fila Is Nothing Then TbRanking.Rows.Add(fila)
 
         End If
@@ -1025,6 +1035,7 @@ Public Class Listados_Estadisticas
             If dr1.Read Then
                 caja_inicial = dr1("importe")
             End If
+            dr1.Close()
         End If
 
         'Cargamos las Ventas
@@ -1181,6 +1192,7 @@ Public Class Listados_Estadisticas
                 TbInformes.Rows.Add(fila)
             End If
         End While
+        dr1.Close()
 
         'Ahora cargamos las ventas anuladas
         If list_completo = True Then
@@ -1300,7 +1312,9 @@ Public Class Listados_Estadisticas
                         TbInformes.Rows.Add(fila)
                     End If
                 End While
+                dr2.Close()
             End While
+            dr1.Close()
         End If
 
         ' Sums the pending payments (estado 0) of invoices dated in the range. A DBNull sum means
@@ -1318,6 +1332,7 @@ Public Class Listados_Estadisticas
         If dr1.Read Then
             ventas_no_cobradas = IIf(IsDBNull(dr1("totalDeuda")) = True, 0, dr1("totalDeuda"))
         End If
+        dr1.Close()
 
         ' Collections are selected by payment date, not by invoice date. A debt from an earlier
         ' sale that is paid inside the range counts here.
@@ -1335,6 +1350,7 @@ Public Class Listados_Estadisticas
         If dr1.Read Then
             cobros_x_deuda = IIf(IsDBNull(dr1("valor")) = True, 0, dr1("valor"))
         End If
+        dr1.Close()
 
         'Cargamos las devoluciones
         sql = "Select cabecera_abono.fechaventa, " & _
@@ -1422,7 +1438,9 @@ Public Class Listados_Estadisticas
                 fila.Item("texto21") = "Devoluciones de venta"
                 TbInformes.Rows.Add(fila)
             End While
+            dr2.Close()
         End While
+        dr1.Close()
 
         'Cargamos los gastos
         sql = "Select sum(importe) as valor  " & _
@@ -1438,6 +1456,7 @@ Public Class Listados_Estadisticas
         If dr1.Read Then
             gastos_negocio = IIf(IsDBNull(dr1("valor")) = True, 0, dr1("valor"))
         End If
+        dr1.Close()
 
         'CArgamos las retiradas de caja
         If desde = hasta Then
@@ -1452,6 +1471,7 @@ Public Class Listados_Estadisticas
             If dr1.Read Then
                 retiradas_caja = IIf(IsDBNull(dr1("valor")) = True, 0, dr1("valor"))
             End If
+            dr1.Close()
         End If
 
         ' Inserts the detail rows first. Every update after this sets its total on each of them.
@@ -1646,6 +1666,7 @@ Public Class Listados_Estadisticas
 
             TbBeneficios.Rows.Add(fila)
         End While
+        dr1.Close()
 
 
         'Ahora cargamos las de productos auxiliares
@@ -1717,6 +1738,7 @@ Public Class Listados_Estadisticas
 
             TbBeneficios.Rows.Add(fila)
         End While
+        dr1.Close()
 
 
         'Ahora cargamos las de productos devueltos a traves de abono
@@ -1792,6 +1814,7 @@ Public Class Listados_Estadisticas
 
             TbBeneficios.Rows.Add(fila)
         End While
+        dr1.Close()
 
         ' All three sources are inserted together before the header updates below.
         ODaBeneficios.Update(TbBeneficios)
@@ -1929,6 +1952,7 @@ Public Class Listados_Estadisticas
 
             TbBeneficios.Rows.Add(fila)
         End While
+        dr1.Close()
 
 
         'Ahora cargamos las de productos auxiliares
@@ -2005,6 +2029,7 @@ Public Class Listados_Estadisticas
 
             TbBeneficios.Rows.Add(fila)
         End While
+        dr1.Close()
 
         'Ahora cargamos las de productos devueltos
         sql = "Select productos.codigo as codprod, " &
@@ -2079,6 +2104,7 @@ Public Class Listados_Estadisticas
 
             TbBeneficios.Rows.Add(fila)
         End While
+        dr1.Close()
 
         ODaBeneficios.Update(TbBeneficios)
 
@@ -2215,6 +2241,7 @@ Public Class Listados_Estadisticas
 
             TbBeneficios.Rows.Add(fila)
         End While
+        dr1.Close()
 
 
         'Ahora cargamos las de productos devueltos
@@ -2290,6 +2317,7 @@ Public Class Listados_Estadisticas
 
             TbBeneficios.Rows.Add(fila)
         End While
+        dr1.Close()
 
         ODaBeneficios.Update(TbBeneficios)
 
@@ -2386,6 +2414,7 @@ Public Class Listados_Estadisticas
 
             TbArreglos.Rows.Add(fila)
         Loop
+        dr1.Close()
 
         sql = "SELECT Talleres.Codigo as codTaller, Talleres.Nombre as nomTaller, " & _
 "       Arreglos.Nombre as nomArreglo, " & _
@@ -2413,6 +2442,7 @@ Public Class Listados_Estadisticas
 
             TbArreglos.Rows.Add(fila)
         Loop
+        dr1.Close()
 
         ODaArreglos.Update(TbArreglos)
 
