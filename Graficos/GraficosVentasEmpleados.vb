@@ -65,6 +65,7 @@ Public Class GraficosVentasEmpleados
             Me.NombreEmpresa = IIf(IsDBNull(dr("Empresa")), "", dr("Empresa"))
             Me.NIFEmpresa = IIf(IsDBNull(dr("Nif")), "", dr("Nif"))
         End If
+        dr.Close()
     End Sub
 
 
@@ -215,6 +216,7 @@ Public Class GraficosVentasEmpleados
             dfila.Item("Cod") = DatosGlobales.NombreEmpleado(CStr(dr("Empleado")))
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         If Me.ListCompleto Then
 
@@ -239,6 +241,7 @@ Public Class GraficosVentasEmpleados
 
 
             Loop
+            dr.Close()
 
         End If
 
@@ -265,6 +268,7 @@ Public Class GraficosVentasEmpleados
             dt.Rows.Add(dfila)
 
         Loop
+        dr.Close()
 
         '1.2 Ventas Restaurante
         sql = "select sum(Base) as Cantidad,Empleado from TPVCabecera where Year(TPVCabecera.Fecha)=" & anyo
@@ -284,6 +288,7 @@ Public Class GraficosVentasEmpleados
             dfila.Item("Cod") = DatosGlobales.NombreEmpleado(CStr(dr("Empleado")))
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         ' A single Update writes all the rows collected from every source.
         da.Update(dt)
@@ -373,6 +378,7 @@ Public Class GraficosVentasEmpleados
             End If
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         If anyocomp > 0 Then
 
@@ -394,6 +400,7 @@ Public Class GraficosVentasEmpleados
                 End If
                 dt.Rows.Add(dfila)
             Loop
+            dr.Close()
         End If
 
         If ListCompleto Then
@@ -427,6 +434,7 @@ Public Class GraficosVentasEmpleados
                 End If
                 dt.Rows.Add(dfila)
             Loop
+            dr.Close()
 
             If anyocomp > 0 Then
 
@@ -446,6 +454,7 @@ Public Class GraficosVentasEmpleados
                     End If
                     dt.Rows.Add(dfila)
                 Loop
+                dr.Close()
             End If
         End If
 
@@ -484,6 +493,7 @@ Public Class GraficosVentasEmpleados
             End If
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         If anyocomp > 0 Then
 
@@ -503,6 +513,7 @@ Public Class GraficosVentasEmpleados
                 End If
                 dt.Rows.Add(dfila)
             Loop
+            dr.Close()
         End If
 
         '1.2 Ventas Restaurante
@@ -540,6 +551,7 @@ Public Class GraficosVentasEmpleados
             End If
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         If anyocomp > 0 Then
 
@@ -559,6 +571,7 @@ Public Class GraficosVentasEmpleados
                 End If
                 dt.Rows.Add(dfila)
             Loop
+            dr.Close()
 
         End If
         ' Writes every row at once: the seeded zero days plus all the query results.
@@ -620,6 +633,7 @@ Public Class GraficosVentasEmpleados
             If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyo
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         sql = "select sum(Base) as Cantidad,Empleado from TiquetsT where Year(tiquetsT.Fecha)=" & anyocomp
 
@@ -638,6 +652,7 @@ Public Class GraficosVentasEmpleados
             If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyocomp
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         If Me.ListCompleto Then
 
@@ -660,6 +675,7 @@ Public Class GraficosVentasEmpleados
                 If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyo
                 dt.Rows.Add(dfila)
             Loop
+            dr.Close()
 
             sql = "select sum(Base) as Cantidad,Empleado from TiquetsT where Year(tiquetsT.Fecha)<>" & anyocomp
 
@@ -678,6 +694,7 @@ Public Class GraficosVentasEmpleados
                 If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyocomp
                 dt.Rows.Add(dfila)
             Loop
+            dr.Close()
 
         End If
 
@@ -699,6 +716,7 @@ Public Class GraficosVentasEmpleados
             If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyo
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         ' Refunds for the comparison year are negated the same way as for anyo.
         sql = "select -sum(Base) as Cantidad,Empleado from TiquetsE where Year(tiquetsE.Fecha)=" & anyocomp
@@ -718,6 +736,7 @@ Public Class GraficosVentasEmpleados
             If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyocomp
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         '1.2 Ventas Restaurante
         sql = "select sum(Base) as Cantidad,Empleado from TPVCabecera where Year(TPVCabecera.Fecha)=" & anyo
@@ -737,6 +756,7 @@ Public Class GraficosVentasEmpleados
             If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyo
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         sql = "select sum(Base) as Cantidad,Empleado from TPVCabecera where Year(TPVCabecera.Fecha)=" & anyocomp
 
@@ -755,6 +775,7 @@ Public Class GraficosVentasEmpleados
             If mes > 0 Then dfila.Item("Cod") = DatosGlobales.NombreMeses(mes) & " " & anyocomp
             dt.Rows.Add(dfila)
         Loop
+        dr.Close()
 
         ' A single Update inserts the rows for both years.
         filas = da.Update(dt)
