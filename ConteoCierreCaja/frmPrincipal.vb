@@ -54,6 +54,7 @@ Public Class frmPrincipal
         If contIdiom.Read Then
             Me.idiomaSel = IIf(IsDBNull(contIdiom.Item("idiom_val")), "1033", contIdiom.Item("idiom_val"))
         End If
+        contIdiom.Close()
 
         Me.lanzarPrincipal()
         If LCase(conBD._conexion.ConnectionString).Contains("provider=microsoft.jet.oledb.4.0") Or LCase(conBD._conexion.ConnectionString).Contains("provider=microsoft.ace.oledb.12.0") Then
@@ -103,10 +104,12 @@ Public Class frmPrincipal
         If contDecimales.Read Then
             Me.numDecimales = IIf(IsDBNull(contDecimales.Item("conf_decim")), 2, contDecimales.Item("conf_decim"))
         End If
+        contDecimales.Close()
         Dim ContNombEmp As OleDbDataReader = Me.conBD.ConsultaBD("select * from empresa where Cgemp = " + Me.discoProcesador + " ")
         If ContNombEmp.Read Then
             Me.empresaSel = ContNombEmp.Item("nom_empr")
         End If
+        ContNombEmp.Close()
         Me.Label1.Text = Me.Label1.Text.Replace("NOMBRE_EMPRESA", Me.empresaSel)
         Me.Panel2.Location = Me.Panel1.Location
         '//Cargar campos de la BD Local:
@@ -148,6 +151,7 @@ Public Class frmPrincipal
         While dr.Read
             tiposPago.Add(dr.Item("ctrend_formaPago"))
         End While
+        dr.Close()
         If tiposPago.Count = 0 Then
             'Si no ha encontrado nada, meto todos los tipos de pago tradicionales:
             tiposPago.Add("01")
@@ -346,6 +350,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros.Close()
         '# Para los tipos de pago 12:
         Dim cadenaConsulta2 As String = "SELECT SUM(fact_totalPrimeraForma) as SumaPrimeraForma, SUM(fact_totalSegundaForma) AS SumaSegundaForma FROM Facturas WHERE (ctrend_codigoPrimeraForma  = 12 " & _
         " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N') AND " & _
@@ -359,6 +364,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros2.Close()
 
         Dim cadenaConsulta3 As String = "SELECT SUM(fact_totalPrimeraForma) as SumaPrimeraForma, SUM(fact_totalSegundaForma) AS SumaSegundaForma FROM Facturas WHERE (ctrend_codigoPrimeraForma  = 4 " & _
         " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N') AND " & _
@@ -372,6 +378,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros3.Close()
 
         Dim cadenaConsulta4 As String = "SELECT SUM(fact_totalPrimeraForma) as SumaPrimeraForma, SUM(fact_totalSegundaForma) AS SumaSegundaForma FROM Facturas WHERE (ctrend_codigoPrimeraForma  = 6 " & _
         " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N') AND " & _
@@ -385,6 +392,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros4.Close()
         '# Para los tipos de pago 12:
         Dim cadenaConsulta12 As String = "SELECT SUM(fact_totalPrimeraForma) as SumaPrimeraForma, SUM(fact_totalSegundaForma) AS SumaSegundaForma FROM Facturas WHERE (ctrend_codigoPrimeraForma  = 12 " & _
         " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N') AND " & _
@@ -398,6 +406,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros12.Close()
         Me.ct_tarjeta.Text = FormatNumber(totalGastado, Me.numDecimales, TriState.True, TriState.False, TriState.True)
     End Sub
     Sub CargarFacturacionTotal()
@@ -416,6 +425,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros.Close()
         '# Para los tipos de pago 12:
         Dim cadenaConsulta2 As String = "SELECT SUM(fact_totalPrimeraForma) as SumaPrimeraForma, SUM(fact_totalSegundaForma) AS SumaSegundaForma FROM Facturas WHERE (ctrend_codigoPrimeraForma  = 12 " & _
         " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N') AND " & _
@@ -429,6 +439,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros2.Close()
         Dim cadenaConsulta3 As String = "SELECT SUM(fact_totalPrimeraForma) as SumaPrimeraForma, SUM(fact_totalSegundaForma) AS SumaSegundaForma FROM Facturas WHERE (ctrend_codigoPrimeraForma  NOT IN (1, 12, 13) " & _
         " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N') AND " & _
         "(ctrend_codigoSegundaForma  IN  (1,12) AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N')"
@@ -441,6 +452,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros3.Close()
         Dim cadenaConsulta4 As String = "SELECT SUM(fact_totalPrimeraForma) as SumaPrimeraForma, SUM(fact_totalSegundaForma) AS SumaSegundaForma FROM Facturas WHERE (ctrend_codigoPrimeraForma  = 13 " & _
         " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N') AND " & _
         "(ctrend_codigoSegundaForma = 1 AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N')"
@@ -453,6 +465,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros4.Close()
         Dim cadenaConsulta5 As String = "SELECT SUM(fact_totalPrimeraForma) as SumaPrimeraForma, SUM(fact_totalSegundaForma) AS SumaSegundaForma FROM Facturas WHERE (ctrend_codigoPrimeraForma  = 13 " & _
         " AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N') AND " & _
         "(ctrend_codigoSegundaForma = 12 AND emp_cod = " & Me.discoProcesador & " AND fact_fecha = #" & Format(Date.Now, Me.formatoFecha) & "# AND con_datos = 'N')"
@@ -465,6 +478,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        registros5.Close()
         Me.txtFactTotal.Text = FormatNumber(totalGastado, Me.numDecimales, TriState.True, TriState.False, TriState.True)
     End Sub
 
@@ -501,6 +515,7 @@ Public Class frmPrincipal
             consulta = consulta & "," & Me.discoProcesador & ")"
             Me.conBD.Insert_BD_Local("configuracionCajaInicial", consulta, Me.dirExportacion, Me.exportarDatos, "")
         End If
+        cont.Close()
 
     End Sub
 
@@ -542,6 +557,7 @@ Public Class frmPrincipal
                 End If
             End If
         End If
+        rs.Close()
 
     End Sub
     Private Function cerrarCaja(ByVal codigoEmpleado As Long) As Long
@@ -556,6 +572,7 @@ Public Class frmPrincipal
                 ind = (rs.Item("ultcodigo")) + 1
             End If
         End If
+        rs.Close()
         Dim cadena As String = ""
         cadena = cadena + "VALUES (" + ind.ToString + ",'"
         cadena = cadena + DateTime.Now.ToShortDateString + "',"
