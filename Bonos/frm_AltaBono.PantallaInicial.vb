@@ -23,6 +23,7 @@ Partial Public Class frm_AltaBono
             ' panel; any other value shows the list.
             _displayMode = IIf(IsDBNull(Resultado!VisualizacionProductos), 0, Resultado!VisualizacionProductos)
         End If
+        Resultado.Close()
     End Sub
 
     Private Sub OnHelpClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Ayuda.Click, cmdAyudaHtml.Click
@@ -196,6 +197,7 @@ Partial Public Class frm_AltaBono
             AddHandler objpanel_Secc.ClickBoton, AddressOf SelectServicio
             listaBotones.Add(objpanel_Secc)
         End While
+        Resultado.Close()
 
         ' Buttons appear in list order: the fixed first button, then the rows in query order.
         panelSecciones.MostrarLista(listaBotones)

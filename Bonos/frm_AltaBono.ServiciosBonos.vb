@@ -116,6 +116,7 @@ Partial Public Class frm_AltaBono
 
             pos += 120
         End While
+        dataReader.Close()
 
         panelServicios.MostrarLista(objetos)
 
@@ -203,6 +204,7 @@ Partial Public Class frm_AltaBono
         If dataReader.Read Then
             nombre = dataReader(ResourceStrings.ReadString(1825)) & " " & dataReader(ResourceStrings.ReadString(3870))
         End If
+        dataReader.Close()
 
         Return nombre
     End Function

@@ -191,6 +191,7 @@ Public Class frm_DevolucionBono
 
             End If
         End If
+        registro.Close()
     End Sub
 
 
@@ -240,6 +241,7 @@ Public Class frm_DevolucionBono
         If registro1.Read AndAlso ResourceStrings.ReadString(19094) <> "" Then
             NUM_DECIMALES = IIf(IsDBNull(registro1(ResourceStrings.ReadString(19094))), 2, registro1(ResourceStrings.ReadString(19094)))
         End If
+        registro1.Close()
 
         Dim registro As OleDb.OleDbDataReader
         ' Finds the voucher behind the invoice that gNumFactura rectifies. GTipoBonoID stays 0 if
@@ -248,6 +250,7 @@ Public Class frm_DevolucionBono
         If registro.Read Then
             Me.GTipoBonoID = registro("Id_Bono")
         End If
+        registro.Close()
 
 
     End Sub
@@ -334,6 +337,7 @@ Public Class frm_DevolucionBono
             Me.lblTitulo.Tag = SesionId
 
         End If
+        consulta1.Close()
 
     End Sub
     ''' <summary>
@@ -351,6 +355,7 @@ Public Class frm_DevolucionBono
             sesiones_consumidas = consulta1("consumidas")
 
         End If
+        consulta1.Close()
 
         Return sesiones_consumidas
 
@@ -451,6 +456,7 @@ Public Class frm_DevolucionBono
             cont = cont + 1
 
         End While
+        consulta1.Close()
 
         Me.panelEmpleados.MostrarLista(listaImagenes)
 
@@ -545,6 +551,7 @@ Public Class frm_DevolucionBono
             ' The regularisation flags from CargarDatosMigracion go with every write.
             cn.Insert_BD_Local("lin_abono_facturas", consulta, tipo_regularizacion, REGULARIZAR_TICKET, "")
         End If
+        registro.Close()
 
     End Sub
     ''' <summary>
@@ -587,6 +594,7 @@ Public Class frm_DevolucionBono
 
             cn.Insert_BD_Local("abono_facturas", consulta, tipo_regularizacion, REGULARIZAR_TICKET, "")
         End If
+        registro.Close()
 
     End Sub
 

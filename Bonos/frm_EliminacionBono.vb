@@ -183,6 +183,7 @@ Public Class frm_EliminacionBono
                 End If
             End If
         End If
+        dr.Close()
     End Sub
 
     Private Sub cmd_Salir_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_Salir.Click
@@ -213,12 +214,14 @@ Public Class frm_EliminacionBono
             ' A null employee code is stored as 0. Only the first row is read.
             empleadoCodigoInterno = IIf(IsDBNull(dr.Item("empleado_codigoInterno")), 0, dr.Item("empleado_codigoInterno"))
         End If
+        dr.Close()
 
         dr = cBBDD.ConsultaBD("select * from bonos with(nolock) where Ticket_texto = " + gcomi + ResourceStrings.ReadString(18594))
 
         If dr.Read Then
             cmpBonoUtilizado = dr.Item("ncantidad")
         End If
+        dr.Close()
 
     End Sub
 
@@ -293,6 +296,7 @@ Public Class frm_EliminacionBono
             lblTitulo.Text = lblTitulo.Text & ResourceStrings.ReadString(21071) & CStr(Ticket_ntickBono)
             lblTitulo.Tag = Ticket_ntickBono
         End If
+        dr.Close()
     End Sub
 
     ''' <summary>
@@ -305,6 +309,7 @@ Public Class frm_EliminacionBono
         If dr.Read Then
             sesiones = dr.Item(ResourceStrings.ReadString(21201))
         End If
+        dr.Close()
         Return sesiones
     End Function
 
@@ -351,6 +356,7 @@ Public Class frm_EliminacionBono
             AddHandler objPanel_Empleado.ClickBoton, AddressOf BotonEmpleadoTactil_ClickBoton
             numEmp.Add(objPanel_Empleado)
         End While
+        dr.Close()
 
         panelEmpleados.MostrarLista(numEmp)
 

@@ -101,6 +101,7 @@ Partial Public Class frm_VenderBono
             _observacionesItem = IIf(IsDBNull(dr.Item("bonos_logoVales")), "", dr.Item("bonos_logoVales"))
             _languageCode = IIf(IsDBNull(dr.Item("bonos_textoDatosCabeceraVales")), "", dr.Item("bonos_textoDatosCabeceraVales"))
         End If
+        dr.Close()
     End Sub
 
     Public Sub CargarDatosMigracion()
@@ -131,6 +132,7 @@ Partial Public Class frm_VenderBono
                 End If
             End If
         End If
+        dr.Close()
     End Sub
 
     Private Sub CerrarFormulario(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Salir.Click
@@ -210,6 +212,7 @@ Partial Public Class frm_VenderBono
         If rs.Read = True Then
             obtenernombreCliente = rs("nombre") & ", " & rs("apellidos")
         End If
+        rs.Close()
     End Function
 
     Public Sub CargarDatosItem()
@@ -225,6 +228,7 @@ Partial Public Class frm_VenderBono
             UnitPrice = IIf(IsDBNull(dr.Item("importe_servicio")), 0, dr.Item("importe_servicio"))
             TaxRate = IIf(IsDBNull(dr.Item("Precio")), 0, dr.Item("Precio"))
         End If
+        dr.Close()
     End Sub
 
 End Class

@@ -12,6 +12,7 @@ Partial Public Class frm_VenderBono
             ' When the column is null, two decimal places are used.
             _decimalDigits = IIf(IsDBNull(dsDatos(ResourceStrings.ReadString(19094))), 2, dsDatos(ResourceStrings.ReadString(19094)))
         End If
+        dsDatos.Close()
 
         'Se añade para el bono-cajetin: si es true se imprime automáticamente
         dsDatos = _dbConnection.ConsultaBD(ResourceStrings.ReadString(27222) + AppSettings.DatabaseName + AppSettings.TableSuffix + ResourceStrings.ReadString(18594))
@@ -20,11 +21,13 @@ Partial Public Class frm_VenderBono
             ' checks it.
             If IsDBNull(dsDatos(ResourceStrings.ReadString(27380))) Then chkImprimir.Checked = False Else chkImprimir.Checked = IIf(dsDatos(ResourceStrings.ReadString(27380)) = ResourceStrings.ReadString(27391), True, False)
         End If
+        dsDatos.Close()
 
         dsDatos = _dbConnection.ConsultaBD(ResourceStrings.ReadString(27396) + AppSettings.DatabaseName + AppSettings.TableSuffix + ResourceStrings.ReadString(18594))
         If dsDatos.Read Then
             If IsDBNull(dsDatos(ResourceStrings.ReadString(27380))) Then chkCajetin.Checked = False Else chkCajetin.Checked = IIf(dsDatos(ResourceStrings.ReadString(27380)) = ResourceStrings.ReadString(27391), True, False)
         End If
+        dsDatos.Close()
 
         'recuperar el registro para hacer las comprobaciones
         dsDatos = _dbConnection.ConsultaBD(ResourceStrings.ReadString(27550) + AppSettings.ClientFilter + ResourceStrings.ReadString(18594))
@@ -35,6 +38,7 @@ Partial Public Class frm_VenderBono
             _bonoId = dsDatos(ResourceStrings.ReadString(792))
             Reference = dsDatos(ResourceStrings.ReadString(23327))
         End If
+        dsDatos.Close()
 
         'a ver si es con IVA incluido esta ventana
         _taxIncluded = _sale.ObtenerImpuestoIncluido(_dbConnection)
@@ -183,6 +187,7 @@ Partial Public Class frm_VenderBono
             ListaPagos.Add(objFPago)
             contador = contador + 1
         End While
+        ds.Close()
         Me.panelFormasPago.MostrarLista(ListaPagos)
 
     End Sub

@@ -55,6 +55,7 @@ Partial Public Class frm_VenderBono
             Validez = CStr(MyRs_Servicios_Bono.Item(ResourceStrings.ReadString(29904)))
             ServicioBono = CStr(MyRs_Servicios_Bono.Item(ResourceStrings.ReadString(29911)))
         End If
+        MyRs_Servicios_Bono.Close()
 
         ' Obtenemos los datos del Cliente
         MyRs_Servicios_Bono = _dbConnection.ConsultaBD(ResourceStrings.ReadString(29930) & Me.txtCliente.Tag)
@@ -68,6 +69,7 @@ Partial Public Class frm_VenderBono
             Colaboracion = IIf(IsDBNull(MyRs_Servicios_Bono.Item(ResourceStrings.ReadString(30131))), "", MyRs_Servicios_Bono.Item(ResourceStrings.ReadString(30131)))
             EntregaBono = IIf(IsDBNull(MyRs_Servicios_Bono.Item(ResourceStrings.ReadString(29911))), "", MyRs_Servicios_Bono.Item(ResourceStrings.ReadString(29911)))
         End If
+        MyRs_Servicios_Bono.Close()
 
         ' Rows written are CInt((sessions - 1) / 3) + 1, and CInt rounds instead of truncating.
         ' With 10 sessions, 9 / 3 = 3, so four rows. With 9 sessions, 2.67 rounds to 3, also four

@@ -227,6 +227,7 @@ Partial Public Class frm_VenderBono
 
             nempleado += 5
         Loop
+        registros.Close()
 
         panelEmpleados.MostrarLista(lista)
 
