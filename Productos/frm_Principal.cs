@@ -181,6 +181,7 @@ namespace Productos
 					}
 				}
 			}
+			oleDbDataReader.Close();
 			return flag;
 		}
 

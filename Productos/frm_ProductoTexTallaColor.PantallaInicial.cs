@@ -92,6 +92,7 @@ namespace Productos
 				list2.Add(this.objpanel_Prov);
 				num = checked(num + ConfigFlagReader.ReadInt(30976));
 			}
+			oleDbDataReader.Close();
 			this.panelProveedoresF.MostrarLista(list);
 			this.panelProveedores.MostrarLista(list2);
 		}
@@ -131,6 +132,7 @@ namespace Productos
                 list2.Add(this.objpanel_Secc);
                 num = checked(num + ConfigFlagReader.ReadInt(31000));
             }
+            oleDbDataReader.Close();
             this.panelSeccionesF.MostrarLista(list);
             this.panelSecciones.MostrarLista(list2);
         }
@@ -191,6 +193,7 @@ namespace Productos
 				this.objpanel_ColorAsignado.ClickBoton += this.ColorAsignado_ClickBoton;
 				this.coloresAsignados.Add(this.objpanel_ColorAsignado);
 			}
+			oleDbDataReader.Close();
 			this.panelColoresAsignados.MostrarLista(this.coloresAsignados);
 		}
 
@@ -206,6 +209,7 @@ namespace Productos
 				this.objpanel_Color.ClickBoton += this.Color_ClickBoton;
 				list.Add(this.objpanel_Color);
 			}
+			oleDbDataReader.Close();
 			this.panelColores.MostrarLista(list);
 		}
 
@@ -221,6 +225,7 @@ namespace Productos
 				this.objpanel_TallaAsignada.ClickBoton += this.TallaAsignada_ClickBoton;
 				this.tallasAsignadas.Add(this.objpanel_TallaAsignada);
 			}
+			oleDbDataReader.Close();
 			this.panelTallasAsignadas.MostrarLista(this.tallasAsignadas);
 		}
 	}
