@@ -286,8 +286,6 @@ Public Class frmSelEmpleado
         Else
             Me.Label1.Visible = True
             Me.txtPW.Visible = True
-            Me.Label1.BringToFront()
-            Me.txtPW.BringToFront()
             Me.txtPW.Focus()
         End If
 
