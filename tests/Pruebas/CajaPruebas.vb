@@ -318,25 +318,6 @@ Public Class CajaPruebas
     End Sub
 
     <Fact>
-    Public Sub Catalogo_CancelarElBorrado_DejaLaFoto()
-        Base.Nueva()
-        Dim carpeta = IO.Path.Combine(Application.StartupPath, "imagenes")
-        If IO.Directory.Exists(carpeta) Then IO.Directory.Delete(carpeta, True)
-        IO.Directory.CreateDirectory(carpeta)
-        Using foto As New Bitmap(4, 4)
-            foto.Save(IO.Path.Combine(carpeta, "tinte.png"))
-        End Using
-        Dim f = CType(TPV.Inicio.AbrirParte("CatalogoPeinados"), Caja.frmCatalogoPeinados)
-        f.Show()
-        Dim fotos = Control(Of PanelTactil.PanelTactil)(f, "panelFotos")
-        PulsarBoton(fotos, "")
-        Control(Of Button)(f, "cmdCancelar").PerformClick()
-        Assert.Single(Todos(fotos).OfType(Of PanelTactil.ObjetoPanel)())
-        f.Dispose()
-        IO.Directory.Delete(carpeta, True)
-    End Sub
-
-    <Fact>
     Public Sub Cobrar_EnEfectivoConCambio_EscribeLaFacturaYCierraLaVenta()
         Dim bd = Base.Nueva()
         VentaAbierta(bd, 7, 30)
@@ -757,7 +738,12 @@ Public Class CajaPruebas
             PulsarBoton(encontradas, "")
             Control(Of Button)(f, "cmdGuardarFoto").PerformClick()
             Assert.Equal({"corte_largo.png"}, IO.Directory.GetFiles(carpeta).Select(Function(r) IO.Path.GetFileName(r)))
-            PulsarBoton(Control(Of PanelTactil.PanelTactil)(f, "panelFotos"), "")
+            Dim fotos = Control(Of PanelTactil.PanelTactil)(f, "panelFotos")
+            ' Cancelling the deletion keeps the photo's tile; accepting it deletes the file.
+            PulsarBoton(fotos, "")
+            Control(Of Button)(f, "cmdCancelar").PerformClick()
+            Assert.Single(Todos(fotos).OfType(Of PanelTactil.ObjetoPanel)())
+            PulsarBoton(fotos, "")
             Control(Of Button)(f, "cmdAceptar").PerformClick()
             Assert.Empty(IO.Directory.GetFiles(carpeta))
             f.Dispose()

@@ -139,21 +139,14 @@ Public Class StockPruebas
         Dim bd = Base.Nueva()
         bd.GrabacionBD("INSERT INTO Empleados (nombre, apellido1, Color_Tactil) VALUES ('Luis', 'Pérez', '')")
         bd.GrabacionBD("INSERT INTO Empleados (nombre, apellido1, Color_Tactil) VALUES ('Ana', 'García', '-16776961')")
+        ' Un primer apellido de una letra o ninguno da lo que hay.
+        bd.GrabacionBD("INSERT INTO Empleados (nombre, apellido1, Color_Tactil) VALUES ('Pablo', 'P', '')")
+        bd.GrabacionBD("INSERT INTO Empleados (nombre, Color_Tactil) VALUES ('Rosa', '')")
         Using f = CType(Abrir("StockTPV"), Stock.frmPrincipalTPV)
             Dim fichas = f.CargarListaEmpleados().Cast(Of PanelTactil.ObjetoPanel)().ToList()
-            Assert.Equal({"Ana Ga.", "Luis Pé."}, fichas.Select(Function(o) o.TextoLabel).ToArray())
+            Assert.Equal({"Ana Ga.", "Luis Pé.", "Pablo P.", "Rosa ."}, fichas.Select(Function(o) o.TextoLabel).ToArray())
             ' Un color guardado de más de 8 caracteres se usa con opacidad 206.
             Assert.Equal(Color.FromArgb(206, Color.Blue).ToArgb(), fichas(0).ColorBoton.ToArgb())
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub MenuTactil_SeAbreConEmpleadosSinApellidoOConUnaLetra()
-        Dim bd = Base.Nueva()
-        bd.GrabacionBD("INSERT INTO Empleados (nombre, apellido1, Color_Tactil) VALUES ('Luis', 'P', '')")
-        bd.GrabacionBD("INSERT INTO Empleados (nombre, Color_Tactil) VALUES ('Ana', '')")
-        Using f = CType(Abrir("StockTPV"), Stock.frmPrincipalTPV)
-            Assert.Equal({"Ana .", "Luis P."}, f.CargarListaEmpleados().Cast(Of PanelTactil.ObjetoPanel)().Select(Function(o) o.TextoLabel).ToArray())
         End Using
     End Sub
 
