@@ -2420,12 +2420,12 @@ Public Class Listados_Estadisticas
 "       Arreglos.Nombre as nomArreglo, " & _
 "       Arreglos_Productos.Telefono_recogida, " & _
 "       Arreglos_Productos.Nom_cliente_recogida, " & _
-"       Detalle_Factura.Precio, " & _
-"       Cabecera_Factura.FechaVenta, " & _
-"       Cabecera_Factura.Numero " & _
-" FROM Cabecera_Factura INNER JOIN (((Arreglos INNER JOIN Arreglos_Productos ON Arreglos.Codigo = Arreglos_Productos.cod_Arreglo)" & _
-" INNER JOIN Talleres ON Arreglos_Productos.cod_taller = Talleres.Codigo) INNER JOIN Detalle_Factura ON Arreglos_Productos.Num_Arreglo = Detalle_Factura.Num_Arreglo) ON Cabecera_Factura.Numero = Detalle_Factura.Num_Factura " & _
-" Where cabecera_factura.fechaventa between #" & Format(desde, formatoFecha) & "# and #" & Format(hasta, formatoFecha) & "# and Detalle_Factura.Tipo_Venta='S'"
+"       Detalle_Factura_1.Precio, " & _
+"       Cabecera_Factura_1.FechaVenta, " & _
+"       Cabecera_Factura_1.Numero " & _
+" FROM Cabecera_Factura_1 INNER JOIN (((Arreglos INNER JOIN Arreglos_Productos ON Arreglos.Codigo = Arreglos_Productos.cod_Arreglo)" & _
+" INNER JOIN Talleres ON Arreglos_Productos.cod_taller = Talleres.Codigo) INNER JOIN Detalle_Factura_1 ON Arreglos_Productos.Num_Arreglo = Detalle_Factura_1.Num_Arreglo) ON Cabecera_Factura_1.Numero = Detalle_Factura_1.Num_Factura " & _
+" Where cabecera_factura_1.fechaventa between #" & Format(desde, formatoFecha) & "# and #" & Format(hasta, formatoFecha) & "# and Detalle_Factura_1.Tipo_Venta='S'"
 
         dr1 = bd.ConsultaBD(sql)
 

@@ -183,11 +183,16 @@ Public Class ListadosEstadisticasStockAgendaBPruebas
         bd.GrabacionBD("INSERT INTO Talleres (Codigo, Nombre) VALUES (3, 'Costura Lola')")
         bd.GrabacionBD("INSERT INTO Arreglos (Codigo, Nombre) VALUES (2, 'Bajo de pantalón')")
         bd.GrabacionBD("INSERT INTO Arreglos_Productos (Num_Arreglo, cod_Arreglo, cod_taller, Telefono_recogida, Nom_cliente_recogida) VALUES (11, 2, 3, '600', 'Eva')")
+        bd.GrabacionBD("INSERT INTO Arreglos_Productos (Num_Arreglo, cod_Arreglo, cod_taller, Telefono_recogida, Nom_cliente_recogida) VALUES (12, 2, 3, '700', 'Rosa')")
         Factura("factura", 1, "2024-03-05 00:00:00", 0, "2, 'Arreglo', 1, 12, 12, 0, 0, 0, 21, 'S', 1, 'Ana'")
         bd.GrabacionBD("UPDATE detalle_factura SET Num_Arreglo = 11")
+        ' Cada arreglo vendido una vez sale una vez, también el de las tablas auxiliares.
+        Factura("factura_1", 4, "2024-03-06 00:00:00", 0, "2, 'Arreglo', 1, 15, 15, 0, 0, 0, 21, 'S', 1, 'Ana'")
+        bd.GrabacionBD("UPDATE detalle_factura_1 SET Num_Arreglo = 12")
         Dim filas = Informe(Listar("ListadosEstadisticas", "CrearListadoArreglos", "2024-03-01", "2024-03-31", "-1", ""), "Arreglos")
-        Assert.NotEmpty(filas)
-        Assert.All(filas, Sub(f) Assert.Equal({"1", "Bajo de pantalón", "Costura Lola", "Eva", "600", "12"}, Valores(f, "texto1", "texto2", "texto3", "texto4", "texto5", "numerico4")))
+        Assert.Equal({"1", "4"}, filas.Select(Function(f) CStr(f("texto1"))).OrderBy(Function(n) n))
+        Assert.Equal({"1", "Bajo de pantalón", "Costura Lola", "Eva", "600", "12"}, Valores(filas.Single(Function(f) CStr(f("texto1")) = "1"), "texto1", "texto2", "texto3", "texto4", "texto5", "numerico4"))
+        Assert.Equal({"4", "Rosa", "700", "15"}, Valores(filas.Single(Function(f) CStr(f("texto1")) = "4"), "texto1", "texto4", "texto5", "numerico4"))
     End Sub
 
     <Theory>
