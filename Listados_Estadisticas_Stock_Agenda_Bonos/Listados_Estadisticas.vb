@@ -2406,8 +2406,8 @@ Public Class Listados_Estadisticas
             fila.Item("numerico1") = dr1("codTaller")
             fila.Item("texto2") = dr1("nomArreglo")
             fila.Item("texto3") = dr1("nomTaller")
-            ' The sale date is formatted as dd/MM/yyyy before it is stored in fecha3.
-            fila.Item("fecha3") = Format(dr1("FechaVenta"), "dd/MM/yyyy")
+            ' The sale date is stored in fecha3 without its time.
+            fila.Item("fecha3") = CDate(dr1("FechaVenta")).Date
             fila.Item("texto4") = dr1("Nom_cliente_recogida")
             fila.Item("numerico4") = dr1("precio")
             fila.Item("texto5") = dr1("Telefono_Recogida")
@@ -2435,7 +2435,7 @@ Public Class Listados_Estadisticas
             fila.Item("numerico1") = dr1("codTaller")
             fila.Item("texto2") = dr1("nomArreglo")
             fila.Item("texto3") = dr1("nomTaller")
-            fila.Item("fecha3") = Format(dr1("FechaVenta"), "dd/MM/yyyy")
+            fila.Item("fecha3") = CDate(dr1("FechaVenta")).Date
             fila.Item("texto4") = dr1("Nom_cliente_recogida")
             fila.Item("numerico4") = dr1("precio")
             fila.Item("texto5") = dr1("Telefono_Recogida")

@@ -193,6 +193,8 @@ Public Class ListadosEstadisticasStockAgendaBPruebas
         Assert.Equal({"1", "4"}, filas.Select(Function(f) CStr(f("texto1"))).OrderBy(Function(n) n))
         Assert.Equal({"1", "Bajo de pantalón", "Costura Lola", "Eva", "600", "12"}, Valores(filas.Single(Function(f) CStr(f("texto1")) = "1"), "texto1", "texto2", "texto3", "texto4", "texto5", "numerico4"))
         Assert.Equal({"4", "Rosa", "700", "15"}, Valores(filas.Single(Function(f) CStr(f("texto1")) = "4"), "texto1", "texto4", "texto5", "numerico4"))
+        ' La fecha de venta no cambia el día por el mes, sea cual sea el idioma.
+        Assert.Equal({#3/5/2024#, #3/6/2024#}, filas.OrderBy(Function(f) CStr(f("texto1"))).Select(Function(f) CDate(f("fecha3"))))
     End Sub
 
     <Theory>
