@@ -2397,6 +2397,9 @@ Public Class Listados_Estadisticas
               " FROM Cabecera_Factura INNER JOIN (((Arreglos INNER JOIN Arreglos_Productos ON Arreglos.Codigo = Arreglos_Productos.cod_Arreglo)" & _
               " INNER JOIN Talleres ON Arreglos_Productos.cod_taller = Talleres.Codigo) INNER JOIN Detalle_Factura ON Arreglos_Productos.Num_Arreglo = Detalle_Factura.Num_Arreglo) ON Cabecera_Factura.Numero = Detalle_Factura.Num_Factura " & _
               " Where cabecera_factura.fechaventa between #" & Format(desde, formatoFecha) & "# and #" & Format(hasta, formatoFecha) & "# and Detalle_Factura.Tipo_Venta='S'"
+        If codTaller > -1 Then
+            sql &= " and Talleres.Codigo = " & codTaller
+        End If
 
         dr1 = bd.ConsultaBD(sql)
 
@@ -2426,6 +2429,9 @@ Public Class Listados_Estadisticas
 " FROM Cabecera_Factura_1 INNER JOIN (((Arreglos INNER JOIN Arreglos_Productos ON Arreglos.Codigo = Arreglos_Productos.cod_Arreglo)" & _
 " INNER JOIN Talleres ON Arreglos_Productos.cod_taller = Talleres.Codigo) INNER JOIN Detalle_Factura_1 ON Arreglos_Productos.Num_Arreglo = Detalle_Factura_1.Num_Arreglo) ON Cabecera_Factura_1.Numero = Detalle_Factura_1.Num_Factura " & _
 " Where cabecera_factura_1.fechaventa between #" & Format(desde, formatoFecha) & "# and #" & Format(hasta, formatoFecha) & "# and Detalle_Factura_1.Tipo_Venta='S'"
+        If codTaller > -1 Then
+            sql &= " and Talleres.Codigo = " & codTaller
+        End If
 
         dr1 = bd.ConsultaBD(sql)
 

@@ -195,6 +195,11 @@ Public Class ListadosEstadisticasStockAgendaBPruebas
         Assert.Equal({"4", "Rosa", "700", "15"}, Valores(filas.Single(Function(f) CStr(f("texto1")) = "4"), "texto1", "texto4", "texto5", "numerico4"))
         ' La fecha de venta no cambia el día por el mes, sea cual sea el idioma.
         Assert.Equal({#3/5/2024#, #3/6/2024#}, filas.OrderBy(Function(f) CStr(f("texto1"))).Select(Function(f) CDate(f("fecha3"))))
+        ' Con un taller elegido solo salen sus arreglos.
+        bd.GrabacionBD("INSERT INTO Talleres (Codigo, Nombre) VALUES (5, 'Sastre Pepe')")
+        bd.GrabacionBD("UPDATE Arreglos_Productos SET cod_taller = 5 WHERE Num_Arreglo = 12")
+        filas = Informe(Listar("ListadosEstadisticas", "CrearListadoArreglos", "2024-03-01", "2024-03-31", "5", ""), "Arreglos")
+        Assert.Equal({"4", "Sastre Pepe"}, Valores(filas.Single(), "texto1", "texto3"))
     End Sub
 
     <Theory>
