@@ -143,7 +143,8 @@ Partial Public Class frmImportacion
 
     ''' <summary>
     ''' Builds one field value from a source row. cListView names the column or column pair, and
-    ''' Convierte selects quote replacement and length limiting.
+    ''' Convierte selects quote replacement and length limiting; without it the value is returned
+    ''' as read, so a number (a price, a stock) stays that number.
     ''' </summary>
     Private Function GetFieldValue(ByVal dr As DataRow, ByVal cListView As String, ByVal MAX_TAMAÑO_CAMPO As Integer, ByVal Convierte As Boolean) As String
         Dim res As String
@@ -173,12 +174,6 @@ Partial Public Class frmImportacion
             res = Replace(res, """", ".")
             If Len(res) > MAX_TAMAÑO_CAMPO Then
                 res = res.Substring(0, MAX_TAMAÑO_CAMPO)
-            End If
-        Else
-            ' When no conversion is asked for, any numeric value is replaced by the literal
-            ' "Ruta". Non-numeric text passes through unchanged.
-            If IsNumeric(res) Then
-                res = "Ruta"
             End If
         End If
 

@@ -309,6 +309,9 @@ Public Class ConfiguracionPruebas
             Assert.Equal("12.50", valor("EUROS - CENTIMOS", 10, True))
             Assert.Equal("O.Brie", valor("NOMBRE", 6, True))
             Assert.Equal("O.Brien .B.", valor("NOMBRE", 50, True))
+            ' Without conversion a number comes back as read, for the import's prices and stocks.
+            Assert.Equal("12", valor("EUROS", 1, False))
+            Assert.Equal("12.50", valor("EUROS - CENTIMOS", 1, False))
         End Using
     End Sub
 End Class
