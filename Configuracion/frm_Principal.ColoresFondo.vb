@@ -269,15 +269,15 @@ Partial Public Class frm_Principal
     ''' Both the swatch and its label trigger this handler, so clicking either one selects scheme 1.
     ''' </summary>
     Private Sub SaveColorScheme1(sender As Object, e As EventArgs) Handles txt_color1.Click, Lb_color1.Click
-        ' This is set before the update so the stored comando matches it. It is also set before
+        ' This is set before the update so the stored COLOR_FONDO matches it. It is also set before
         ' coloresfondo runs so the red highlight moves to this scheme.
         _configValue = 1
-        ' Single quotes in _dataPath and _dataSource are doubled so they stay inside the SQL
-        ' string literal. The two values are joined with no separator before being stored.
-        Dim Resultado As Integer = _dbConnection.GrabacionBD("update colores set comando = '" & _configValue & "', valor_color = '" _
+        ' The user's row is the one whose ID_USUARIO is _dataPath and _dataSource joined with no
+        ' separator; single quotes in them are doubled so they stay inside the SQL string literal.
+        Dim Resultado As Integer = _dbConnection.GrabacionBD("update USUARIO set COLOR_FONDO = '" & _configValue & "' where ID_USUARIO = '" _
                                            & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
-        ' Redrawing after the write reloads the swatches from the table, so the screen shows what
-        ' was just saved.
+        ' Redrawing after the write marks the scheme just saved in red and reloads the swatches
+        ' from colores.
         coloresfondo()
     End Sub
 
@@ -290,7 +290,7 @@ Partial Public Class frm_Principal
         ' the same ordering reasons as in SaveColorScheme1.
         _configValue = 3
 
-        Dim Resultado As Integer = _dbConnection.GrabacionBD("update colores set comando = '" & _configValue & "', valor_color = '" _
+        Dim Resultado As Integer = _dbConnection.GrabacionBD("update USUARIO set COLOR_FONDO = '" & _configValue & "' where ID_USUARIO = '" _
                                            & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         coloresfondo()
     End Sub

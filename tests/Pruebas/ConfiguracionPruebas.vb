@@ -100,18 +100,22 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub LasMuestrasDeColorSeDetienenEnSusSentencias()
+    Public Sub LasMuestrasDeColor1Y3GuardanSuEsquemaYLasDemasSeDetienenEnSuSentencia()
         bd.GrabacionBD("INSERT INTO USUARIO (ID_USUARIO) VALUES ('PC1CPU')")
         Using f = Abrir()
             ' Schemes 2 and 4 to 8 join the user's id unquoted into the WHERE of their update: an id that
             ' is no number is read as a column, and the update stops there.
             Assert.IsAssignableFrom(Of Data.Common.DbException)(Falla(f, "txt_color2"))
             Assert.IsType(Of DBNull)(Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
-            ' Schemes 1 and 3 write their number and the user's id into every row of colores; the
-            ' swatches' reload then stops at that id, which is no colour.
-            Assert.IsType(Of IndexOutOfRangeException)(Falla(f, "Lb_color1"))
-            Assert.Equal(Valor("SELECT COUNT(*) FROM colores"), Valor("SELECT COUNT(*) FROM colores WHERE comando = '1' AND valor_color = 'PC1CPU'"))
+            ' Schemes 1 and 3 store their number as the user's COLOR_FONDO; the swatches keep their colours.
+            Pulsar(f, "Lb_color1")
+            Assert.Equal("1", Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
             Assert.Equal(Color.Red, Control(Of Label)(f, "Lb_color1").ForeColor)
+            Pulsar(f, "txt_color3")
+            Assert.Equal("3", Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
+            Assert.Equal(Color.Red, Control(Of Label)(f, "Lb_color3").ForeColor)
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM colores WHERE comando IS NOT NULL")))
+            Assert.Equal(Color.FromArgb(39, 45, 74).ToArgb(), Control(Of TextBox)(f, "txt_color1").BackColor.ToArgb())
         End Using
     End Sub
 
