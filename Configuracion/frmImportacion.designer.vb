@@ -441,7 +441,7 @@ Partial Class frmImportacion
         Me.cmd_Cliente_Movil.UseVisualStyleBackColor = False
         'picNo_Telefono
         Me.picNo_Telefono.Image = CType(resources.GetObject("picNo_Telefono.Image"), System.Drawing.Image)
-        Me.picNo_Telefono.Location = New System.Drawing.Point(331, 202)
+        Me.picNo_Telefono.Location = New System.Drawing.Point(107, 202)
         Me.picNo_Telefono.Name = "picNo_Telefono"
         Me.picNo_Telefono.Size = New System.Drawing.Size(34, 32)
         Me.picNo_Telefono.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -450,7 +450,7 @@ Partial Class frmImportacion
         Me.picNo_Telefono.Visible = False
         'picOK_Telefono
         Me.picOK_Telefono.Image = CType(resources.GetObject("picOK_Telefono.Image"), System.Drawing.Image)
-        Me.picOK_Telefono.Location = New System.Drawing.Point(331, 202)
+        Me.picOK_Telefono.Location = New System.Drawing.Point(107, 202)
         Me.picOK_Telefono.Name = "picOK_Telefono"
         Me.picOK_Telefono.Size = New System.Drawing.Size(36, 32)
         Me.picOK_Telefono.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -464,7 +464,7 @@ Partial Class frmImportacion
         Me.cmd_Cliente_Telefono.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmd_Cliente_Telefono.ForeColor = System.Drawing.Color.Black
         Me.cmd_Cliente_Telefono.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmd_Cliente_Telefono.Location = New System.Drawing.Point(413, 200)
+        Me.cmd_Cliente_Telefono.Location = New System.Drawing.Point(189, 200)
         Me.cmd_Cliente_Telefono.Name = "cmd_Cliente_Telefono"
         Me.cmd_Cliente_Telefono.Size = New System.Drawing.Size(96, 34)
         Me.cmd_Cliente_Telefono.TabIndex = 22
@@ -473,7 +473,7 @@ Partial Class frmImportacion
         Me.cmd_Cliente_Telefono.UseVisualStyleBackColor = False
         'TaxIdMissingPicture
         Me.TaxIdMissingPicture.Image = CType(resources.GetObject("picNo_Cif.Image"), System.Drawing.Image)
-        Me.TaxIdMissingPicture.Location = New System.Drawing.Point(331, 167)
+        Me.TaxIdMissingPicture.Location = New System.Drawing.Point(107, 167)
         Me.TaxIdMissingPicture.Name = "picNo_Cif"
         Me.TaxIdMissingPicture.Size = New System.Drawing.Size(34, 32)
         Me.TaxIdMissingPicture.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -482,7 +482,7 @@ Partial Class frmImportacion
         Me.TaxIdMissingPicture.Visible = False
         'TaxIdOkPicture
         Me.TaxIdOkPicture.Image = CType(resources.GetObject("picOK_Cif.Image"), System.Drawing.Image)
-        Me.TaxIdOkPicture.Location = New System.Drawing.Point(331, 167)
+        Me.TaxIdOkPicture.Location = New System.Drawing.Point(107, 167)
         Me.TaxIdOkPicture.Name = "picOK_Cif"
         Me.TaxIdOkPicture.Size = New System.Drawing.Size(36, 32)
         Me.TaxIdOkPicture.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -496,7 +496,7 @@ Partial Class frmImportacion
         Me.cmd_Cliente_Cif.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmd_Cliente_Cif.ForeColor = System.Drawing.Color.Black
         Me.cmd_Cliente_Cif.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmd_Cliente_Cif.Location = New System.Drawing.Point(413, 165)
+        Me.cmd_Cliente_Cif.Location = New System.Drawing.Point(189, 165)
         Me.cmd_Cliente_Cif.Name = "cmd_Cliente_Cif"
         Me.cmd_Cliente_Cif.Size = New System.Drawing.Size(96, 34)
         Me.cmd_Cliente_Cif.TabIndex = 16
@@ -505,7 +505,7 @@ Partial Class frmImportacion
         Me.cmd_Cliente_Cif.UseVisualStyleBackColor = False
         'picNo_Comercial
         Me.picNo_Comercial.Image = CType(resources.GetObject("picNo_Comercial.Image"), System.Drawing.Image)
-        Me.picNo_Comercial.Location = New System.Drawing.Point(331, 131)
+        Me.picNo_Comercial.Location = New System.Drawing.Point(107, 131)
         Me.picNo_Comercial.Name = "picNo_Comercial"
         Me.picNo_Comercial.Size = New System.Drawing.Size(34, 32)
         Me.picNo_Comercial.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -514,7 +514,7 @@ Partial Class frmImportacion
         Me.picNo_Comercial.Visible = False
         'picOK_Comercial
         Me.picOK_Comercial.Image = CType(resources.GetObject("picOK_Comercial.Image"), System.Drawing.Image)
-        Me.picOK_Comercial.Location = New System.Drawing.Point(331, 131)
+        Me.picOK_Comercial.Location = New System.Drawing.Point(107, 131)
         Me.picOK_Comercial.Name = "picOK_Comercial"
         Me.picOK_Comercial.Size = New System.Drawing.Size(36, 32)
         Me.picOK_Comercial.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -528,7 +528,7 @@ Partial Class frmImportacion
         Me.cmd_Cliente_Apellidos.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmd_Cliente_Apellidos.ForeColor = System.Drawing.Color.Black
         Me.cmd_Cliente_Apellidos.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmd_Cliente_Apellidos.Location = New System.Drawing.Point(413, 129)
+        Me.cmd_Cliente_Apellidos.Location = New System.Drawing.Point(189, 129)
         Me.cmd_Cliente_Apellidos.Name = "cmd_Cliente_Apellidos"
         Me.cmd_Cliente_Apellidos.Size = New System.Drawing.Size(96, 34)
         Me.cmd_Cliente_Apellidos.TabIndex = 18
@@ -537,7 +537,7 @@ Partial Class frmImportacion
         Me.cmd_Cliente_Apellidos.UseVisualStyleBackColor = False
         'picNo_Nombre
         Me.picNo_Nombre.Image = CType(resources.GetObject("picNo_Nombre.Image"), System.Drawing.Image)
-        Me.picNo_Nombre.Location = New System.Drawing.Point(331, 95)
+        Me.picNo_Nombre.Location = New System.Drawing.Point(107, 95)
         Me.picNo_Nombre.Name = "picNo_Nombre"
         Me.picNo_Nombre.Size = New System.Drawing.Size(34, 32)
         Me.picNo_Nombre.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -546,7 +546,7 @@ Partial Class frmImportacion
         Me.picNo_Nombre.Visible = False
         'picOK_Nombre
         Me.picOK_Nombre.Image = CType(resources.GetObject("picOK_Nombre.Image"), System.Drawing.Image)
-        Me.picOK_Nombre.Location = New System.Drawing.Point(331, 95)
+        Me.picOK_Nombre.Location = New System.Drawing.Point(107, 95)
         Me.picOK_Nombre.Name = "picOK_Nombre"
         Me.picOK_Nombre.Size = New System.Drawing.Size(36, 32)
         Me.picOK_Nombre.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -560,7 +560,7 @@ Partial Class frmImportacion
         Me.cmd_Cliente_Nombre.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmd_Cliente_Nombre.ForeColor = System.Drawing.Color.Black
         Me.cmd_Cliente_Nombre.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmd_Cliente_Nombre.Location = New System.Drawing.Point(413, 93)
+        Me.cmd_Cliente_Nombre.Location = New System.Drawing.Point(189, 93)
         Me.cmd_Cliente_Nombre.Name = "cmd_Cliente_Nombre"
         Me.cmd_Cliente_Nombre.Size = New System.Drawing.Size(96, 34)
         Me.cmd_Cliente_Nombre.TabIndex = 17
@@ -699,7 +699,7 @@ Partial Class frmImportacion
         Me.cmdProd_Coste.UseVisualStyleBackColor = False
         'picNO_ProdImpuesto
         Me.picNO_ProdImpuesto.Image = CType(resources.GetObject("picNO_ProdImpuesto.Image"), System.Drawing.Image)
-        Me.picNO_ProdImpuesto.Location = New System.Drawing.Point(609, 15)
+        Me.picNO_ProdImpuesto.Location = New System.Drawing.Point(331, 23)
         Me.picNO_ProdImpuesto.Name = "picNO_ProdImpuesto"
         Me.picNO_ProdImpuesto.Size = New System.Drawing.Size(34, 32)
         Me.picNO_ProdImpuesto.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -708,7 +708,7 @@ Partial Class frmImportacion
         Me.picNO_ProdImpuesto.Visible = False
         'picOk_ProdImpuesto
         Me.picOk_ProdImpuesto.Image = CType(resources.GetObject("picOk_ProdImpuesto.Image"), System.Drawing.Image)
-        Me.picOk_ProdImpuesto.Location = New System.Drawing.Point(609, 15)
+        Me.picOk_ProdImpuesto.Location = New System.Drawing.Point(331, 23)
         Me.picOk_ProdImpuesto.Name = "picOk_ProdImpuesto"
         Me.picOk_ProdImpuesto.Size = New System.Drawing.Size(36, 32)
         Me.picOk_ProdImpuesto.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -722,7 +722,7 @@ Partial Class frmImportacion
         Me.cmdProd_Impuesto.Font = New System.Drawing.Font("Verdana", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdProd_Impuesto.ForeColor = System.Drawing.Color.Black
         Me.cmdProd_Impuesto.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.cmdProd_Impuesto.Location = New System.Drawing.Point(523, 13)
+        Me.cmdProd_Impuesto.Location = New System.Drawing.Point(413, 21)
         Me.cmdProd_Impuesto.Name = "cmdProd_Impuesto"
         Me.cmdProd_Impuesto.Size = New System.Drawing.Size(120, 34)
         Me.cmdProd_Impuesto.TabIndex = 37

@@ -257,6 +257,23 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
+    Public Sub LosBotonesDeLosCamposYSusMarcasNoSeTapanYCabenEnSuPanel()
+        For Each v In {"Clientes|frClientes", "Productos|frProductos"}
+            Using f = AbrirImportacion(v.Split("|"c)(0))
+                Dim panel = Control(Of Panel)(f, v.Split("|"c)(1))
+                ' A mark's field is its name after the first "_": picOK_Nombre and picNo_Nombre share one place.
+                Dim campo = Function(c As Control) If(TypeOf c Is Button, c.Name, c.Name.Substring(c.Name.IndexOf("_"c)).ToLower())
+                Dim controles = panel.Controls.Cast(Of Control)().Where(Function(c) TypeOf c Is Button OrElse TypeOf c Is PictureBox).ToList()
+                For Each c In controles
+                    Assert.True(panel.ClientRectangle.Contains(c.Bounds), c.Name)
+                    Dim tapado = controles.FirstOrDefault(Function(o) campo(o) <> campo(c) AndAlso o.Bounds.IntersectsWith(c.Bounds))
+                    Assert.True(tapado Is Nothing, c.Name & " / " & tapado?.Name)
+                Next
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub LaImportacionAsignaColumnasLasDevuelveYSeDetieneEnLaConexionOcultaAlOrigen()
         bd.GrabacionBD("INSERT INTO Productos (Codigo, Nombre) VALUES (1, 'Tinte')")
         Using f = AbrirImportacion("Productos")
