@@ -15,44 +15,45 @@ Partial Public Class frm_Principal
     Private Sub SaveColorScheme2(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color2.Click, Lb_color2.Click
         _configValue = 9628
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        ' The row is picked by joining _dataPath and _dataSource as the ID_USUARIO value.
+        ' The row is picked by joining _dataPath and _dataSource as the ID_USUARIO value, quoted as in
+        ' schemes 1 and 3.
         ' coloresfondo runs only after the write, so the new colour shows at once.
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         coloresfondo()
     End Sub
 
     Private Sub SaveColorScheme4(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color4.Click, Lb_color4.Click
         _configValue = 9660
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         coloresfondo()
     End Sub
 
     Private Sub SaveColorScheme5(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color5.Click, Lb_color5.Click
         _configValue = 9692
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         coloresfondo()
     End Sub
 
     Private Sub SaveColorScheme6(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color6.Click, Lb_color6.Click
         _configValue = 9724
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         coloresfondo()
     End Sub
 
     Private Sub SaveColorScheme7(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color7.Click, Lb_color7.Click
         _configValue = 9756
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         coloresfondo()
     End Sub
 
     Private Sub SaveColorScheme8(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_color8.Click, Lb_color8.Click
         _configValue = 9788
         Dim conect As Utilidades.ConexionBD = _dbConnection
-        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO=" & _dataPath & _dataSource & "")
+        Dim n As Integer = conect.GrabacionBD("UPDATE USUARIO set COLOR_FONDO='" & _configValue & "' WHERE ID_USUARIO='" & Replace(_dataPath, "'", "''") & Replace(_dataSource, "'", "''") & "'")
         coloresfondo()
     End Sub
 

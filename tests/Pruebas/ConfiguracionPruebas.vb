@@ -100,13 +100,12 @@ Public Class ConfiguracionPruebas
     End Sub
 
     <Fact>
-    Public Sub LasMuestrasDeColor1Y3GuardanSuEsquemaYLasDemasSeDetienenEnSuSentencia()
+    Public Sub LasMuestrasDeColorGuardanSuEsquemaEnElUsuario()
         bd.GrabacionBD("INSERT INTO USUARIO (ID_USUARIO) VALUES ('PC1CPU')")
         Using f = Abrir()
-            ' Schemes 2 and 4 to 8 join the user's id unquoted into the WHERE of their update: an id that
-            ' is no number is read as a column, and the update stops there.
-            Assert.IsAssignableFrom(Of Data.Common.DbException)(Falla(f, "txt_color2"))
-            Assert.IsType(Of DBNull)(Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
+            ' Scheme 2 stores its value by the same id, also when the id is no number.
+            Pulsar(f, "txt_color2")
+            Assert.Equal("9628", Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
             ' Schemes 1 and 3 store their number as the user's COLOR_FONDO; the swatches keep their colours.
             Pulsar(f, "Lb_color1")
             Assert.Equal("1", Valor("SELECT COLOR_FONDO FROM USUARIO WHERE ID_USUARIO = 'PC1CPU'"))
