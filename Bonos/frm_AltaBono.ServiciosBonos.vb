@@ -109,8 +109,7 @@ Partial Public Class frm_AltaBono
             Dim objeto As New BonoInfo(dataReader(0).ToString, dataReader(ResourceStrings.ReadString(1825)).ToString, dataReader("Foto").ToString, dataReader("Color").ToString, dataReader("El tipo requiere cita").ToString)
 
             objpanel_Serv.Valor = objeto
-            ' The Handles clause only follows whatever objpanel_Serv currently points to, so
-            ' AddHandler keeps each earlier button wired after the field moves on to the next one.
+            ' Each button is wired only here, so the last one too opens the sale once.
             AddHandler objpanel_Serv.ClickBoton, AddressOf Me.OnServicioClicked
             objetos.Add(objpanel_Serv)
 
@@ -140,7 +139,7 @@ Partial Public Class frm_AltaBono
     End Function
 
     'Carga la lista de servicios que corresponden a la sección
-    Private Sub SelectServicio(ByVal sender As Object, ByVal e As ObjetoPanel) Handles objpanel_Secc.ClickBoton
+    Private Sub SelectServicio(ByVal sender As Object, ByVal e As ObjetoPanel)
         Dim seccion As String
 
         ' The all-services button carries no Valor.
@@ -157,7 +156,7 @@ Partial Public Class frm_AltaBono
         LoadServices()
     End Sub
 
-    Private Sub OnServicioClicked(ByVal sender As Object, ByVal e As ObjetoPanel) Handles objpanel_Serv.ClickBoton
+    Private Sub OnServicioClicked(ByVal sender As Object, ByVal e As ObjetoPanel)
 
         ' A button with no Valor does nothing.
         If e.Valor Is Nothing Then

@@ -105,6 +105,18 @@ Public Class BonosPruebas
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("Código").Value)).OrderBy(Function(c) c).ToArray()
     End Function
 
+    ''' <summary>
+    ''' Pone en el panel la última baldosa que crearía el bucle de la ventana (cuyas filas salen de
+    ''' textos ocultos), cableada como él: en su campo WithEvents y con AddHandler a su método.
+    ''' </summary>
+    Private Shared Sub UltimaBaldosa(f As Form, campo As String, metodo As String, panel As String, clase As String, ParamArray datos() As Object)
+        Dim oculto = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim baldosa As New ObjetoPanel With {.Valor = Activator.CreateInstance(f.GetType().GetNestedType(clase, Reflection.BindingFlags.NonPublic), datos)}
+        f.GetType().GetProperty(campo, oculto).SetValue(f, baldosa)
+        AddHandler baldosa.ClickBoton, CType([Delegate].CreateDelegate(GetType(ObjetoPanel.ClickBotonEventHandler), f, metodo), ObjetoPanel.ClickBotonEventHandler)
+        CType(f.GetType().GetProperty(panel, oculto).GetValue(f), PanelTactil.PanelTactil).MostrarLista(New List(Of Object) From {baldosa})
+    End Sub
+
     ''' <summary>Cierra lo que cada prueba deja abierto.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
@@ -191,6 +203,19 @@ Public Class BonosPruebas
         Assert.Equal("Pack relax", Control(Of TextBox)(venta, "txtServicio").Text)
         Assert.Equal("Público general", Control(Of TextBox)(venta, "txtCliente").Text)
         Assert.Equal(3L, CLng(Control(Of TextBox)(venta, "txtCliente").Tag))
+    End Sub
+
+    <Fact>
+    Public Sub Mostrador_LaUltimaBaldosaDeServicioAbreLaVentaUnaSolaVez()
+        ConBonos()
+        Dim m = Mostrador()
+        ' La clienta 3, como la deja su búsqueda.
+        Campo(Of TextBox)(m, "txtnombre").Tag = "3"
+        UltimaBaldosa(m, "objpanel_Serv", "OnServicioClicked", "panelServicios", "BonoInfo", "1", "Pack relax", "", "", "No")
+        Using d As New Dialogos()
+            PulsarBaldosa(Campo(Of Control)(m, "panelServicios"), 0)
+            Assert.Single(d.Vistas.OfType(Of Bonos.frm_VenderBono)())
+        End Using
     End Sub
 
     <Fact>
