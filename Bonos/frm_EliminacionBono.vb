@@ -385,7 +385,7 @@ Public Class frm_EliminacionBono
     ''' Id is a string. Assigning it to the Long field converts it, so a non-numeric id throws
     ''' InvalidCastException before anything is deleted.
     ''' </summary>
-    Sub BotonEmpleadoTactil_ClickBoton(ByVal sender As Object, ByVal objPanel_Tactil As ObjetoPanel) Handles objPanel_Empleado.ClickBoton
+    Sub BotonEmpleadoTactil_ClickBoton(ByVal sender As Object, ByVal objPanel_Tactil As ObjetoPanel)
         Dim objetoEmpleado_Tactil As EmployeeData = objPanel_Tactil.Valor
 
         codigoInterno = objetoEmpleado_Tactil.Id

@@ -348,6 +348,25 @@ Public Class BonosPruebas
     End Sub
 
     <Fact>
+    Public Sub Eliminacion_LaUltimaBaldosaDeEmpleadoSeCableaUnaSolaVez()
+        ConBonos()
+        Mostrador()
+        Using f As New Bonos.frm_EliminacionBono("PACK", 10)
+            f.Show()
+            Application.DoEvents()
+            Control(Of Button)(f, "cmdAceptar").PerformClick()
+            UltimaBaldosa(f, "objPanel_Empleado", "BotonEmpleadoTactil_ClickBoton", "panelEmpleados", "EmployeeData", "4", "Luis", "", "", "", "", "")
+            ' Una segunda vuelta repetiría el borrado ya hecho y un cierre que ya no hace nada: se
+            ' cuentan los manejadores que la pulsación ejecuta.
+            Dim baldosa = Baldosas(Control(Of Control)(f, "panelEmpleados")).Single()
+            Dim manejadores = CType(GetType(ObjetoPanel).GetField("ClickBotonEvent", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(baldosa), [Delegate])
+            Assert.Single(manejadores.GetInvocationList())
+            PulsarBaldosa(Control(Of Control)(f, "panelEmpleados"), 0)
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MenuClasico_ElIdiomaElegidoSeGuardaEnVersionSiSeConfirma()
         Dim bd = ConBonos()
         bd.GrabacionBD("UPDATE Version SET Idioma = 'es'")
