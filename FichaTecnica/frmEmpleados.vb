@@ -166,7 +166,7 @@ Public Class frmEmpleados
             Else
                 ' i counts every row, so the cycle follows the row's position in the surname
                 ' order, not how many rows lacked a colour.
-                Dim modulo As Integer = i Mod 10
+                Dim modulo As Integer = i Mod 4
                 objPanel_Empleado.ColorBoton = ObtenerColorModulo(modulo)
             End If
 

@@ -196,6 +196,26 @@ Public Class FichaTecnicaPruebas
     End Sub
 
     <Fact>
+    Public Sub Observaciones_LosEmpleadosSinColorTomanLosCuatroColoresEnCiclo()
+        Dim bd = Datos()
+        For Each apellido In {"Alba", "Bravo", "Cano", "Díaz"}
+            bd.GrabacionBD("INSERT INTO empleados (nombre, apellido1) VALUES ('Eva', '" & apellido & "')")
+        Next
+        Dim botones As PanelTactil.ObjetoPanel() = Nothing
+        ConFicha(bd, Sub(f)
+            Pulsar("cmdObservaciones")
+            Pulsar("cmdNuevaObservacion")
+            Control(Of TextBox)("txtObservaciones").Text = "Corte"
+            ConDialogo(Sub() Pulsar("cmdNuevaObservacion"),
+                Sub(d) botones = CType(Base.Campo(Base.Campo(d, "_panelEmpleados"), "_ListObj"), List(Of Object)).Cast(Of PanelTactil.ObjetoPanel)().ToArray())
+        End Sub)
+        ' Luis Pérez es el quinto por apellido: repite el color del primero.
+        Assert.Equal(5, botones.Length)
+        Assert.NotEqual(Color.Empty, botones(4).ColorBoton)
+        Assert.Equal(botones(0).ColorBoton, botones(4).ColorBoton)
+    End Sub
+
+    <Fact>
     Public Sub Observaciones_SeGuardanEnTrozosDe500YNumeradasPorCliente()
         Dim bd = Datos()
         ConFicha(bd, Sub(f)
