@@ -30,7 +30,7 @@ Partial Public Class frmAbonoVenta
     Public Sub ObtenerDatosDetalle(ByVal grid As DataGridView)
         Dim fila As Integer
 
-        Dim SQL As String = "SELECT * FROM movimientosEnCuenta WHERE DESCRIPCION LIKE '" & SalesGlobals.MinimumAmount
+        Dim SQL As String = "SELECT * FROM movimientosEnCuenta WHERE DESCRIPCION LIKE '" & SalesGlobals.MinimumAmount & "'"
 
         Dim reader As OleDb.OleDbDataReader = SalesGlobals.Database.ConsultaBD(SQL)
 
