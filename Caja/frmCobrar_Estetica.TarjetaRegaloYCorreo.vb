@@ -40,10 +40,10 @@ Partial Public Class frmCobrar_Estetica
         strSqlInsertarGasto = "INSERT INTO Tarjetas_regalo_movim_historico (tarjetaRegalo,fecha_hora_consumo,importe_disponible_anterior,importe,importe_disponible_actu,fecha_actu_caja,hora_actu_caja,num_factura,observaciones) values (" & numTarjeta & (",")
         strSqlInsertarGasto = strSqlInsertarGasto & "Now()" & (",")
 
-        strSqlInsertarGasto = strSqlInsertarGasto & AnteriorImporte & (",")
+        strSqlInsertarGasto = strSqlInsertarGasto & AnteriorImporte.ToString(CultureInfo.InvariantCulture) & (",")
 
-        strSqlInsertarGasto = strSqlInsertarGasto & NuevoImporte & (",")
-        strSqlInsertarGasto = strSqlInsertarGasto & NuevoImporteDisponibleEnTarjeta & (",")
+        strSqlInsertarGasto = strSqlInsertarGasto & NuevoImporte.ToString(CultureInfo.InvariantCulture) & (",")
+        strSqlInsertarGasto = strSqlInsertarGasto & NuevoImporteDisponibleEnTarjeta.ToString(CultureInfo.InvariantCulture) & (",")
 
         ' The # delimiters mark a date literal in Jet/Access SQL. Only the till date goes here,
         ' with no time part.

@@ -503,6 +503,23 @@ Public Class CajaPruebas
         Assert.Equal(30.0, CDbl(Filas(bd, "SELECT Pago_Tarjeta_Regalo FROM Facturas_Cabecera")(0)(0)))
     End Sub
 
+    ''' <summary>A gift card's spend with cents is logged, also where decimals are written with a comma.</summary>
+    <Fact>
+    Public Sub TarjetaRegalo_ConCentimosYComaDecimal_GuardaSuMovimiento()
+        Dim bd = Base.Nueva()
+        Dim f = Cobro(30)
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            f.GraboinformacionVentaenTarjetaRegalo(200, 1, 12.5, 50.25, Date.Today)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Dim movimiento = Filas(bd, "SELECT importe_disponible_anterior, importe, importe_disponible_actu FROM Tarjetas_regalo_movim_historico")(0)
+        Assert.Equal({50.25, 12.5, 37.75}, movimiento.ItemArray.Select(Function(v) CDbl(v)))
+        f.Dispose()
+    End Sub
+
     ''' <summary>The invoice customer is picked with the customer search, and the invoice written is theirs.</summary>
     <Fact>
     Public Sub Factura_AlClienteElegidoConElBuscador()
