@@ -474,8 +474,7 @@ Public Class frmOpcionesCaja
         Orden_SQL = "UPDATE Configuracion"
         Orden_SQL = Orden_SQL & " SET CadTarjetaRegalo = " & dias & ";"
 
-        Dim resultado As Integer = Database.GrabacionBD("update CajaConfig set MBNombreCompletos='S' where codemp=1;")
-        Dim resultado2 As Integer = Database.GrabacionBD("UPDATE CajaConfig SET MBNombreCompletos='S' WHERE (CajaConfig.CodEmp =" & dias & ");")
+        Dim resultado As Integer = Database.GrabacionBD(Orden_SQL)
 
     End Sub
 

@@ -578,6 +578,11 @@ Public Class CajaPruebas
         Assert.Equal("Nombre", CStr(Filas(bd, "SELECT OrdenItems FROM CajaConfig")(0)(0)))
         Control(Of CheckBox)(f, "chkDefecto").Checked = True
         Assert.True(App.SalesGlobals.ShowPrices)
+        ' The gift card's expiry slider: step 11 is 60 days, kept in Configuracion; CajaConfig is left as it was.
+        Control(Of TrackBar)(f, "slCadTarjetaRegalo").Value = 11
+        Base.Lanzar(f, "slCadTarjetaRegalo_Scroll", Nothing, EventArgs.Empty)
+        Assert.Equal(60, CInt(Filas(bd, "SELECT CadTarjetaRegalo FROM Configuracion")(0)(0)))
+        Assert.True(IsDBNull(Filas(bd, "SELECT MBNombreCompletos FROM CajaConfig")(0)(0)))
         f.Dispose()
     End Sub
 
