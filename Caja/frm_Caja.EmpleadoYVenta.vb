@@ -235,6 +235,6 @@ Partial Public Class frm_Caja
             Dim descCliente As String = Split(respuesta, ":")(1)
             LoadCustomer(CLng(codCliente))
         End If
-        Return cancelado
+        Return Not cancelado
     End Function
 End Class

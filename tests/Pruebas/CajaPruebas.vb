@@ -180,6 +180,20 @@ Public Class CajaPruebas
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' Asked for a customer during a sale, a cancelled search stops the sale. (A customer picked stops
+    ''' earlier, at the hidden table of the customer's notes.)
+    ''' </summary>
+    <Fact>
+    Public Sub Vender_ElClientePedidoCancelado_ParaLaVenta()
+        Dim f = Abierta()
+        Dim sigue As Boolean = True
+        ConDialogos(Sub() sigue = CBool(GetType(Caja.frm_Caja).GetMethod("PickCustomer", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)),
+                    Sub(d) d.Close())
+        Assert.False(sigue)
+        f.Close()
+    End Sub
+
     ''' <summary>The tops report stops at its hidden query: the grid gets an empty table, and its hidden column is then missing.</summary>
     <Fact>
     Public Sub Tops_SeParanEnSuConsultaOculta()
