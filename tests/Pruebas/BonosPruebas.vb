@@ -335,7 +335,7 @@ Public Class BonosPruebas
     End Sub
 
     <Fact>
-    Public Sub Eliminacion_AceptarMuestraEmpleadosQueUnaConsultaOcultaDejaVacios()
+    Public Sub Eliminacion_AceptarMuestraEmpleadosQueUnaConsultaOcultaDejaVaciosYLaUltimaBaldosaSeCableaUnaVez()
         ConBonos()
         Mostrador()
         Using f As New Bonos.frm_EliminacionBono("PACK", 10)
@@ -344,17 +344,6 @@ Public Class BonosPruebas
             Control(Of Button)(f, "cmdAceptar").PerformClick()
             Assert.True(Control(Of Panel)(f, "frEmpleados").Visible)
             Assert.Empty(Baldosas(Control(Of Control)(f, "panelEmpleados")))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub Eliminacion_LaUltimaBaldosaDeEmpleadoSeCableaUnaSolaVez()
-        ConBonos()
-        Mostrador()
-        Using f As New Bonos.frm_EliminacionBono("PACK", 10)
-            f.Show()
-            Application.DoEvents()
-            Control(Of Button)(f, "cmdAceptar").PerformClick()
             UltimaBaldosa(f, "objPanel_Empleado", "BotonEmpleadoTactil_ClickBoton", "panelEmpleados", "EmployeeData", "4", "Luis", "", "", "", "", "")
             ' Una segunda vuelta repetiría el borrado ya hecho y un cierre que ya no hace nada: se
             ' cuentan los manejadores que la pulsación ejecuta.
