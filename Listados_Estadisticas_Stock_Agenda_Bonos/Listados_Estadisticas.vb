@@ -2400,8 +2400,15 @@ Public Class Listados_Estadisticas
         If codTaller > -1 Then
             sql &= " and Talleres.Codigo = " & codTaller
         End If
+        ' With a store chosen, only its sales (a tienda ending with it, as in the other reports).
+        Dim cmdArreglos As New OleDb.OleDbCommand("", conexion)
+        If tiendaSel <> "" Then
+            sql &= " and cabecera_factura.tienda like ?"
+            cmdArreglos.Parameters.AddWithValue("", "%" & tiendaSel)
+        End If
+        cmdArreglos.CommandText = sql
 
-        dr1 = bd.ConsultaBD(sql)
+        dr1 = cmdArreglos.ExecuteReader()
 
         Do While dr1.Read
             fila = TbArreglos.NewRow
@@ -2432,8 +2439,12 @@ Public Class Listados_Estadisticas
         If codTaller > -1 Then
             sql &= " and Talleres.Codigo = " & codTaller
         End If
+        If tiendaSel <> "" Then
+            sql &= " and cabecera_factura_1.tienda like ?"
+        End If
+        cmdArreglos.CommandText = sql
 
-        dr1 = bd.ConsultaBD(sql)
+        dr1 = cmdArreglos.ExecuteReader()
 
         Do While dr1.Read
             fila = TbArreglos.NewRow

@@ -200,6 +200,11 @@ Public Class ListadosEstadisticasStockAgendaBPruebas
         bd.GrabacionBD("UPDATE Arreglos_Productos SET cod_taller = 5 WHERE Num_Arreglo = 12")
         filas = Informe(Listar("ListadosEstadisticas", "CrearListadoArreglos", "2024-03-01", "2024-03-31", "5", ""), "Arreglos")
         Assert.Equal({"4", "Sastre Pepe"}, Valores(filas.Single(), "texto1", "texto3"))
+        ' Con una tienda elegida solo salen los arreglos vendidos en ella.
+        bd.GrabacionBD("UPDATE cabecera_factura SET tienda = 'T1'")
+        bd.GrabacionBD("UPDATE cabecera_factura_1 SET tienda = 'T2'")
+        filas = Informe(Listar("ListadosEstadisticas", "CrearListadoArreglos", "2024-03-01", "2024-03-31", "-1", "T2"), "Arreglos")
+        Assert.Equal({"4"}, filas.Select(Function(f) CStr(f("texto1"))))
     End Sub
 
     <Theory>
