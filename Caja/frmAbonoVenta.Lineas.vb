@@ -69,7 +69,7 @@ Partial Public Class frmAbonoVenta
             grid.Rows(fila).Cells("numero_ticket").Value = fila
             If reader("MONTO") <> EMPTY Then
                 Dim nombres As String = ""
-                Dim newTexto As String = "SELECT C.NOMBRE FROM detallesEnCuenta AS D INNER JOIN clientes AS C ON C.ID=D.CLIENTE " & _
+                Dim newTexto As String = "SELECT C.NOMBRE, C.APELLIDO FROM detallesEnCuenta AS D INNER JOIN clientes AS C ON C.ID=D.CLIENTE " & _
                 "WHERE (D.ID_MAESTRO = " & SalesGlobals.MinimumAmount & " AND D.ID = " & SalesGlobals.MinimumAmount & " AND D.LETRA = '" & Replace(Mid(reader("DOCUMENTO"), 1, 1), "'", "''") & "')"
                 Dim newReader As OleDb.OleDbDataReader = SalesGlobals.Database.ConsultaBD(newTexto)
                 While newReader.Read
