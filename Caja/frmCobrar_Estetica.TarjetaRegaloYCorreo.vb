@@ -29,6 +29,7 @@ Partial Public Class frmCobrar_Estetica
         Else
             Cliente = "anonimo"
         End If
+        Reader.Close()
 
         Dim NuevoImporteDisponibleEnTarjeta As Double
 
