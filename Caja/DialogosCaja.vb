@@ -44,7 +44,7 @@ Public Class frmDialogoCaja
     End Function
 End Class
 
-''' <summary>A discount for the whole sale: a percentage (Coseguro) or an amount (Importe). Valor is the number typed.</summary>
+''' <summary>A discount for the whole sale: a percentage (Porcentaje) or an amount (Importe). Valor is the number typed.</summary>
 Public Class frmDescuento
     Inherits frmDialogoCaja
 

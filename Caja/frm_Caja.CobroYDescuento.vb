@@ -38,9 +38,9 @@ Partial Public Class frm_Caja
         borde_arriba_sin_titlebar = CInt((Me.Width - Me.ClientSize.Width) / 2)
         Dim ubic As Point = New Point((borde_arriba_sin_titlebar + ChildPanel.Left) + frCliente.Left, borde_arriba_sin_titlebar + ChildPanel.Top + frCliente.Top + 8)
         Dim tamaño As Size = New Size(frCliente.Width, cmd_Salir.Top + cmd_Salir.Height - frCliente.Top)
-        Dim _tipoDescuento As String = "Coseguro"
+        Dim _tipoDescuento As String = "Porcentaje"
         ' The discount type is chosen by the designer name of the button. Any button other than
-        ' cmdDescuentoXImporte applies "Coseguro".
+        ' cmdDescuentoXImporte applies "Porcentaje".
         If boton.Name = "cmdDescuentoXImporte" Then
             _tipoDescuento = "Importe"
 
