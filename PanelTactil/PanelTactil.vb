@@ -453,6 +453,8 @@ Public Class PanelTactil
     End Sub
 
     Private Sub CambiarSentidoDerecha()
+        ' A tap while the left slide still runs is ignored, so only one timer moves the panels.
+        If tmrMovIzquierda.Enabled Then Exit Sub
         If _Velocidad > 2 Then
             Select Case ilIndiceSelectorPanelInterno
                 Case 1
@@ -528,6 +530,8 @@ Public Class PanelTactil
     End Sub
 
     Private Sub CambiarSentidoIzquierda()
+        ' A tap while the right slide still runs is ignored, so only one timer moves the panels.
+        If tmrMovDerecha.Enabled Then Exit Sub
         If _Velocidad > 2 Then
             Select Case ilIndiceSelectorPanelInterno
                 Case 1

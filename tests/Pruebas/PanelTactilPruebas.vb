@@ -28,12 +28,22 @@ Public Class PanelTactilPruebas
         Return l
     End Function
 
-    ''' <summary>Valores de los elementos de la página que se ve (visible y en Left 0).</summary>
+    ''' <summary>Valores de los elementos de la página que se ve: la única visible dentro de la vista, en Left 0.</summary>
     Private Shared Function PaginaVisible(panel As PanelTactil.PanelTactil) As Integer()
-        Dim paginas = {"Panel_1", "Panel_2", "Panel_3"}.Select(Function(n) Interno(Of TableLayoutPanel)(panel, n)).Where(Function(p) p.Visible AndAlso p.Left = 0).ToList()
+        Dim paginas = {"Panel_1", "Panel_2", "Panel_3"}.Select(Function(n) Interno(Of TableLayoutPanel)(panel, n)).Where(Function(p) p.Visible AndAlso Math.Abs(p.Left) < p.Width).ToList()
         Assert.Single(paginas)
+        Assert.Equal(0, paginas(0).Left)
         Return paginas(0).Controls.Cast(Of ObjetoPanel).Select(Function(o) CInt(o.Valor)).ToArray()
     End Function
+
+    ''' <summary>Da hasta pasos golpes a cada reloj de deslizamiento en marcha, como los daría el bucle de mensajes.</summary>
+    Private Shared Sub Deslizar(panel As PanelTactil.PanelTactil, pasos As Integer)
+        For i As Integer = 1 To pasos
+            For Each reloj In {"tmrMovDerecha", "tmrMovIzquierda"}
+                If Interno(Of Timer)(panel, reloj).Enabled Then Base.Lanzar(panel, reloj & "_Tick", panel, EventArgs.Empty)
+            Next
+        Next
+    End Sub
 
     <Fact>
     Public Sub MostrarLista_reparte_en_paginas_de_filas_por_columnas()
@@ -76,6 +86,34 @@ Public Class PanelTactilPruebas
             ' Una lista nueva empieza en su primera página aunque se viera otra.
             panel.MostrarLista(l)
             Assert.Equal({0, 1, 2, 3}, PaginaVisible(panel))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Una_flecha_durante_el_deslizamiento_contrario_no_descoloca_las_paginas()
+        Dim panel As New PanelTactil.PanelTactil With {.NumFilasPanelInterno = 2, .NumColumnasPanelInterno = 2}
+        Using frm = Mostrar(panel)
+            panel.MostrarLista(Lista(10))
+            Dim der = Interno(Of Button)(panel, "cmd_Der")
+            Dim izq = Interno(Of Button)(panel, "cmd_Izq")
+
+            der.PerformClick()
+            Deslizar(panel, 3)
+            izq.PerformClick()
+            Deslizar(panel, 100)
+            Assert.Equal({4, 5, 6, 7}, PaginaVisible(panel))
+
+            izq.PerformClick()
+            Deslizar(panel, 3)
+            der.PerformClick()
+            Deslizar(panel, 100)
+            Assert.Equal({0, 1, 2, 3}, PaginaVisible(panel))
+
+            der.PerformClick()
+            Deslizar(panel, 100)
+            der.PerformClick()
+            Deslizar(panel, 100)
+            Assert.Equal({8, 9}, PaginaVisible(panel))
         End Using
     End Sub
 
