@@ -235,9 +235,9 @@ Partial Public Class frm_Principal
         objetopanel_Secc_Mto_aux.VisibleLabel = True
 
         If (datos.Dato2.Length > 6) Then
-            ' The stored text is converted to Integer, and the alpha is then forced to 1 whatever
-            ' alpha was stored.
-            objetopanel_Secc_Mto_aux.ColorBoton = System.Drawing.Color.FromArgb(1, System.Drawing.Color.FromArgb(datos.Dato2))
+            ' The stored text is converted to Integer, and the alpha is then forced to 255 whatever
+            ' alpha was stored, so the tile is opaque.
+            objetopanel_Secc_Mto_aux.ColorBoton = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(datos.Dato2))
 
         Else
             ' Sections without a colour cycle through five defaults by reading order, e.g. the

@@ -172,6 +172,9 @@ Public Class PackServiciosPruebas
         Dim f = AbrirEnElPack()
         Dialogo.Responder(Sub() Base.Lanzar(f, "lblEjemploColor_Click", f, EventArgs.Empty), Sub(c) Dialogo.BotonConTexto(c, "OK").PerformClick())
         Assert.Equal(Color.Black.ToArgb().ToString(), Control(Of PictureBox)(f, "picColor").Tag)
+        ' A section's colour stored in that same form makes its tile in that colour, opaque.
+        Dim seccion = Activator.CreateInstance(GetType(PackServicios.frm_Principal).GetNestedType("DatosServicio", Reflection.BindingFlags.NonPublic), {"Sección", CStr(Control(Of PictureBox)(f, "picColor").Tag), "", "", "1"})
+        Assert.Equal(Color.Black.ToArgb(), CType(f, PackServicios.frm_Principal).CrearObjetoPanel(seccion, 0, 14).ColorBoton.ToArgb())
         Dialogo.Responder(Sub() Base.Lanzar(f, "PicFoto_Click", f, EventArgs.Empty), Sub(d) Dialogo.ElegirArchivo(d, foto))
         Assert.NotNull(Control(Of PictureBox)(f, "PicFoto").Image)
         Pulsar(f, "cmdAceptar")
