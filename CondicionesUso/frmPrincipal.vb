@@ -41,9 +41,10 @@ Public Class frmPrincipal
 
     Public Sub New()
         ' Disk and processor are read first because Redimensionar and Colorear below take them. If
-        ' the dialog in AbrirBD is cancelled, _conector stays Nothing.
+        ' the dialog in AbrirBD is cancelled, _conector stays Nothing and the form is not built.
         Call ObtenerDisco_Procesador(_nombreDisco, _nombreProcesador)
         Call AbrirBD()
+        If _conector Is Nothing Then Throw New OperationCanceledException()
         _conexion = New ConexionBD(_conector)
         _Redimensionar = New Redimensionar(_conector, _nombreDisco, _nombreProcesador)
         _Colorear = New Colorear(_conector, _nombreDisco, _nombreProcesador, System.Reflection.Assembly.GetExecutingAssembly.GetName().Name & "_" & Me.GetType.ToString)

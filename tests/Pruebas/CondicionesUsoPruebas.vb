@@ -13,6 +13,33 @@ Public Class CondicionesUsoPruebas
         Assert.True(f.IsDisposed)
     End Sub
 
+    ''' <summary>
+    ''' The menu's constructor reads the disk from Garratec.mdb in the current folder, then asks for
+    ''' the data file: cancelling that dialog gives up building the window as a cancel.
+    ''' </summary>
+    <Fact>
+    Public Sub DesdeElMenuCancelarLaBaseNoConstruyeLaVentana()
+        Base.Nueva()
+        Dim antes = Environment.CurrentDirectory
+        Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "condiciones-menu")
+        IO.Directory.CreateDirectory(carpeta)
+        IO.File.WriteAllBytes(IO.Path.Combine(carpeta, "Garratec.mdb"), {})
+        Environment.CurrentDirectory = carpeta
+        Try
+            Using cn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=Garratec.mdb;")
+                cn.Open()
+                Call New ConexionBD(cn).GrabacionBD("CREATE TABLE discos (disco TEXT(50), conexion TEXT(50), procesador TEXT(50))")
+            End Using
+            Dim creada As Form = Nothing
+            Assert.Throws(Of OperationCanceledException)(
+                Sub() Dialogo.Responder(Sub() creada = New CondicionesUso.frmPrincipal(), Sub(d) CType(d.CancelButton, Button).PerformClick()))
+            Assert.Null(creada)
+        Finally
+            Environment.CurrentDirectory = antes
+            IO.Directory.Delete(carpeta, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SeTraduceSiElIdiomaNoEsCastellano()
         Dim bd = Base.Nueva()
