@@ -54,6 +54,8 @@ Public Class frmTestimonio
 
         ObtenerDisco_Procesador(_disco, _proc)
         CadenaConexion()
+        ' A cancelled database dialog leaves _conexion Nothing: the form is not built.
+        If _conexion Is Nothing Then Throw New OperationCanceledException()
         _conex = New Utilidades.ConexionBD(_conexion)
 
         _redimensionar = New Utilidades.Redimensionar(_conexion, _disco, _proc)
