@@ -63,8 +63,10 @@ Public Class frmPrincipal
         VAR = New Utilidades.VariablesIniciales
         ' Must run before tab and Colorear are built, since both take disco and proc.
         ObtenerDisco_Procesador(disco, proc)
-        ' Must run before con is built, because ConexionBD wraps cn.
+        ' Must run before con is built, because ConexionBD wraps cn. A cancelled dialog leaves cn
+        ' Nothing: the form is not built.
         AbroConexion()
+        If cn Is Nothing Then Throw New OperationCanceledException()
 
         con = New Utilidades.ConexionBD(cn)
         tab = New Utilidades.Redimensionar(cn, disco, proc)

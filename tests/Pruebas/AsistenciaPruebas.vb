@@ -56,6 +56,20 @@ Public Class AsistenciaPruebas
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The request's standalone constructor reads the disk from administracion (which the schema
+    ''' lacks, so the test makes it), then asks for the data file: cancelling gives up the window.
+    ''' </summary>
+    <Fact>
+    Public Sub LaSolicitudSueltaSinBaseElegidaNoSeConstruye()
+        Dim bd = Base.Nueva()
+        bd.GrabacionBD("CREATE TABLE administracion (DISCO_ASIG TEXT(50), PROCESADOR TEXT(50))")
+        Dim creada As Form = Nothing
+        Assert.Throws(Of OperationCanceledException)(
+            Sub() Dialogo.Responder(Sub() creada = New Asistencia.frmPrincipal(), Sub(d) CType(d.CancelButton, Button).PerformClick()))
+        Assert.Null(creada)
+    End Sub
+
     <Fact>
     Public Sub ElTestimonioSeColoreaRechazaElVacioYSeParaEnElTextoOculto()
         Dim bd = Base.Nueva()
