@@ -86,7 +86,8 @@ Partial Public Class frmStockBase
                 Return AppState.ColorSettings.ObtenercolorHijo
             Case &H2
                 Return AppState.ColorSettings.ObtenercolorHijo
-            Case &HE
+            ' i Mod 14 runs 0 to 13: the later indices (4, 6, 8...) take the same child colour.
+            Case Else
                 Return AppState.ColorSettings.ObtenercolorHijo
         End Select
     End Function

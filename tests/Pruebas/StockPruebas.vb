@@ -163,7 +163,9 @@ Public Class StockPruebas
 
     <Fact>
     Public Sub Regularizacion_BuscaPorCodigoYPorFicha()
-        ConArticulos()
+        Dim bd = ConArticulos()
+        bd.GrabacionBD("INSERT INTO Secciones (nombreSeccion, OrdenSeccion) VALUES ('Uñas', 2)")
+        bd.GrabacionBD("INSERT INTO Secciones (nombreSeccion, OrdenSeccion) VALUES ('Maquillaje', 3)")
         Using f = Abrir("StockTPV")
             Dim stock = ConDialogo(Sub() Boton(f, "cmdRegularizacion").PerformClick(),
                 Sub(d)
@@ -179,8 +181,16 @@ Public Class StockPruebas
                     Assert.Equal({"Aceite corporal"}, Listados(d))
                     Base.Lanzar(d, "OnCodeKeyPress", d, New KeyPressEventArgs(ChrW(Keys.Escape)))
                     Assert.Equal("", Control(Of TextBox)(d, "txtCodigo").Text)
+                    ' Cada ficha de sección sin color guardado lleva color, también la tercera (índice 4).
+                    Dim fichas = CType(Campo(Control(Of PanelTactil.PanelTactil)(d, "panelSeccion"), "_ListObj"), List(Of Object)).Cast(Of PanelTactil.ObjetoPanel)().ToList()
+                    Assert.Equal({"Todas las secciones", "Cremas", "Uñas", "Maquillaje"}, fichas.Select(Function(o) o.TextoBoton))
+                    Assert.DoesNotContain(Color.Empty, fichas.Select(Function(o) o.ColorBoton))
+                    ' Las de proveedores toman sus colores igual: el primer proveedor tiene el índice 3.
+                    Dim proveedores = CType(Campo(Control(Of PanelTactil.PanelTactil)(d, "panelProveedor"), "_ListObj"), List(Of Object)).Cast(Of PanelTactil.ObjetoPanel)()
+                    Assert.Equal({"Resto", "Distribuciones Sur"}, proveedores.Select(Function(o) o.TextoBoton))
+                    Assert.DoesNotContain(Color.Empty, proveedores.Select(Function(o) o.ColorBoton))
                     ' La ficha de una sección lista todo: el filtro por sección está oculto.
-                    Dim seccion = CType(Campo(d, "_objpanel_Secc"), PanelTactil.ObjetoPanel)
+                    Dim seccion = fichas(1)
                     Assert.Equal("Cremas", seccion.TextoBoton)
                     Base.Lanzar(d, "ShowStockPanelDetail", seccion, seccion)
                     Assert.Equal({"Aceite corporal", "Champú", "Crema facial"}, Listados(d))
