@@ -148,7 +148,7 @@ Public Class BonosPruebas
 
     <Fact>
     Public Sub Mostrador_ListaLosBonosActivosCaducadosEHistoricoOculto()
-        ConBonos()
+        Dim bd = ConBonos()
         Dim m = Mostrador()
         Dim grid = Campo(Of DataGridView)(m, "gridBonos")
         ' Activos: de servicio, empezados y sin caducar (el de ventas no es de este modo).
@@ -161,6 +161,13 @@ Public Class BonosPruebas
         Assert.Empty(Codigos(grid))
         Campo(Of Button)(m, "cmdBonosActivos").PerformClick()
         Assert.Equal({10}, Codigos(grid))
+        ' En el modo de ventas, los caducados son los de ventas con su límite pasado (14), no el vigente (13).
+        bd.GrabacionBD("INSERT INTO Bonos ([Código], Cliente, [Fecha de compra], [Fecha inicio uso], [Fecha Lím. Uso], Cantidad, Servicio, [Tipo Bono]) VALUES (14, 3, #2020-01-01#, #2020-01-01#, #2021-01-01#, 5, 7, 2)")
+        Using ventas As New Bonos.frm_AltaBono("ventas")
+            ventas.Show()
+            Campo(Of Button)(ventas, "cmdCaducados").PerformClick()
+            Assert.Equal({11, 12, 14}, Codigos(Campo(Of DataGridView)(ventas, "gridBonos")))
+        End Using
     End Sub
 
     <Fact>
