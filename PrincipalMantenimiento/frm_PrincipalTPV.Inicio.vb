@@ -118,7 +118,7 @@ Partial Public Class frm_PrincipalTPV
 
     Private Sub OpenConnection()
         Dim con As String
-        con = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source="
+        con = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\TPV.mdb"
         _dbConnection = New OleDb.OleDbConnection(con)
         ' An exception from Open is caught and not rethrown, so callers receive the connection
         ' object whether or not it opened.

@@ -29,6 +29,11 @@ Public Class PrincipalMantenimientoPruebas
         Dim padre = New Colorear(bd._conexion, "", "", "PrincipalMantenimiento.Formularios.PrincipalMantenimiento.frm_PrincipalTPV").ObtenerColorPadre()
         Assert.Equal(padre, f.BackColor)
         Assert.Equal(padre, Control(Of Label)(f, "lblTitulo").ForeColor)
+        ' The connection the menu opens when it is given none (the no-argument constructor's) is
+        ' the data file beside the program.
+        Base.Lanzar(f, "OpenConnection")
+        Assert.Equal(ConnectionState.Open, CType(Base.Campo(f, "_dbConnection"), OleDbConnection).State)
+        Assert.Equal("TPV", CType(f, PrincipalMantenimiento.frm_PrincipalTPV).obtenerNombreBD())
     End Sub
 
     <Fact>
