@@ -152,10 +152,9 @@ Partial Public Class frmPrincipalTPV
             If Empleados("Color_Tactil").ToString.Length > 8 Then
                 ColorBotonSup = Color.FromArgb(206, Color.FromArgb(CInt(Empleados("Color_Tactil"))))
             Else
-                ' The position counts every row read, including those with their own colour. Only
-                ' indexes 0–3 get a palette colour, so the fifth tile (index 4) gets Color.Empty
-                ' and is drawn transparent.
-                numI = numElementos Mod 11
+                ' The position counts every row read, including those with their own colour, and
+                ' cycles through the four palette colours: the fifth tile (index 4) takes the first.
+                numI = numElementos Mod 4
 
                 ColorBotonSup = GetZoomColor(numI)
             End If

@@ -142,11 +142,14 @@ Public Class StockPruebas
         ' Un primer apellido de una letra o ninguno da lo que hay.
         bd.GrabacionBD("INSERT INTO Empleados (nombre, apellido1, Color_Tactil) VALUES ('Pablo', 'P', '')")
         bd.GrabacionBD("INSERT INTO Empleados (nombre, Color_Tactil) VALUES ('Rosa', '')")
+        bd.GrabacionBD("INSERT INTO Empleados (nombre, apellido1, Color_Tactil) VALUES ('Teresa', 'Vidal', '')")
         Using f = CType(Abrir("StockTPV"), Stock.frmPrincipalTPV)
             Dim fichas = f.CargarListaEmpleados().Cast(Of PanelTactil.ObjetoPanel)().ToList()
-            Assert.Equal({"Ana Ga.", "Luis Pé.", "Pablo P.", "Rosa ."}, fichas.Select(Function(o) o.TextoLabel).ToArray())
+            Assert.Equal({"Ana Ga.", "Luis Pé.", "Pablo P.", "Rosa .", "Teresa Vi."}, fichas.Select(Function(o) o.TextoLabel).ToArray())
             ' Un color guardado de más de 8 caracteres se usa con opacidad 206.
             Assert.Equal(Color.FromArgb(206, Color.Blue).ToArgb(), fichas(0).ColorBoton.ToArgb())
+            ' Sin color, la quinta ficha vuelve al primero de los cuatro colores de la paleta.
+            Assert.Equal(AppShared.AppState.ColorSettings.ObtenercolorZoom4, fichas(4).ColorBoton)
         End Using
     End Sub
 
