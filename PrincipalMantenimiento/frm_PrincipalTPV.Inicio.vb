@@ -120,12 +120,11 @@ Partial Public Class frm_PrincipalTPV
         Dim con As String
         con = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\TPV.mdb"
         _dbConnection = New OleDb.OleDbConnection(con)
-        ' An exception from Open is caught and not rethrown, so callers receive the connection
-        ' object whether or not it opened.
+        ' An exception from Open is rethrown, so the menu does not go on with a closed connection.
         Try
             _dbConnection.Open()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

@@ -34,6 +34,14 @@ Public Class PrincipalMantenimientoPruebas
         Base.Lanzar(f, "OpenConnection")
         Assert.Equal(ConnectionState.Open, CType(Base.Campo(f, "_dbConnection"), OleDbConnection).State)
         Assert.Equal("TPV", CType(f, PrincipalMantenimiento.frm_PrincipalTPV).obtenerNombreBD())
+        ' With no data file there, the failure to open reaches the caller.
+        Dim ruta = IO.Path.Combine(Application.StartupPath, "TPV.mdb")
+        IO.File.Move(ruta, ruta & ".aparte")
+        Try
+            Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Base.Lanzar(f, "OpenConnection"))
+        Finally
+            IO.File.Move(ruta & ".aparte", ruta)
+        End Try
     End Sub
 
     <Fact>
