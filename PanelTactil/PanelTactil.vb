@@ -234,7 +234,7 @@ Public Class PanelTactil
     Private Sub CambiarFondoPanelesInterno2(cPanel As TableLayoutPanel, cbEstado As Boolean)
         For Each celda As Control In cPanel.Controls
             ' Every control placed in the three panels must be a BotonInterno, or this cast
-            ' throws. List entries not in a panel at this moment are not updated.
+            ' throws. List entries not in a panel at this moment take the state when a page places them.
             CType(celda, BotonInterno).MostrarBoton = cbEstado
         Next
     End Sub
@@ -243,6 +243,7 @@ Public Class PanelTactil
         ' Each list entry must be a Control, or the cast throws. A control has only one parent, so
         ' adding it here takes it out of whichever panel held it before.
         cPanel.Controls.Add(CType(odObjeto, Control))
+        CType(odObjeto, BotonInterno).MostrarBoton = _ColorActivado
     End Sub
 
     Private Sub EstablecerBotonesPanel(cPanel As TableLayoutPanel, ByVal indice As Integer)

@@ -137,6 +137,12 @@ Public Class PanelTactilPruebas
             Assert.Equal(2, avisos)
             Assert.True(panel.ColorActivado)
             Assert.All(l, Sub(o) Assert.True(CType(o, BotonInterno).MostrarBoton))
+
+            ' Las celdas que una página coloca después toman el estado que hay entonces.
+            panel.ColorActivado = False
+            Dim nueva = Lista(5)
+            panel.MostrarLista(nueva)
+            Assert.All(nueva, Sub(o) Assert.False(CType(o, BotonInterno).MostrarBoton))
         End Using
     End Sub
 
