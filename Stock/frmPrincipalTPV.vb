@@ -10,6 +10,7 @@ Partial Public Class frmPrincipalTPV
     '************************************* PROPIEDADES ALMACENADAS **************************************
     Private _lastWidth As Double
     Private _lastHeight As Double
+    Private _maximizada As Boolean
     '****************************************************************************************************
 
     Private _connection As ConexionBD
@@ -217,12 +218,14 @@ Partial Public Class frmPrincipalTPV
     End Sub
 
     ''' <summary>
-    ''' Maximising raises Resize but not ResizeBegin or ResizeEnd, so that window state is scaled
-    ''' here in the same way. The hidden state that was read here is empty (Normal), which scaled on
-    ''' every resize and never stopped, so the maximised state is named, as in frmStockBase.
+    ''' Maximising raises Resize but not ResizeBegin or ResizeEnd, so that window state, and the
+    ''' restore from it, is scaled here in the same way. The hidden state that was read here is
+    ''' empty (Normal), which scaled on every resize and never stopped, so the maximised state is
+    ''' named, as in frmStockBase.
     ''' </summary>
     Private Sub ApplyMaximizedSize(sender As Object, e As System.EventArgs) Handles Me.Resize
-        If WindowState = FormWindowState.Maximized Then
+        If WindowState = FormWindowState.Maximized Or (_maximizada And WindowState = FormWindowState.Normal) Then
+            _maximizada = (WindowState = FormWindowState.Maximized)
             Dim W As Double = Me.Width
             Dim H As Double = Me.Height
             Me.Width = _lastWidth
