@@ -889,6 +889,7 @@ Public Class Listados_Estadisticas
             End If
             sql += " order by cabecera_factura_anulaciones.cliente,cabecera_factura_anulaciones.numero"
 
+            fila = Nothing
             dr1 = bd.ConsultaBD(sql)
 
             If dr1.Read Then

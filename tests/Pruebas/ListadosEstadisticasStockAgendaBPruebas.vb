@@ -134,6 +134,9 @@ Public Class ListadosEstadisticasStockAgendaBPruebas
         Assert.Equal(#3/7/2024#, eva("fecha3"))
         filas = Informe(Listar("ListadosEstadisticas", "CrearListadoRankingFacturacion", "2024-03-01", "2024-03-31", "True", "", "True"), "RankingVisitas")
         Assert.Equal({"Eva Sanz", "Rosa Vera"}, filas.Select(Function(f) CStr(f("texto1"))))
+        ' El listado completo de días sin anuladas.
+        filas = Informe(Listar("ListadosEstadisticas", "CrearListadoRankingFacturacion", "2024-03-01", "2024-03-07", "True", "", "False"), "RankingFacturacion")
+        Assert.Equal({"Eva Sanz"}, filas.Select(Function(f) CStr(f("texto1"))))
     End Sub
 
     <Fact>
