@@ -168,7 +168,7 @@ Namespace App.Runtime
 
             If DataSetHistorial.Tables("VISITAS").Rows.Count > 0 Then
 
-                DataGridLogHistorial.ColumnCount = 3
+                DataGridLogHistorial.ColumnCount = 5
                 DataGridLogHistorial.Columns(0).Visible = False
                 DataGridLogHistorial.Columns(1).Visible = False
                 DataGridLogHistorial.Columns(2).Visible = False
