@@ -30,7 +30,7 @@ Partial Public Class frmPrincipal
         If cargar_obs = True Then
             Observacion = "SELECT TablaObsClientes.observacionObsCliente, TablaObsClientes.fechaentradaObsCliente, TablaObsClientes.idEmpleadoObsCliente, TablaObsClientes.nombreEmpresa, TablaObsClientes.nombreEmpleado FROM TablaObsClientes WHERE TablaObsClientes.idObsCliente = " & codcliente & " AND " & ultimacadena & " ORDER BY fechaentradaObsCliente DESC"
         Else
-            Observacion = "SELECT TablaObsClientes.observacionObsCliente, TablaObsClientes.fechaentradaObsCliente, TablaObsClientes.idEmpleadoObsCliente, TablaObsClientes.nombreEmpresa, TablaObsClientes.nombreEmpleado " & "FROM TablaObsClientes WHERE TablaObsClientes.idObsCliente = " & codcliente & " ORDER BY fechaentradaObsCliente DESC;"
+            Observacion = "SELECT TablaObsClientes.observacionObsCliente, TablaObsClientes.fechaentradaObsCliente, TablaObsClientes.idEmpleadoObsCliente, TablaObsClientes.nombreEmpresa, TablaObsClientes.nombreEmpleado " & "FROM TablaObsClientes WHERE TablaObsClientes.idObsCliente = " & codcliente & " ORDER BY fechaentradaObsCliente DESC"
         End If
 
         Observacion = Observacion + ";"
