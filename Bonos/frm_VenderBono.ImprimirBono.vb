@@ -71,10 +71,10 @@ Partial Public Class frm_VenderBono
         End If
         MyRs_Servicios_Bono.Close()
 
-        ' Rows written are CInt((sessions - 1) / 3) + 1, and CInt rounds instead of truncating.
-        ' With 10 sessions, 9 / 3 = 3, so four rows. With 9 sessions, 2.67 rounds to 3, also four
-        ' rows. An empty or non-numeric box gives Val = 0, and -0.33 rounds to 0, so one row.
-        Dim MaxSesiones As Integer = CInt((Val(Me.txtNumSesiones.Text) - 1) / 3)
+        ' Rows written are (sessions - 1) \ 3 + 1, one per three sessions begun. With 10 sessions,
+        ' 9 \ 3 = 3, so four rows. With 9 sessions, 8 \ 3 = 2, so three rows. An empty or
+        ' non-numeric box gives Val = 0, and -1 \ 3 = 0, so one row.
+        Dim MaxSesiones As Integer = CInt((Val(Me.txtNumSesiones.Text) - 1) \ 3)
         ' Grabamos
         For i As Integer = 0 To MaxSesiones
             Dim R_Ticket As DataRow = dt_Ticket.NewRow
