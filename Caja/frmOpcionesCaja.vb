@@ -352,9 +352,8 @@ Public Class frmOpcionesCaja
             Dim frmVentas As New frmSeleccionVentasCerradas(posicion, tamaño, btn.Text)
             Dim dr As DialogResult = frmVentas.ShowDialog()
             If dr = Windows.Forms.DialogResult.OK Then
-                ' esBoleta is never reset to True. Once a Factura is picked, it stays False for
-                ' later actions on this form.
-                If frmVentas.tipoVenta = "Factura" Then esBoleta = False
+                ' esBoleta follows the type of the sale picked each time.
+                esBoleta = frmVentas.tipoVenta <> "Factura"
                 Dim idVenta As Long = 0
                 Sale.DevolverVenta(Database, frmVentas.Valor, idVenta, esBoleta)
                 Accion = "ModificarVenta"
@@ -377,7 +376,7 @@ Public Class frmOpcionesCaja
             Dim frmVentas As New frmSeleccionVentasCerradas(posicion, tamaño, btn.Text, True)
             Dim dr As DialogResult = frmVentas.ShowDialog()
             If dr = Windows.Forms.DialogResult.OK Then
-                If frmVentas.tipoVenta = "Factura" Then esBoleta = False
+                esBoleta = frmVentas.tipoVenta <> "Factura"
                 Dim frmConfirmar As New frmProcesoIrreversible(posicion, tamaño)
                 ' The sale is reloaded and its temporary copy deleted only after the
                 ' irreversible-process confirmation. This form stays open afterwards.
