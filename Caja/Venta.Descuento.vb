@@ -40,8 +40,8 @@ Partial Public Class Venta
         Dim cadenaConex As OleDb.OleDbDataReader
         cadenaConex = bd.ConsultaBD("Select * from Configuracion where Id_Tienda=" & App.SalesGlobals.LastDocumentCode & "")
         If cadenaConex.Read Then
-            ' With no CajetinPaginas value the drawer is not opened and the settings window is not
-            ' shown.
+            ' With no CajetinPaginas value the drawer is not opened and the settings window is
+            ' shown instead.
             If IsDBNull(cadenaConex("CajetinPaginas")) = False Then
                 Dim Pagina2 As String = ""
                 Dim Pagina3 As String = ""
@@ -75,7 +75,7 @@ Partial Public Class Venta
         End If
         cadenaConex.Close()
 
-        If cajonAbierto = True Then
+        If cajonAbierto = False Then
             Dim configuracionCajetin As Ticket.frm_ConfCajetin = Ticket.frm_ConfCajetin.Instance(con, App.SalesGlobals.UserCode, App.SalesGlobals.UserName, App.SalesGlobals.Resizer, App.SalesGlobals.BranchCode)
             configuracionCajetin.Show()
         End If

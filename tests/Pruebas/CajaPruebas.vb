@@ -204,16 +204,15 @@ Public Class CajaPruebas
     End Sub
 
     ''' <summary>
-    ''' The cash drawer's settings are read for the shop's code, which is hidden: with a drawer set up,
-    ''' neither the drawer nor its settings window opens. The item searches narrow a list that its
-    ''' hidden order leaves empty.
+    ''' With no drawer set up, the drawer does not open and its settings window opens to set it up
+    ''' (the settings are read for the shop's code, which is hidden, so a drawer set up is not reached).
+    ''' The item searches narrow a list that its hidden order leaves empty.
     ''' </summary>
     <Fact>
     Public Sub Cajon_Y_BusquedaDeArticulos_SeParanEnValoresOcultos()
         Dim f = Abierta()
-        App.SalesGlobals.Database.GrabacionBD("UPDATE Configuracion SET CajetinPaginas = '0/27/112/0/25/250'")
         Pulsar(f, "cmd_Cajetin")
-        Assert.Empty(Application.OpenForms.OfType(Of Ticket.frm_ConfCajetin)())
+        Assert.Single(Application.OpenForms.OfType(Of Ticket.frm_ConfCajetin)()).Close()
         Control(Of TextBox)(f, "ct_buscar_n").Text = "Cor"
         Control(Of TextBox)(f, "ct_buscar_c").Text = "1"
         Base.Lanzar(f, "SearchItemsByCode", Nothing, New KeyPressEventArgs(ChrW(Keys.Enter)))
