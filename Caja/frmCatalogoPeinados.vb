@@ -384,8 +384,8 @@ Public Class frmCatalogoPeinados
     Dim iniciogoogle As Integer = 1
 
     Private Sub cmdBuscarImagenes_Click(sender As Object, e As EventArgs) Handles cmdBuscarImagenes.Click
-        ' Each press multiplies the start position by 10: 1, 10, 100 and so on.
-        iniciogoogle = iniciogoogle * 10
+        ' Each press moves the start position on by the 8 results of a page: 1, 9, 17 and so on.
+        iniciogoogle = iniciogoogle + 8
         BuscarImagenes()
 
     End Sub

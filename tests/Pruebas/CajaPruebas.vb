@@ -761,6 +761,9 @@ Public Class CajaPruebas
         Using foto As New Bitmap(4, 4)
             foto.Save(IO.Path.Combine(web, "corte_largo.png"))
             foto.Save(IO.Path.Combine(web, "tinte.png"))
+            For i = 1 To 10
+                foto.Save(IO.Path.Combine(web, "peinado_" & i.ToString("00") & ".png"))
+            Next
         End Using
         Using servicio = BusquedaImagenes.ServidorImagenes.Iniciar(Configuration.ConfigurationManager.AppSettings("BusquedaImagenes"), web)
             Dim f = CType(TPV.Inicio.AbrirParte("CatalogoPeinados"), Caja.frmCatalogoPeinados)
@@ -781,6 +784,12 @@ Public Class CajaPruebas
             PulsarBoton(fotos, "")
             Control(Of Button)(f, "cmdAceptar").PerformClick()
             Assert.Empty(IO.Directory.GetFiles(carpeta))
+            ' The next results are the next page of 8: of ten pictures found, the last two.
+            Control(Of TextBox)(f, "txtBusqueda").Text = "peinado"
+            Base.Lanzar(f, "cmdBuscarGoogle_Click", Nothing, EventArgs.Empty)
+            Base.Lanzar(f, "cmdBuscarImagenes_Click", Nothing, EventArgs.Empty)
+            Dim pagina = CType(GetType(Caja.frmCatalogoPeinados).GetProperty("resultadosImg", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), IList(Of Google.API.Search.IImageResult))
+            Assert.Equal({"peinado_09.png", "peinado_10.png"}, pagina.Select(Function(r) IO.Path.GetFileName(r.Url)))
             f.Dispose()
         End Using
         IO.Directory.Delete(web, True)
