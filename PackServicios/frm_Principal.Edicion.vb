@@ -148,9 +148,10 @@ Partial Public Class frm_Principal
             ' later turns back into a colour with FromArgb.
             Dim Clr As String = ColorDiag.Color.ToArgb
 
-            ' Same length rule CrearObjetoPanel uses to treat a stored colour as set: text of six
-            ' characters or fewer is ignored here, e.g. white gives "-1" and is not applied.
-            If Clr.Length > 6 Then
+            ' Same length rule CrearObjetoPanel uses to treat a stored colour as set: only a
+            ' one-character text such as "0" (transparent black) is ignored; white gives "-1" and
+            ' red "-65536", and both are applied.
+            If Clr.Length > 1 Then
 
                 picColor.Tag = Clr
                 picColor.BackColor = ColorDiag.Color
@@ -234,7 +235,7 @@ Partial Public Class frm_Principal
         objetopanel_Secc_Mto_aux = New PanelTactil.ObjetoPanel
         objetopanel_Secc_Mto_aux.VisibleLabel = True
 
-        If (datos.Dato2.Length > 6) Then
+        If (datos.Dato2.Length > 1) Then
             ' The stored text is converted to Integer, and the alpha is then forced to 255 whatever
             ' alpha was stored, so the tile is opaque.
             objetopanel_Secc_Mto_aux.ColorBoton = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(datos.Dato2))

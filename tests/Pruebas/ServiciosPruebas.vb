@@ -276,6 +276,14 @@ Friend Module Dialogo
         CType(d.AcceptButton, Button).PerformClick()
     End Sub
 
+    ''' <summary>Picks the tile of the colour color in a colour dialog and accepts it.</summary>
+    Public Sub ElegirColor(d As Form, color As Color)
+        Dim baldosas = d.Controls.Cast(Of Control)().Single(Function(c) c.GetType().Name = "BaseColorControl").Controls.Cast(Of Control)().Where(Function(c) c.GetType().Name = "SmallColorControl")
+        Dim campo = baldosas.First().GetType().GetField("internalcolor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Base.Lanzar(baldosas.First(Function(c) CType(campo.GetValue(c), Color).ToArgb() = color.ToArgb()), "OnClick", EventArgs.Empty)
+        BotonConTexto(d, "OK").PerformClick()
+    End Sub
+
     ''' <summary>The text of a message box.</summary>
     Public Function TextoMensaje(f As Form) As String
         Return CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
