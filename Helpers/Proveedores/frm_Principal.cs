@@ -202,7 +202,7 @@ namespace Proveedores
 
             isMigrationPending = false;
 
-            DataTableReader rdCargarDatosMigracion = database.ConsultaBD_DataTableReader("Select TipoIdFiscal from CONSECUENCIA Where Cod_consecuencia=");
+            DataTableReader rdCargarDatosMigracion = database.ConsultaBD_DataTableReader("Select TipoIdFiscal, NIF from CONSECUENCIA Where Cod_consecuencia=");
 
             if (rdCargarDatosMigracion.Read())
             {
