@@ -187,9 +187,9 @@ Partial Public Class frm_Principal
 
         lblMensajeEliminar.Visible = False
 
-        ' The edit marker is set only when no action is pending, so later text changes never
-        ' replace "eliminar".
-        If _currentAction = "" Then
+        ' The edit marker is set only when no action is pending (Nothing, as MostrarServicio
+        ' leaves it), so later text changes never replace "eliminar" nor the new entry's "".
+        If _currentAction Is Nothing Then
             _currentAction = "imagenes/calUS.PNG"
         End If
 

@@ -36,7 +36,7 @@ Partial Public Class frm_Principal
         picImagenTPV.Image = If(IO.File.Exists(picImagenTPV.Tag), Image.FromFile(picImagenTPV.Tag), Nothing)
         chMostrarEnCaja.Checked = Not IsDBNull(servicio("MostrarEnCaja")) AndAlso servicio("MostrarEnCaja")
         lblPos.Text = servicio("Posicion").ToString
-        _currentAction = ""
+        _currentAction = Nothing
         _changeModeEnabled = cambios
     End Sub
 
