@@ -283,8 +283,11 @@ Partial Public Class frm_Principal
     Private Function GetServiceDescription(contador As String) As Object
         Dim nombre As String = ""
 
-        Dim orden2 As String = "select * from RelacServicios where Identificador = 'S' order by Contador " & contador
-        Dim dataread As DataTableReader = _database.ConsultaBD_DataTableReader(orden2)
+        Dim orden2 As New OleDb.OleDbDataAdapter("select * from RelacServicios where Identificador = 'S' and Contador = ?", _accessConnection)
+        orden2.SelectCommand.Parameters.Add(New OleDb.OleDbParameter("", contador))
+        Dim tabla As New DataTable
+        orden2.Fill(tabla)
+        Dim dataread As DataTableReader = tabla.CreateDataReader()
         If dataread.Read Then
             nombre = dataread(General.campoServicios)
         End If

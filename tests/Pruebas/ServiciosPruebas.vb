@@ -121,6 +121,15 @@ Public Class ServiciosPruebas
     End Sub
 
     <Fact>
+    Public Sub LaDescripcionEsLaDelContadorPedido()
+        bd.GrabacionBD("CREATE TABLE RelacServicios (Contador LONG, Identificador TEXT(1), Nombre TEXT(255))")
+        bd.GrabacionBD("INSERT INTO RelacServicios (Contador, Identificador, Nombre) VALUES (1, 'S', 'Corte caballero')")
+        bd.GrabacionBD("INSERT INTO RelacServicios (Contador, Identificador, Nombre) VALUES (2, 'S', 'Tinte')")
+        Dim f = Abrir()
+        Assert.Equal("Tinte", f.GetType().GetMethod("GetServiceDescription", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {"2"}))
+    End Sub
+
+    <Fact>
     Public Sub CancelarVuelveAlServicioGuardado()
         Dim f = Abrir()
         Control(Of TextBox)(f, "txtnombre").Text = "Otro"
