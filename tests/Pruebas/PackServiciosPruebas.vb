@@ -170,17 +170,17 @@ Public Class PackServiciosPruebas
     Public Sub ElColorYLaFotoDelPackSeGuardan()
         Dim foto = Imagen("pack.jpg")
         Dim f = AbrirEnElPack()
+        ' The tile of a section whose colour is stored in the form the picker leaves in picColor.
+        Dim fichaDeSeccion = Function() CType(f, PackServicios.frm_Principal).CrearObjetoPanel(Activator.CreateInstance(GetType(PackServicios.frm_Principal).GetNestedType("DatosServicio", Reflection.BindingFlags.NonPublic), {"Sección", CStr(Control(Of PictureBox)(f, "picColor").Tag), "", "", "1"}), 0, 14)
         ' Red, whose ARGB text "-65536" has six characters, is taken as well, and so is a section's
         ' red tile.
         Dialogo.Responder(Sub() Base.Lanzar(f, "lblEjemploColor_Click", f, EventArgs.Empty), Sub(c) Dialogo.ElegirColor(c, Color.Red))
         Assert.Equal(Color.Red.ToArgb().ToString(), Control(Of PictureBox)(f, "picColor").Tag)
-        Dim rojo = Activator.CreateInstance(GetType(PackServicios.frm_Principal).GetNestedType("DatosServicio", Reflection.BindingFlags.NonPublic), {"Sección", CStr(Control(Of PictureBox)(f, "picColor").Tag), "", "", "1"})
-        Assert.Equal(Color.Red.ToArgb(), CType(f, PackServicios.frm_Principal).CrearObjetoPanel(rojo, 0, 14).ColorBoton.ToArgb())
+        Assert.Equal(Color.Red.ToArgb(), fichaDeSeccion().ColorBoton.ToArgb())
         Dialogo.Responder(Sub() Base.Lanzar(f, "lblEjemploColor_Click", f, EventArgs.Empty), Sub(c) Dialogo.BotonConTexto(c, "OK").PerformClick())
         Assert.Equal(Color.Black.ToArgb().ToString(), Control(Of PictureBox)(f, "picColor").Tag)
         ' A section's colour stored in that same form makes its tile in that colour, opaque.
-        Dim seccion = Activator.CreateInstance(GetType(PackServicios.frm_Principal).GetNestedType("DatosServicio", Reflection.BindingFlags.NonPublic), {"Sección", CStr(Control(Of PictureBox)(f, "picColor").Tag), "", "", "1"})
-        Assert.Equal(Color.Black.ToArgb(), CType(f, PackServicios.frm_Principal).CrearObjetoPanel(seccion, 0, 14).ColorBoton.ToArgb())
+        Assert.Equal(Color.Black.ToArgb(), fichaDeSeccion().ColorBoton.ToArgb())
         Dialogo.Responder(Sub() Base.Lanzar(f, "PicFoto_Click", f, EventArgs.Empty), Sub(d) Dialogo.ElegirArchivo(d, foto))
         Assert.NotNull(Control(Of PictureBox)(f, "PicFoto").Image)
         Pulsar(f, "cmdAceptar")
