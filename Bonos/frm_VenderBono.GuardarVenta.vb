@@ -189,9 +189,9 @@ Partial Public Class frm_VenderBono
         ' Val gives 0 for non-numeric text, so the price reset below would become 0.
         Dim nNumSes As Integer = CInt(Val(txtNumSesiones.Text)) ' dejamos el valor numérico, sin cadenas.
 
-        ' The tax is worked out with the flag cleared. The real setting is read afterwards, and
-        ' only then decides whether that tax is taken off the price.
-        _taxIncluded = False
+        ' The tax is worked out with the real setting: taken out of a tax-inclusive price, or
+        ' added on top of a net one. The setting then decides whether that tax is taken off the price.
+        _taxIncluded = CBool(_sale.ObtenerImpuestoIncluido(_dbConnection))
         dbImpuestoCalculado = _
             _sale.ObtenerValorImpuesto(_taxIncluded, CDbl(txtPrecio.Text), TaxRate)
         ' The price and tax are taken before txtPrecio is overwritten, so the record keeps the
@@ -205,8 +205,7 @@ Partial Public Class frm_VenderBono
         txtPrecio.Text = FormatNumber(UnitPrice * nNumSes, _decimalDigits, TriState.False, TriState.False, TriState.False)
         txtPrecio.Tag = FormatNumber(UnitPrice * nNumSes, _decimalDigits, TriState.False, TriState.False, TriState.False)
 
-        ' Nos aseguramos que el impuesto no estuviera incluido y si lo esta, en un principio se 
-        ' lo restamos a si mismo para hacer el calculo correcto
+        ' Si el impuesto esta incluido, se lo restamos al precio para hacer el calculo correcto
         _taxIncluded = _
             CBool(_sale.ObtenerImpuestoIncluido(_dbConnection))
         If _taxIncluded Then
