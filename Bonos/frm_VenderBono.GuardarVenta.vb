@@ -190,7 +190,8 @@ Partial Public Class frm_VenderBono
         Dim nNumSes As Integer = CInt(Val(txtNumSesiones.Text)) ' dejamos el valor numérico, sin cadenas.
 
         ' The tax is worked out with the real setting: taken out of a tax-inclusive price, or
-        ' added on top of a net one. The setting then decides whether that tax is taken off the price.
+        ' added on top of a net one. The same setting decides below whether that tax is taken
+        ' off the price.
         _taxIncluded = CBool(_sale.ObtenerImpuestoIncluido(_dbConnection))
         dbImpuestoCalculado = _
             _sale.ObtenerValorImpuesto(_taxIncluded, CDbl(txtPrecio.Text), TaxRate)
@@ -206,8 +207,6 @@ Partial Public Class frm_VenderBono
         txtPrecio.Tag = FormatNumber(UnitPrice * nNumSes, _decimalDigits, TriState.False, TriState.False, TriState.False)
 
         ' Si el impuesto esta incluido, se lo restamos al precio para hacer el calculo correcto
-        _taxIncluded = _
-            CBool(_sale.ObtenerImpuestoIncluido(_dbConnection))
         If _taxIncluded Then
             dbPrecio -= dbImpuestoCalculado
         End If
